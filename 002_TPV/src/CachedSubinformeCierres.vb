@@ -1,0 +1,137 @@
+Option Explicit On
+
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports System
+Imports System.ComponentModel
+
+
+''' <summary>
+''' Typed wrapper over the embedded SubinformeCierres.rpt.
+''' </summary>
+Public Class SubinformeCierres
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' This must match the embedded resource name. Assignments are ignored.
+            Return "SubinformeCierres.rpt"
+        End Get
+        Set(ByVal value As String)
+            'do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Sections(n) is a position in the report definition. Section3 is at 0, the group header at 2
+    ''' and the group footer at 4, so property names do not follow index order.
+    ''' </summary>
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(0)
+        End Get
+    End Property
+
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(1)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' This exists only while the .rpt keeps its group. Removing the group shifts every later
+    ''' index.
+    ''' </summary>
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property GroupHeaderSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(2)
+        End Get
+    End Property
+
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(3)
+        End Get
+    End Property
+
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property GroupFooterSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(4)
+        End Get
+    End Property
+
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(5)
+        End Get
+    End Property
+
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return ReportDefinition.Sections(6)
+        End Get
+    End Property
+End Class
+
+<ToolboxBitmapAttribute(GetType(ExportOptions), "report.bmp")> _
+Public Class CachedSubinformeCierres
+    Inherits Component
+    Implements ICachedReport
+
+    ''' <summary>
+    ''' Always cacheable, and the setter discards the value.
+    ''' </summary>
+    Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            'do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Always False, so database logon details are not shared with other reports.
+    ''' </summary>
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set(ByVal value As Boolean)
+            'do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Always the library default timeout, and assignments are dropped.
+    ''' </summary>
+    Public Overridable Property [CacheTimeOut]() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set(ByVal value As TimeSpan)
+            'do nothing
+        End Set
+    End Property
+
+    Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+        ' Each call builds a new report on this component's Site.
+        Dim rpt As New SubinformeCierres
+        rpt.Site = Site
+        Return rpt
+    End Function
+
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+        ' Nothing means no custom cache key is supplied.
+        Dim key As String = Nothing
+        Return key
+    End Function
+End Class

@@ -1,0 +1,7 @@
+Partial Class Dataset1
+
+    Partial Class TicketsPendientesDataTable
+
+    End Class
+
+End Class

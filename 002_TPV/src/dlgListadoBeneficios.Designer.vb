@@ -1,0 +1,578 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class dlgListadoBeneficios
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCancelar As System.Windows.Forms.Button
+    Friend WithEvents btnAceptar As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents PanelFecha As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents dtFinal As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtInicio As System.Windows.Forms.DateTimePicker
+    Friend WithEvents OptHoy As System.Windows.Forms.RadioButton
+    Friend WithEvents OptFechas As System.Windows.Forms.RadioButton
+    Friend WithEvents Imagenes As System.Windows.Forms.ImageList
+    Friend WithEvents Informe1 As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnBuscarArticulo As System.Windows.Forms.Button
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents cbFamilias As System.Windows.Forms.ComboBox
+    Friend WithEvents cbMarcas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtArticulo As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cbAlmacenes As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbOrigen As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmbTerminales As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbAgrupar As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbOrdenar As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtCodProveedor As System.Windows.Forms.Label
+    Friend WithEvents cbProveedor As System.Windows.Forms.ComboBox
+    Friend WithEvents btnBuscaProveedor As System.Windows.Forms.Button
+    Friend WithEvents cmbTemporada As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbSexo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents rbPVP As System.Windows.Forms.RadioButton
+    Friend WithEvents rbCoste As System.Windows.Forms.RadioButton
+    Friend WithEvents ckPreciosConIVA As System.Windows.Forms.CheckBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(dlgListadoBeneficios))
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.rbPVP = New System.Windows.Forms.RadioButton()
+        Me.rbCoste = New System.Windows.Forms.RadioButton()
+        Me.cmbSexo = New System.Windows.Forms.ComboBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.cmbTemporada = New System.Windows.Forms.ComboBox()
+        Me.txtCodProveedor = New System.Windows.Forms.Label()
+        Me.cbProveedor = New System.Windows.Forms.ComboBox()
+        Me.btnBuscaProveedor = New System.Windows.Forms.Button()
+        Me.Imagenes = New System.Windows.Forms.ImageList(Me.components)
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.cmbAgrupar = New System.Windows.Forms.ComboBox()
+        Me.cmbOrdenar = New System.Windows.Forms.ComboBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.cmbTerminales = New System.Windows.Forms.ComboBox()
+        Me.cmbOrigen = New System.Windows.Forms.ComboBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.btnBuscarArticulo = New System.Windows.Forms.Button()
+        Me.txtCodigo = New System.Windows.Forms.TextBox()
+        Me.cbFamilias = New System.Windows.Forms.ComboBox()
+        Me.cbMarcas = New System.Windows.Forms.ComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtArticulo = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.cbAlmacenes = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.btnCancelar = New System.Windows.Forms.Button()
+        Me.btnAceptar = New System.Windows.Forms.Button()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.PanelFecha = New System.Windows.Forms.Panel()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.dtFinal = New System.Windows.Forms.DateTimePicker()
+        Me.dtInicio = New System.Windows.Forms.DateTimePicker()
+        Me.OptHoy = New System.Windows.Forms.RadioButton()
+        Me.OptFechas = New System.Windows.Forms.RadioButton()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Informe1 = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ckPreciosConIVA = New System.Windows.Forms.CheckBox()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.PanelFecha.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.ckPreciosConIVA)
+        Me.GroupBox1.Controls.Add(Me.rbPVP)
+        Me.GroupBox1.Controls.Add(Me.rbCoste)
+        Me.GroupBox1.Controls.Add(Me.cmbSexo)
+        Me.GroupBox1.Controls.Add(Me.Label12)
+        Me.GroupBox1.Controls.Add(Me.cmbTemporada)
+        Me.GroupBox1.Controls.Add(Me.txtCodProveedor)
+        Me.GroupBox1.Controls.Add(Me.cbProveedor)
+        Me.GroupBox1.Controls.Add(Me.btnBuscaProveedor)
+        Me.GroupBox1.Controls.Add(Me.Label9)
+        Me.GroupBox1.Controls.Add(Me.cmbAgrupar)
+        Me.GroupBox1.Controls.Add(Me.cmbOrdenar)
+        Me.GroupBox1.Controls.Add(Me.Label10)
+        Me.GroupBox1.Controls.Add(Me.Label11)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.cmbTerminales)
+        Me.GroupBox1.Controls.Add(Me.cmbOrigen)
+        Me.GroupBox1.Controls.Add(Me.Label7)
+        Me.GroupBox1.Controls.Add(Me.btnBuscarArticulo)
+        Me.GroupBox1.Controls.Add(Me.txtCodigo)
+        Me.GroupBox1.Controls.Add(Me.cbFamilias)
+        Me.GroupBox1.Controls.Add(Me.cbMarcas)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.txtArticulo)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.cbAlmacenes)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.btnCancelar)
+        Me.GroupBox1.Controls.Add(Me.btnAceptar)
+        Me.GroupBox1.Controls.Add(Me.GroupBox2)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.GroupBox1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(919, 267)
+        Me.GroupBox1.TabIndex = 2
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Condiciones del Listado"
+        '
+        'rbPVP
+        '
+        Me.rbPVP.Checked = True
+        Me.rbPVP.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rbPVP.Location = New System.Drawing.Point(372, 183)
+        Me.rbPVP.Name = "rbPVP"
+        Me.rbPVP.Size = New System.Drawing.Size(131, 24)
+        Me.rbPVP.TabIndex = 131
+        Me.rbPVP.TabStop = True
+        Me.rbPVP.Text = "Respecto a PVP"
+        '
+        'rbCoste
+        '
+        Me.rbCoste.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rbCoste.Location = New System.Drawing.Point(507, 183)
+        Me.rbCoste.Name = "rbCoste"
+        Me.rbCoste.Size = New System.Drawing.Size(158, 24)
+        Me.rbCoste.TabIndex = 132
+        Me.rbCoste.Text = "Respecto a Coste"
+        '
+        'cmbSexo
+        '
+        Me.cmbSexo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSexo.Items.AddRange(New Object() {"<NINGUNO>", "F", "M", "N"})
+        Me.cmbSexo.Location = New System.Drawing.Point(171, 186)
+        Me.cmbSexo.Name = "cmbSexo"
+        Me.cmbSexo.Size = New System.Drawing.Size(177, 21)
+        Me.cmbSexo.TabIndex = 129
+        '
+        'Label12
+        '
+        Me.Label12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.Location = New System.Drawing.Point(14, 188)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(153, 17)
+        Me.Label12.TabIndex = 130
+        Me.Label12.Text = "SEXO SELECCIONADO:"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'cmbTemporada
+        '
+        Me.cmbTemporada.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTemporada.Location = New System.Drawing.Point(507, 106)
+        Me.cmbTemporada.Name = "cmbTemporada"
+        Me.cmbTemporada.Size = New System.Drawing.Size(177, 21)
+        Me.cmbTemporada.TabIndex = 127
+        '
+        'txtCodProveedor
+        '
+        Me.txtCodProveedor.BackColor = System.Drawing.Color.White
+        Me.txtCodProveedor.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtCodProveedor.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCodProveedor.Location = New System.Drawing.Point(171, 159)
+        Me.txtCodProveedor.Name = "txtCodProveedor"
+        Me.txtCodProveedor.Size = New System.Drawing.Size(90, 20)
+        Me.txtCodProveedor.TabIndex = 126
+        '
+        'cbProveedor
+        '
+        Me.cbProveedor.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbProveedor.Location = New System.Drawing.Point(300, 159)
+        Me.cbProveedor.Name = "cbProveedor"
+        Me.cbProveedor.Size = New System.Drawing.Size(459, 21)
+        Me.cbProveedor.TabIndex = 123
+        '
+        'btnBuscaProveedor
+        '
+        Me.btnBuscaProveedor.ImageIndex = 3
+        Me.btnBuscaProveedor.ImageList = Me.Imagenes
+        Me.btnBuscaProveedor.Location = New System.Drawing.Point(267, 159)
+        Me.btnBuscaProveedor.Name = "btnBuscaProveedor"
+        Me.btnBuscaProveedor.Size = New System.Drawing.Size(30, 21)
+        Me.btnBuscaProveedor.TabIndex = 125
+        '
+        'Imagenes
+        '
+        Me.Imagenes.ImageStream = CType(resources.GetObject("Imagenes.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.Imagenes.TransparentColor = System.Drawing.Color.Transparent
+        Me.Imagenes.Images.SetKeyName(0, "")
+        Me.Imagenes.Images.SetKeyName(1, "")
+        Me.Imagenes.Images.SetKeyName(2, "")
+        Me.Imagenes.Images.SetKeyName(3, "")
+        Me.Imagenes.Images.SetKeyName(4, "")
+        Me.Imagenes.Images.SetKeyName(5, "")
+        Me.Imagenes.Images.SetKeyName(6, "")
+        Me.Imagenes.Images.SetKeyName(7, "")
+        Me.Imagenes.Images.SetKeyName(8, "")
+        Me.Imagenes.Images.SetKeyName(9, "")
+        Me.Imagenes.Images.SetKeyName(10, "")
+        Me.Imagenes.Images.SetKeyName(11, "")
+        Me.Imagenes.Images.SetKeyName(12, "")
+        Me.Imagenes.Images.SetKeyName(13, "")
+        Me.Imagenes.Images.SetKeyName(14, "")
+        '
+        'Label9
+        '
+        Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.Location = New System.Drawing.Point(90, 162)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(78, 15)
+        Me.Label9.TabIndex = 124
+        Me.Label9.Text = "PROVEEDOR:  "
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cmbAgrupar
+        '
+        Me.cmbAgrupar.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbAgrupar.Items.AddRange(New Object() {"<SIN AGRUPAR>", "Familias", "Marcas", "Proveedores"})
+        Me.cmbAgrupar.Location = New System.Drawing.Point(786, 111)
+        Me.cmbAgrupar.Name = "cmbAgrupar"
+        Me.cmbAgrupar.Size = New System.Drawing.Size(123, 21)
+        Me.cmbAgrupar.TabIndex = 8
+        '
+        'cmbOrdenar
+        '
+        Me.cmbOrdenar.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbOrdenar.Items.AddRange(New Object() {"Cod. Articulo", "Nombre"})
+        Me.cmbOrdenar.Location = New System.Drawing.Point(786, 84)
+        Me.cmbOrdenar.Name = "cmbOrdenar"
+        Me.cmbOrdenar.Size = New System.Drawing.Size(123, 21)
+        Me.cmbOrdenar.TabIndex = 7
+        '
+        'Label10
+        '
+        Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.Location = New System.Drawing.Point(696, 87)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(87, 16)
+        Me.Label10.TabIndex = 120
+        Me.Label10.Text = "ORDENAR POR:"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'Label11
+        '
+        Me.Label11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.Location = New System.Drawing.Point(696, 114)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(87, 16)
+        Me.Label11.TabIndex = 122
+        Me.Label11.Text = "AGRUPAR POR:"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'Label8
+        '
+        Me.Label8.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.Location = New System.Drawing.Point(72, 30)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(96, 18)
+        Me.Label8.TabIndex = 107
+        Me.Label8.Text = "TERMINAL:"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cmbTerminales
+        '
+        Me.cmbTerminales.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTerminales.Location = New System.Drawing.Point(171, 27)
+        Me.cmbTerminales.Name = "cmbTerminales"
+        Me.cmbTerminales.Size = New System.Drawing.Size(513, 21)
+        Me.cmbTerminales.TabIndex = 0
+        '
+        'cmbOrigen
+        '
+        Me.cmbOrigen.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbOrigen.Items.AddRange(New Object() {"<Todos>", "TPV", "Facturas"})
+        Me.cmbOrigen.Location = New System.Drawing.Point(171, 108)
+        Me.cmbOrigen.Name = "cmbOrigen"
+        Me.cmbOrigen.Size = New System.Drawing.Size(175, 21)
+        Me.cmbOrigen.TabIndex = 4
+        '
+        'Label7
+        '
+        Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(12, 111)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(155, 16)
+        Me.Label7.TabIndex = 105
+        Me.Label7.Text = "ORIGEN DE VENTAS:"
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'btnBuscarArticulo
+        '
+        Me.btnBuscarArticulo.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnBuscarArticulo.ImageIndex = 3
+        Me.btnBuscarArticulo.ImageList = Me.Imagenes
+        Me.btnBuscarArticulo.Location = New System.Drawing.Point(267, 135)
+        Me.btnBuscarArticulo.Name = "btnBuscarArticulo"
+        Me.btnBuscarArticulo.Size = New System.Drawing.Size(30, 21)
+        Me.btnBuscarArticulo.TabIndex = 99
+        Me.ToolTip1.SetToolTip(Me.btnBuscarArticulo, "Buscar Articulo (F10)")
+        '
+        'txtCodigo
+        '
+        Me.txtCodigo.Location = New System.Drawing.Point(171, 135)
+        Me.txtCodigo.MaxLength = 6
+        Me.txtCodigo.Name = "txtCodigo"
+        Me.txtCodigo.Size = New System.Drawing.Size(90, 21)
+        Me.txtCodigo.TabIndex = 5
+        '
+        'cbFamilias
+        '
+        Me.cbFamilias.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbFamilias.Location = New System.Drawing.Point(171, 81)
+        Me.cbFamilias.Name = "cbFamilias"
+        Me.cbFamilias.Size = New System.Drawing.Size(175, 21)
+        Me.cbFamilias.TabIndex = 2
+        '
+        'cbMarcas
+        '
+        Me.cbMarcas.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbMarcas.Location = New System.Drawing.Point(507, 81)
+        Me.cbMarcas.Name = "cbMarcas"
+        Me.cbMarcas.Size = New System.Drawing.Size(177, 21)
+        Me.cbMarcas.TabIndex = 3
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(359, 84)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(144, 16)
+        Me.Label1.TabIndex = 103
+        Me.Label1.Text = "MARCA SELECCIONADA:"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'txtArticulo
+        '
+        Me.txtArticulo.Location = New System.Drawing.Point(300, 135)
+        Me.txtArticulo.MaxLength = 25
+        Me.txtArticulo.Name = "txtArticulo"
+        Me.txtArticulo.Size = New System.Drawing.Size(459, 21)
+        Me.txtArticulo.TabIndex = 6
+        '
+        'Label3
+        '
+        Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(6, 57)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(160, 16)
+        Me.Label3.TabIndex = 95
+        Me.Label3.Text = "ALMACÉN SELECCIONADO:"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'Label4
+        '
+        Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(12, 84)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(155, 16)
+        Me.Label4.TabIndex = 102
+        Me.Label4.Text = "FAMILIA SELECCIONADA:"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'cbAlmacenes
+        '
+        Me.cbAlmacenes.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbAlmacenes.Location = New System.Drawing.Point(171, 54)
+        Me.cbAlmacenes.Name = "cbAlmacenes"
+        Me.cbAlmacenes.Size = New System.Drawing.Size(513, 21)
+        Me.cbAlmacenes.TabIndex = 1
+        '
+        'Label6
+        '
+        Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(96, 138)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(70, 15)
+        Me.Label6.TabIndex = 100
+        Me.Label6.Text = "ARTICULO:"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'btnCancelar
+        '
+        Me.btnCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancelar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCancelar.Image = CType(resources.GetObject("btnCancelar.Image"), System.Drawing.Image)
+        Me.btnCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancelar.Location = New System.Drawing.Point(816, 24)
+        Me.btnCancelar.Name = "btnCancelar"
+        Me.btnCancelar.Size = New System.Drawing.Size(93, 48)
+        Me.btnCancelar.TabIndex = 10
+        Me.btnCancelar.Text = "&Cerrar"
+        Me.btnCancelar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnAceptar
+        '
+        Me.btnAceptar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnAceptar.Image = CType(resources.GetObject("btnAceptar.Image"), System.Drawing.Image)
+        Me.btnAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAceptar.Location = New System.Drawing.Point(717, 24)
+        Me.btnAceptar.Name = "btnAceptar"
+        Me.btnAceptar.Size = New System.Drawing.Size(93, 48)
+        Me.btnAceptar.TabIndex = 9
+        Me.btnAceptar.Text = "Imprimir"
+        Me.btnAceptar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.PanelFecha)
+        Me.GroupBox2.Controls.Add(Me.OptHoy)
+        Me.GroupBox2.Controls.Add(Me.OptFechas)
+        Me.GroupBox2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.GroupBox2.Location = New System.Drawing.Point(3, 208)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(913, 56)
+        Me.GroupBox2.TabIndex = 2
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Fechas"
+        '
+        'PanelFecha
+        '
+        Me.PanelFecha.Controls.Add(Me.Label5)
+        Me.PanelFecha.Controls.Add(Me.dtFinal)
+        Me.PanelFecha.Controls.Add(Me.dtInicio)
+        Me.PanelFecha.Location = New System.Drawing.Point(204, 18)
+        Me.PanelFecha.Name = "PanelFecha"
+        Me.PanelFecha.Size = New System.Drawing.Size(240, 30)
+        Me.PanelFecha.TabIndex = 2
+        '
+        'Label5
+        '
+        Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(117, 8)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(16, 16)
+        Me.Label5.TabIndex = 82
+        Me.Label5.Text = "-"
+        '
+        'dtFinal
+        '
+        Me.dtFinal.Checked = False
+        Me.dtFinal.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtFinal.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtFinal.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.dtFinal.Location = New System.Drawing.Point(138, 5)
+        Me.dtFinal.Name = "dtFinal"
+        Me.dtFinal.Size = New System.Drawing.Size(96, 21)
+        Me.dtFinal.TabIndex = 1
+        '
+        'dtInicio
+        '
+        Me.dtInicio.Checked = False
+        Me.dtInicio.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtInicio.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtInicio.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.dtInicio.Location = New System.Drawing.Point(6, 5)
+        Me.dtInicio.Name = "dtInicio"
+        Me.dtInicio.Size = New System.Drawing.Size(96, 21)
+        Me.dtInicio.TabIndex = 0
+        '
+        'OptHoy
+        '
+        Me.OptHoy.Checked = True
+        Me.OptHoy.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.OptHoy.Location = New System.Drawing.Point(33, 21)
+        Me.OptHoy.Name = "OptHoy"
+        Me.OptHoy.Size = New System.Drawing.Size(48, 24)
+        Me.OptHoy.TabIndex = 0
+        Me.OptHoy.TabStop = True
+        Me.OptHoy.Text = "Hoy"
+        '
+        'OptFechas
+        '
+        Me.OptFechas.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.OptFechas.Location = New System.Drawing.Point(114, 21)
+        Me.OptFechas.Name = "OptFechas"
+        Me.OptFechas.Size = New System.Drawing.Size(69, 24)
+        Me.OptFechas.TabIndex = 1
+        Me.OptFechas.Text = "Entre"
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(350, 108)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(153, 17)
+        Me.Label2.TabIndex = 128
+        Me.Label2.Text = "TEMPORADA SELECCIONADA:"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'Informe1
+        '
+        Me.Informe1.ActiveViewIndex = -1
+        Me.Informe1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Informe1.DisplayGroupTree = False
+        Me.Informe1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Informe1.Location = New System.Drawing.Point(0, 267)
+        Me.Informe1.Name = "Informe1"
+        Me.Informe1.SelectionFormula = ""
+        Me.Informe1.Size = New System.Drawing.Size(919, 362)
+        Me.Informe1.TabIndex = 3
+        Me.Informe1.ViewTimeSelectionFormula = ""
+        '
+        'ckPreciosConIVA
+        '
+        Me.ckPreciosConIVA.AutoSize = True
+        Me.ckPreciosConIVA.Location = New System.Drawing.Point(741, 188)
+        Me.ckPreciosConIVA.Name = "ckPreciosConIVA"
+        Me.ckPreciosConIVA.Size = New System.Drawing.Size(166, 17)
+        Me.ckPreciosConIVA.TabIndex = 133
+        Me.ckPreciosConIVA.Text = "Mostrar Precios Con IVA"
+        Me.ckPreciosConIVA.UseVisualStyleBackColor = True
+        '
+        'dlgListadoBeneficios
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(919, 629)
+        Me.Controls.Add(Me.Informe1)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Name = "dlgListadoBeneficios"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Listado de Ventas y Beneficios"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.PanelFecha.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

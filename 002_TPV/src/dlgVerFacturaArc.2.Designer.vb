@@ -1,0 +1,4 @@
+Partial Public Class dlgVerFacturaArc
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class dlgVerFacturaArc
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,11 @@
+Imports System.Data.SqlClient
+
+Partial Public Class frmConfiguracion
+    Inherits System.Windows.Forms.Form
+
+#Region " Código generado por el Diseñador de Windows Forms "
+
+#End Region
+
+
+End Class

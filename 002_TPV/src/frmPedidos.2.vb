@@ -1,0 +1,7 @@
+Option Strict Off
+Option Explicit On 
+
+Partial Public Class frmPedidos
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmTPV
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnModificar As System.Windows.Forms.Button
+    Friend WithEvents btnCancelar As System.Windows.Forms.Button
+    Friend WithEvents txtBuscarCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents btnAlmacen As System.Windows.Forms.Button
+    Friend WithEvents btnSalir As System.Windows.Forms.Button
+    Friend WithEvents btnDesAparcar As System.Windows.Forms.Button
+    Friend WithEvents btnAparcar As System.Windows.Forms.Button
+    Friend WithEvents btnDescripcion As System.Windows.Forms.Button
+    Friend WithEvents Impresoras As System.Windows.Forms.PrintDialog
+    Friend WithEvents gbUltimaVenta As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblDevolucion As System.Windows.Forms.Label
+    Friend WithEvents lblTotalUltima As System.Windows.Forms.Label
+    Friend WithEvents btnAñadir As System.Windows.Forms.Button
+    Friend WithEvents PanelTallas As System.Windows.Forms.Panel
+    Friend WithEvents lblAlmacen As System.Windows.Forms.Label
+    Friend WithEvents PanelTalla As System.Windows.Forms.Panel
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblCodAlmacen As System.Windows.Forms.Label
+    Friend WithEvents btnStockTallas As System.Windows.Forms.Button
+    Friend WithEvents lblTalla As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblCantidad As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblMinimo As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents lblDiferencia As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents lblGrupoTallas As System.Windows.Forms.Label
+    Friend WithEvents lblNomGrupoTallas As System.Windows.Forms.Label
+    Friend WithEvents gbArticulo As System.Windows.Forms.GroupBox
+    Friend WithEvents btnImagenArticulo As System.Windows.Forms.Button
+    Friend WithEvents btnCredito As System.Windows.Forms.Button
+    Friend WithEvents btnAbrirCajon As System.Windows.Forms.Button
+    Friend WithEvents tEsperaVisor As System.Windows.Forms.Timer
+    Friend WithEvents btnSerie As System.Windows.Forms.Button
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lbEntregaTarjeta As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lbEntregaEfectivo As System.Windows.Forms.Label
+    Friend WithEvents tEsperaTabla As System.Windows.Forms.Timer
+    Friend WithEvents ComPDA As AxMSCommLib.AxMSComm
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+End Class

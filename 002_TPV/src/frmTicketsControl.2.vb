@@ -1,0 +1,4 @@
+Partial Public Class frmTicketsControl
+    Inherits System.Windows.Forms.Form
+
+End Class

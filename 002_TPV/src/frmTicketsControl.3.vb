@@ -1,0 +1,10 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class frmTicketsControl
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+End Class
