@@ -79,7 +79,8 @@ Module Comun
             Dim pBytes As IntPtr
             Dim dwCount As Int32
             dwCount = szString.Length()                         'Encontrar el numero de bytes
-            pBytes = Marshal.StringToCoTaskMemAnsi(szString)    'asignar los bytes no manejados del tamaño apropiado
+            pBytes = Marshal.AllocCoTaskMem(dwCount)    'asignar los bytes no manejados del tamaño apropiado
+            Marshal.Copy(Text.Encoding.GetEncoding(1252).GetBytes(szString), 0, pBytes, dwCount) 'un byte ANSI por caracter, como Chr (Mono pasaría UTF-8)
             SendBytesToPrinter(szPrinterName, pBytes, dwCount)  'enviar bytes a la impresora
             Marshal.FreeCoTaskMem(pBytes)
         End Function
@@ -139,6 +140,14 @@ Module Comun
         Dim TipoEtiq As String
         Dim Peso As String
         Dim Observaciones As String
+    End Structure
+    Public Structure EtiqDevolucion 'Datos para las etiquetas de devolución (mailing de clientes).
+        Dim RazonSocial As String
+        Dim Direccion As String
+        Dim CPostal As String
+        Dim Poblacion As String
+        Dim Provincia As String
+        Dim NAutorizacion As String
     End Structure
     Public Structure Impr 'Datos de las impresoras.
         Dim Tickets As String

@@ -78,3 +78,18 @@ Public Class DataGridBotonFuente
         End Try
     End Function
 End Class
+
+''' <summary>
+''' Swallows every WM_KEYUP message; all others reach the base button.
+''' </summary>
+Public Class BotonSinKeyUp
+    Inherits Button
+
+    Private WM_KEYUP As Integer = &H101
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If m.Msg = WM_KEYUP Then
+            Return
+        End If
+        MyBase.WndProc(m)
+    End Sub
+End Class

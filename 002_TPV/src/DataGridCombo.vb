@@ -53,3 +53,18 @@ Public Class DataGridCombo
     End Sub
 
 End Class
+
+''' <summary>
+''' Swallows every WM_KEYUP message; all others reach the base combo box.
+''' </summary>
+Public Class ComboSinKeyUp
+    Inherits ComboBox
+
+    Private WM_KEYUP As Integer = &H101
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If m.Msg = WM_KEYUP Then
+            Return
+        End If
+        MyBase.WndProc(m)
+    End Sub
+End Class

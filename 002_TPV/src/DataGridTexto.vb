@@ -56,3 +56,18 @@ Public Class DataGridTexto
         FormatoTextBox(sender, 6)
     End Sub
 End Class
+
+''' <summary>
+''' Swallows every WM_KEYUP message; all others reach the base text box.
+''' </summary>
+Public Class TextoSinKeyUp
+    Inherits TextBox
+
+    Private WM_KEYUP As Integer = &H101
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If m.Msg = WM_KEYUP Then
+            Return
+        End If
+        MyBase.WndProc(m)
+    End Sub
+End Class

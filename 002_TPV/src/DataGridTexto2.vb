@@ -66,3 +66,10 @@ Public Class DataGridTexto2
         End If
     End Sub
 End Class
+
+''' <summary>
+''' Same text box as TextoSinKeyUp: WM_KEYUP never reaches it.
+''' </summary>
+Public Class TextoSinKeyUp2
+    Inherits TextoSinKeyUp
+End Class

@@ -59,3 +59,10 @@ Public Class DataGridTexto3
         FormatoTextBox(sender, 56)
     End Sub
 End Class
+
+''' <summary>
+''' Same text box as TextoSinKeyUp: WM_KEYUP never reaches it.
+''' </summary>
+Public Class TextoSinKeyUp3
+    Inherits TextoSinKeyUp
+End Class

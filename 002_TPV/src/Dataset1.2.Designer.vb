@@ -360,6 +360,10 @@ Partial Public Class Dataset1
             End If
         End If
         Me.tableStock1 = CType(MyBase.Tables("Stock1"),Stock1DataTable)
+        Me.tableStock = CType(MyBase.Tables("Stock"),StockDataTable)
+        Me.tableInfoCierre = CType(MyBase.Tables("InfoCierre"),InfoCierreDataTable)
+        Me.tableDetalleCierre = CType(MyBase.Tables("DetalleCierre"),DetalleCierreDataTable)
+        Me.tableTotalCobros = CType(MyBase.Tables("TotalCobros"),TotalCobrosDataTable)
         If (initTable = true) Then
             If (Not (Me.tableStock1) Is Nothing) Then
                 Me.tableStock1.InitVars
@@ -551,6 +555,14 @@ Partial Public Class Dataset1
         MyBase.Tables.Add(Me.tableTotalVencim)
         Me.tableStock1 = New Stock1DataTable()
         MyBase.Tables.Add(Me.tableStock1)
+        Me.tableStock = New StockDataTable()
+        MyBase.Tables.Add(Me.tableStock)
+        Me.tableInfoCierre = New InfoCierreDataTable()
+        MyBase.Tables.Add(Me.tableInfoCierre)
+        Me.tableDetalleCierre = New DetalleCierreDataTable()
+        MyBase.Tables.Add(Me.tableDetalleCierre)
+        Me.tableTotalCobros = New TotalCobrosDataTable()
+        MyBase.Tables.Add(Me.tableTotalCobros)
         Me.tableTicketsControl = New TicketsControlDataTable()
         MyBase.Tables.Add(Me.tableTicketsControl)
         Me.tableCierresControl = New CierresControlDataTable()

@@ -235,6 +235,13 @@ Partial Public Class Dataset1
             Return rowVentasRow
         End Function
         
+        '''<summary>
+        '''Venta por artículo, color y talla con proveedor, código de barras, referencia y coste (dlgListadoBeneficios).
+        '''</summary>
+        Public Overloads Function AddVentasRow(ByVal CodArticulo As String, ByVal Nombre As String, ByVal Cantidad As Double, ByVal Importe As Double, ByVal CodFamilia As String, ByVal NomFamilia As String, ByVal CodMarca As String, ByVal NomMarca As String, ByVal Color As String, ByVal Talla As String, ByVal CodNomProv As String, ByVal CodNomProvTPV2 As String, ByVal CodigoBarras As String, ByVal RefFab As String, ByVal Coste As Double) As VentasRow
+            Return CType(Me.Rows.Add(CodArticulo, Nombre, Cantidad, Importe, CodFamilia, NomFamilia, CodMarca, NomMarca, Color, Talla, CodNomProv, CodNomProvTPV2, CodigoBarras, RefFab, Coste), VentasRow)
+        End Function
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
             Return Me.Rows.GetEnumerator
@@ -282,6 +289,10 @@ Partial Public Class Dataset1
             MyBase.Columns.Add(Me.columnCodMarca)
             Me.columnNomMarca = New Global.System.Data.DataColumn("NomMarca", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNomMarca)
+            For Each Columna As String In New String() {"Color", "Talla", "CodNomProv", "CodNomProvTPV2", "CodigoBarras", "RefFab"}
+                MyBase.Columns.Add(Columna, GetType(String))
+            Next
+            MyBase.Columns.Add("Coste", GetType(Double))
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _

@@ -8,7 +8,7 @@ Partial Public Class DatosImp
     Inherits Global.System.Data.DataSet
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-    Friend Sub InitVars(ByVal initTable As Boolean)
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
         Me.tableRecibo = CType(MyBase.Tables("Recibo"),ReciboDataTable)
         If (initTable = true) Then
             If (Not (Me.tableRecibo) Is Nothing) Then

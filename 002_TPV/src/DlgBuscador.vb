@@ -7,6 +7,8 @@ Public Class dlgBuscador
     Public Codigo As String = ""
     Public Nombre As String = ""
     Public NClienteTratamiento As String = ""
+    ' Países, provincias (7) y poblaciones (12): Cargar lista todo aunque no haya filtro; NPais y NProvincia acotan la lista.
+    Public Cargar As Boolean, NPais, NProvincia As String
 
     'Variales necesarios para controlar el Orden de la Lista
     Dim OrdenarFilas As New ListViewColumnSorter
@@ -62,6 +64,12 @@ Public Class dlgBuscador
                 Me.Text = "Buscar Proveedor"
             Case "TRATAMIENTOS"
                 Me.Text = "Buscar Tratamiento"
+            Case CStr(Buscador.Paises)
+                Me.Text = "Buscar País"
+            Case "7"
+                Me.Text = "Buscar Provincia"
+            Case "12"
+                Me.Text = "Buscar Población"
         End Select
         Call RedibujaTabla()
     End Sub
@@ -109,6 +117,23 @@ Public Class dlgBuscador
 
                 query = "SELECT TOP 500 cdTratamiento,Descripcion FROM Tratamientos WHERE Descripcion LIKE '%" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND cdTratamiento LIKE '%" & Replace(Trim(txtNCliente.Text), "'", "''") & "' ORDER BY Descripcion"
                 Call ModuloComun.ConsultaSQL(query, ds)
+
+            Case CStr(Buscador.Paises), "7", "12"
+                If Not Cargar And txtNCliente.Text = "" And txtNombre.Text = "" Then
+                    Tabla.Items.Clear()
+                    Exit Sub
+                End If
+                Select Case TipoBuscador
+                    Case "7" : query = "SELECT Codigo,Nombre FROM Provincias WHERE NPais=@NPais AND "
+                    Case "12" : query = "SELECT Codigo,Nombre FROM Poblaciones WHERE NPais=@NPais AND NProvincia=@NProvincia AND "
+                    Case Else : query = "SELECT Codigo,Nombre FROM Paises WHERE "
+                End Select
+                Dim Consulta As New SqlClient.SqlDataAdapter(query & "Nombre LIKE @Nombre AND Codigo LIKE @Codigo ORDER BY Nombre", Conexion)
+                Consulta.SelectCommand.Parameters.AddWithValue("@NPais", NPais & "")
+                Consulta.SelectCommand.Parameters.AddWithValue("@NProvincia", NProvincia & "")
+                Consulta.SelectCommand.Parameters.AddWithValue("@Nombre", "%" & Trim(txtNombre.Text) & "%")
+                Consulta.SelectCommand.Parameters.AddWithValue("@Codigo", "%" & Trim(txtNCliente.Text) & "%")
+                Consulta.Fill(ds)
 
         End Select
 

@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class dlgCopiasSeguridad
     Inherits System.Windows.Forms.Form
 

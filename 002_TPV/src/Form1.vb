@@ -13,6 +13,7 @@ Imports TPV.Comun
 ''' </summary>
 Public Class Form1
     Inherits System.Windows.Forms.Form
+    Dim HiloEnvio, HiloRecepcion As Threading.Thread
 
     ''' <summary>
     ''' Abort is repeated until each thread reports it has stopped. The notification icon is hidden

@@ -576,12 +576,4 @@ Partial Public Class frmClientes
             txtDC.Focus()
         End If
     End Sub
-
-    ''' <summary>
-    ''' Doubles single quotes so the text fits inside a quoted SQL literal. For example, O'Brien
-    ''' becomes O''Brien.
-    ''' </summary>
-    Private Function TextoSQL(ByVal texto As String) As String
-        Return Replace(texto, "'", "''")
-    End Function
 End Class

@@ -142,8 +142,6 @@ Public Class Mesa
         Dim imagenOcupada As Bitmap
         Dim a As Reflection.Assembly = _
             Reflection.Assembly.GetExecutingAssembly()
-        ' GetManifestResourceStream returns Nothing when no resource has this name, and
-        ' Image.FromStream then throws.
         Dim s As System.IO.Stream = _
             a.GetManifestResourceStream(a.GetName().Name & ".Ocupada.gif")
 

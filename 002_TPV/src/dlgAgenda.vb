@@ -63,6 +63,7 @@ Public Class dlgAgenda
 
 
         'Creamos los botones de los dias de los meses anteriores
+        Dim i As Integer
         For i = 0 To DiaSemana - 2
             Dim boton1 As New Button
             boton1.Name = "BTNIni" & i

@@ -20,7 +20,7 @@ Partial Class dlgBuscarProTermLocal
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(dlgBuscarProTerm))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(dlgBuscarProTermLocal))
         Me.Imagenes = New System.Windows.Forms.ImageList(Me.components)
         Me.btnCerrar = New System.Windows.Forms.ToolBarButton
         Me.Validar = New System.Windows.Forms.ToolBarButton

@@ -21,7 +21,7 @@ Partial Class dlgDatosTransTermLocal
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(dlgDatosTransTerm))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(dlgDatosTransTermLocal))
         Me.Tabla = New System.Windows.Forms.ListView
         Me.cCodAlmacen = New System.Windows.Forms.ColumnHeader
         Me.cNombre = New System.Windows.Forms.ColumnHeader

@@ -1,4 +1,3 @@
-Imports Interop
 Imports VB = Microsoft.VisualBasic
 Imports System.Data.SqlClient
 Partial Public Class dlgFacturaPro2

@@ -496,12 +496,6 @@ Partial Public Class dlgNuevaFactura
         End If
 
     End Sub
-
-    'duplica las comillas simples de un valor para poder incluirlo en una sentencia SQL
-    Private Function EscaparSQL(ByVal Valor As Object) As String
-        ' Doubling single quotes keeps a value such as O'Neil inside its SQL string literal.
-        Return Replace(CStr(Valor), "'", "''")
-    End Function
 #End Region
 
 End Class

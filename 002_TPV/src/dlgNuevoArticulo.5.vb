@@ -218,7 +218,7 @@ Partial Public Class dlgNuevoArticulo
         If fCodigo.Aceptar Then
             ' Starts at 1 to skip the header. A code already in column 1 is refused and the grid
             ' is left unchanged.
-            For Fila = 1 To tbCodBarras.Rows - 1
+            For Fila As Integer = 1 To tbCodBarras.Rows - 1
                 If tbCodBarras.TextMatrix(Fila, 1) = fCodigo.txtTexto.Text Then
                     MsgBox("El codigo de barras introducido ya se encuentra en la lista")
                     Exit Sub
@@ -243,7 +243,7 @@ Partial Public Class dlgNuevoArticulo
             tbCodBarras.Rows = 1
         End If
         'renumeramos
-        For Fila = 1 To tbCodBarras.Rows - 1
+        For Fila As Integer = 1 To tbCodBarras.Rows - 1
             tbCodBarras.TextMatrix(Fila, 0) = Fila
         Next
     End Sub

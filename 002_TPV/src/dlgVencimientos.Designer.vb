@@ -1,6 +1,7 @@
 'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
 'Se puede modificar usando el Diseñador de Windows Forms.
 'No lo modifique con el editor de código.
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class dlgVencimientos
     Inherits System.Windows.Forms.Form
 

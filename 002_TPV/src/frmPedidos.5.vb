@@ -143,20 +143,6 @@ Partial Public Class frmPedidos
         Bloquea()
         Limpiar()
     End Sub
-    Private Structure CabecFac
-        Dim Activa As Boolean
-        Dim Logo As Boolean
-        Dim RutaImagen As String
-        Dim Cabecera1 As String
-        Dim Cabecera2 As String
-        Dim Cabecera3 As String
-        Dim Cabecera4 As String
-        Dim Cabecera5 As String
-        Dim Cabecera6 As String
-        Dim Cabecera7 As String
-        Dim PiePagina As String
-    End Structure
-
     Private Sub Imprimir()
         ' Header settings are per Windows user. The key is created with defaults on first use, so
         ' the reads below always find a key.

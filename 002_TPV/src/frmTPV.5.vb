@@ -286,7 +286,7 @@ Partial Public Class frmTPV
             Devolucion.Owner = Me
             Devolucion.ShowDialog()
             If Devolucion.Cambio Then
-                For i = 0 To Devolucion.lstDevolucion.Items.Count - 1
+                For i As Integer = 0 To Devolucion.lstDevolucion.Items.Count - 1
                     ' The quantity is negated so that returned items subtract from the ticket.
                     AñadirLinTicket(-CDbl(Devolucion.lstDevolucion.Items.Item(i).Text), Devolucion.lstDevolucion.Items.Item(i).SubItems(1).Text, Devolucion.lstDevolucion.Items.Item(i).SubItems(2).Text, Devolucion.lstDevolucion.Items.Item(i).SubItems(4).Text, Devolucion.lstDevolucion.Items.Item(i).SubItems(5).Text, Devolucion.lstDevolucion.Items.Item(i).SubItems(6).Text, Devolucion.lstDevolucion.Items.Item(i).SubItems(7).Text, "", CDec(TextoNumerico(Devolucion.lstDevolucion.Items.Item(i).SubItems(9).Text, "0", -1)), CDec(TextoNumerico(Devolucion.lstDevolucion.Items.Item(i).SubItems(10).Text, "0", -1)))
                     ' Count - 2 assumes the grid keeps a blank new-row placeholder at the end, so

@@ -15,6 +15,60 @@ Partial Public Class frmTPVTactil
 
     End Sub
 
+    Private Sub btnNumero_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn0.Click, btn1.Click, btn2.Click, btn3.Click, btn4.Click, btn5.Click, btn6.Click, btn7.Click, btn8.Click, btn9.Click
+        ' Como en los TPV de hostelería: la primera cifra sustituye a la cantidad mostrada y las
+        ' siguientes se añaden.
+        If CantidadInd = False Then
+            txtCantidad.Text = sender.Text
+            CantidadInd = True
+        Else
+            txtCantidad.Text = txtCantidad.Text & sender.Text
+        End If
+        SetFocus2(txtBuscarCodigo)
+    End Sub
+
+    Private Sub btnSup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSup.Click
+        txtCantidad.Text = ""
+        SetFocus2(txtBuscarCodigo)
+    End Sub
+
+    Private Sub btnSigno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSigno.Click
+        ' Pone o quita el signo menos, como btnSigno de frmTPV_PUBS.
+        If Len(txtCantidad.Text) > 0 And IsNumeric(txtCantidad.Text) Then
+            If Mid(txtCantidad.Text, 1, 1) <> "-" Then
+                txtCantidad.Text = "-" & txtCantidad.Text
+            Else
+                txtCantidad.Text = Mid(txtCantidad.Text, 2)
+            End If
+        Else
+            txtCantidad.Text = "-"
+        End If
+        SetFocus2(txtBuscarCodigo)
+    End Sub
+
+    Private Sub btnVendedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVendedor.Click
+        Dim Dialogo As New dlgCamarero
+        Dialogo.Owner = Me
+        ' "   USUARIO (F1): " has 17 characters: the current user's code is at 18-19, and its
+        ' ticket is kept while another user sells.
+        If IsNumeric(Mid(btnVendedor.Text, 18, 2)) Then GuardaVendedor(Mid(btnVendedor.Text, 18, 2))
+        Dialogo.ShowDialog()
+        If CodVendedor <> "" Then
+            btnVendedor.Text = "   USUARIO (F1): " & Rellena(CodVendedor, 2) & " - " & NomVendedor
+            btnVenta.Text = Mid(btnVenta.Text, 1, 33)
+            lbNTicket.Text = "VENTA Nº: " & SacarTicket()
+            CargaVendedor(CodVendedor)
+            Calcular()
+            ' Without a default user the load left the family buttons empty and MARCAS/FAMILIAS off.
+            If DatosFamMarc Is Nothing Then
+                btnMarcFam.Text = "FAMILIAS (F2)"
+                btnMarcFam_Click(btnMarcFam, EventArgs.Empty)
+            End If
+            btnMarcFam.Enabled = True
+        End If
+        SetFocus2(txtBuscarCodigo)
+    End Sub
+
     Public Structure DataArt
         Dim CodArticulo As String
         Dim Imagen As Integer

@@ -14,7 +14,7 @@ Partial Public Class frmTPVTactil
     Dim ComentarioHistorial As String
     Public NClienteTratamientoTicket As String
     Public NTratamientoTicket As String
-    Dim Vendedor(,) As Ent
+    Dim Vendedor(99, 99) As Ent
 
     Friend WithEvents btnCliente As System.Windows.Forms.Button
     Friend WithEvents ComVisor As AxMSCommLib.AxMSComm

@@ -249,7 +249,42 @@ Partial Public Class frmTPVTactil
         ' The first 33 characters of the button are its label. The total is appended after them.
         btnVenta.Text = Mid(btnVenta.Text, 1, 33) + Format(Prec, "0.00")
     End Sub
-    Private Sub btnCanVenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Function SacarTicket() As String
+        Dim Dte As DataSet
+        Dim A As Object, B As String
+        ' Ticket numbers are caja (1 char) + two-digit year + terminal (2 chars) + "00" + a
+        ' 6-digit counter, 13 characters. The SUBSTRING positions and Mid(…, 8, 6) below depend on
+        ' that layout. With caja "1", terminal "03" and a highest counter of 000041, the next
+        ' number ends in "0300000042". The counter restarts each year because the year is part of
+        ' the filter.
+        ConsultaSQL("SELECT MAX(right(NTicket,6)) AS Ticket FROM CabTicket WHERE (SUBSTRING(NTicket, 1, 1)='" & CajaActual & "') and (SUBSTRING(NTicket, 2, 2) = '" & Format(Now, "yy") & "') AND (SUBSTRING(NTicket, 4, 2) = '" & CodigoTerminal & "')", Dte)
+        If IsDBNull(Dte.Tables(0).Rows(0).Item(0)) Then
+            B = CajaActual & Format(Now, "yy") & CodigoTerminal & "00000001"
+        Else
+            B = CajaActual & Format(Now, "yy") & CodigoTerminal & "00" & RellenaCar(Val(Dte.Tables(0).Rows(0).Item(0)) + 1, 6, "0")
+        End If
+        A = B
+
+        ' Parked tickets use the same series, so the next number has to be above the highest
+        ' counter in either table.
+        ConsultaSQL("SELECT MAX(right(NTicket,6)) AS Ticket FROM CabTicketAparc WHERE (SUBSTRING(NTicket, 1, 1)='" & CajaActual & "') and (SUBSTRING(NTicket, 2, 2) = '" & Format(Now, "yy") & "') AND (SUBSTRING(NTicket, 4, 2) = '" & CodigoTerminal & "')", Dte)
+        If IsDBNull(Dte.Tables(0).Rows(0).Item(0)) Then
+            B = CajaActual & Format(Now, "yy") & CodigoTerminal & "00000001"
+        Else
+            B = CajaActual & Format(Now, "yy") & CodigoTerminal & "00" & RellenaCar(Val(Dte.Tables(0).Rows(0).Item(0)) + 1, 6, "0")
+        End If
+
+        ' Both counters are zero-padded to 6 digits, so comparing them as strings gives the same
+        ' order as comparing them as numbers.
+        If Mid(A, 8, 6) > Mid(B, 8, 6) Then
+            B = A
+        End If
+        SacarTicket = B
+        ' Calcular runs every time a ticket number is drawn, not only when a seller is chosen.
+        Calcular()
+
+    End Function
+    Private Sub btnCanVenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCanVenta.Click
         lstTicket.Items.Clear()
         btnVenta.Text = Mid(btnVenta.Text, 1, 33) + "00,00"
         SetFocus2(txtBuscarCodigo)
@@ -257,7 +292,7 @@ Partial Public Class frmTPVTactil
         NClienteTratamientoTicket = ""
         NTratamientoTicket = ""
     End Sub
-    Private Sub btnQuitar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnQuitar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitar.Click
         ' Without this guard, Items(Count - 1) would be Items(-1) on an empty list.
         If lstTicket.Items.Count = 0 Then
             SetFocus2(txtBuscarCodigo)

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmTPVTactil
     Inherits System.Windows.Forms.Form
 
-    Dim CodTicket() As String
+    Dim CodTicket(99) As String
 
     ''' <summary>
     ''' Snapshots the on-screen ticket into this seller's slot so it can be restored after switching

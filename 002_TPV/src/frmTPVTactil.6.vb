@@ -12,7 +12,7 @@ Partial Public Class frmTPVTactil
     ''' </summary>
     Private Sub ImprimirTicketDet(ByVal Tickets() As String, ByVal CantidadCancelar As Double)
         'PREPARA EL TICKET DEL CLIENTE
-        Dim Cadena As String, Impuesto(10) As Impues, i As Integer, NumImp As String
+        Dim Cadena As String, Impuesto(10) As Impues, i, r As Integer, NumImp As String
         Dim Codigo As String, Cantidad As String, Precio As String
 
         Cadena = " " & vbCrLf & " " & vbCrLf & Comun.Ticket.CabLin1 & vbCrLf & Comun.Ticket.CabLin2 & vbCrLf & Comun.Ticket.CabLin3 & vbCrLf & Comun.Ticket.CabLin4 & vbCrLf & _
@@ -260,7 +260,7 @@ Partial Public Class frmTPVTactil
     End Sub
 
 
-    Private Sub btnAcciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAcciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcciones.Click
         ' The current cash box is saved before the dialog opens. The open ticket is discarded only
         ' if the dialog changed it.
         Dim cajaini As String = CajaActual
@@ -282,7 +282,7 @@ Partial Public Class frmTPVTactil
         SetFocus2(txtBuscarCodigo)
     End Sub
 
-    Private Sub btnModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModificar.Click
         ' The button color works as an on/off mode flag. Anything that reads the mode must compare
         ' against Navy and Brown.
         If btnModificar.BackColor.Name = Drawing.Color.Navy.Name Then
@@ -345,7 +345,7 @@ Partial Public Class frmTPVTactil
         SetFocus2(txtBuscarCodigo)
     End Sub
 
-    Private Sub btnNoCobrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNoCobrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNoCobrar.Click
         ' The not-charged mark is toggled only when exactly one line is selected. The totals are
         ' recalculated in every case.
         If lstTicket.SelectedItems.Count = 1 Then

@@ -526,7 +526,7 @@ Partial Public Class frmTPVTactil
         End Select
     End Sub
 
-    Private Sub btnPropiedades_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPropiedades_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPropiedades.Click
         ' Any colour other than Navy switches back to Navy, so the button always ends up in one of
         ' the two modes ClickProducto tests.
         If btnPropiedades.BackColor.Name = "Navy" Then

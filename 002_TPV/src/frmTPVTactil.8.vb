@@ -438,22 +438,22 @@ Partial Public Class frmTPVTactil
     Private Sub btnMarcFam04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam04.Click
         Call ClickFamMarc(sender)
     End Sub
-    Private Sub btnMarcFam05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam05.Click
         Call ClickFamMarc(sender)
     End Sub
-    Private Sub btnMarcFam06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam06.Click
         Call ClickFamMarc(sender)
     End Sub
-    Private Sub btnMarcFam07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam07.Click
         Call ClickFamMarc(sender)
     End Sub
-    Private Sub btnMarcFam08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam08.Click
         Call ClickFamMarc(sender)
     End Sub
-    Private Sub btnMarcFam09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam09.Click
         Call ClickFamMarc(sender)
     End Sub
-    Private Sub btnMarcFam010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam10.Click
         Call ClickFamMarc(sender)
     End Sub
 
@@ -594,10 +594,10 @@ Partial Public Class frmTPVTactil
 
 #Region "Búsqueda de productos"
 
-    Private Sub txtBuscarCodigo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBuscarCodigo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuscarCodigo.TextChanged
         Call FormatoTextBox(sender, 55)
     End Sub
-    Private Sub txtBuscarCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtBuscarCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBuscarCodigo.KeyDown
         If e.KeyCode = Keys.Enter Then
             EventoBuscar = True
         End If
@@ -606,7 +606,7 @@ Partial Public Class frmTPVTactil
     ''' Acting on KeyUp rather than KeyDown, together with the flag, makes one full Enter press fire
     ''' one add.
     ''' </summary>
-    Private Sub txtBuscarCodigo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtBuscarCodigo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBuscarCodigo.KeyUp
         If e.KeyCode = Keys.Enter Then
             If Not EventoBuscar Then
                 EventoBuscar = False

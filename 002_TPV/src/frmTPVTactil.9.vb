@@ -8,7 +8,7 @@ Partial Public Class frmTPVTactil
 
 #End Region
 
-    Private Sub btnAñadir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnAñadir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAñadir.Click
         Dim Ds As New DataSet
         ' The seller's name is expected from character 18 of the button text. Nothing there means
         ' no seller is chosen, so no article may be added.
@@ -161,7 +161,7 @@ Partial Public Class frmTPVTactil
 
     End Sub
 
-    Private Sub btnFactura_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFactura_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFactura.Click
         ' The ticket total is read from character 33 of btnVenta's text, and a zero total does
         ' nothing. CDbl throws if that text is not numeric.
         If CDbl(Mid(btnVenta.Text, 33)) = 0 Then Exit Sub
@@ -297,7 +297,7 @@ Partial Public Class frmTPVTactil
 
     End Sub
 
-    Private Sub btnBuscarFac_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnBuscarFac_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscarFac.Click
 
         Dim dlgBusFac = New dlgBuscarFactura2
         dlgBusFac.Owner = Me
@@ -526,7 +526,7 @@ Partial Public Class frmTPVTactil
     End Sub
 
 
-    Private Sub txtCantidad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCantidad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCantidad.Click
 
         FormatoTextBox(sender, 6)
     End Sub

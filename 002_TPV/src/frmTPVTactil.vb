@@ -18,11 +18,11 @@ Partial Public Class frmTPVTactil
 
     Private DatosFamMarc As DataSet
 
-    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub
 
-    Private Sub btnMarcFam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam.Click
         Dim ImagenBoton As Image
 
         OcultarBotonesFamMarc()
@@ -110,7 +110,7 @@ Partial Public Class frmTPVTactil
 
             ' Cents are dropped and \ divides whole numbers, so only complete steps count: total
             ' 57.80, cantidad 10, puntos 2 gives 57 \ 10 = 5, then 5 * 2 = 10 points.
-            calcularPuntos = (Math.Truncate(ResulVenta.TotalPagar) \ ExtraeCampo(DatosConfigPuntos.Tables(0).Rows(0).Item("cantidad"), 0)) * ExtraeCampo(DatosConfigPuntos.Tables(0).Rows(0).Item("puntos"), 0)
+            calcularPuntos = (Math.Truncate(CDbl(ResulVenta.TotalPagar)) \ ExtraeCampo(DatosConfigPuntos.Tables(0).Rows(0).Item("cantidad"), 0)) * ExtraeCampo(DatosConfigPuntos.Tables(0).Rows(0).Item("puntos"), 0)
         Else
             calcularPuntos = 0
         End If

@@ -145,14 +145,14 @@ Partial Public Class frmTPV_PUBS
         Me.btnVenta.Text = Mid(Me.btnVenta.Text, 1, 23) & Format(ImporteTotal, "0.00")
     End Sub
 
-    Private Sub btnCanVenta_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnCanVenta_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCanVenta.Click
         lstTicket.Items.Clear()
         ' Saves the emptied ticket so the stored copy matches the screen.
         GuardarTicket()
         btnVenta.Text = Mid(btnVenta.Text, 1, 23) & "00,00"
     End Sub
 
-    Private Sub btnQuitar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnQuitar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnQuitar.Click
         Dim j As Integer
         Dim Pos As Integer = lstTicket.Items.Count - 1
 

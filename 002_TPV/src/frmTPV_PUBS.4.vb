@@ -12,7 +12,7 @@ Partial Public Class frmTPV_PUBS
     Friend WithEvents btnPropiedades As System.Windows.Forms.Button
     Friend WithEvents lblProducto As System.Windows.Forms.Label
     Friend WithEvents txtCantidad As System.Windows.Forms.Label
-    Private Sub btn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4.Click
         ' The first digit replaces the text shown, such as the default "1", and later digits
         ' append to it. Pressing 4 then 2 gives "42".
         If CantidadInd = False Then
@@ -22,7 +22,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "4"
         End If
     End Sub
-    Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn1.Click
         If CantidadInd = False Then
             txtCantidad.Text = "1"
             CantidadInd = True
@@ -30,7 +30,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "1"
         End If
     End Sub
-    Private Sub btn8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn8.Click
         If CantidadInd = False Then
             txtCantidad.Text = "8"
             CantidadInd = True
@@ -38,7 +38,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "8"
         End If
     End Sub
-    Private Sub btn5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn5.Click
         If CantidadInd = False Then
             txtCantidad.Text = "5"
             CantidadInd = True
@@ -46,7 +46,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "5"
         End If
     End Sub
-    Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn2.Click
         If CantidadInd = False Then
             txtCantidad.Text = "2"
             CantidadInd = True
@@ -54,7 +54,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "2"
         End If
     End Sub
-    Private Sub btn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn3.Click
         If CantidadInd = False Then
             txtCantidad.Text = "3"
             CantidadInd = True
@@ -62,7 +62,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "3"
         End If
     End Sub
-    Private Sub btn6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn6.Click
         If CantidadInd = False Then
             txtCantidad.Text = "6"
             CantidadInd = True
@@ -70,7 +70,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "6"
         End If
     End Sub
-    Private Sub btn9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn9.Click
         If CantidadInd = False Then
             txtCantidad.Text = "9"
             CantidadInd = True
@@ -78,7 +78,7 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = txtCantidad.Text & "9"
         End If
     End Sub
-    Private Sub btn0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn0.Click
         If CantidadInd = False Then
             txtCantidad.Text = "0"
             CantidadInd = True
@@ -90,7 +90,7 @@ Partial Public Class frmTPV_PUBS
     ''' Toggles a leading minus, so "3" becomes "-3" and back again. Empty or non-numeric text
     ''' becomes a lone "-". CantidadInd is left unchanged.
     ''' </summary>
-    Private Sub btnSigno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSigno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSigno.Click
         If Len(txtCantidad.Text) > 0 And IsNumeric(txtCantidad.Text) Then
             If Mid(txtCantidad.Text, 1, 1) <> "-" Then
                 txtCantidad.Text = "-" & txtCantidad.Text
@@ -103,10 +103,10 @@ Partial Public Class frmTPV_PUBS
             txtCantidad.Text = "-"
         End If
     End Sub
-    Private Sub btnSup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSup.Click
         txtCantidad.Text = ""
     End Sub
-    Private Sub btnBusqueda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBusqueda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBusqueda.Click
         Dim FBus As New frmBusArt1
         Dim I As Integer
         Dim Propiedades As dlgPropiedadesArtPub
@@ -255,7 +255,7 @@ Partial Public Class frmTPV_PUBS
             Evento = False
         End If
     End Sub
-    Private Sub frmTPV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmTPV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Return Then 'La tecla de retorno
             Evento = True
         End If

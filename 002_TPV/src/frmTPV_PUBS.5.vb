@@ -345,7 +345,7 @@ Partial Public Class frmTPV_PUBS
         On Error GoTo 0
     End Sub
 
-    Private Sub btnAcciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAcciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcciones.Click
         Dim DialogoOper As dlgOperTPVPub
         ' CajaActual is saved before the dialog opens. If the dialog changed it, the open ticket
         ' is dropped and a new ticket number is fetched.
@@ -364,7 +364,7 @@ Partial Public Class frmTPV_PUBS
         End If
     End Sub
 
-    Private Sub btnNoCobrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNoCobrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNoCobrar.Click
         If lstTicket.SelectedItems.Count = 1 Then
             ' btnVendedor.Text starts with three spaces plus "CAMARERO(F1): " (17 characters), so
             ' the waiter code begins at 18. An empty value there means no waiter is set.
@@ -384,7 +384,7 @@ Partial Public Class frmTPV_PUBS
         Calcular()
         GuardarTicket()
     End Sub
-    Private Sub btnModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModificar.Click
         If btnModificar.BackColor.Name = System.Drawing.Color.Navy.Name Then
             btnModificar.BackColor = System.Drawing.Color.Brown
         Else
@@ -392,7 +392,7 @@ Partial Public Class frmTPV_PUBS
         End If
     End Sub
 
-    Private Sub btnAparcar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAparcar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAparcar.Click
         If Mid(btnVendedor.Text, 18, 2) = "" Then
             MsgBox("SELECCIONE UN CAMARERO PARA REALIZAR LA OPERACIÓN", MsgBoxStyle.Exclamation)
             Exit Sub

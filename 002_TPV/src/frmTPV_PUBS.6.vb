@@ -18,7 +18,7 @@ Partial Public Class frmTPV_PUBS
     ''' <summary>
     ''' This only checks that the till has parked tickets. RecuperarTicket does the recovery.
     ''' </summary>
-    Private Sub btnDesAparcar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDesAparcar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDesAparcar.Click
         'Desaparca un ticket
         Dim RsTickets As DataSet
         Dim Tiene As Boolean
@@ -397,7 +397,7 @@ Partial Public Class frmTPV_PUBS
 
     End Sub
 
-    Private Sub btnPropiedades_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPropiedades_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPropiedades.Click
 
         ' Any colour other than Navy switches back to Navy.
         If btnPropiedades.BackColor.Name = Color.Navy.Name Then
@@ -410,7 +410,7 @@ Partial Public Class frmTPV_PUBS
     End Sub
 
    
-    Private Sub btnFamDetras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFamDetras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFamDetras.Click
 
         Dim ImagenBoton As System.Drawing.Image
         Dim RsFam As DataRow

@@ -6,6 +6,54 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmTPV_PUBS
     Inherits System.Windows.Forms.Form
 
+    Private Sub CargarTicket()    'Carga el ticket activo en el listview de ventas
+        Dim drwTickets As DataRow
+        Dim dstTickets As New DataSet
+        lstTicket.Items.Clear()
+
+        If Len(btnMesa.Text) > 15 And Len(btnVendedor.Text) > 18 Then
+            ' Only the first open ticket for this table whose number starts with CajaActual is
+            ' taken. With none, the label keeps the number already shown.
+            ConsultaSQL("SELECT NTicket FROM CabTicketActual WHERE CabTicketActual.CodMesa='" & Replace(Mid(btnMesa.Text, 15, 3), "'", "''") & "' AND SUBSTRING(CabTicketActual.Nticket,1,1)='" & Replace(CajaActual, "'", "''") & "'", dstTickets)
+            If dstTickets.Tables(0).Rows.Count > 0 Then
+                For Each drwTickets In dstTickets.Tables(0).Rows
+                    lbNTicket.Text = "VENTA Nº: " + ExtraeCampo(drwTickets.Item("NTicket"), SacarTicket, "dd/MM/yy")
+                    Exit For
+                Next
+            End If
+            ConsultaSQL("SELECT TicketsActual.Cantidad,TicketsActual.Concepto,TicketsActual.PVP,TicketsActual.CodArticulo,TicketsActual.CodAlmacen,TicketsActual.GrupoTallas,TicketsActual.Talla,TicketsActual.CodEnvase,TicketsActual.EnCocina,TicketsActual.Cobrar FROM TicketsActual WHERE TicketsActual.NTicket='" & Replace(Mid(lbNTicket.Text, 11), "'", "''") & "'", dstTickets)
+
+            If dstTickets.Tables(0).Rows.Count > 0 Then
+                ' i points at the item just added only because the list was cleared at the start
+                ' of this method.
+                Dim i As Int32
+                For Each drwTickets In dstTickets.Tables(0).Rows
+                    ' The subitem order here fixes the indexes GuardarTicket reads: 0 Cantidad, 1
+                    ' Concepto, 2 PVP, 3 line total, 4 CodArticulo, 5 CodAlmacen, 6 GrupoTallas, 7
+                    ' Talla, 8 CodEnvase, 9 EnCocina.
+                    lstTicket.Items.Add(CStr(ExtraeCampo(drwTickets.Item("Cantidad"), 0, "dd/MM/yy")))
+                    lstTicket.Items(i).SubItems.Add(ExtraeCampo(drwTickets.Item("Concepto"), "", "dd/MM/yy"))
+                    lstTicket.Items(i).SubItems.Add(Format(ExtraeCampo(drwTickets.Item("PVP"), 0, "dd/MM/yy"), DecimVenta))
+                    ' Line total, e.g. 3 units at 2.50 shows 7.50, formatted with DecimVenta.
+                    lstTicket.Items(i).SubItems.Add(Format(ExtraeCampo(drwTickets.Item("PVP"), 0, "dd/MM/yy") * ExtraeCampo(drwTickets.Item("Cantidad"), 0, "dd/MM/yy"), DecimVenta))
+                    lstTicket.Items(i).SubItems.Add(ExtraeCampo(drwTickets.Item("CodArticulo"), "", "dd/MM/yy"))
+                    lstTicket.Items(i).SubItems.Add(ExtraeCampo(drwTickets.Item("CodAlmacen"), "", "dd/MM/yy"))
+                    lstTicket.Items(i).SubItems.Add(ExtraeCampo(drwTickets.Item("GrupoTallas"), "", "dd/MM/yy"))
+                    lstTicket.Items(i).SubItems.Add(ExtraeCampo(drwTickets.Item("Talla"), "", "dd/MM/yy"))
+                    lstTicket.Items(i).SubItems.Add(ExtraeCampo(drwTickets.Item("CodEnvase"), "", "dd/MM/yy"))
+                    lstTicket.Items(i).SubItems.Add(IIf(ExtraeCampo(drwTickets.Item("EnCocina"), False, "dd/MM/yy"), "Si", "No"))
+                    ' Kitchen rows get FromArgb(-96). The next statement overrides this for rows
+                    ' that are not charged.
+                    lstTicket.Items(i).BackColor = IIf(lstTicket.Items(i).SubItems.Item(9).Text = "Si", System.Drawing.Color.FromArgb(-96), System.Drawing.Color.White)
+
+                    'Las lineas que no se cobran se marcan en rosa
+                    lstTicket.Items(i).BackColor = System.Drawing.Color.FromArgb(IIf(Not ExtraeCampo(drwTickets.Item("Cobrar"), True, "dd/MM/yy"), -16192, lstTicket.Items(i).BackColor.ToArgb))
+                    i = i + 1
+                Next
+            End If
+        End If
+        Calcular()
+    End Sub
     Private Sub GuardarTicket()
         Dim i As Integer
         Dim Tickets As New DataSet
@@ -136,7 +184,7 @@ Partial Public Class frmTPV_PUBS
         Calcular()
     End Sub
 
-    Private Sub btnACocina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnACocina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnACocina.Click
         If lstTicket.Items.Count > 0 Then 'Si hay conceptos en el ticket
             Dim ACocina As New DataSet
             Dim ConsultaCocina As New dlgACocina
@@ -264,7 +312,7 @@ Partial Public Class frmTPV_PUBS
 
     End Sub
 
-    Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
         If lstTicket.Items.Count = 0 Then 'Si no hay conceptos en el ticket
             MsgBox("No hay conceptos o artículos. añada conceptos al ticket para poder imprimir", MsgBoxStyle.Exclamation)
             Exit Sub
@@ -273,6 +321,93 @@ Partial Public Class frmTPV_PUBS
         PreImpresion = True
         ImprimirTicket(lstTicket, Ticket.Detallado)
         Me.Focus()
+    End Sub
+
+    Private Sub btnMesa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMesa.Click
+        'Comentario : Crear/MostrarTicket Venta
+
+        Dim Mesa As String
+        Dim dtsMesas As DataSet
+
+        ' The caption prefix "    MESA(F3): " is 14 characters, so the table code starts at
+        ' position 15. It is three characters long because Rellena pads it to 3 below. A caption
+        ' of 15 characters or fewer means no table is chosen yet.
+        Mesa = IIf(Len(btnMesa.Text) > 15, Mid(btnMesa.Text, 15, 3), "")
+
+        If Ticket.MesasGraficas Then 'Con Mesas Graficas
+            Dim dlgMesas As dlgMesasGrafico
+            dlgMesas = New dlgMesasGrafico
+            dlgMesas.Owner = Me
+            ' The waiter prefix "   CAMARERO(F1): " is 17 characters, so a longer caption means a
+            ' waiter is set. The open ticket is saved only when both a table and a waiter are set,
+            ' and it is saved before the dialog opens, even if the dialog is then cancelled.
+            If Len(btnMesa.Text) > 15 And Len(btnVendedor.Text) > 18 Then
+                GuardarTicket()
+            End If
+            dlgMesas.ShowDialog()
+            Mesa = dlgMesas.CodMesa
+            ' An empty code, when the dialog is closed without a choice, leaves the table, ticket
+            ' and price list as they were.
+            If Mesa <> "" Then
+                dtsMesas = New DataSet
+                ' A code starting with "G" is looked up by CodAgrupacion instead of CodMesa.
+                ' Doubled quotes keep the code inside the SQL literal.
+                If Mid(dlgMesas.CodMesa, 1, 1) = "G" Then
+                    ConsultaSQL("SELECT PVP FROM Mesas WHERE CodAgrupacion='" & Replace(dlgMesas.CodMesa, "'", "''") & "'", dtsMesas)
+                Else
+                    ConsultaSQL("SELECT PVP FROM Mesas WHERE CodMesa='" & Replace(dlgMesas.CodMesa, "'", "''") & "'", dtsMesas)
+                End If
+                ' When no row matches, the price list falls back to 0.
+                If dtsMesas.Tables(0).Rows.Count > 0 Then
+                    ListaPrecios = ExtraeCampo(dtsMesas.Tables(0).Rows(0).Item("PVP"), 0, "dd/MM/yy")
+                Else
+                    ListaPrecios = 0
+                End If
+                ' The caption is rebuilt with the same prefix and padding that the length checks
+                ' and the Mid call above depend on.
+                btnMesa.Text = "    MESA(F3): " & Rellena(Mesa, 3) & " - " & dlgMesas.NomMesa
+                btnVenta.Text = Mid(btnVenta.Text, 1, 23)
+                btnVendedor.Text = "   CAMARERO(F1): " & CodVendedor & " - " & NomVendedor
+                ' ListaPrecios is set before the ticket is loaded and totalled, so the new table's
+                ' prices are in place when the total is recalculated.
+                lbNTicket.Text = "VENTA Nº: " & SacarTicket()
+                CargarTicket()
+                Calcular()
+                ' Choosing families or brands is enabled only after a table is chosen.
+                btnMarcFam.Enabled = True
+            End If
+        Else 'Con Mesas en Combo
+            Dim dlgMesas As dlgMesas
+            dlgMesas = New dlgMesas
+            dlgMesas.Owner = Me
+            ' Same save rule as the graphic branch: save only when both a table and a waiter are
+            ' already set.
+            If Len(btnMesa.Text) > 15 And Len(btnVendedor.Text) > 18 Then
+                GuardarTicket()
+            End If
+            dlgMesas.ShowDialog()
+            Mesa = dlgMesas.CodMesa
+            If Mesa <> "" Then
+                dtsMesas = New DataSet
+                If Mid(dlgMesas.CodMesa, 1, 1) = "G" Then
+                    ConsultaSQL("SELECT PVP FROM Mesas WHERE CodAgrupacion='" & Replace(dlgMesas.CodMesa, "'", "''") & "'", dtsMesas)
+                Else
+                    ConsultaSQL("SELECT PVP FROM Mesas WHERE CodMesa='" & Replace(dlgMesas.CodMesa, "'", "''") & "'", dtsMesas)
+                End If
+                If dtsMesas.Tables(0).Rows.Count > 0 Then
+                    ListaPrecios = ExtraeCampo(dtsMesas.Tables(0).Rows(0).Item("PVP"), 0, "dd/MM/yy")
+                Else
+                    ListaPrecios = 0
+                End If
+                btnMesa.Text = "    MESA(F3): " & Rellena(Mesa, 3) & " - " & dlgMesas.NomMesa
+                btnVenta.Text = Mid(btnVenta.Text, 1, 23)
+                btnVendedor.Text = "   CAMARERO(F1): " & CodVendedor & " - " & NomVendedor
+                lbNTicket.Text = "VENTA Nº: " & SacarTicket()
+                CargarTicket()
+                Calcular()
+                btnMarcFam.Enabled = True
+            End If
+        End If
     End Sub
 
 End Class

@@ -4,7 +4,7 @@ Partial Public Class frmTPV_PUBS
 
     Friend WithEvents btnQuitar As System.Windows.Forms.Button
 
-    Private Sub btnVentaParcial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVentaParcial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVentaParcial.Click
 
         Dim Concepto, SQLVencimiento, Sql2 As String, Tabla As New DataSet, ConceptoListado As Boolean, Ticket As Boolean
         Dim i As Integer, FilaBucle As DataRow, Sql3 As String

@@ -156,7 +156,7 @@ Partial Public Class frmTPV_PUBS
 
 #Region "Al cambiar el tamaño de la Tabla de Artículos"
     'tablaArticulos_Resize()
-    Private Sub TablaArticulos_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TablaArticulos_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TablaArticulos.Resize
         Try
             'Matar el evento Sin pinchar previamente en alguna familia
             If Not IsNothing(BotonFamiliaPulsado) Then
@@ -170,12 +170,12 @@ Partial Public Class frmTPV_PUBS
 #End Region
 
 #Region "Al cambiar la posición de la Ventana"
-    Private Sub frmTPV_PUBS_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmTPV_PUBS_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
     End Sub
 #End Region
 
 #Region "Cuando Cambian de Tamaño las familias/marcas del TPV"
-    Private Sub TablaFamilias_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TablaFamilias_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TablaFamilias.Resize
         Try
             ' The buttons must be rebuilt first, because CargarTablaFam only fills buttons that
             ' already exist.

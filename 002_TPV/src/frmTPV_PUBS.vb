@@ -23,7 +23,7 @@ Partial Public Class frmTPV_PUBS
     Friend WithEvents lbNTicket As System.Windows.Forms.Label
     Friend WithEvents btnMesa As System.Windows.Forms.Button
 
-    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
         Close()
     End Sub
 
@@ -33,7 +33,7 @@ Partial Public Class frmTPV_PUBS
     ''' Fills the family or brand buttons from the database, switching between the two sets on each
     ''' press.
     ''' </summary>
-    Private Sub btnMarcFam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMarcFam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarcFam.Click
         Dim ImgBot As Image
         Dim DatRow As DataRow
 
@@ -121,7 +121,7 @@ Partial Public Class frmTPV_PUBS
     ''' Finishes a sale: saves the header and one row per line in one transaction, then opens the
     ''' drawer, prints, adjusts stock, takes the next ticket number and shows the change.
     ''' </summary>
-    Private Sub btnVenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVenta.Click
         Dim Cambio As String
         Dim DatosAux As New DataSet
         Dim Factura As Boolean = False

@@ -20,7 +20,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 		Dim Imagen As Integer
 	End Structure
 	
-	Private Sub btnDeshacer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnDeshacer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeshacer.Click
 		Dim Cadena As String
 		Dim Comando As SqlClient.SqlCommand
 		Dim Within As SqlClient.SqlConnection

@@ -16,8 +16,9 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
     Dim PreImpresion As Boolean
     Private TicketAnterior As String
+    Dim DatosFamMarc As New DataSet
 
-    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
         'Damos por terminada la instancia del formulario'
         Me.Close()
     End Sub
@@ -27,7 +28,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
     ''' logged, and the method optionally opens the drawer and prints, then updates stock and starts
     ''' a new ticket number.
     ''' </summary>
-    Private Sub Vender(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Vender(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVenta.Click
 
         Dim SQL As String
         Dim DatSet As New DataSet
@@ -495,9 +496,4 @@ Partial Public Class frmTPV_PUBS_NOCHE
             End If
         Next
     End Sub
-
-    'Duplicamos las comillas simples de los valores que van dentro de una consulta'
-    Private Function TextoSQL(ByVal Texto As String) As String
-        Return Replace(Texto, "'", "''")
-    End Function
 End Class

@@ -75,14 +75,14 @@ Partial Public Class frmTPV_PUBS_NOCHE
         btnVenta.Text = Mid(btnVenta.Text, 1, 23) & Format(Total, "0.00")
     End Sub
 
-    Private Sub btnCanVenta_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCanVenta_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCanVenta.Click
         ' Cancelling also saves the now empty ticket.
         lstTicket.Items.Clear()
         GuardarTicket()
         btnVenta.Text = Mid(btnVenta.Text, 1, 23) & "00,00"
     End Sub
 
-    Private Sub btnQuitar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnQuitar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuitar.Click
         Dim Cont As Integer, Ws As DataSet, cmd As SqlClient.SqlCommand, Tr As SqlClient.SqlTransaction, strSQL As String
         Dim TotalLineas As Integer = lstTicket.Items.Count - 1
 
@@ -187,7 +187,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
     End Sub
 
-    Private Sub frmTPV_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmTPV_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ActCambios.Enabled = True
         btnVendedor.Text = "   CAMARERO(F1):"
         btnMesa.Text = "    MESA(F3):"
@@ -254,11 +254,11 @@ Partial Public Class frmTPV_PUBS_NOCHE
     End Sub
 
 
-    Private Sub ActCambios_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCambios_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCambios.Tick
         lbFechaHora.Text = UCase(Format(Now, "dddd     dd/MM/yy   HH:mm"))
     End Sub
 
-    Private Sub btnVendedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVendedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVendedor.Click
         Dim Frm As New dlgCamarero
         Frm.Owner = Me
         Frm.ShowDialog()
@@ -325,7 +325,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
     End Function
 
-    Private Sub btnConManual_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnConManual_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConManual.Click
         ' With no waiter chosen the caption is only 16 characters, so this returns an empty
         ' string.
         If Mid(btnVendedor.Text, 18, 2) = "" Then
@@ -343,7 +343,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
     End Sub
 
 
-    Private Sub frmTPV_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmTPV_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         ' Without Shift the keys drive selection, sale and the keypad. With Shift they drive the
         ' ticket actions.
         If Not e.Shift Then
@@ -410,7 +410,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
     ''' The first digit replaces the quantity and sets CantidadInd. Later digits are appended while
     ''' the flag stays set.
     ''' </summary>
-    Private Sub btn7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn7.Click
         If CantidadInd = False Then
             txtCantidad.Text = "7"
             CantidadInd = True
@@ -419,7 +419,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4.Click
         If CantidadInd = False Then
             txtCantidad.Text = "4"
             CantidadInd = True
@@ -428,7 +428,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn1.Click
         If CantidadInd = False Then
             txtCantidad.Text = "1"
             CantidadInd = True
@@ -437,7 +437,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn8.Click
         If CantidadInd = False Then
             txtCantidad.Text = "8"
             CantidadInd = True
@@ -447,7 +447,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
     End Sub
 
 
-    Private Sub btn5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn5.Click
         If CantidadInd = False Then
             txtCantidad.Text = "5"
             CantidadInd = True
@@ -456,7 +456,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn2.Click
         If CantidadInd = False Then
             txtCantidad.Text = "2"
             CantidadInd = True
@@ -465,7 +465,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn3.Click
         If CantidadInd = False Then
             txtCantidad.Text = "3"
             CantidadInd = True
@@ -474,7 +474,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn6.Click
         If CantidadInd = False Then
             txtCantidad.Text = "6"
             CantidadInd = True
@@ -483,7 +483,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn9.Click
         If CantidadInd = False Then
             txtCantidad.Text = "9"
             CantidadInd = True
@@ -492,7 +492,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btn0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn0.Click
         If CantidadInd = False Then
             txtCantidad.Text = "0"
             CantidadInd = True

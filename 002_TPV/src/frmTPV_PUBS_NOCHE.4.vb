@@ -13,7 +13,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
 #Region " TECLADO "
 
-    Private Sub btnSigno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSigno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSigno.Click
         ' Toggles a leading minus on a numeric quantity, e.g. "3" becomes "-3" and "-3" becomes
         ' "3". Empty or non-numeric text becomes "-" so the next digits form a negative quantity.
         If Len(txtCantidad.Text) > 0 And IsNumeric(txtCantidad.Text) Then
@@ -31,7 +31,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btnSup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSup.Click
         txtCantidad.Text = ""
     End Sub
 
@@ -155,7 +155,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
 #Region " TECLADO "
 
-    Private Sub frmTPV_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmTPV_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Evento is set by Enter and cleared once an article has been added.
             Evento = True

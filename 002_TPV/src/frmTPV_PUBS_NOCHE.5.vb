@@ -214,7 +214,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
     End Sub
 
     ' Abre el módulo central
-    Private Sub btnAcciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAcciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcciones.Click
         Dim CajaAntes As String
         ' If the dialog switches the till, the open ticket is dropped and a new number is taken
         ' for the new till.
@@ -236,7 +236,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btnNoCobrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNoCobrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNoCobrar.Click
         Dim Pintar As Color
 
         If lstTicket.SelectedItems.Count = 1 Then

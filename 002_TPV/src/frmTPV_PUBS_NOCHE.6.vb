@@ -356,7 +356,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
 #End Region
 
-    Private Sub btnProdDetras_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnProdDetras_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProdDetras.Click
         Dim i As Integer
         Dim Imagen As Image
         Dim Reg As DataRow
@@ -409,7 +409,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
     End Sub
 
-    Private Sub btnProdDelante_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnProdDelante_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProdDelante.Click
         Dim i As Integer
         Dim Imagen As Image
         Dim Reg As DataRow

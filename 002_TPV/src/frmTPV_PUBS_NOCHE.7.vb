@@ -7,7 +7,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 #End Region
 
 #Region "Mesas" '////////////////////////////////////////////////// MESAS
-    Private Sub btnMesa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMesa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMesa.Click
         ' btnMesa text is "    MESA(F3): " (14 characters), then the 3-character padded code, " -
         ' " and the name. So Mid(...,15,3) is the code, and a length above 15 means a table is
         ' set.
@@ -256,88 +256,88 @@ Partial Public Class frmTPV_PUBS_NOCHE
     ''' <summary>
     ''' Every product button passes itself to ClickProducto, which does the work.
     ''' </summary>
-    Private Sub btnArt01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt01.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt02.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt03.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt04.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt05.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt06.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt07.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt08.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt09.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt10.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt11.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt12.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt13.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt14.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt15.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt16.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt17.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt18.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt19.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt20.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt21.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt22.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt23.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt24.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt25.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt26.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt27.Click
         ClickProducto(sender)
     End Sub
-    Private Sub btnArt28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnArt28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArt28.Click
         ClickProducto(sender)
     End Sub
 #End Region

@@ -157,7 +157,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
         If lstTicket.Items.Count = 0 Then
             MsgBox("No hay conceptos o artículos. añada conceptos al ticket para poder imprimir", MsgBoxStyle.Exclamation)
             Exit Sub

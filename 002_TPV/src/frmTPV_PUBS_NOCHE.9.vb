@@ -347,7 +347,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbrirCajon.Click
         ' The button's color is its setting. Navy and Brown are the only two states it toggles
         ' between.
         If btnAbrirCajon.BackColor.Name = Color.Navy.Name Then
@@ -357,7 +357,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         End If
     End Sub
 
-    Private Sub btnImprimirTick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnImprimirTick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimirTick.Click
         ' The same color toggle as the drawer button, for the print option.
         If btnImprimirTick.BackColor.Name = Color.Navy.Name Then
             btnImprimirTick.BackColor = Color.Brown

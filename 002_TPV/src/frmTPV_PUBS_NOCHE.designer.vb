@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmTPV_PUBS_NOCHE
     Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
@@ -1102,4 +1115,48 @@ Partial Class frmTPV_PUBS_NOCHE
 
     End Sub
 
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEnter As System.Windows.Forms.Button
+    Friend WithEvents btnSalir As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnDeshacer As System.Windows.Forms.Button
+    Friend WithEvents Imagenes As System.Windows.Forms.ImageList
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents grOperaciones As System.Windows.Forms.GroupBox
+    Friend WithEvents btnNoCobrar As System.Windows.Forms.Button
+    Friend WithEvents btnAcciones As System.Windows.Forms.Button
+    Friend WithEvents btnCanVenta As System.Windows.Forms.Button
+    Friend WithEvents btnConManual As System.Windows.Forms.Button
+    Friend WithEvents cTalla As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImgFamilias As System.Windows.Forms.ImageList
+    Friend WithEvents lstCantidad As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstConcepto As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstPrecio As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstImporte As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cCodArticulo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cCodAlmacen As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cGrupoTallas As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cEnvase As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cEnCocina As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ActCambios As System.Windows.Forms.Timer
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btn1 As System.Windows.Forms.Button
+    Friend WithEvents btnSup As System.Windows.Forms.Button
+    Friend WithEvents btn5 As System.Windows.Forms.Button
+    Friend WithEvents btn0 As System.Windows.Forms.Button
+    Friend WithEvents btnSigno As System.Windows.Forms.Button
+    Friend WithEvents btn7 As System.Windows.Forms.Button
+    Friend WithEvents btn8 As System.Windows.Forms.Button
+    Friend WithEvents btn9 As System.Windows.Forms.Button
+    Friend WithEvents btn2 As System.Windows.Forms.Button
+    Friend WithEvents btn3 As System.Windows.Forms.Button
+    Friend WithEvents btn6 As System.Windows.Forms.Button
+    Friend WithEvents btn4 As System.Windows.Forms.Button
+    Friend WithEvents btnProdDetras As System.Windows.Forms.Button
+    Friend WithEvents btnProdDelante As System.Windows.Forms.Button
+    Friend WithEvents btnImprimir As System.Windows.Forms.Button
+    Friend WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
 End Class

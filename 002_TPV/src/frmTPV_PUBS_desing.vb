@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmTPV_PUBS
     Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
@@ -1020,4 +1033,61 @@ Partial Class frmTPV_PUBS
 
     End Sub
 
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEnter As System.Windows.Forms.Button
+    Friend WithEvents btnDesAparcar As System.Windows.Forms.Button
+    Friend WithEvents btnSalir As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnBusqueda As System.Windows.Forms.Button
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents grOperaciones As System.Windows.Forms.GroupBox
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnNoCobrar As System.Windows.Forms.Button
+    Friend WithEvents btnCanVenta As System.Windows.Forms.Button
+    Friend WithEvents btnConManual As System.Windows.Forms.Button
+    Friend WithEvents btnVentaParcial As System.Windows.Forms.Button
+    Friend WithEvents btnAcciones As System.Windows.Forms.Button
+    Friend WithEvents cTalla As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImgFamilias As System.Windows.Forms.ImageList
+    Friend WithEvents lstCantidad As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstConcepto As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstPrecio As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstImporte As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cCodArticulo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cCodAlmacen As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cGrupoTallas As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cEnvase As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cEnCocina As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ActCambios As System.Windows.Forms.Timer
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btn1 As System.Windows.Forms.Button
+    Friend WithEvents btnSup As System.Windows.Forms.Button
+    Friend WithEvents btn5 As System.Windows.Forms.Button
+    Friend WithEvents btn0 As System.Windows.Forms.Button
+    Friend WithEvents btnSigno As System.Windows.Forms.Button
+    Friend WithEvents btn7 As System.Windows.Forms.Button
+    Friend WithEvents btn8 As System.Windows.Forms.Button
+    Friend WithEvents btn9 As System.Windows.Forms.Button
+    Friend WithEvents btn2 As System.Windows.Forms.Button
+    Friend WithEvents btn3 As System.Windows.Forms.Button
+    Friend WithEvents btn6 As System.Windows.Forms.Button
+    Friend WithEvents btn4 As System.Windows.Forms.Button
+    Friend WithEvents btnFamDelante As System.Windows.Forms.Button
+    Friend WithEvents btnFamDetras As System.Windows.Forms.Button
+    Friend WithEvents btnProdDetras As System.Windows.Forms.Button
+    Friend WithEvents btnProdDelante As System.Windows.Forms.Button
+    Friend WithEvents btnACocina As System.Windows.Forms.Button
+    Friend WithEvents btnImprimir As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
 End Class

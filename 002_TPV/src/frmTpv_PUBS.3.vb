@@ -5,7 +5,7 @@ Partial Public Class frmTPV_PUBS
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub frmTPV_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmTPV_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ActCambios.Enabled = True
 
         btnVendedor.Text = "   CAMARERO(F1):"
@@ -144,12 +144,12 @@ Partial Public Class frmTPV_PUBS
         End If
     End Sub
 
-    Private Sub ActCambios_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCambios_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCambios.Tick
         'Actualización de la hora
         lbFechaHora.Text = UCase(Format(Now, "dddd     dd/MM/yy   HH:mm"))
     End Sub
 
-    Private Sub btnVendedor_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnVendedor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVendedor.Click
         Dim Dialogo As New dlgCamarero
         Dialogo.Owner = Me
         Dialogo.ShowDialog()
@@ -281,7 +281,7 @@ Partial Public Class frmTPV_PUBS
         Return Ticket1
     End Function
 
-    Private Sub btnConManual_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnConManual_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConManual.Click
         ' The caption "   CAMARERO(F1): " is 17 characters long, so characters 18 and 19 are the
         ' start of the waiter code. They are empty while no waiter is set.
         If Mid(btnVendedor.Text, 18, 2) <> "" Then
@@ -299,7 +299,7 @@ Partial Public Class frmTPV_PUBS
         End If
     End Sub
 
-    Private Sub frmTPV_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmTPV_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         ' Without Shift the function keys drive the main buttons and the keypad. With Shift they
         ' drive the second set of actions.
         If e.Shift = False Then
@@ -388,7 +388,7 @@ Partial Public Class frmTPV_PUBS
         End If
     End Sub
 
-    Private Sub btn7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn7.Click
         ' The first digit typed replaces the default quantity, and later digits are appended.
         ' CantidadInd records that typing has begun.
         If CantidadInd = False Then

@@ -1,0 +1,2 @@
+-- Update of the archive database (TPVStandar2), run by dlgSplash (Operacion 2) after ActualizarBD.sql,
+-- in the same way. Databases made by the installer (BDAplicacion2.sql) are current: no statements.

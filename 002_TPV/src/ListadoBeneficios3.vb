@@ -1,0 +1,11 @@
+Public Class ListadoBeneficios3
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "ListadoBeneficios3.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

@@ -1,0 +1,11 @@
+Public Class ListadoFacturas2
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "ListadoFacturas2.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

@@ -1,0 +1,11 @@
+Public Class ListadoFacturasPro3
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "ListadoFacturasPro3.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

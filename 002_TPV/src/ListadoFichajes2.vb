@@ -1,0 +1,11 @@
+Public Class ListadoFichajes2
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "ListadoFichajes2.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

@@ -1,0 +1,327 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+' Los diálogos de alta y modificación de la configuración y la gestión, cada uno desde la ventana
+' que lo abre, contra el sustituto de SQL Server (./tpv test lo arranca; si aún no hay base
+' TPVStandar, la crea el instalador). Contestar responde al diálogo modal desde dentro de su
+' ShowDialog: un temporizador lo rellena en cuanto se abre y pulsa su botón.
+Public Class DialogosTests
+    Implements IDisposable
+
+    ' El módulo Comun es Friend: sus variables globales se leen y ponen por reflexión.
+    Private Shared ReadOnly Comun As Type = GetType(TPV.dlgTiposIVA).Assembly.GetType("TPV.Comun")
+    Private ReadOnly Conexion As SqlConnection = CType(Comun.GetField("Conexion").GetValue(Nothing), SqlConnection)
+    Private ReadOnly Ventanas As New List(Of Form)
+    Private ReadOnly Limpieza As New List(Of String)
+    Private ReadOnly VersionTPV As Object = Comun.GetField("VersionTPV").GetValue(Nothing)
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Conexion.Open()
+        Catch ex As SqlException
+            Using instalador As New BDAplicacion.Installer
+                instalador.Install(New Hashtable)
+            End Using
+        Finally
+            Conexion.Close()
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Comun.GetField("VersionTPV").SetValue(Nothing, VersionTPV)
+        For Each v As Form In Ventanas
+            v.Dispose()
+        Next
+        For Each sql As String In Limpieza
+            Ejecutar(sql)
+        Next
+    End Sub
+
+#Region "Ayudas"
+    ' La ventana que abre el diálogo; Mostrar la carga como al abrirla el usuario.
+    Private Function Abrir(Of T As {Form, New})(Optional ByVal Mostrar As Boolean = True) As T
+        Dim v As New T
+        Ventanas.Add(v)
+        If Mostrar Then v.Show()
+        Return v
+    End Function
+
+    Private Shared Function Control(ByVal Ventana As Form, ByVal Nombre As String) As Control
+        Return Ventana.Controls.Find(Nombre, True)(0)
+    End Function
+
+    ' Pulsa un botón, aunque su pestaña no esté a la vista, o el botón n de una barra.
+    Private Shared Sub Pulsar(ByVal Ventana As Form, ByVal Nombre As String, Optional ByVal n As Integer = -1)
+        Const Oculto As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        If n < 0 Then
+            GetType(Control).GetMethod("OnClick", Oculto).Invoke(Control(Ventana, Nombre), New Object() {EventArgs.Empty})
+        Else
+            Dim b As ToolBar = CType(Control(Ventana, Nombre), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", Oculto).Invoke(b, New Object() {New ToolBarButtonClickEventArgs(b.Buttons(n))})
+        End If
+    End Sub
+
+    ' Escribe en los controles por parejas (nombre, texto), como el usuario.
+    Private Shared Sub Textos(ByVal Ventana As Form, ByVal ParamArray Parejas() As String)
+        For i As Integer = 0 To Parejas.Length - 1 Step 2
+            Control(Ventana, Parejas(i)).Text = Parejas(i + 1)
+        Next
+    End Sub
+
+    ' En cuanto se abra un diálogo T, Rellenar lo llena y se pulsa su Boton.
+    Private Shared Sub Contestar(Of T As Form)(ByVal Rellenar As Action(Of T), Optional ByVal Boton As String = "btnAceptar")
+        Dim Reloj As New Timer With {.Interval = 50}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If TypeOf f Is T AndAlso f.Visible Then
+                                           Reloj.Dispose()
+                                           Rellenar(CType(f, T))
+                                           Pulsar(f, Boton)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
+    End Sub
+
+    Private Function Leer(ByVal sql As String) As DataTable
+        Dim t As New DataTable
+        Using a As New SqlDataAdapter(sql, Conexion.ConnectionString)
+            a.Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Private Sub Ejecutar(ByVal sql As String)
+        Using c As New SqlConnection(Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
+            c.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+#End Region
+
+#Region "Tablas de configuración"
+    <Fact>
+    Public Sub UnTipoDeIVANuevoQuedaConSuValorYRecargo()
+        Limpieza.Add("DELETE FROM TiposIVA WHERE Descripcion='IVA DE PRUEBA'")
+        Dim v As TPV.dlgTiposIVA = Abrir(Of TPV.dlgTiposIVA)()
+        Contestar(Of TPV.dlgAñadirTipoIVA)(Sub(d) Textos(d, "txtDescripcion", "IVA DE PRUEBA", "txtIVA", "7,5", "txtRecargo", "1"))
+        Pulsar(v, "BarraTipo", 3)
+        Dim fila As DataRow = Leer("SELECT Valor, Recargo FROM TiposIVA WHERE Descripcion='IVA DE PRUEBA'").Rows(0)
+        Assert.Equal(7.5, CDbl(fila(0)))
+        Assert.Equal(1.0, CDbl(fila(1)))
+    End Sub
+
+    <Fact>
+    Public Sub UnTipoDeRetencionNuevoQuedaConSuPorcentaje()
+        Limpieza.Add("DELETE FROM TiposRetensionIngresos WHERE Descripcion='RETENCION DE PRUEBA'")
+        Dim v As TPV.dlgTiposRetencionesIngresos = Abrir(Of TPV.dlgTiposRetencionesIngresos)()
+        Contestar(Of TPV.dlgAñadirTipoRetIngresos)(Sub(d) Textos(d, "txtDescripcion", "RETENCION DE PRUEBA", "txtIRPF", "15", "txtSubCuenta", "4751000"))
+        Pulsar(v, "BarraTipo", 3)
+        Dim fila As DataRow = Leer("SELECT Valor, SubCuenta FROM TiposRetensionIngresos WHERE Descripcion='RETENCION DE PRUEBA'").Rows(0)
+        Assert.Equal(15.0, CDbl(fila(0)))
+        Assert.Equal("4751000", fila(1))
+    End Sub
+
+    ' El número que propone frmTerminales es el que se guarda, con su dirección.
+    <Fact>
+    Public Sub UnTerminalNuevoQuedaConElNumeroPropuestoYSuIP()
+        Dim Numero As String = ""
+        Limpieza.Add("DELETE FROM lstTerminales WHERE Descripcion='TERMINAL DE PRUEBA'")
+        Dim v As TPV.frmTerminales = Abrir(Of TPV.frmTerminales)()
+        Contestar(Of TPV.dlgAñadirTerminal)(Sub(d)
+                                               Numero = Control(d, "txtCodigo").Text
+                                               Textos(d, "txtDescripcion", "TERMINAL DE PRUEBA", "txtIP", "192.168.1.50")
+                                           End Sub)
+        Pulsar(v, "BarraTipo", 3)
+        Dim fila As DataRow = Leer("SELECT NTerminal, DireccionIP FROM lstTerminales WHERE Descripcion='TERMINAL DE PRUEBA'").Rows(0)
+        Assert.Equal(Numero, fila(0))
+        Assert.Equal("192.168.1.50", fila(1))
+    End Sub
+
+    <Fact>
+    Public Sub UnVendedorNuevoQuedaConSuTarjetaYColor()
+        Limpieza.Add("DELETE FROM Usuarios WHERE Nombre='VENDEDOR DE PRUEBA'")
+        Dim v As TPV.frmVendedores = Abrir(Of TPV.frmVendedores)()
+        Contestar(Of TPV.dlgAñadirUsuario)(Sub(d)
+                                              Textos(d, "txtNombre", "VENDEDOR DE PRUEBA", "txtTarjeta", "12345")
+                                              Control(d, "pColorSeleccionado").BackColor = Color.Orange
+                                          End Sub)
+        Pulsar(v, "BarraTipo", 3)
+        Dim fila As DataRow = Leer("SELECT Tarjeta, Color FROM Usuarios WHERE Nombre='VENDEDOR DE PRUEBA'").Rows(0)
+        Assert.Equal("12345", fila(0))
+        Assert.Equal(Color.Orange.ToArgb, CInt(fila(1)))
+    End Sub
+
+    ' Las líneas del visor se guardan desde la lista al aceptar la configuración.
+    <Fact>
+    Public Sub UnMensajeDelVisorEntraEnLaListaConSusDosLineas()
+        Dim v As TPV.frmConfiguracion = Abrir(Of TPV.frmConfiguracion)(False)
+        Contestar(Of TPV.dlgAñadirPubliVisor)(Sub(d) Textos(d, "txtLinea1", "OFERTA DEL DIA", "txtLinea2", "CAFE 1 EURO"))
+        Pulsar(v, "btnAñadir")
+        Dim fila As ListViewItem = CType(Control(v, "TablaPubli"), ListView).Items(0)
+        Assert.Equal({"1", "OFERTA DEL DIA", "CAFE 1 EURO"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text})
+    End Sub
+
+    <Fact>
+    Public Sub UnaFormaDePagoWebNuevaQueda()
+        Limpieza.Add("DELETE FROM FormasPagoWeb WHERE Nombre='PAGO DE PRUEBA'")
+        Dim v As TPV.dlgGenerarWEB = Abrir(Of TPV.dlgGenerarWEB)()
+        Contestar(Of TPV.dlgAñadirFPagoWeb)(Sub(d) Textos(d, "txtNombre", "PAGO DE PRUEBA"))
+        Pulsar(v, "btnAñaFpago")
+        Assert.Equal(1, Leer("SELECT Codigo FROM FormasPagoWeb WHERE Nombre='PAGO DE PRUEBA'").Rows.Count)
+    End Sub
+#End Region
+
+#Region "Tablas de artículos"
+    <Fact>
+    Public Sub UnDepartamentoNuevoQuedaConSuCodigo()
+        Dim Codigo As String = ""
+        Limpieza.Add("DELETE FROM Departamentos WHERE Departamento='DEPARTAMENTO DE PRUEBA'")
+        Dim v As TPV.frmDepartamentos = Abrir(Of TPV.frmDepartamentos)()
+        Contestar(Of TPV.dlgAñadirDepartamento)(Sub(d)
+                                                   Codigo = Control(d, "lblCodigo").Text
+                                                   Textos(d, "txtDepartamento", "DEPARTAMENTO DE PRUEBA")
+                                               End Sub)
+        Pulsar(v, "btnAñadir")
+        Assert.Equal(Codigo, Leer("SELECT Codigo FROM Departamentos WHERE Departamento='DEPARTAMENTO DE PRUEBA'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub UnDisenoNuevoQuedaConSuCodigo()
+        Dim Codigo As String = ""
+        Limpieza.Add("DELETE FROM Diseños WHERE Diseño='DISEÑO DE PRUEBA'")
+        Dim v As TPV.dlgDiseños = Abrir(Of TPV.dlgDiseños)()
+        Contestar(Of TPV.dlgAñadirDiseño)(Sub(d)
+                                             Codigo = Control(d, "lblCodigo").Text
+                                             Textos(d, "txtDiseño", "DISEÑO DE PRUEBA")
+                                         End Sub)
+        Pulsar(v, "btnAñadir")
+        Assert.Equal(Codigo, Leer("SELECT Codigo FROM Diseños WHERE Diseño='DISEÑO DE PRUEBA'").Rows(0)(0))
+    End Sub
+
+    ' Precio de un artículo desde una entrada (no en la versión 3, de contabilidad): coste 10,
+    ' beneficio 50 % e IVA 21 dan 15 y 18,15.
+    <Fact>
+    Public Sub LosPreciosDeUnArticuloSeRecalculanYGuardanDesdeUnaEntrada()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CosteR, Coste, Beneficio, Precio, PVP, Impuestos, ImpuestosR, Recargo, PrecioActual) VALUES ('999901', 'ARTICULO DE PRUEBA', 10, 12.1, 0, 10, 12.1, 21, 21, 0, 0)")
+        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
+        Comun.GetField("VersionTPV").SetValue(Nothing, CShort(1))
+        Dim v As TPV.frmEntradas = Abrir(Of TPV.frmEntradas)(False)
+        Control(v, "lblCodArtPrecios").Text = "999901"
+        Contestar(Of TPV.dlgPreciosArticulos)(Sub(d) Textos(d, "txtBeneficio1", "50"))
+        Pulsar(v, "btnModPrecios")
+        Dim fila As DataRow = Leer("SELECT Beneficio, Precio, PVP FROM Articulos WHERE CodArticulo='999901'").Rows(0)
+        Assert.Equal({50.0, 15.0, 18.15}, {CDbl(fila(0)), CDbl(fila(1)), CDbl(fila(2))})
+    End Sub
+
+    ' Un precio por proveedor de la ficha: lleva su código propio y el P.V.P. que sale del coste.
+    <Fact>
+    Public Sub UnPrecioNuevoDelArticuloEntraEnSuListaCalculado()
+        Dim v As TPV.dlgNuevoArticulo = Abrir(Of TPV.dlgNuevoArticulo)(False)
+        Control(v, "lbCodigo").Text = "000123"
+        Contestar(Of TPV.dlgAñadirPrecio)(Sub(d) Textos(d, "txtCosteCompras", "10", "txtBeneficio1", "50", "txtPVP1", "16"))
+        Pulsar(v, "btnAñadirPrecio")
+        Dim fila As ListViewItem = CType(Control(v, "lstPrecios"), ListView).Items(0)
+        Assert.Equal({"0123AA", "15,00", "16,00"}, {fila.SubItems(3).Text, fila.SubItems(11).Text, fila.SubItems(14).Text})
+    End Sub
+#End Region
+
+#Region "Clientes y agenda"
+    <Fact>
+    Public Sub UnContactoNuevoEntraEnLaListaDelCliente()
+        Dim v As TPV.frmClientes = Abrir(Of TPV.frmClientes)(False)
+        Contestar(Of TPV.dlgAñadirContacto)(Sub(d) Textos(d, "txtNombre", "ANA", "txtCargo", "COMPRAS", "txtTelefonos", "600000000"))
+        Pulsar(v, "btnAñadirContacto")
+        Dim fila As ListViewItem = CType(Control(v, "ListaContactos"), ListView).Items(0)
+        Assert.Equal({"001", "ANA", "COMPRAS", "600000000"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text, fila.SubItems(3).Text})
+    End Sub
+
+    <Fact>
+    Public Sub UnaLineaNuevaEntraEnElHistorialDelCliente()
+        Dim v As TPV.frmClientes = Abrir(Of TPV.frmClientes)(False)
+        Contestar(Of TPV.dlgAñadirHistorial)(Sub(d) Textos(d, "txtConcepto", "PRIMERA VISITA", "txtComentario", "SIN ALERGIAS"))
+        Pulsar(v, "btnAñadirHistorial")
+        Dim fila As ListViewItem = CType(Control(v, "lstHistorial"), ListView).Items(0)
+        Assert.Equal({"1", Today.ToString("dd/MM/yyyy"), "PRIMERA VISITA", "SIN ALERGIAS"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text, fila.SubItems(3).Text})
+    End Sub
+
+    <Fact>
+    Public Sub UnTratamientoNuevoQueda()
+        Limpieza.Add("DELETE FROM Tratamientos WHERE Descripcion='TRATAMIENTO DE PRUEBA'")
+        Dim v As TPV.dlgTratamientosTPV = Abrir(Of TPV.dlgTratamientosTPV)()
+        Contestar(Of TPV.dlgAñadirTratamiento)(Sub(d) Textos(d, "txtNombre", "TRATAMIENTO DE PRUEBA"))
+        Pulsar(v, "btnAñadirHistorial")
+        Assert.Equal(1, Leer("SELECT cdTratamiento FROM Tratamientos WHERE Descripcion='TRATAMIENTO DE PRUEBA'").Rows.Count)
+    End Sub
+
+    ' La cita se guarda en el día de la agenda, a la hora indicada, y queda seleccionada.
+    <Fact>
+    Public Sub UnaCitaNuevaQuedaEnSuDiaYSeSelecciona()
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99990', 'CLIENTE DE LA CITA')")
+        Limpieza.Add("DELETE FROM Clientes WHERE NCliente='99990'")
+        Limpieza.Add("DELETE FROM CitasAgenda WHERE NCliente='99990'")
+        Dim v As New TPV.dlgVerCitas With {.NCliente = "99990", .DiaCitas = #3/15/2030#}
+        Ventanas.Add(v)
+        v.Show()
+        Contestar(Of TPV.dlgAñadirCita)(Sub(d)
+                                           CType(Control(d, "dtHora"), DateTimePicker).Value = #3/15/2030 10:30:00 AM#
+                                           CType(Control(d, "dtFin"), DateTimePicker).Value = #3/15/2030 11:00:00 AM#
+                                           Textos(d, "txtConcepto", "REVISION")
+                                       End Sub)
+        Pulsar(v, "btnAñadir")
+        Dim fila As DataRow = Leer("SELECT ID, Fecha, FechaFin, Concepto FROM CitasAgenda WHERE NCliente='99990'").Rows(0)
+        Assert.Equal({#3/15/2030 10:30:00 AM#, #3/15/2030 11:00:00 AM#}, {CDate(fila(1)), CDate(fila(2))})
+        Assert.Equal("REVISION", fila(3))
+        Assert.Equal(CInt(fila(0)), CInt(Assert.Single(CType(Control(v, "Tabla"), ListView).SelectedItems).Tag))
+    End Sub
+
+    ' Con la vista por horas el día son 24 tramos de al menos tres filas.
+    <Fact>
+    Public Sub LaVistaPorHorasRepartaElDiaEnVeinticuatroTramos()
+        Dim v As New TPV.dlgVerCitas With {.DiaCitas = #3/16/2030#}
+        Ventanas.Add(v)
+        v.Show()
+        Try
+            Contestar(Of TPV.dlgConfigVistaAgenda)(Sub(d) CType(Control(d, "cmbVista"), ComboBox).SelectedItem = "HORAS")
+            Pulsar(v, "btnConfigVista")
+            Assert.Equal(72, CType(Control(v, "Tabla"), ListView).Items.Count)
+        Finally
+            My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\VISTAAGENDA").SetValue("Vista", "CUARTOS DE HORA")
+        End Try
+    End Sub
+
+    ' Con varios formatos de etiqueta el diálogo los ofrece todos, con el primero elegido.
+    <Fact>
+    Public Sub ConVariosFormatosDeEtiquetaSeOfrecenTodos()
+        Dim Formatos As String() = {IO.Path.GetTempFileName(), IO.Path.GetTempFileName()}
+        Dim Buffer As FieldInfo = Comun.GetField("BufferEtiq")
+        Dim Etiquetas As Array = Array.CreateInstance(Buffer.FieldType.GetElementType, 2)
+        Dim Etiqueta As Object = Etiquetas.GetValue(0)
+        Etiqueta.GetType.GetField("RutaEtiq").SetValue(Etiqueta, Formatos(1))
+        Etiquetas.SetValue(Etiqueta, 0)
+        Dim Anterior As Object = Buffer.GetValue(Nothing)
+        Buffer.SetValue(Nothing, Etiquetas)
+        Dim Ofrecidos As New List(Of String)
+        Try
+            Dim v As TPV.dlgImprimirEtiquetas = Abrir(Of TPV.dlgImprimirEtiquetas)(False)
+            Control(v, "lblRutaEtiqueta").Text = Formatos(0)
+            Contestar(Of TPV.dlgImprFormEtiq)(Sub(d)
+                                                 Dim c As ComboBox = CType(Control(d, "cmbFormatoEtiq"), ComboBox)
+                                                 For Each Formato As String In c.Items
+                                                     Ofrecidos.Add(Formato)
+                                                 Next
+                                                 Ofrecidos.Add(c.Text)
+                                             End Sub, "btnCancelar")
+            Pulsar(v, "btnImprimir")
+            Assert.Equal({Formatos(0), Formatos(1), Formatos(0)}, Ofrecidos.ToArray)
+        Finally
+            Buffer.SetValue(Nothing, Anterior)
+            For Each f As String In Formatos
+                IO.File.Delete(f)
+            Next
+        End Try
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,284 @@
+Imports System.Data.SqlClient
+
+' TPV de hostelería (frmTPV_PUBS, frmTPV_PUBS_NOCHE) y TPV táctil (frmTPVTactil), trabajos 46 y 51-61:
+' contra el sustituto de SQL Server con la base TPVStandar (si no existe, la crea el instalador) y bajo
+' Xvfb. El TPV abre sus ventanas con ShowDialog y la prueba las contesta cuando aparecen (Responder).
+' Mesas 901 (predeterminada) y 902, familia 99 con CAÑA (2,00), BOCADILLO (4,50, a cocina) y MENU
+' (pide precio); los tickets salen del terminal 09.
+Public Class TPVPubsTests
+    Implements IDisposable
+
+    Private ReadOnly Globales As Object() = {VersionTPV, CodigoTerminal, AlmacenDefecto, CadenaConexion, Ticket, ImpresorasDef}
+    Private ReadOnly Respuestas As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private ReadOnly Abiertas As New List(Of Form)
+
+    ' Installer.Install de Mono no lanza AfterInstall, que es donde Instalacion.vb crea las bases.
+    Private Class Instalador
+        Inherits BDAplicacion.Installer
+        Public Sub Instalar()
+            OnAfterInstall(New Hashtable)
+        End Sub
+    End Class
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        CadenaConexion = Conexion.ConnectionString
+        Try
+            Conexion.Open()
+        Catch ex As SqlException
+            Call New Instalador().Instalar()
+        Finally
+            Conexion.Close()
+        End Try
+        VersionTPV = 3
+        CodigoTerminal = "09"
+        AlmacenDefecto = "01"
+        Ticket.VentanaVenta = True
+        Ticket.Ticket = False
+        Ticket.Cajon = False
+        Ticket.Visor = False
+        Ticket.MesasGraficas = False
+        ImpresorasDef.Cocina = "COCINA"
+        Borrar()
+        Ejecutar("UPDATE Usuarios SET Defecto = 1 WHERE Codigo = '01'")
+        Ejecutar("INSERT INTO Mesas (CodMesa, Nombre, CodAgrupacion, NomAgrupacion, CodCamarero, NomCamarero, Predeterminada, PVP) VALUES ('901', 'MESA 901', '', '', '', '', 1, 0)")
+        Ejecutar("INSERT INTO Mesas (CodMesa, Nombre, CodAgrupacion, NomAgrupacion, CodCamarero, NomCamarero, Predeterminada, PVP) VALUES ('902', 'MESA 902', '', '', '', '', 0, 0)")
+        Ejecutar("INSERT INTO Familias (Codigo, Familia, MostrarTPV) VALUES ('99', 'AAA PRUEBA', 1)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999911', 'CAÑA', '99', 2, 10, 0, 0, 0, 0, 1)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999912', 'BOCADILLO', '99', 4.5, 10, 0, 0, 0, 1, 0)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999913', 'MENU', '99', 9, 10, 1, 0, 0, 0, 0)")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin, GrupoTallas, Talla, CodEnvase) VALUES ('999911', '01', 10, 0, '', '', '')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.Idle, AddressOf Contestar
+        For Each f As Form In Abiertas
+            f.Dispose()
+        Next
+        Borrar()
+        VersionTPV = Globales(0) : CodigoTerminal = Globales(1) : AlmacenDefecto = Globales(2)
+        CadenaConexion = Globales(3) : Ticket = Globales(4) : ImpresorasDef = Globales(5)
+    End Sub
+
+    Private Sub Borrar()
+        For Each tabla As String In {"CabTicket", "Tickets", "CabTicketActual", "TicketsActual", "CabTicketAparc", "TicketsAparc"}
+            Ejecutar("DELETE FROM " & tabla & " WHERE NTicket LIKE '___09%'")
+        Next
+        Ejecutar("DELETE FROM Movimientos WHERE Ticket LIKE '___09%'")
+        Ejecutar("DELETE FROM Mesas WHERE CodMesa IN ('901', '902') OR CodMesa IN (SELECT CodAgrupacion FROM Mesas WHERE CodMesa = '901')")
+        Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99991_'")
+        Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_'")
+        Ejecutar("DELETE FROM Familias WHERE Codigo = '99'")
+    End Sub
+
+    Private Function Valor(ByVal sql As String) As Object
+        Using c As New SqlConnection(Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
+            c.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Sub Ejecutar(ByVal sql As String)
+        Valor(sql)
+    End Sub
+
+    ' Contesta la próxima ventana de esa clase que se abra (MessageBoxForm para un MsgBox).
+    Private Sub Responder(ByVal ventana As String, ByVal accion As Action(Of Form))
+        If Respuestas.Count = 0 Then AddHandler Application.Idle, AddressOf Contestar
+        Respuestas.Enqueue(New KeyValuePair(Of String, Action(Of Form))(ventana, accion))
+    End Sub
+
+    Private Sub Responder(Of T As Form)(ByVal accion As Action(Of T))
+        Responder(GetType(T).Name, Sub(f) accion(CType(f, T)))
+    End Sub
+
+    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
+        If Respuestas.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.GetType.Name = Respuestas.Peek.Key AndAlso Not Abiertas.Contains(f) Then
+                Abiertas.Add(f)
+                Dim accion As Action(Of Form) = Respuestas.Dequeue.Value
+                If Respuestas.Count = 0 Then RemoveHandler Application.Idle, AddressOf Contestar
+                accion(f)
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Function Abrir(Of T As {Form, New})() As T
+        Dim ventana As New T
+        Abiertas.Add(ventana)
+        ventana.Show()
+        Application.DoEvents()
+        Return ventana
+    End Function
+
+    ' Pulsa el botón de ese contenedor cuyo Tag es el código (familias y artículos se pintan así).
+    Private Shared Sub Tocar(ByVal contenedor As Control, ByVal codigo As String)
+        For Each b As Control In contenedor.Controls
+            If CStr(b.Tag) = codigo Then
+                CType(b, Button).PerformClick()
+                Exit Sub
+            End If
+        Next
+        Throw New Exception("no hay botón para " & codigo)
+    End Sub
+
+    ' El pedido de la mesa predeterminada 901 en frmTPV_PUBS: familia 99 y sus artículos.
+    Private Function Pedido(ByVal ParamArray articulos() As String) As TPV.frmTPV_PUBS
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
+        Tocar(tpv.TablaFamilias, "99")
+        For Each a As String In articulos
+            Tocar(tpv.TablaArticulos, a)
+        Next
+        Return tpv
+    End Function
+
+    Private Sub Cobrar(Of T As TPV.frmVenta)(ByVal efectivo As String)
+        Responder(Of T)(Sub(d)
+                            d.txtEfectivo.Text = efectivo
+                            d.btnAceptar.PerformClick()
+                        End Sub)
+        Responder(Of TPV.dlgUltimaVentaPubs)(Sub(d) d.btnCancelar.PerformClick())
+    End Sub
+
+    ' Trabajo 51: cada artículo tocado queda en el ticket abierto de la mesa.
+    <Fact>
+    Public Sub ElPedidoQuedaEnElTicketAbiertoDeLaMesa()
+        Pedido("999911", "999912")
+        Assert.Equal("01", Valor("SELECT Vendedor FROM CabTicketActual WHERE CodMesa = '901'"))
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'")))
+        Assert.Equal(4.5, CDbl(Valor("SELECT t.PVP FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901' AND t.Concepto = 'BOCADILLO'")))
+    End Sub
+
+    ' Trabajo 55: PASAR A COCINA marca enviadas solo las líneas de artículos de cocina.
+    <Fact>
+    Public Sub PasarACocinaMarcaLasLineasDeCocina()
+        Dim tpv = Pedido("999911", "999912")
+        Dim enviadas As Integer
+        Responder(Of TPV.dlgACocina)(Sub(d)
+                                    enviadas = d.DatosCocina.Tables(0).Rows.Count
+                                    d.btnAceptar.PerformClick()
+                                End Sub)
+        tpv.btnACocina.PerformClick()
+        Assert.Equal(1, enviadas)
+        Assert.Equal("BOCADILLO", Valor("SELECT Concepto FROM TicketsActual WHERE EnCocina = 1 AND NTicket LIKE '___09%'"))
+        Assert.Equal("Si", tpv.lstTicket.Items(1).SubItems(9).Text)
+    End Sub
+
+    ' Trabajo 58: VENTA cobra la mesa en frmVentaPubs, la libera y descuenta el stock.
+    <Fact>
+    Public Sub LaVentaCobraLaMesaYLaLibera()
+        Dim tpv = Pedido("999911")
+        Cobrar(Of TPV.frmVentaPubs)("5")
+        tpv.btnVenta.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketActual WHERE CodMesa = '901'")))
+        Dim n As String = Valor("SELECT NTicket FROM CabTicket WHERE CodMesa = '901'")
+        Assert.Equal(2.0, CDbl(Valor("SELECT Total FROM CabTicket WHERE NTicket = '" & n & "'")))
+        Assert.Equal(3.0, CDbl(Valor("SELECT Cambio FROM CabTicket WHERE NTicket = '" & n & "'")))
+        Assert.Equal("CAÑA", Valor("SELECT Concepto FROM Tickets WHERE NTicket = '" & n & "'"))
+        Assert.Equal(1, CInt(Valor("SELECT Pago FROM Movimientos WHERE Ticket = '" & n & "'")))
+        Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
+    End Sub
+
+    ' Trabajo 57: VENTA PARCIAL cobra la línea marcada y deja la otra abierta en la mesa.
+    <Fact>
+    Public Sub LaVentaParcialCobraLoMarcadoYDejaElResto()
+        Dim tpv = Pedido("999911", "999912")
+        Responder(Of TPV.dlgVentaParcial)(Sub(d)
+                                         d.lstTicket.Items(1).Selected = True
+                                         d.btnAceptar.PerformClick()
+                                     End Sub)
+        Cobrar(Of TPV.frmVentaPubs)("4,5")
+        tpv.btnVentaParcial.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal(4.5, CDbl(Valor("SELECT Total FROM CabTicket WHERE CodMesa = '901'")))
+        Assert.Equal("BOCADILLO", Valor("SELECT t.Concepto FROM Tickets t JOIN CabTicket c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
+        Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
+    End Sub
+
+    ' Trabajo 59: un ticket aparcado se recupera en la mesa que se elige en dlgAsignarMesa.
+    <Fact>
+    Public Sub ElTicketAparcadoSeRecuperaEnLaMesaElegida()
+        Dim tpv = Pedido("999911")
+        tpv.btnAparcar.PerformClick()
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketActual WHERE CodMesa = '901'")))
+        Dim propuesta As String = ""
+        Responder(Of TPV.dlgAparcadosPubs)(Sub(d)
+                                          For Each i As ListViewItem In d.Tabla.Items
+                                              i.Selected = (i.SubItems(2).Text = "901")
+                                          Next
+                                          d.btnDesaparcar.PerformClick()
+                                      End Sub)
+        Responder(Of TPV.dlgAsignarMesa)(Sub(d)
+                                        propuesta = d.lstMesas.SelectedItems(0).Text
+                                        For Each i As ListViewItem In d.lstMesas.Items
+                                            i.Selected = (i.Text = "902")
+                                        Next
+                                        d.btnAceptar.PerformClick()
+                                    End Sub)
+        tpv.btnDesAparcar.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("901", propuesta)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketAparc WHERE NTicket LIKE '___09%'")))
+        Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '902'"))
+    End Sub
+
+    ' Trabajo 54: AGRUPAR une las mesas marcadas bajo el grupo que se crea en dlgCrearGrupo.
+    <Fact>
+    Public Sub AgruparCreaElGrupoDeLasMesasMarcadas()
+        Dim config = Abrir(Of TPV.dlgConfigMesas)()
+        For Each i As ListViewItem In config.lstMesas.Items
+            If i.Text = "901" Or i.Text = "902" Then i.Tag = "Si"
+        Next
+        Dim grupo As String = ""
+        Responder(Of TPV.dlgCrearGrupo)(Sub(d)
+                                       grupo = d.lblPrefijo.Text & d.txtCodigo.Text
+                                       d.txtNombre.Text = "TERRAZA"
+                                       d.cmbPrecio.SelectedIndex = 0
+                                       d.btnAceptar.PerformClick()
+                                   End Sub)
+        config.btnAgrupar.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM Mesas WHERE CodAgrupacion = '" & grupo & "' AND NomAgrupacion = 'TERRAZA'")))
+        Assert.Equal("GrupoMesas", Valor("SELECT Tipo FROM Mesas WHERE CodMesa = '" & grupo & "'"))
+        Ejecutar("DELETE FROM Mesas WHERE CodMesa = '" & grupo & "'")
+    End Sub
+
+    ' Trabajo 61: el TPV de noche vende en efectivo y DESHACER devuelve la venta y el stock.
+    <Fact>
+    Public Sub LaNocheVendeYDeshaceLaVenta()
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS_NOCHE)()
+        Tocar(tpv.PanelArticulos, "999911")
+        tpv.btnVenta.PerformClick()
+        Dim n As String = Valor("SELECT NTicket FROM CabTicket WHERE CodMesa = '901'")
+        Assert.Equal(2.0, CDbl(Valor("SELECT Total FROM CabTicket WHERE NTicket = '" & n & "'")))
+        Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
+        Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.Yes)
+        tpv.btnDeshacer.PerformClick()
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicket WHERE NTicket = '" & n & "'")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Tickets WHERE NTicket = '" & n & "'")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Movimientos WHERE Ticket = '" & n & "'")))
+        Assert.Equal(10.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
+    End Sub
+
+    ' Trabajo 46: el TPV táctil vende con los botones; el artículo que pide precio lo toma de dlgModPrecioPubs.
+    <Fact>
+    Public Sub ElTactilVendeConElPrecioIndicado()
+        VersionTPV = 6
+        Dim tpv = Abrir(Of TPV.frmTPVTactil)()
+        Tocar(tpv.PanelFamMarc, "99")
+        Responder(Of TPV.dlgModPrecioPubs)(Sub(d)
+                                          d.txtPrecio.Text = "7,5"
+                                          d.btnAceptar.PerformClick()
+                                      End Sub)
+        Tocar(tpv.PanelArticulos, "999913")
+        Cobrar(Of TPV.frmVenta)("10")
+        tpv.btnVenta.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim n As String = Valor("SELECT NTicket FROM CabTicket WHERE Vendedor = '01' AND NTicket LIKE '___09%'")
+        Assert.Equal(7.5, CDbl(Valor("SELECT Total FROM CabTicket WHERE NTicket = '" & n & "'")))
+        Assert.Equal(7.5, CDbl(Valor("SELECT PVP FROM Tickets WHERE NTicket = '" & n & "' AND CodArticulo = '999913'")))
+    End Sub
+End Class
