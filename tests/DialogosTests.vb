@@ -247,13 +247,15 @@ Public Class DialogosTests
         Assert.Equal({"1", Today.ToString("dd/MM/yyyy"), "PRIMERA VISITA", "SIN ALERGIAS"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text, fila.SubItems(3).Text})
     End Sub
 
+    ' La lista se carga con los tratamientos que haya; el nuevo toma el código siguiente.
     <Fact>
-    Public Sub UnTratamientoNuevoQueda()
-        Limpieza.Add("DELETE FROM Tratamientos WHERE Descripcion='TRATAMIENTO DE PRUEBA'")
+    Public Sub UnTratamientoNuevoQuedaConElCodigoSiguiente()
+        Ejecutar("INSERT INTO Tratamientos (cdTratamiento, Descripcion) VALUES ('9001', 'TRATAMIENTO PREVIO')")
+        Limpieza.Add("DELETE FROM Tratamientos WHERE cdTratamiento IN ('9001', '9002')")
         Dim v As TPV.dlgTratamientosTPV = Abrir(Of TPV.dlgTratamientosTPV)()
         Contestar(Of TPV.dlgAñadirTratamiento)(Sub(d) Textos(d, "txtNombre", "TRATAMIENTO DE PRUEBA"))
         Pulsar(v, "btnAñadirHistorial")
-        Assert.Equal(1, Leer("SELECT cdTratamiento FROM Tratamientos WHERE Descripcion='TRATAMIENTO DE PRUEBA'").Rows.Count)
+        Assert.Equal("9002", Leer("SELECT cdTratamiento FROM Tratamientos WHERE Descripcion='TRATAMIENTO DE PRUEBA'").Rows(0)(0))
     End Sub
 
     ' La cita se guarda en el día de la agenda, a la hora indicada, y queda seleccionada.
@@ -277,9 +279,33 @@ Public Class DialogosTests
         Assert.Equal(CInt(fila(0)), CInt(Assert.Single(CType(Control(v, "Tabla"), ListView).SelectedItems).Tag))
     End Sub
 
+    ' Al modificarla, la cita guarda la nueva hora y concepto en su misma fila.
+    <Fact>
+    Public Sub UnaCitaModificadaCambiaEnSuFila()
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99991', 'CLIENTE DE LA CITA')")
+        Ejecutar("INSERT INTO CitasAgenda (Fecha, FechaFin, NCliente, NUsuario, Concepto, Visitado) VALUES ('17/03/30 09:00', '17/03/30 09:30', '99991', '', 'PRIMERA', 0)")
+        Limpieza.Add("DELETE FROM Clientes WHERE NCliente='99991'")
+        Limpieza.Add("DELETE FROM CitasAgenda WHERE NCliente='99991'")
+        Dim ID As Integer = CInt(Leer("SELECT ID FROM CitasAgenda WHERE NCliente='99991'").Rows(0)(0))
+        Dim v As New TPV.dlgVerCitas With {.DiaCitas = #3/17/2030#}
+        Ventanas.Add(v)
+        v.Show()
+        For Each fila As ListViewItem In CType(Control(v, "Tabla"), ListView).Items
+            fila.Selected = (CInt(fila.Tag) = ID)
+        Next
+        Contestar(Of TPV.dlgAñadirCita)(Sub(d)
+                                           CType(Control(d, "dtHora"), DateTimePicker).Value = #3/17/2030 12:00:00 PM#
+                                           CType(Control(d, "dtFin"), DateTimePicker).Value = #3/17/2030 12:45:00 PM#
+                                           Textos(d, "txtConcepto", "SEGUNDA")
+                                       End Sub)
+        Pulsar(v, "btnModificar")
+        Dim cita As DataRow = Leer("SELECT ID, Fecha, FechaFin, Concepto FROM CitasAgenda WHERE NCliente='99991'").Rows(0)
+        Assert.Equal(New Object() {ID, #3/17/2030 12:00:00 PM#, #3/17/2030 12:45:00 PM#, "SEGUNDA"}, cita.ItemArray)
+    End Sub
+
     ' Con la vista por horas el día son 24 tramos de al menos tres filas.
     <Fact>
-    Public Sub LaVistaPorHorasRepartaElDiaEnVeinticuatroTramos()
+    Public Sub LaVistaPorHorasReparteElDiaEnVeinticuatroTramos()
         Dim v As New TPV.dlgVerCitas With {.DiaCitas = #3/16/2030#}
         Ventanas.Add(v)
         v.Show()
@@ -298,7 +324,8 @@ Public Class DialogosTests
         Dim Formatos As String() = {IO.Path.GetTempFileName(), IO.Path.GetTempFileName()}
         Dim Buffer As FieldInfo = Comun.GetField("BufferEtiq")
         Dim Etiquetas As Array = Array.CreateInstance(Buffer.FieldType.GetElementType, 2)
-        Dim Etiqueta As Object = Etiquetas.GetValue(0)
+        ' Como ValueType (no Object) la estructura no se copia al pasarla a SetValue.
+        Dim Etiqueta As ValueType = CType(Etiquetas.GetValue(0), ValueType)
         Etiqueta.GetType.GetField("RutaEtiq").SetValue(Etiqueta, Formatos(1))
         Etiquetas.SetValue(Etiqueta, 0)
         Dim Anterior As Object = Buffer.GetValue(Nothing)

@@ -85,7 +85,7 @@ Public Class DispositivosTests
         AddHandler Reloj.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms
-                    If f.Text = Titulo Then
+                    If Not f.IsDisposed AndAlso f.Text = Titulo Then
                         Reloj.Dispose()
                         Accion(f)
                         Exit For

@@ -27,6 +27,7 @@ Public Class TPVPubsTests
             Conexion.Open()
         Catch ex As SqlException
             Call New Instalador().Instalar()
+            SqlConnection.ClearAllPools()
         Finally
             Conexion.Close()
         End Try
@@ -198,31 +199,59 @@ Public Class TPVPubsTests
         Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
     End Sub
 
-    ' Trabajo 59: un ticket aparcado se recupera en la mesa que se elige en dlgAsignarMesa.
+    ' Trabajos 53 y 59: el ticket aparcado en la mesa 902 (MESA) se recupera en la mesa que se elige en
+    ' dlgAsignarMesa, que propone la suya.
     <Fact>
     Public Sub ElTicketAparcadoSeRecuperaEnLaMesaElegida()
-        Dim tpv = Pedido("999911")
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
+        Responder(Of TPV.dlgMesas)(Sub(d)
+                                       For Each i As ListViewItem In d.lstMesas.Items
+                                           i.Selected = (i.Text = "902")
+                                       Next
+                                       d.btnAceptar.PerformClick()
+                                   End Sub)
+        tpv.btnMesa.PerformClick()
+        Tocar(tpv.TablaFamilias, "99")
+        Tocar(tpv.TablaArticulos, "999911")
         tpv.btnAparcar.PerformClick()
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketActual WHERE CodMesa = '901'")))
+        Assert.Equal("902", Valor("SELECT CodMesa FROM CabTicketAparc WHERE NTicket LIKE '___09%'"))
         Dim propuesta As String = ""
         Responder(Of TPV.dlgAparcadosPubs)(Sub(d)
-                                          For Each i As ListViewItem In d.Tabla.Items
-                                              i.Selected = (i.SubItems(2).Text = "901")
-                                          Next
-                                          d.btnDesaparcar.PerformClick()
-                                      End Sub)
+                                               d.Tabla.Items(0).Selected = True
+                                               d.btnDesaparcar.PerformClick()
+                                           End Sub)
         Responder(Of TPV.dlgAsignarMesa)(Sub(d)
-                                        propuesta = d.lstMesas.SelectedItems(0).Text
-                                        For Each i As ListViewItem In d.lstMesas.Items
-                                            i.Selected = (i.Text = "902")
-                                        Next
-                                        d.btnAceptar.PerformClick()
-                                    End Sub)
+                                             propuesta = d.lstMesas.SelectedItems(0).Text
+                                             For Each i As ListViewItem In d.lstMesas.Items
+                                                 i.Selected = (i.Text = "901")
+                                             Next
+                                             d.btnAceptar.PerformClick()
+                                         End Sub)
         tpv.btnDesAparcar.PerformClick()
         Assert.Empty(Respuestas)
-        Assert.Equal("901", propuesta)
+        Assert.Equal("902", propuesta)
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketAparc WHERE NTicket LIKE '___09%'")))
-        Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '902'"))
+        Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
+    End Sub
+
+    ' Trabajo 53 con plano de mesas (dlgMesasGrafico): la mesa tocada en el plano pasa a ser la del TPV.
+    <Fact>
+    Public Sub LaMesaTocadaEnElPlanoPasaAlTPV()
+        Ticket.MesasGraficas = True
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
+        Responder(Of TPV.dlgMesasGrafico)(Sub(d)
+                                              For Each c As Control In d.Panel3.Controls
+                                                  For Each l As Control In c.Controls
+                                                      If l.Text.StartsWith("MESA 902") Then
+                                                          GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(l, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                                                      End If
+                                                  Next
+                                              Next
+                                              d.btnAceptar.PerformClick()
+                                          End Sub)
+        tpv.btnMesa.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("    MESA(F3): 902 - MESA 902", tpv.btnMesa.Text)
     End Sub
 
     ' Trabajo 54: AGRUPAR une las mesas marcadas bajo el grupo que se crea en dlgCrearGrupo.
@@ -230,7 +259,7 @@ Public Class TPVPubsTests
     Public Sub AgruparCreaElGrupoDeLasMesasMarcadas()
         Dim config = Abrir(Of TPV.dlgConfigMesas)()
         For Each i As ListViewItem In config.lstMesas.Items
-            If i.Text = "901" Or i.Text = "902" Then i.Tag = "Si"
+            If i.Text = "901" Or i.Text = "902" Then i.Selected = True
         Next
         Dim grupo As String = ""
         Responder(Of TPV.dlgCrearGrupo)(Sub(d)

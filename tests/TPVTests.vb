@@ -30,6 +30,7 @@ Public Class TPVTests
         Finally
             Conexion.Close()
         End Try
+        AddHandler Application.Idle, AddressOf Contestar
         Poner("CodigoTerminal", "01")
         Poner("VersionTPV", CShort(1))
         Poner("AlmacenDefecto", "97")
@@ -94,22 +95,22 @@ Public Class TPVTests
         Valor(sql)
     End Sub
 
-    ' Contesta la próxima ventana de esa clase que se abra (MessageBoxForm para un MsgBox).
+    ' Contesta la próxima ventana de esa clase que se abra (MessageBoxForm para un MsgBox). Un MsgBox
+    ' que no se espera se cierra con Cancelar, para que la prueba falle en vez de quedarse esperando.
     Private Sub Responder(ByVal ventana As String, ByVal accion As Action(Of Object))
-        If Respuestas.Count = 0 Then AddHandler Application.Idle, AddressOf Contestar
         Respuestas.Enqueue(New KeyValuePair(Of String, Action(Of Object))(ventana, accion))
     End Sub
 
     Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
-        If Respuestas.Count = 0 Then Exit Sub
+        Dim esperada As String = If(Respuestas.Count > 0, Respuestas.Peek.Key, "")
         Dim ventana As Form = Nothing
+        Dim accion As Action(Of Object) = Sub(m) m.DialogResult = DialogResult.Cancel
         For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.GetType.Name = Respuestas.Peek.Key AndAlso Not Contestadas.Contains(f) Then ventana = f
+            If f.Visible AndAlso Not Contestadas.Contains(f) AndAlso (f.GetType.Name = esperada OrElse f.GetType.Name = "MessageBoxForm") Then ventana = f
         Next
         If ventana Is Nothing Then Exit Sub
         Contestadas.Add(ventana)
-        Dim accion As Action(Of Object) = Respuestas.Dequeue.Value
-        If Respuestas.Count = 0 Then RemoveHandler Application.Idle, AddressOf Contestar
+        If ventana.GetType.Name = esperada Then accion = Respuestas.Dequeue.Value
         accion(ventana)
     End Sub
 
@@ -239,7 +240,7 @@ Public Class TPVTests
     ' Con caja a cero y pantalla de cambio, el cambio escrito es el que vuelve a entrar en caja.
     <Fact>
     Public Sub ElCierreDejaEnCajaElCambioIndicado()
-        Dim ticket As Object = Comun.GetField("Ticket").GetValue(Nothing)
+        Dim ticket As ValueType = CType(Comun.GetField("Ticket").GetValue(Nothing), ValueType) ' (As Object lo copiaría)
         ticket.GetType.GetField("CajaACeroCierre").SetValue(ticket, True)
         ticket.GetType.GetField("PantallaCambioCierre").SetValue(ticket, True)
         Poner("Ticket", ticket)

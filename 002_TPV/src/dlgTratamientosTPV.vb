@@ -95,7 +95,7 @@ Public Class dlgTratamientosTPV
         ConsultaSQL("SELECT * FROM Tratamientos ORDER BY Nombre", dDatos)
 
         For Each Row In dDatos.Tables(0).Rows
-            Dim Item As ListViewItem = lstTratamientos.Items.Add(ExtraeCampo(Row.Item("cTratamiento"), "", "dd/MM/yy"))
+            Dim Item As ListViewItem = lstTratamientos.Items.Add(ExtraeCampo(Row.Item("cdTratamiento"), "", "dd/MM/yy"))
             Item.SubItems.Add(ExtraeCampo(Row.Item("Descripcion"), "", "dd/MM/yy"))
             Item = Nothing
         Next

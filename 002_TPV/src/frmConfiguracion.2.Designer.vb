@@ -302,9 +302,8 @@ Partial Class frmConfiguracion
         Me.TabControl1.Controls.Add(Me.tbTActuTerminal)
         Me.TabControl1.Location = New System.Drawing.Point(6, 6)
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Size = New System.Drawing.Size(648, 520)
+        Me.TabControl1.Size = New System.Drawing.Size(648, 470)
         Me.TabControl1.TabIndex = 0
-        Me.TabControl1.Multiline = True
         Me.TabControl1.SelectedIndex = 0
         '
         'tbTicket
@@ -332,9 +331,9 @@ Partial Class frmConfiguracion
         Me.tbTicket.Controls.Add(Me.txtCortar2)
         Me.tbTicket.Controls.Add(Me.txtCortar3)
         Me.tbTicket.Controls.Add(Me.txtCortar4)
-        Me.tbTicket.Location = New System.Drawing.Point(4, 42)
+        Me.tbTicket.Location = New System.Drawing.Point(4, 22)
         Me.tbTicket.Name = "tbTicket"
-        Me.tbTicket.Size = New System.Drawing.Size(640, 474)
+        Me.tbTicket.Size = New System.Drawing.Size(640, 444)
         Me.tbTicket.TabIndex = 0
         Me.tbTicket.UseVisualStyleBackColor = True
         Me.tbTicket.Text = "Ticket"
@@ -705,9 +704,9 @@ Partial Class frmConfiguracion
         '
         Me.tbImagenTicket.Controls.Add(Me.ckImagen)
         Me.tbImagenTicket.Controls.Add(Me.Panel1)
-        Me.tbImagenTicket.Location = New System.Drawing.Point(4, 42)
+        Me.tbImagenTicket.Location = New System.Drawing.Point(4, 22)
         Me.tbImagenTicket.Name = "tbImagenTicket"
-        Me.tbImagenTicket.Size = New System.Drawing.Size(640, 474)
+        Me.tbImagenTicket.Size = New System.Drawing.Size(640, 444)
         Me.tbImagenTicket.TabIndex = 1
         Me.tbImagenTicket.UseVisualStyleBackColor = True
         Me.tbImagenTicket.Text = "Imagen"
@@ -787,9 +786,9 @@ Partial Class frmConfiguracion
         Me.tbVisor.Controls.Add(Me.btnAñadir)
         Me.tbVisor.Controls.Add(Me.btnModificar)
         Me.tbVisor.Controls.Add(Me.btnQuitar)
-        Me.tbVisor.Location = New System.Drawing.Point(4, 42)
+        Me.tbVisor.Location = New System.Drawing.Point(4, 22)
         Me.tbVisor.Name = "tbVisor"
-        Me.tbVisor.Size = New System.Drawing.Size(640, 474)
+        Me.tbVisor.Size = New System.Drawing.Size(640, 444)
         Me.tbVisor.TabIndex = 2
         Me.tbVisor.UseVisualStyleBackColor = True
         Me.tbVisor.Text = "Visor"
@@ -999,7 +998,7 @@ Partial Class frmConfiguracion
         Me.TablaPubli.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.cIndice, Me.cLinea1, Me.cLinea2})
         Me.TablaPubli.Location = New System.Drawing.Point(8, 154)
         Me.TablaPubli.Name = "TablaPubli"
-        Me.TablaPubli.Size = New System.Drawing.Size(520, 280)
+        Me.TablaPubli.Size = New System.Drawing.Size(520, 270)
         Me.TablaPubli.TabIndex = 25
         Me.TablaPubli.FullRowSelect = True
         Me.TablaPubli.GridLines = True
@@ -1049,9 +1048,9 @@ Partial Class frmConfiguracion
         'tpCierre
         '
         Me.tpCierre.Controls.Add(Me.GroupBox15)
-        Me.tpCierre.Location = New System.Drawing.Point(4, 42)
+        Me.tpCierre.Location = New System.Drawing.Point(4, 22)
         Me.tpCierre.Name = "tpCierre"
-        Me.tpCierre.Size = New System.Drawing.Size(640, 474)
+        Me.tpCierre.Size = New System.Drawing.Size(640, 444)
         Me.tpCierre.TabIndex = 3
         Me.tpCierre.UseVisualStyleBackColor = True
         Me.tpCierre.Text = "Cierre"
@@ -1114,9 +1113,9 @@ Partial Class frmConfiguracion
         Me.tbAlmacen.Controls.Add(Me.GroupBox11)
         Me.tbAlmacen.Controls.Add(Me.GroupBox12)
         Me.tbAlmacen.Controls.Add(Me.GroupBox7)
-        Me.tbAlmacen.Location = New System.Drawing.Point(4, 42)
+        Me.tbAlmacen.Location = New System.Drawing.Point(4, 22)
         Me.tbAlmacen.Name = "tbAlmacen"
-        Me.tbAlmacen.Size = New System.Drawing.Size(640, 474)
+        Me.tbAlmacen.Size = New System.Drawing.Size(640, 444)
         Me.tbAlmacen.TabIndex = 4
         Me.tbAlmacen.UseVisualStyleBackColor = True
         Me.tbAlmacen.Text = "Almacén"
@@ -1239,9 +1238,9 @@ Partial Class frmConfiguracion
         'tbCodPropio
         '
         Me.tbCodPropio.Controls.Add(Me.GroupBox3)
-        Me.tbCodPropio.Location = New System.Drawing.Point(4, 42)
+        Me.tbCodPropio.Location = New System.Drawing.Point(4, 22)
         Me.tbCodPropio.Name = "tbCodPropio"
-        Me.tbCodPropio.Size = New System.Drawing.Size(640, 474)
+        Me.tbCodPropio.Size = New System.Drawing.Size(640, 444)
         Me.tbCodPropio.TabIndex = 5
         Me.tbCodPropio.UseVisualStyleBackColor = True
         Me.tbCodPropio.Text = "Código Propio"
@@ -1368,9 +1367,9 @@ Partial Class frmConfiguracion
         Me.tbFacturacion.Controls.Add(Me.GroupBox13)
         Me.tbFacturacion.Controls.Add(Me.ckIntroRefFabEntradas)
         Me.tbFacturacion.Controls.Add(Me.ckCascada)
-        Me.tbFacturacion.Location = New System.Drawing.Point(4, 42)
+        Me.tbFacturacion.Location = New System.Drawing.Point(4, 22)
         Me.tbFacturacion.Name = "tbFacturacion"
-        Me.tbFacturacion.Size = New System.Drawing.Size(640, 474)
+        Me.tbFacturacion.Size = New System.Drawing.Size(640, 444)
         Me.tbFacturacion.TabIndex = 6
         Me.tbFacturacion.UseVisualStyleBackColor = True
         Me.tbFacturacion.Text = "Facturación"
@@ -1452,9 +1451,9 @@ Partial Class frmConfiguracion
         Me.tbContabilidad.Controls.Add(Me.GroupBox4)
         Me.tbContabilidad.Controls.Add(Me.GroupBox6)
         Me.tbContabilidad.Controls.Add(Me.GroupBox9)
-        Me.tbContabilidad.Location = New System.Drawing.Point(4, 42)
+        Me.tbContabilidad.Location = New System.Drawing.Point(4, 22)
         Me.tbContabilidad.Name = "tbContabilidad"
-        Me.tbContabilidad.Size = New System.Drawing.Size(640, 474)
+        Me.tbContabilidad.Size = New System.Drawing.Size(640, 444)
         Me.tbContabilidad.TabIndex = 7
         Me.tbContabilidad.UseVisualStyleBackColor = True
         Me.tbContabilidad.Text = "Contabilidad"
@@ -1654,9 +1653,9 @@ Partial Class frmConfiguracion
         '
         Me.tbRedondeos.Controls.Add(Me.GroupBox5)
         Me.tbRedondeos.Controls.Add(Me.GroupBox8)
-        Me.tbRedondeos.Location = New System.Drawing.Point(4, 42)
+        Me.tbRedondeos.Location = New System.Drawing.Point(4, 22)
         Me.tbRedondeos.Name = "tbRedondeos"
-        Me.tbRedondeos.Size = New System.Drawing.Size(640, 474)
+        Me.tbRedondeos.Size = New System.Drawing.Size(640, 444)
         Me.tbRedondeos.TabIndex = 8
         Me.tbRedondeos.UseVisualStyleBackColor = True
         Me.tbRedondeos.Text = "Decimales"
@@ -1725,9 +1724,9 @@ Partial Class frmConfiguracion
         'tpProgPuntos
         '
         Me.tpProgPuntos.Controls.Add(Me.GroupBox16)
-        Me.tpProgPuntos.Location = New System.Drawing.Point(4, 42)
+        Me.tpProgPuntos.Location = New System.Drawing.Point(4, 22)
         Me.tpProgPuntos.Name = "tpProgPuntos"
-        Me.tpProgPuntos.Size = New System.Drawing.Size(640, 474)
+        Me.tpProgPuntos.Size = New System.Drawing.Size(640, 444)
         Me.tpProgPuntos.TabIndex = 9
         Me.tpProgPuntos.UseVisualStyleBackColor = True
         Me.tpProgPuntos.Text = "Puntos"
@@ -2038,9 +2037,9 @@ Partial Class frmConfiguracion
         'tpDisenoMesas
         '
         Me.tpDisenoMesas.Controls.Add(Me.ckMostrarMesasGraficas)
-        Me.tpDisenoMesas.Location = New System.Drawing.Point(4, 42)
+        Me.tpDisenoMesas.Location = New System.Drawing.Point(4, 22)
         Me.tpDisenoMesas.Name = "tpDisenoMesas"
-        Me.tpDisenoMesas.Size = New System.Drawing.Size(640, 474)
+        Me.tpDisenoMesas.Size = New System.Drawing.Size(640, 444)
         Me.tpDisenoMesas.TabIndex = 10
         Me.tpDisenoMesas.UseVisualStyleBackColor = True
         Me.tpDisenoMesas.Text = "Mesas"
@@ -2056,9 +2055,9 @@ Partial Class frmConfiguracion
         'tpFichador
         '
         Me.tpFichador.Controls.Add(Me.gbFichador)
-        Me.tpFichador.Location = New System.Drawing.Point(4, 42)
+        Me.tpFichador.Location = New System.Drawing.Point(4, 22)
         Me.tpFichador.Name = "tpFichador"
-        Me.tpFichador.Size = New System.Drawing.Size(640, 474)
+        Me.tpFichador.Size = New System.Drawing.Size(640, 444)
         Me.tpFichador.TabIndex = 11
         Me.tpFichador.UseVisualStyleBackColor = True
         Me.tpFichador.Text = "Fichador"
@@ -2128,9 +2127,9 @@ Partial Class frmConfiguracion
         Me.tpPDA.Controls.Add(Me.ckUsarPDA)
         Me.tpPDA.Controls.Add(Me.lblPuertoPDA)
         Me.tpPDA.Controls.Add(Me.cmbPuertoPDA)
-        Me.tpPDA.Location = New System.Drawing.Point(4, 42)
+        Me.tpPDA.Location = New System.Drawing.Point(4, 22)
         Me.tpPDA.Name = "tpPDA"
-        Me.tpPDA.Size = New System.Drawing.Size(640, 474)
+        Me.tpPDA.Size = New System.Drawing.Size(640, 444)
         Me.tpPDA.TabIndex = 12
         Me.tpPDA.UseVisualStyleBackColor = True
         Me.tpPDA.Text = "PDA"
@@ -2165,9 +2164,9 @@ Partial Class frmConfiguracion
         '
         Me.tbTActuTerminal.Controls.Add(Me.GroupBox10)
         Me.tbTActuTerminal.Controls.Add(Me.gbMySQL)
-        Me.tbTActuTerminal.Location = New System.Drawing.Point(4, 42)
+        Me.tbTActuTerminal.Location = New System.Drawing.Point(4, 22)
         Me.tbTActuTerminal.Name = "tbTActuTerminal"
-        Me.tbTActuTerminal.Size = New System.Drawing.Size(640, 474)
+        Me.tbTActuTerminal.Size = New System.Drawing.Size(640, 444)
         Me.tbTActuTerminal.TabIndex = 13
         Me.tbTActuTerminal.UseVisualStyleBackColor = True
         Me.tbTActuTerminal.Text = "Terminales"
@@ -2295,7 +2294,7 @@ Partial Class frmConfiguracion
         '
         'btnAceptar
         '
-        Me.btnAceptar.Location = New System.Drawing.Point(464, 534)
+        Me.btnAceptar.Location = New System.Drawing.Point(464, 484)
         Me.btnAceptar.Name = "btnAceptar"
         Me.btnAceptar.Size = New System.Drawing.Size(90, 28)
         Me.btnAceptar.TabIndex = 1
@@ -2303,7 +2302,7 @@ Partial Class frmConfiguracion
         '
         'btnCancelar
         '
-        Me.btnCancelar.Location = New System.Drawing.Point(562, 534)
+        Me.btnCancelar.Location = New System.Drawing.Point(562, 484)
         Me.btnCancelar.Name = "btnCancelar"
         Me.btnCancelar.Size = New System.Drawing.Size(90, 28)
         Me.btnCancelar.TabIndex = 2
@@ -2323,7 +2322,7 @@ Partial Class frmConfiguracion
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.CancelButton = Me.btnCancelar
-        Me.ClientSize = New System.Drawing.Size(660, 570)
+        Me.ClientSize = New System.Drawing.Size(660, 520)
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.btnAceptar)
         Me.Controls.Add(Me.btnCancelar)

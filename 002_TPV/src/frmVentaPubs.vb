@@ -25,7 +25,8 @@ Public Class frmVentaPubs
     ''' </summary>
     Private Sub btnFactura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFactura.Click
         Dim Ds As New DataSet, DsIva As New DataSet
-        Dim Fact As Object, Tabla As ListView
+        Dim Unico As dlgNuevaFactura = Nothing, Desglose As dlgNuevaFacturaDesgloseIVA = Nothing
+        Dim Tabla As ListView
         Dim Lin As ListViewItem, ValorIva, IvaDefecto As Double
         Dim TDv As DataView
 
@@ -33,11 +34,15 @@ Public Class frmVentaPubs
         IvaDefecto = IIf(Ds.Tables(0).Rows.Count > 0, ExtraeCampo(Ds.Tables(0).Rows(0).Item("Valor"), 16), 16)
         ConsultaSQL("SELECT * from TiposIva", DsIva)
         TDv = New DataView(DsIva.Tables(0))
-        If ConfigTPV.IvaUnico Then Fact = New dlgNuevaFactura Else Fact = New dlgNuevaFacturaDesgloseIVA
-        Fact.Owner = Me
-        Fact.FacturaTPV = True
-        Fact.Nueva()
-        Tabla = Fact.Tabla
+        If ConfigTPV.IvaUnico Then
+            Unico = New dlgNuevaFactura With {.Owner = Me, .FacturaTPV = True}
+            Unico.Nueva()
+            Tabla = Unico.Tabla
+        Else
+            Desglose = New dlgNuevaFacturaDesgloseIVA With {.Owner = Me, .FacturaTPV = True}
+            Desglose.Nueva()
+            Tabla = Desglose.Tabla
+        End If
         For Each Lin In lstTicket.Items
             If Lin.SubItems(8).Text <> "" Then
                 ConsultaSQL("SELECT TipoIvaVenta FROM PreciosEnvases WHERE CodArticulo=@CodArticulo AND CodEnvase=@CodEnvase", Ds, New SqlParameter("@CodArticulo", Lin.SubItems(4).Text), New SqlParameter("@CodEnvase", Lin.SubItems(8).Text))
@@ -64,8 +69,13 @@ Public Class frmVentaPubs
                 .SubItems.Add("")
             End With
         Next
-        Fact.ShowDialog()
-        Factura = Fact.Guardada
+        If Unico IsNot Nothing Then
+            Unico.ShowDialog()
+            Factura = Unico.Guardada
+        Else
+            Desglose.ShowDialog()
+            Factura = Desglose.Guardada
+        End If
         If Factura Then Close()
     End Sub
 End Class

@@ -25,12 +25,19 @@ public final class SqlServer {
         Connection keep = DriverManager.getConnection(url, "sa", ""); // keeps the database open between sessions
         try (Statement s = keep.createStatement()) {
             s.execute("CREATE SCHEMA IF NOT EXISTS master");
-            s.execute("CREATE OR REPLACE VIEW master.sysdatabases AS SELECT SCHEMA_NAME AS name FROM "
-                    + "INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME NOT IN ('INFORMATION_SCHEMA', 'PUBLIC')");
+            s.execute("CREATE OR REPLACE VIEW master.sysdatabases AS SELECT SCHEMA_NAME AS name, CASE SCHEMA_NAME WHEN "
+                    + "'master' THEN 1 ELSE 4 + ROW_NUMBER() OVER (ORDER BY SCHEMA_NAME) END AS dbid FROM "
+                    + "INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME NOT IN ('INFORMATION_SCHEMA', 'PUBLIC')"); // 1-4 system
+            s.execute("CREATE ALIAS IF NOT EXISTS master.ISNUMERIC FOR \"SqlServer.isNumeric\""); // found through the search path
         }
-        Thread b = new Thread(SqlServer::browser);
-        b.setDaemon(true);
-        b.start();
+        try {
+            DatagramSocket ds = new DatagramSocket(1434, InetAddress.getLoopbackAddress());
+            Thread b = new Thread(() -> browser(ds));
+            b.setDaemon(true);
+            b.start();
+        } catch (SocketException e) {
+            System.err.println("SQL Browser (UDP 1434) not available: " + e);
+        }
         ServerSocket ss = new ServerSocket(port, 50, InetAddress.getLoopbackAddress());
         System.out.println("SqlServer listening on 127.0.0.1:" + port);
         int spid = 51;
@@ -41,9 +48,14 @@ public final class SqlServer {
         }
     }
 
+    /** T-SQL ISNUMERIC, which H2 lacks. */
+    public static int isNumeric(String s) {
+        return s != null && s.trim().matches("[+-]?(\\d+\\.?\\d*|\\.\\d+)([eE][+-]?\\d+)?") ? 1 : 0;
+    }
+
     /** SQL Browser: answers CLNT_UCAST_INST for the instance, and the list requests, with the TCP port. */
-    static void browser() {
-        try (DatagramSocket ds = new DatagramSocket(1434, InetAddress.getLoopbackAddress())) {
+    static void browser(DatagramSocket ds) {
+        try {
             byte[] in = new byte[1024];
             while (true) {
                 DatagramPacket p = new DatagramPacket(in, in.length);
@@ -62,7 +74,7 @@ public final class SqlServer {
                 }
             }
         } catch (IOException e) {
-            System.err.println("SQL Browser (UDP 1434) not available: " + e);
+            System.err.println("SQL Browser stopped: " + e);
         }
     }
 
@@ -109,6 +121,7 @@ public final class SqlServer {
     static final int DONE = 0xfd, DONEPROC = 0xfe, DONEINPROC = 0xff;
     static final int MORE = 1, ERROR = 2, COUNT = 0x10, ATTN = 0x20;
     static final LocalDate BASE = LocalDate.of(1900, 1, 1);
+    static final Object EMPTY = new Object();
 
     static final class Session implements Runnable {
         final Socket so;
@@ -130,18 +143,24 @@ public final class SqlServer {
                 in = new BufferedInputStream(s.getInputStream());
                 out = new BufferedOutputStream(s.getOutputStream());
                 db = DriverManager.getConnection(url, "sa", "");
+                h2("SET SCHEMA_SEARCH_PATH master");
                 while (true) {
                     byte[] m = read();
                     if (m == null) break;
-                    if ((msgStatus & 0x18) != 0 && msgType != 6) reset((msgStatus & 0x10) == 0);
-                    switch (msgType) {
-                        case 0x12: prelogin(); break;
-                        case 0x10: if (!login(new In(m))) { send(); return; } break;
-                        case 0x01: { In r = new In(m); r.skipHeaders(); batch(r.chars((m.length - r.p) / 2), null, false); break; }
-                        case 0x03: rpc(new In(m)); break;
-                        case 0x0e: transaction(new In(m)); break;
-                        case 0x06: done(DONE, ATTN, 0, 0); break;
-                        default: error(50000, "Unsupported TDS message " + msgType); done(DONE, ERROR, 0, 0);
+                    try {
+                        if ((msgStatus & 0x18) != 0 && msgType != 6) reset((msgStatus & 0x10) == 0);
+                        switch (msgType) {
+                            case 0x12: prelogin(); break;
+                            case 0x10: if (!login(new In(m))) { send(); return; } break;
+                            case 0x01: { In r = new In(m); r.skipHeaders(); batch(r.chars((m.length - r.p) / 2), null, false); break; }
+                            case 0x03: rpc(new In(m)); break;
+                            case 0x0e: transaction(new In(m)); break;
+                            case 0x06: done(DONE, ATTN, 0, 0); break;
+                            default: error(50000, "Unsupported TDS message " + msgType); done(DONE, ERROR, 0, 0);
+                        }
+                    } catch (SQLException e) {
+                        error(number(e), message(e));
+                        done(DONE, ERROR, 0, 0);
                     }
                     send();
                 }
@@ -168,7 +187,6 @@ public final class SqlServer {
         }
 
         void send() throws IOException {
-            if (System.getenv("TDSDEBUG") != null) { StringBuilder hx = new StringBuilder(); for (int i = 0; i < o.n; i++) hx.append(String.format("%02x ", o.a[i])); System.err.println("SEND " + hx); }
             int max = packetSize - 8, id = 1;
             for (int p = 0; p < o.n || p == 0; p += max) {
                 int len = Math.min(max, o.n - p);
@@ -295,7 +313,6 @@ public final class SqlServer {
                 }
             } catch (RuntimeException e) {
                 error(50000, "Unsupported RPC parameter: " + e);
-                StringBuilder hx = new StringBuilder(); for (int i = 0; i < r.a.length; i++) hx.append(String.format("%02x ", r.a[i])); System.err.println("DEBUG at " + r.p + ": " + hx);
                 done(DONEPROC, ERROR, 0, 0);
                 return;
             }
@@ -437,21 +454,26 @@ public final class SqlServer {
             if (v.equals("BACKUP") || v.equals("RESTORE")) { backup(st, token); return; }
             List<TSql.Tok> t = TSql.rewrite(st, n -> { try { String s = schema(n); return s == null ? n : s; } catch (SQLException e) { return n; } });
             List<Object> binds = new ArrayList<>();
-            if (params != null)
-                for (TSql.Tok k : t)
-                    if (k.kind == 'w' && k.text.startsWith("@") && params.containsKey(k.text.toLowerCase())) {
-                        binds.add(params.get(k.text.toLowerCase()));
-                        k.text = "?";
-                    }
+            boolean assign = v.equals("INSERT") || v.equals("UPDATE");
+            for (TSql.Tok k : t)
+                if (params != null && k.kind == 'w' && k.text.startsWith("@") && params.containsKey(k.text.toLowerCase())) {
+                    binds.add(params.get(k.text.toLowerCase()));
+                    k.text = "?";
+                } else if (assign && k.kind == 's' && (k.text.equals("''") || k.text.equalsIgnoreCase("N''"))) {
+                    binds.add(EMPTY); // typed below by the column it goes to
+                    k.text = "?";
+                }
             try (PreparedStatement ps = db.prepareStatement(TSql.text(t))) {
                 ParameterMetaData pm = binds.isEmpty() ? null : ps.getParameterMetaData();
                 for (int i = 0; i < binds.size(); i++) {
                     Object b = binds.get(i);
+                    String type = pm.getParameterTypeName(i + 1);
+                    // '' into a number, bit or date column is 0 or 1900-01-01 in SQL Server; H2 refuses it
+                    if (b == EMPTY) b = Set.of("TINYINT", "SMALLINT", "INTEGER", "BIGINT", "DOUBLE PRECISION", "REAL",
+                            "NUMERIC", "BOOLEAN").contains(type) ? (Object) 0 : type.startsWith("TIMESTAMP") ? "1900-01-01" : "";
                     // a day/month/year string becomes a date unless it goes to (or is compared with) a text column
-                    if (b instanceof String && TSql.isoDate((String) b) != null) {
-                        String type = pm.getParameterTypeName(i + 1);
-                        if (!type.equals("VARCHAR_IGNORECASE") && !type.equals("CHARACTER")) b = TSql.isoDate((String) b);
-                    }
+                    if (b instanceof String && TSql.isoDate((String) b) != null && !type.equals("VARCHAR_IGNORECASE")
+                            && !type.equals("CHARACTER")) b = TSql.isoDate((String) b);
                     if (b instanceof LocalDateTime) ps.setTimestamp(i + 1, Timestamp.valueOf((LocalDateTime) b));
                     else ps.setObject(i + 1, b);
                 }
@@ -478,7 +500,7 @@ public final class SqlServer {
          *  its files; RESTORE DATABASE x FROM DISK='f' ... loads it again. */
         void backup(List<TSql.Tok> st, int token) throws SQLException {
             String file = null;
-            for (TSql.Tok k : st) if (k.kind == 's' && file == null) file = k.text.substring(k.text.indexOf('\'') + 1, k.text.length() - 1).replace("''", "'").replace('\\', '/');
+            for (TSql.Tok k : st) if (k.kind == 's' && file == null && k.text.length() > 1) file = k.text.substring(k.text.indexOf('\'') + 1, k.text.length() - 1).replace("''", "'").replace('\\', '/');
             String lit = "'" + String.valueOf(file).replace("'", "''") + "'";
             if (st.get(0).is("BACKUP")) {
                 String s = schema(st.get(2).name());
@@ -520,12 +542,12 @@ public final class SqlServer {
                 c.identity = md.isAutoIncrement(i);
                 c.prec = md.getPrecision(i);
                 c.scale = md.getScale(i);
-                switch (md.getColumnType(i)) {
-                    case Types.TINYINT: c.kind = 'i'; c.size = 1; break;
+                // H2 sums and averages floats as DECFLOAT (scale 0 in its metadata): SQL Server gives float
+                switch (md.getColumnTypeName(i).equals("DECFLOAT") ? Types.DOUBLE : md.getColumnType(i)) {
                     case Types.SMALLINT: c.kind = 'i'; c.size = 2; break;
                     case Types.INTEGER: c.kind = 'i'; c.size = 4; break;
                     case Types.BIGINT: c.kind = 'i'; c.size = c.table == null || c.table.isEmpty() ? 4 : 8; break; // COUNT, LEN ... are int in SQL Server
-                    case Types.BOOLEAN: case Types.BIT: c.kind = 'b'; c.size = 1; break;
+                    case Types.BOOLEAN: case Types.BIT: case Types.TINYINT: c.kind = 'b'; c.size = 1; break; // see TSql
                     case Types.DECIMAL: case Types.NUMERIC:
                         c.kind = 'd';
                         if (c.prec > 38 || c.prec <= 0) { c.prec = 38; c.scale = Math.min(c.scale, 12); }
@@ -541,14 +563,14 @@ public final class SqlServer {
                 if (c.table != null && !c.table.isEmpty()) {
                     String tk = c.schema + "." + c.table;
                     if (!tables.contains(tk)) tables.add(tk);
-                    if (!keys.containsKey(tk)) {
+                    if (browse && !keys.containsKey(tk)) {
                         Set<String> k = new HashSet<>();
                         try (ResultSet rs = db.getMetaData().getPrimaryKeys(null, c.schema, c.table)) {
                             while (rs.next()) k.add(rs.getString("COLUMN_NAME"));
                         }
                         keys.put(tk, k);
                     }
-                    c.key = keys.get(tk).contains(c.base);
+                    c.key = browse && keys.get(tk).contains(c.base);
                 }
                 cols.add(c);
             }

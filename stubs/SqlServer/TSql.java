@@ -148,11 +148,14 @@ final class TSql {
     /** The rewrites; schema gives a database name as it is stored (names are case-insensitive in SQL Server). */
     static List<Tok> rewrite(List<Tok> in, UnaryOperator<String> schema) {
         List<Tok> t = new ArrayList<>(in);
+        boolean ddl = t.size() > 1 && (t.get(0).is("CREATE") || t.get(0).is("ALTER")) && t.get(1).is("TABLE");
         for (int i = 0; i < t.size(); i++) {
             Tok k = t.get(i);
+            // a bit column is kept as TINYINT (and sent back as bit): H2 cannot compare its BOOLEAN with '1'
+            if (ddl && isName(k) && k.name().equalsIgnoreCase("bit") && i > 0 && isName(t.get(i - 1))) k.text = "TINYINT";
             if (k.is("COLLATE") && i + 1 < t.size()) { t.remove(i + 1); t.remove(i); i--; continue; }
             if (k.is("@@IDENTITY")) k.text = "SCOPE_IDENTITY()";
-            if (k.kind == 's') {
+            if (k.kind == 's' && k.text.endsWith("'") && k.text.length() > 1) {
                 String v = k.text.substring(k.text.indexOf('\'') + 1, k.text.length() - 1);
                 String d = isoDate(v);
                 if (d != null) k.text = "'" + d + "'";
@@ -166,13 +169,33 @@ final class TSql {
                     continue;
                 }
             }
-            if (isName(k) && k.name().equalsIgnoreCase("dbo") && i + 1 < t.size() && t.get(i + 1).isP(".")
+            if (isName(k) && k.name().equalsIgnoreCase("dbo") && i + 2 < t.size() && t.get(i + 1).isP(".")
                     && (i == 0 || !t.get(i - 1).isP("."))) {
                 t.get(i + 2).ws = k.ws;
                 t.remove(i + 1); t.remove(i); i--;
             }
         }
-        int from;
+        for (int i = 0; i + 1 < t.size(); i++) // CAST(x AS INT): SQL Server reads '' as 0, H2 refuses it
+            if (t.get(i).is("CAST") && t.get(i + 1).isP("(")) {
+                int end = i + 1, d = 0;
+                do d += t.get(end).isP("(") ? 1 : t.get(end).isP(")") ? -1 : 0; while (d > 0 && ++end < t.size());
+                int as = find(t.subList(i + 2, Math.min(end, t.size())), "AS", 0) + i + 2;
+                if (end >= t.size() || as < i + 2 || as + 2 != end || !Set.of("INT", "INTEGER", "BIGINT", "SMALLINT")
+                        .contains(t.get(as + 1).text.toUpperCase())) continue;
+                String x = text(t.subList(i + 2, as));
+                List<Tok> r = tokens("CASE WHEN RTRIM(" + x + ") = '' THEN 0 ELSE CAST(" + x + " AS " + t.get(as + 1).text + ") END");
+                r.get(0).ws = t.get(i).ws;
+                t.subList(i, end + 1).clear();
+                t.addAll(i, r);
+                i += r.size() - 1;
+            }
+        int from = find(t, "ORDER", 0);
+        if (find(t, "UNION", 0) > 0 && from > 0) // ORDER BY T.col after a UNION names the output column col
+            for (int i = from; i + 2 < t.size(); )
+                if (isName(t.get(i)) && t.get(i + 1).isP(".") && isName(t.get(i + 2))) {
+                    t.get(i + 2).ws = t.get(i).ws;
+                    t.remove(i); t.remove(i);
+                } else i++;
         if (t.size() > 2 && t.get(0).is("DELETE") && !t.get(1).is("FROM") && (from = find(t, "FROM", 1)) > 0) {
             // DELETE T FROM T JOIN ... WHERE ...
             String target = text(t.subList(1, from));

@@ -1,0 +1,132 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+' La ficha de clientes (frmClientes, trabajo 63) como la abre Archivos › Clientes: la barra (Nuevo 3,
+' Modificar 4, Guardar 5, Deshacer 6) y su propio código de guardar contra el sustituto de SQL Server;
+' la prueba contesta los MsgBox (MessageBoxForm en Mono) que abre el programa.
+Public Class ClientesTests
+    Implements IDisposable
+
+    Private ReadOnly Respuestas As New Queue(Of DialogResult)
+    Private ReadOnly Ventanas As New List(Of Form)
+    Private ReadOnly VersionTPV As Short = TPV.Comun.VersionTPV
+    Private ReadOnly Demo As Boolean = TPV.Comun.VersionDemostrativa
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            TPV.Comun.Conexion.Open()
+        Catch ex As SqlException
+            Using instalador As New BDAplicacion.Installer
+                instalador.Install(New Hashtable)
+            End Using
+        Finally
+            TPV.Comun.Conexion.Close()
+        End Try
+        TPV.Comun.VersionTPV = 1
+        AddHandler Application.Idle, AddressOf Contestar
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.Idle, AddressOf Contestar
+        For Each f As Form In Ventanas
+            f.Dispose()
+        Next
+        Ejecutar("DELETE FROM ContactosClientes WHERE NCliente IN (SELECT NCliente FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%')")
+        Ejecutar("DELETE FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%'")
+        TPV.Comun.VersionTPV = VersionTPV
+        TPV.Comun.VersionDemostrativa = Demo
+    End Sub
+
+    Private Shared Function Leer(ByVal sql As String) As DataTable
+        Dim t As New DataTable
+        Using a As New SqlDataAdapter(sql, TPV.Comun.Conexion.ConnectionString)
+            a.Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Private Shared Sub Ejecutar(ByVal sql As String)
+        Leer(sql)
+    End Sub
+
+    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None AndAlso Respuestas.Count > 0 Then
+                f.DialogResult = Respuestas.Dequeue()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Function Abrir(Optional ByVal NCliente As String = "") As TPV.frmClientes
+        Dim f As New TPV.frmClientes
+        Ventanas.Add(f)
+        f.NClienteIni = NCliente
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ' Pulsa el botón n de la barra, contestando en orden los MsgBox que abra.
+    Private Sub Pulsar(ByVal f As TPV.frmClientes, ByVal n As Integer, ParamArray Respuesta() As DialogResult)
+        For Each r In Respuesta
+            Respuestas.Enqueue(r)
+        Next
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.BarraClientes, New Object() {New ToolBarButtonClickEventArgs(f.BarraClientes.Buttons(n))})
+        Assert.Empty(Respuestas)
+    End Sub
+
+    <Fact>
+    Public Sub UnClienteNuevoSeGuardaConSusDatosYContactos()
+        Dim f = Abrir()
+        Pulsar(f, 3)
+        Dim NCliente As String = f.txtNCliente.Text
+        Assert.Equal(5, NCliente.Length)
+        f.txtNombre.Text = "CLIENTE DE PRUEBA NUEVO"
+        f.txtPoblacion.Text = "VALENCIA"
+        f.txtTelefono.Text = "600111222"
+        f.ckDescuento.Checked = True
+        f.cbTarifaDefecto.SelectedIndex = 2
+        f.ListaContactos.Items.Add(New ListViewItem({"001", "ANA", "COMPRAS", "600000000", "ana@correo.es", ""}))
+        Pulsar(f, 5, DialogResult.Yes)
+
+        Dim fila As DataRow = Leer("SELECT * FROM Clientes WHERE NCliente='" & NCliente & "'").Rows(0)
+        Assert.Equal({"CLIENTE DE PRUEBA NUEVO", "VALENCIA", "600111222"}, {fila("Nombre"), fila("Poblacion"), fila("Telefono")})
+        Assert.Equal({True, 2, 0}, {CBool(fila("Descuento")), CInt(fila("TarifaDefecto")), CInt(fila("FPago"))})
+        Assert.Equal("ANA", Leer("SELECT Contacto FROM ContactosClientes WHERE NCliente='" & NCliente & "'").Rows(0)(0))
+        Assert.True(f.btnModificar.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UnClienteModificadoSeReescribeConSusContactos()
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Telefono, FPago, TarifaDefecto) VALUES ('99981', 'CLIENTE DE PRUEBA ANTIGUO', '961000000', 0, 0)")
+        Ejecutar("INSERT INTO ContactosClientes (NCliente, NContacto, Contacto) VALUES ('99981', '001', 'PEDRO')")
+        Dim f = Abrir("99981")
+        Assert.Equal("CLIENTE DE PRUEBA ANTIGUO", f.txtNombre.Text)
+        Pulsar(f, 4)
+        f.txtNombre.Text = "CLIENTE DE PRUEBA MODIFICADO"
+        Pulsar(f, 5, DialogResult.Yes)
+
+        Dim filas As DataTable = Leer("SELECT Nombre, Telefono FROM Clientes WHERE NCliente='99981'")
+        Assert.Equal(1, filas.Rows.Count)
+        Assert.Equal({"CLIENTE DE PRUEBA MODIFICADO", "961000000"}, {filas.Rows(0)(0), filas.Rows(0)(1)})
+        Assert.Equal("PEDRO", Leer("SELECT Contacto FROM ContactosClientes WHERE NCliente='99981'").Rows(0)(0))
+    End Sub
+
+    ' En la versión de demostración se puede crear el décimo cliente, no el undécimo (FrmClientes.3.vb).
+    <Fact>
+    Public Sub LaDemostracionNoPasaDeDiezClientes()
+        TPV.Comun.VersionDemostrativa = True
+        For i As Integer = CInt(Leer("SELECT COUNT(*) FROM Clientes").Rows(0)(0)) To 8
+            Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('9997" & i & "', 'CLIENTE DE PRUEBA " & i & "')")
+        Next
+        Dim f = Abrir()
+        Pulsar(f, 3)
+        Assert.True(f.DatosCli.Enabled)
+        Pulsar(f, 6, DialogResult.Yes)
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99979', 'CLIENTE DE PRUEBA 9')")
+        Pulsar(f, 3, DialogResult.OK)
+        Assert.False(f.DatosCli.Enabled)
+    End Sub
+End Class

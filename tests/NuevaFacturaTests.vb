@@ -1,0 +1,179 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+' Factura emitida desde el TPV (trabajos 38 y 75): dlgNuevaFactura (IVA único) y dlgNuevaFacturaDesgloseIVA
+' (desglose de IVA) se abren como los abre frmTPV (FacturaTPV, Nueva y las líneas del ticket en Tabla), el
+' usuario elige cliente, serie y tipos, y GUARDAR (botón 5 de la barra) escribe la factura con su propio código
+' contra el sustituto de SQL Server; la prueba contesta sus MsgBox cuando aparecen.
+Public Class NuevaFacturaTests
+    Implements IDisposable
+
+    Private ReadOnly Guardadas As New Dictionary(Of String, Object)
+    Private ReadOnly Respuestas As New Queue(Of DialogResult)
+    Private ReadOnly Abiertas As New List(Of Form)
+
+    ' Installer.Install de Mono no lanza AfterInstall, que es donde Instalacion.vb crea las bases.
+    Private Class Instalador
+        Inherits BDAplicacion.Installer
+        Public Sub Instalar()
+            OnAfterInstall(New Hashtable)
+        End Sub
+    End Class
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        TPV.Comun.CadenaConexion = TPV.Comun.Conexion.ConnectionString
+        Try
+            TPV.Comun.Conexion.Open()
+        Catch ex As SqlException
+            Call New Instalador().Instalar()
+            SqlConnection.ClearPool(TPV.Comun.Conexion)
+        Finally
+            TPV.Comun.Conexion.Close()
+        End Try
+        Guardadas("CodigoTerminal") = TPV.Comun.CodigoTerminal
+        Guardadas("VersionTPV") = TPV.Comun.VersionTPV
+        TPV.Comun.CodigoTerminal = "98"
+        TPV.Comun.VersionTPV = 1
+        Borrar()
+        Ejecutar("INSERT INTO SeriesFacturacion (Serie, IsVis) VALUES ('Z', 1)")
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, CIF, FPago) VALUES ('99997', 'CLIENTE DE FACTURA', 'B99999997', 0)")
+        Ejecutar("INSERT INTO TiposIVA (Codigo, Descripcion, Valor, Defecto, Recargo) VALUES ('Z1', 'IVA PRUEBA 21', 21, 0, 0)")
+        Ejecutar("INSERT INTO TiposIVA (Codigo, Descripcion, Valor, Defecto, Recargo) VALUES ('Z2', 'IVA PRUEBA 10', 10, 0, 0)")
+        Ejecutar("INSERT INTO TiposRetensionIngresos (Codigo, Descripcion, Valor, Defecto) VALUES ('Z1', 'RETENCION PRUEBA 15', 15, 0)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.Idle, AddressOf Contestar
+        For Each f As Form In Abiertas
+            f.Dispose()
+        Next
+        Borrar()
+        TPV.Comun.CodigoTerminal = Guardadas("CodigoTerminal")
+        TPV.Comun.VersionTPV = Guardadas("VersionTPV")
+    End Sub
+
+    Private Sub Borrar()
+        Ejecutar("DELETE FROM Vencimientos WHERE NFactura LIKE 'Z__98%'")
+        Ejecutar("DELETE FROM DetalleFacturas WHERE Codigo LIKE 'Z__98%'")
+        Ejecutar("DELETE FROM Facturas WHERE Codigo LIKE 'Z__98%'")
+        Ejecutar("DELETE FROM SeriesFacturacion WHERE Serie = 'Z'")
+        Ejecutar("DELETE FROM Clientes WHERE NCliente = '99997'")
+        Ejecutar("DELETE FROM TiposIVA WHERE Codigo IN ('Z1', 'Z2')")
+        Ejecutar("DELETE FROM TiposRetensionIngresos WHERE Codigo = 'Z1'")
+    End Sub
+
+    Private Shared Function Filas(ByVal sql As String, ByVal codigo As String) As DataTable
+        Dim t As New DataTable
+        Using da As New SqlDataAdapter(sql, TPV.Comun.Conexion.ConnectionString)
+            da.SelectCommand.Parameters.AddWithValue("@c", codigo)
+            da.Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Private Shared Sub Ejecutar(ByVal sql As String)
+        Filas(sql, "")
+    End Sub
+
+    ' Contesta, en orden, los MsgBox (MessageBoxForm en Mono) que abra el código del programa.
+    Private Sub Responder(ParamArray resultados() As DialogResult)
+        For Each r In resultados
+            Respuestas.Enqueue(r)
+        Next
+        AddHandler Application.Idle, AddressOf Contestar
+    End Sub
+
+    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None AndAlso Respuestas.Count > 0 Then
+                f.DialogResult = Respuestas.Dequeue()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Ctl(ByVal ventana As Control, ByVal nombre As String) As Object
+        Return ventana.Controls.Find(nombre, True)(0)
+    End Function
+
+    ' Como frmTPV.7 (HACER FACTURA): FacturaTPV, Nueva y las líneas del ticket; después se muestra la ventana.
+    Private Function Abrir(Of T As {Form, New})(ByVal lineas As String()()) As T
+        Dim f As New T
+        Abiertas.Add(f)
+        CallByName(f, "FacturaTPV", CallType.Let, True)
+        CallByName(f, "Nueva", CallType.Method)
+        Dim tabla As ListView = CType(Ctl(f, "Tabla"), ListView)
+        For Each linea In lineas
+            tabla.Items.Add(New ListViewItem(linea))
+        Next
+        f.Show()
+        Application.DoEvents()
+        Ctl(f, "txtNCliente").Text = "99997"
+        Dim serie As ComboBox = CType(Ctl(f, "cmbSerie"), ComboBox)
+        serie.SelectedIndex = serie.FindStringExact("Z")
+        Return f
+    End Function
+
+    Private Sub Guardar(ByVal f As Form)
+        Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, imprimir recibos
+        Dim b As ToolBar = CType(Ctl(f, "Barra"), ToolBar)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, New Object() {New ToolBarButtonClickEventArgs(b.Buttons(5))})
+        Assert.Empty(Respuestas)
+        Assert.True(CBool(CallByName(f, "Guardada", CallType.Get)))
+    End Sub
+
+    ' IVA único: base 30, IVA 21 % y retención 15 % dan 30 + 6,30 - 4,50 = 31,80; un vencimiento al contado, cobrado.
+    <Fact>
+    Public Sub LaFacturaConIvaUnicoGuardaCabeceraLineasYVencimiento()
+        Dim f = Abrir(Of TPV.dlgNuevaFactura)({
+            New String() {"", "2", "CAMISA FACTURADA", "", "10,00", "", "20,00", "", "", "", ""},
+            New String() {"", "1", "CORBATA FACTURADA", "", "10,00", "", "10,00", "", "", "", ""}})
+        Dim iva As ComboBox = CType(Ctl(f, "cmbTipoIVA"), ComboBox)
+        iva.SelectedIndex = iva.FindStringExact("IVA PRUEBA 21")
+        Dim ret As ComboBox = CType(Ctl(f, "cmbTipoRetension"), ComboBox)
+        ret.SelectedIndex = ret.FindStringExact("RETENCION PRUEBA 15")
+        Guardar(f)
+
+        Dim codigo As String = f.NumFacturaTPV
+        Assert.Equal("Z" & Format(Now, "yy") & "9800001", codigo)
+        Dim cab As DataRow = Filas("SELECT * FROM Facturas WHERE Codigo = @c", codigo).Rows(0)
+        Assert.Equal("99997", cab("Cliente"))
+        Assert.Equal(30.0, CDbl(cab("BaseImponible")))
+        Assert.Equal(21.0, CDbl(cab("IVA")))
+        Assert.Equal(6.3, CDbl(cab("CuotaIVA")), 2)
+        Assert.Equal(-4.5, CDbl(cab("CuotaRetension")), 2)
+        Assert.Equal(31.8, CDbl(cab("Total")), 2)
+        Dim det As DataTable = Filas("SELECT Indice, Cantidad, Concepto, Importe FROM DetalleFacturas WHERE Codigo = @c ORDER BY Indice", codigo)
+        Assert.Equal(2, det.Rows.Count)
+        Assert.Equal("CAMISA FACTURADA", det.Rows(0)("Concepto"))
+        Assert.Equal(2.0, CDbl(det.Rows(0)("Cantidad")))
+        Assert.Equal(10.0, CDbl(det.Rows(1)("Importe")))
+        Dim venc As DataTable = Filas("SELECT Total, Cobrado FROM Vencimientos WHERE NFactura = @c", codigo)
+        Assert.Equal(1, venc.Rows.Count)
+        Assert.Equal(31.8, CDbl(venc.Rows(0)("Total")), 2)
+        Assert.True(CBool(venc.Rows(0)("Cobrado")))
+    End Sub
+
+    ' Desglose: dos tipos de IVA dan dos filas en lstTotal; cada línea guarda su tipo y la factura la suma de cuotas.
+    <Fact>
+    Public Sub LaFacturaConDesgloseGuardaElTipoDeCadaLineaYLaSumaDeCuotas()
+        Dim f = Abrir(Of TPV.dlgNuevaFacturaDesgloseIVA)({
+            New String() {"", "2", "CAMISA FACTURADA", "", "10,00", "", "20,00", "IVA PRUEBA 21", "24,20", "", "", "", ""},
+            New String() {"", "1", "LIBRO FACTURADO", "", "10,00", "", "10,00", "IVA PRUEBA 10", "11,00", "", "", "", ""}})
+        Assert.Equal(2, f.lstTotal.Items.Count)
+        Guardar(f)
+
+        Dim codigo As String = f.NumFacturaTPV
+        Dim cab As DataRow = Filas("SELECT * FROM Facturas WHERE Codigo = @c", codigo).Rows(0)
+        Assert.Equal(30.0, CDbl(cab("BaseImponible")))
+        Assert.Equal(5.2, CDbl(cab("CuotaIVA")), 2)
+        Assert.Equal(35.2, CDbl(cab("Total")), 2)
+        Dim det As DataTable = Filas("SELECT TipoIva, Total FROM DetalleFacturas WHERE Codigo = @c ORDER BY Indice", codigo)
+        Assert.Equal(2, det.Rows.Count)
+        Assert.Equal(21.0, CDbl(det.Rows(0)("TipoIva")))
+        Assert.Equal(10.0, CDbl(det.Rows(1)("TipoIva")))
+        Assert.Equal(11.0, CDbl(det.Rows(1)("Total")))
+        Assert.Equal(35.2, CDbl(Filas("SELECT Total FROM Vencimientos WHERE NFactura = @c", codigo).Rows(0)("Total")), 2)
+    End Sub
+End Class
