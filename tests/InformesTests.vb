@@ -35,7 +35,11 @@ Public Class InformesTests
     ' Lo que muestra la rejilla de la pestaña «tabla» del visor: una línea por fila con las columnas dadas, separadas por ";".
     Private Shared Function Filas(ByVal visor As Control, ByVal tabla As String, ByVal ParamArray columnas() As String) As List(Of String)
         Dim lineas As New List(Of String)
-        Dim rejilla As DataGridView = CType(visor.Controls.Find(tabla, True)(0).Controls(0), DataGridView)
+        Dim pagina As TabPage = CType(visor.Controls.Find(tabla, True)(0), TabPage)
+        ' Como quien la mira: la rejilla de una pestaña se llena al mostrarse.
+        CType(pagina.Parent, TabControl).SelectedTab = pagina
+        Application.DoEvents()
+        Dim rejilla As DataGridView = CType(pagina.Controls(0), DataGridView)
         For Each fila As DataGridViewRow In rejilla.Rows
             lineas.Add(String.Join(";", Array.ConvertAll(columnas, Function(c) Convert.ToString(fila.Cells(c).FormattedValue))))
         Next

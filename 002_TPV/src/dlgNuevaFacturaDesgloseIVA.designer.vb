@@ -1515,13 +1515,13 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
         '
         'CCuotaIVA
         '
-        Me.CCuotaIVA.Text = "Cuota IVA"
+        Me.CCuotaIVA.Text = "Cuota"
         Me.CCuotaIVA.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.CCuotaIVA.Width = 52
         '
         'cCuotaRecargo
         '
-        Me.cCuotaRecargo.Text = "Recargo"
+        Me.cCuotaRecargo.Text = "Rec."
         Me.cCuotaRecargo.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.cCuotaRecargo.Width = 50
         '

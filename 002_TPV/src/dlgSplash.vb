@@ -46,7 +46,7 @@ Public Class dlgSplash
         Return sourceData
     End Function
 
-    Private Sub dlgSplash_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub dlgSplash_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         Dim AuxTable As DataSet
         Dim NTicket As String
         Dim indice As String
@@ -76,7 +76,8 @@ Public Class dlgSplash
         Dim Total As Double
 
         ' Activated fires again each time the form regains focus, for example after a MsgBox
-        ' closes; the flag makes the work run only once.
+        ' closes, and Shown (raised where no window manager activates the form) as well; the flag
+        ' makes the work run only once.
         If Activado Then Exit Sub
 
         Activado = True
