@@ -16,8 +16,8 @@ Partial Public Class frmTPVTactil
     End Sub
 
     Private Sub btnNumero_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn0.Click, btn1.Click, btn2.Click, btn3.Click, btn4.Click, btn5.Click, btn6.Click, btn7.Click, btn8.Click, btn9.Click
-        ' Como en los TPV de hostelería: la primera cifra sustituye a la cantidad mostrada y las
-        ' siguientes se añaden.
+        ' As in the bar tills: the first digit replaces the quantity shown and later digits are
+        ' appended.
         If CantidadInd = False Then
             txtCantidad.Text = sender.Text
             CantidadInd = True
@@ -33,7 +33,7 @@ Partial Public Class frmTPVTactil
     End Sub
 
     Private Sub btnSigno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSigno.Click
-        ' Pone o quita el signo menos, como btnSigno de frmTPV_PUBS.
+        ' Adds or removes the leading minus, as btnSigno of frmTPV_PUBS does.
         If Len(txtCantidad.Text) > 0 And IsNumeric(txtCantidad.Text) Then
             If Mid(txtCantidad.Text, 1, 1) <> "-" Then
                 txtCantidad.Text = "-" & txtCantidad.Text

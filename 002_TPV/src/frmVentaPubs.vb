@@ -60,7 +60,7 @@ Public Class frmVentaPubs
                 .SubItems.Add(Format(TextoNumerico(Lin.SubItems(3).Text, "0", -1) / (1 + ValorIva / 100), DecimVenta))
                 If Not ConfigTPV.IvaUnico Then
                     TDv.RowFilter = "Valor='" & Str(ValorIva) & "' AND Recargo='0'"
-                    .SubItems.Add(IIf(TDv.Count > 0, ExtraeCampo(TDv(0).Item("Descripcion"), ""), ""))
+                    .SubItems.Add(If(TDv.Count > 0, ExtraeCampo(TDv(0).Item("Descripcion"), ""), ""))
                     .SubItems.Add(Lin.SubItems(3).Text)
                 End If
                 .SubItems.Add(Lin.SubItems(4).Text)
