@@ -2,9 +2,8 @@ Imports System.Data.SqlClient
 Imports System.Reflection
 Imports System.Runtime.CompilerServices
 
-' Comunicaciones con el servidor central y con otros terminales. La prueba arranca un segundo sustituto
-' de SQL Server (otro puerto, su propia carpeta, el esquema del instalador) que hace de servidor central
-' y de terminal '02'; Configuracion y lstTerminales lo nombran como "127.0.0.1,<puerto>".
+' Segundo sustituto de SQL Server (otro puerto, su propia carpeta, el esquema del instalador), que hace de
+' servidor central y de terminal '02'. Configuracion y lstTerminales lo nombran como "127.0.0.1,<puerto>".
 Public Class ServidorRemoto
     Implements IDisposable
 
@@ -15,7 +14,7 @@ Public Class ServidorRemoto
     Public Sub New()
         If IO.Directory.Exists(Carpeta) Then IO.Directory.Delete(Carpeta, True)
         IO.Directory.CreateDirectory(Carpeta)
-        Proceso = Process.Start(New ProcessStartInfo("sh", RutaRunSh() & " " & Carpeta & " 14339") With {.UseShellExecute = False})
+        Proceso = Process.Start(New ProcessStartInfo("sh", RunSh() & " " & Carpeta & " 14339") With {.UseShellExecute = False})
         For i As Integer = 1 To 60
             Try
                 Using c As New Net.Sockets.TcpClient("127.0.0.1", 14339)
@@ -32,7 +31,7 @@ Public Class ServidorRemoto
         Ejecutar("INSERT INTO Terminal (Codigo, Descripcion) VALUES ('02', 'TERMINAL 2')")
     End Sub
 
-    Private Shared Function RutaRunSh(<CallerFilePath> Optional ByVal Fuente As String = "") As String
+    Private Shared Function RunSh(<CallerFilePath> Optional ByVal Fuente As String = "") As String
         Return IO.Path.Combine(IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(Fuente)), "stubs", "SqlServer", "run.sh")
     End Function
 
@@ -52,16 +51,21 @@ Public Class ServidorRemoto
     End Sub
 End Class
 
+' Envío al servidor central, recepción de albaranes desde él y comunicación con otro terminal, por el
+' código del programa, contra los dos sustitutos. Configuracion se guarda y se repone al terminar.
 Public Class RemotoTests
     Implements IClassFixture(Of ServidorRemoto), IDisposable
 
-    Private ReadOnly NTicket As String = "T" & Format(Now, "yy") & "01" & "99390001"
+    Private ReadOnly Configuracion As New DataTable
     Private ReadOnly Abiertas As New List(Of Form)
 
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         TPV.Comun.CadenaConexion = TPV.Comun.Conexion.ConnectionString
         TPV.Comun.CodigoTerminal = "01"
+        Using a As New SqlDataAdapter("SELECT * FROM Configuracion", TPV.Comun.CadenaConexion)
+            a.Fill(Configuracion)
+        End Using
         Borrar()
         Local("INSERT INTO Configuracion (ActuTermRemoto, Servidor, BaseDatos, Usuario, Pass, DescargaManual) VALUES (1, '" & ServidorRemoto.Direccion & "', 'TPVStandar', 'sa', 'x', 1)")
         Local("INSERT INTO lstTerminales (NTerminal, DireccionIP, Descripcion, ProvTerm) VALUES ('02', '" & ServidorRemoto.Direccion & "', 'TERMINAL 2', '99390')")
@@ -74,16 +78,22 @@ Public Class RemotoTests
             f.Dispose()
         Next
         Borrar()
+        Using a As New SqlDataAdapter("SELECT * FROM Configuracion", TPV.Comun.CadenaConexion), b As New SqlCommandBuilder(a)
+            For Each Fila As DataRow In Configuracion.Rows
+                Fila.SetAdded()
+            Next
+            a.Update(Configuracion)
+        End Using
     End Sub
 
     Private Sub Borrar()
-        Local("DELETE FROM Configuracion WHERE BaseDatos='TPVStandar'")
+        Local("DELETE FROM Configuracion")
         Local("DELETE FROM lstTerminales WHERE NTerminal='02'")
         Local("DELETE FROM CabTicket WHERE NTicket LIKE 'T__0_9939%'")
         Local("DELETE FROM Tickets WHERE NTicket LIKE 'T__0_9939%'")
         Local("DELETE FROM Albaranes WHERE CodProveedor='99390'")
         For Each t As String In {"AlbaranesLineas", "Stock", "Articulos", "CodigosBarrasT"}
-            Local("DELETE FROM " & t & " WHERE CodArticulo='R99390'")
+            Local("DELETE FROM " & t & " WHERE CodArticulo LIKE 'R9939_'")
         Next
     End Sub
 
@@ -98,20 +108,25 @@ Public Class RemotoTests
     ' Los MsgBox del programa (MessageBoxForm en Mono) se contestan Sí.
     Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.Yes
+            If f.Visible AndAlso f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
+                f.DialogResult = DialogResult.Yes
+                Exit For
+            End If
         Next
     End Sub
 
+    Private Shared Sub Pulsar(ByVal Barra As ToolBar, ByVal n As Integer)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Barra, New Object() {New ToolBarButtonClickEventArgs(Barra.Buttons(n))})
+    End Sub
+
     ' Un ticket vendido en este terminal llega al servidor con su línea, y el stock del artículo con
-    ' el código de este terminal, en la siguiente vuelta del hilo de envío.
+    ' el código de este terminal, en la primera vuelta del hilo de envío.
     <Fact>
     Public Sub ElHiloDeEnvioSubeLosTicketsNuevosAlServidor()
+        Dim NTicket As String = "T" & Format(Now, "yy") & "01" & "99390001"
         Local("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado, Modificado) VALUES ('" & NTicket & "', GETDATE(), 12, 1, 'C', 0)")
         Local("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, CodAlmacen, GrupoTallas, Talla) VALUES ('" & NTicket & "', '1', 2, 'CAMISA', 6, 'R99390', '01', '', '')")
         Local("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, GrupoTallas, Talla) VALUES ('R99390', '01', 3, '', '')")
-        Local("INSERT INTO Movimientos (Operacion, Ticket, Concepto, Fecha, Saldo, CodTerminal) VALUES ('1', 'X', 'PRUEBA REMOTO', GETDATE(), 5, '01')")
-        Local("INSERT INTO Facturas (Codigo, Cliente, Fecha, Total) VALUES ('A2601993', '1', GETDATE(), 7)")
-        Local("INSERT INTO DetalleFacturas (Codigo, Indice, Cantidad, CodArticulo, Talla) VALUES ('A2601993', 1, 1, 'R99390', '')")
         Dim Hilo As New Threading.Thread(AddressOf TPV.HiloEnvioDatos.EnvioNuevosDatos)
         Hilo.IsBackground = True
         Hilo.Start()
@@ -121,17 +136,59 @@ Public Class RemotoTests
             Lineas = ServidorRemoto.Ejecutar("SELECT Cantidad FROM Tickets WHERE NTicket='" & NTicket & "'")
             If Lineas.Rows.Count > 0 Then Exit For
         Next
-        Threading.Thread.Sleep(3000)
         Hilo.Abort()
-        For Each t In {"Movimientos", "Facturas", "DetalleFacturas", "CabTicket", "Tickets", "Stock"}
-            Console.WriteLine(t & ": " & ServidorRemoto.Ejecutar("SELECT COUNT(*) FROM " & t).Rows(0)(0))
-        Next
-        Console.WriteLine(ServidorRemoto.Ejecutar("SELECT Fila FROM Movimientos").Rows(0)(0))
-        Local("DELETE FROM Movimientos WHERE Concepto='PRUEBA REMOTO'")
-        Local("DELETE FROM Facturas WHERE Codigo='A2601993'")
-        Local("DELETE FROM DetalleFacturas WHERE Codigo='A2601993'")
+
         Assert.Equal(2.0, CDbl(Lineas.Rows(0)(0)))
         Assert.Equal(12.0, CDbl(ServidorRemoto.Ejecutar("SELECT Total FROM CabTicket WHERE NTicket='" & NTicket & "'").Rows(0)(0)))
         Assert.Equal(3.0, CDbl(ServidorRemoto.Ejecutar("SELECT Cantidad FROM Stock WHERE CodArticulo='R99390' AND CodTerminal='01'").Rows(0)(0)))
+    End Sub
+
+    ' Un albarán que otro terminal mandó hoy por el servidor a este, importado desde la lista de
+    ' albaranes remotos, queda aquí como albarán de entrada del proveedor del terminal, con su precio
+    ' por unidad, el artículo traído del servidor y su stock; en el servidor queda marcado como
+    ' traspasado con el código local.
+    <Fact>
+    Public Sub ImportarUnAlbaranRemotoLoDaDeEntradaConSuStock()
+        Dim Codigo As String = Format(Now, "yy") & "99390"
+        ServidorRemoto.Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99390', 'TIENDA 1')")
+        ServidorRemoto.Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Transpaso, Fecha, AlbaranTerm, ProvTerm, CodTerminal, AlmTerm) VALUES ('" & Codigo & "', '99390', 0, GETDATE(), '', '99390', '01', '01')")
+        ServidorRemoto.Ejecutar("INSERT INTO AlbaranesLineasS (CodAlbaran, CdLinea, CodArticulo, Cantidad, CodAlmacen, Precio, Importe, GrupoTallas, Talla) VALUES ('" & Codigo & "', 1, 'R99391', 4, '01', 2.5, 10, '', '')")
+        ServidorRemoto.Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre) VALUES ('R99391', 'CAMISA REMOTA')")
+        Dim Lista As New TPV.frmAlbaranesRemoto
+        Abiertas.Add(Lista)
+        Lista.Show()
+        Lista.Tabla.Items(0).Selected = True
+        Pulsar(Lista.BarraFacturar, 5)
+
+        Dim Alb As DataTable = Local("SELECT CodAlbaran, AlbaranProveedor FROM Albaranes WHERE CodProveedor='99390'")
+        Assert.Equal(Codigo, Alb.Rows(0)("AlbaranProveedor"))
+        Assert.Equal(2.5, CDbl(Local("SELECT Importe FROM AlbaranesLineas WHERE Cantidad=4 AND CodAlbaran='" & Alb.Rows(0)("CodAlbaran") & "'").Rows(0)(0)))
+        Assert.Equal(4.0, CDbl(Local("SELECT Cantidad FROM Stock WHERE CodArticulo='R99391' AND CodAlmacen='01'").Rows(0)(0)))
+        Assert.Equal("CAMISA REMOTA", Local("SELECT Nombre FROM Articulos WHERE CodArticulo='R99391'").Rows(0)(0))
+        Dim Remoto As DataRow = ServidorRemoto.Ejecutar("SELECT Transpaso, AlbaranTerm FROM AlbaranesS WHERE Codigo='" & Codigo & "'").Rows(0)
+        Assert.True(CBool(Remoto("Transpaso")))
+        Assert.Equal(Alb.Rows(0)("CodAlbaran"), Remoto("AlbaranTerm"))
+        Assert.Empty(Lista.Tabla.Items)
+    End Sub
+
+    ' Con el terminal '02' elegido, Leer trae sus tickets nuevos a este terminal y le manda los
+    ' artículos de aquí.
+    <Fact>
+    Public Sub ComunicacionConTerminalesLeeSusTicketsYLeEnviaLosArticulos()
+        Dim NTicket As String = "T" & Format(Now, "yy") & "02" & "99390002"
+        ServidorRemoto.Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado) VALUES ('" & NTicket & "', GETDATE(), 8, 1, 'C')")
+        ServidorRemoto.Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo) VALUES ('" & NTicket & "', '1', 1, 'GORRA', 8, 'R99393')")
+        Local("INSERT INTO Articulos (CodArticulo, Nombre, PVP) VALUES ('R99392', 'CAMISA LOCAL', 6)")
+        Dim Dialogo As New TPV.dlgComTerminales
+        Abiertas.Add(Dialogo)
+        Dialogo.Show()
+        Dialogo.cmbTerminales.SelectedItem = "TERMINAL 2 - 02"
+        Dialogo.ckTickets.Checked = True
+        Dialogo.ckArticulos.Checked = True
+        Pulsar(Dialogo.BarraTipo, 4)
+
+        Assert.Equal(8.0, CDbl(Local("SELECT Total FROM CabTicket WHERE NTicket='" & NTicket & "'").Rows(0)(0)))
+        Assert.Equal("GORRA", Local("SELECT Concepto FROM Tickets WHERE NTicket='" & NTicket & "'").Rows(0)(0))
+        Assert.Equal("CAMISA LOCAL", ServidorRemoto.Ejecutar("SELECT Nombre FROM Articulos WHERE CodArticulo='R99392'").Rows(0)(0))
     End Sub
 End Class

@@ -342,7 +342,7 @@ Public Class dlgAlbaranRemoto
         lblCodigo.Text = Mid(NAlbaran, 2)
         lblCodigo.Text = lblCodigo.Text
 
-        ConsultaSQL("SELECT Cliente,Fecha,Facturado,Observaciones,Transpaso,AlmTerm FROM AlbaranesS WHERE Codigo='" & Replace(cmbSerie.Text & lblCodigo.Text, "'", "''") & "'", Datos, Conectado, True)
+        ConsultaSQL("SELECT Cliente,Fecha,Facturado,Observaciones,Transpaso,AlmTerm FROM AlbaranesS WHERE Codigo='" & Replace(NAlbaran, "'", "''") & "'", Datos, Conectado, True)
         If Datos.Tables(0).Rows.Count > 0 Then
             For Each row As DataRow In Datos.Tables(0).Rows
                 txtNCliente.Text = ExtraeCampo(row.Item(0))
@@ -364,7 +364,7 @@ Public Class dlgAlbaranRemoto
                 End If
             Next
 
-            ConsultaSQL("SELECT * FROM AlbaranesLineasS WHERE CodAlbaran='" & Replace(cmbSerie.Text & lblCodigo.Text, "'", "''") & "' ORDER BY cdLinea", Datos, Conectado, True)
+            ConsultaSQL("SELECT * FROM AlbaranesLineasS WHERE CodAlbaran='" & Replace(NAlbaran, "'", "''") & "' ORDER BY cdLinea", Datos, Conectado, True)
             If Datos.Tables(0).Rows.Count > 0 Then
                 ' The list is cleared only when the note has lines, so a note without lines leaves
                 ' the list as it was.

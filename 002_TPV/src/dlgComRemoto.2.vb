@@ -494,6 +494,8 @@ Partial Public Class dlgComRemoto
         End If
 
         If ckArticulos.Checked Or ckClientes.Checked Or ckProveedores.Checked Or ckStock.Checked Then
+            ' LeerTerminal leaves its own maximum on the bar; Actualizar counts up to 100.
+            Progreso.Maximum = 100
             Actualizar()
             ' Only the update branch resets the progress bar.
             Progreso.Value = 0

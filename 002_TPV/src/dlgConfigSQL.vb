@@ -92,9 +92,11 @@ Public Class dlgConfigSQL
         GuardarRegistro()
         Dim ConecSQLServer As String = "workstation id=" & txtServidor.Text & ";packet size=4096;data source=" & txtServidor.Text & ";user id=" & txtUsuario.Text & ";pwd=" & txtContraseña.Text & ";initial catalog=" & txtBaseDatos.Text & ";"
         ' Set before the test, so these names change even when the connection fails. For example,
-        ' "TPVStandar" gives "TPVStandar2".
+        ' "TPVStandar" gives "TPVStandar2". CadenaConexion follows, as the caller may already hold
+        ' the failed one.
         DataBaseTPV = txtBaseDatos.Text
         DataBaseTPV2 = txtBaseDatos.Text + "2"
+        CadenaConexion = ConecSQLServer
 
         Dim Errores As Boolean = False
         Dim msgerr As String = ""

@@ -448,13 +448,14 @@ Partial Public Class frmAlbaranesRemoto
 
             ' Only untransferred notes are listed. When SeriesOcultas is on, a series with IsVis
             ' other than '1' is hidden. A series with no SeriesAlbaranes row stays visible. The
-            ' date strings are dd/MM/yy, so the server must read them day-first.
+            ' date strings are dd/MM/yy, so the server must read them day-first. Notes sent by
+            ' terminals carry the time, so the last day runs to 23:59:59.
             Sql = " SELECT AlbaranesS.Codigo, AlbaranesS.Cliente, Clientes.Nombre, AlbaranesS.Fecha, AlbaranesS.Facturado, AlbaranesS.Factura, SUM(AlbaranesLineasS.Importe) " & _
                    " FROM AlbaranesS INNER JOIN Clientes ON AlbaranesS.Cliente COLLATE Modern_Spanish_CI_AS = Clientes.NCliente " & _
                    " LEFT OUTER JOIN AlbaranesLineasS ON AlbaranesS.Codigo = AlbaranesLineasS.CodAlbaran " & _
                    " LEFT OUTER JOIN SeriesAlbaranes ON LEFT(AlbaranesS.Codigo, 1) = SeriesAlbaranes.Serie " & _
                    " WHERE 1=1 and Transpaso=0 and " & IIf(SeriesOcultas, "ISNULL(SeriesAlbaranes.IsVis, 1) = '1' AND ", "") & _
-                   " (AlbaranesS.Fecha BETWEEN '" & Format(dpDesde.Value, "dd/MM/yy") & "' AND '" & Format(dpHasta.Value, "dd/MM/yy") & "') " & FilterAlb & _
+                   " (AlbaranesS.Fecha BETWEEN '" & Format(dpDesde.Value, "dd/MM/yy") & "' AND '" & Format(dpHasta.Value, "dd/MM/yy") & " 23:59:59') " & FilterAlb & _
                    " GROUP BY AlbaranesS.Codigo, AlbaranesS.Cliente, Clientes.Nombre, AlbaranesS.Fecha, " & _
                    "AlbaranesS.Facturado, AlbaranesS.Factura"
 
