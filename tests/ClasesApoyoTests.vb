@@ -1,13 +1,9 @@
-Imports System.Globalization
-Imports System.Threading
-
 ' Clases de apoyo propias: el orden de las listas (ListViewColumnSorter), las columnas del DataGrid
 ' (FormattableTextBoxColumn, DataGridTextoF) y la columna de fechas del DataGridView (DataGridDatePickerColumna).
 Public Class ClasesApoyoTests
 
     Public Sub New()
-        ' El programa da por hecha la cultura española: coma decimal y fechas día/mes/año.
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Preparar()
     End Sub
 
     Private Shared Function Columna(ByVal Lista As ListView, ByVal c As Integer) As String

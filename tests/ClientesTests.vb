@@ -1,34 +1,21 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
-
 ' La ficha de clientes (frmClientes, trabajo 63) como la abre Archivos › Clientes: la barra (Nuevo 3,
 ' Modificar 4, Guardar 5, Deshacer 6) y su propio código de guardar contra el sustituto de SQL Server;
 ' la prueba contesta los MsgBox (MessageBoxForm en Mono) que abre el programa.
 Public Class ClientesTests
     Implements IDisposable
 
-    Private ReadOnly Respuestas As New Queue(Of DialogResult)
+    Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Ventanas As New List(Of Form)
     Private ReadOnly VersionTPV As Short = TPV.Comun.VersionTPV
     Private ReadOnly Demo As Boolean = TPV.Comun.VersionDemostrativa
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        Try
-            TPV.Comun.Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New BDAplicacion.Installer
-                instalador.Install(New Hashtable)
-            End Using
-        Finally
-            TPV.Comun.Conexion.Close()
-        End Try
+        Preparar()
         TPV.Comun.VersionTPV = 1
-        AddHandler Application.Idle, AddressOf Contestar
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.Idle, AddressOf Contestar
+        Respuestas.Dispose()
         For Each f As Form In Ventanas
             f.Dispose()
         Next
@@ -36,27 +23,6 @@ Public Class ClientesTests
         Ejecutar("DELETE FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%'")
         TPV.Comun.VersionTPV = VersionTPV
         TPV.Comun.VersionDemostrativa = Demo
-    End Sub
-
-    Private Shared Function Leer(ByVal sql As String) As DataTable
-        Dim t As New DataTable
-        Using a As New SqlDataAdapter(sql, TPV.Comun.Conexion.ConnectionString)
-            a.Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Shared Sub Ejecutar(ByVal sql As String)
-        Leer(sql)
-    End Sub
-
-    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None AndAlso Respuestas.Count > 0 Then
-                f.DialogResult = Respuestas.Dequeue()
-                Exit For
-            End If
-        Next
     End Sub
 
     Private Function Abrir(Optional ByVal NCliente As String = "") As TPV.frmClientes
@@ -70,10 +36,8 @@ Public Class ClientesTests
 
     ' Pulsa el botón n de la barra, contestando en orden los MsgBox que abra.
     Private Sub Pulsar(ByVal f As TPV.frmClientes, ByVal n As Integer, ParamArray Respuesta() As DialogResult)
-        For Each r In Respuesta
-            Respuestas.Enqueue(r)
-        Next
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.BarraClientes, New Object() {New ToolBarButtonClickEventArgs(f.BarraClientes.Buttons(n))})
+        Respuestas.Responder(Respuesta)
+        PulsarBoton(f.BarraClientes, n)
         Assert.Empty(Respuestas)
     End Sub
 

@@ -1,38 +1,18 @@
 Imports Microsoft.Win32
 
-' La configuración general del TPV (frmConfiguracion) contra el sustituto de SQL Server (./tpv test lo
-' arranca; si aún no hay base TPVStandar, la crea el instalador). Las claves del registro que Aceptar
-' escribe, y el texto de publicidad del visor que copia de Ticket, los pone Form1 al arrancar; aquí igual.
+' La configuración general del TPV (frmConfiguracion) contra el sustituto de SQL Server. Las claves del
+' registro que Aceptar escribe, y el texto de publicidad del visor que copia de Ticket, los pone Form1 al
+' arrancar; aquí igual.
 Public Class ConfiguracionTests
     Implements IDisposable
 
     Private ReadOnly Ventanas As New List(Of TPV.frmConfiguracion)
 
-    ' Installer.Install de Mono no hace nada: como installutil, se lanza el AfterInstall que crea las bases.
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Preparar()
         Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Ticket").Close()
         Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\precioAuto").Close()
         If TPV.Comun.Ticket.PubliVisor Is Nothing Then TPV.Comun.Ticket.PubliVisor = ""
-        Try
-            TPV.Comun.Conexion.Open()
-        Catch ex As SqlClient.SqlException
-            Using instalador As New Instalador
-                instalador.Instalar()
-            End Using
-            ' El grupo de conexiones repetiría el error de antes de instalar.
-            SqlClient.SqlConnection.ClearPool(TPV.Comun.Conexion)
-        Finally
-            TPV.Comun.Conexion.Close()
-        End Try
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

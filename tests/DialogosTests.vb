@@ -1,35 +1,21 @@
-Imports System.Data.SqlClient
 Imports System.Reflection
 
 ' Los diálogos de alta y modificación de la configuración y la gestión, cada uno desde la ventana
-' que lo abre, contra el sustituto de SQL Server (./tpv test lo arranca; si aún no hay base
-' TPVStandar, la crea el instalador). Contestar responde al diálogo modal desde dentro de su
-' ShowDialog: un temporizador lo rellena en cuanto se abre y pulsa su botón.
+' que lo abre, contra el sustituto de SQL Server. Contestar responde al diálogo modal desde dentro
+' de su ShowDialog: lo rellena en cuanto se abre y pulsa su botón.
 Public Class DialogosTests
     Implements IDisposable
 
-    ' El módulo Comun es Friend: sus variables globales se leen y ponen por reflexión.
-    Private Shared ReadOnly Comun As Type = GetType(TPV.dlgTiposIVA).Assembly.GetType("TPV.Comun")
-    Private ReadOnly Conexion As SqlConnection = CType(Comun.GetField("Conexion").GetValue(Nothing), SqlConnection)
     Private ReadOnly Ventanas As New List(Of Form)
     Private ReadOnly Limpieza As New List(Of String)
-    Private ReadOnly VersionTPV As Object = Comun.GetField("VersionTPV").GetValue(Nothing)
+    Private ReadOnly VersionTPV As Short = Comun.VersionTPV
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        Try
-            Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New BDAplicacion.Installer
-                instalador.Install(New Hashtable)
-            End Using
-        Finally
-            Conexion.Close()
-        End Try
+        Preparar()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Comun.GetField("VersionTPV").SetValue(Nothing, VersionTPV)
+        Comun.VersionTPV = VersionTPV
         For Each v As Form In Ventanas
             v.Dispose()
         Next
@@ -57,8 +43,7 @@ Public Class DialogosTests
         If n < 0 Then
             GetType(Control).GetMethod("OnClick", Oculto).Invoke(Control(Ventana, Nombre), New Object() {EventArgs.Empty})
         Else
-            Dim b As ToolBar = CType(Control(Ventana, Nombre), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", Oculto).Invoke(b, New Object() {New ToolBarButtonClickEventArgs(b.Buttons(n))})
+            PulsarBoton(Control(Ventana, Nombre), n)
         End If
     End Sub
 
@@ -71,33 +56,10 @@ Public Class DialogosTests
 
     ' En cuanto se abra un diálogo T, Rellenar lo llena y se pulsa su Boton.
     Private Shared Sub Contestar(Of T As Form)(ByVal Rellenar As Action(Of T), Optional ByVal Boton As String = "btnAceptar")
-        Dim Reloj As New Timer With {.Interval = 50}
-        AddHandler Reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is T AndAlso f.Visible Then
-                                           Reloj.Dispose()
-                                           Rellenar(CType(f, T))
-                                           Pulsar(f, Boton)
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-        Reloj.Start()
-    End Sub
-
-    Private Function Leer(ByVal sql As String) As DataTable
-        Dim t As New DataTable
-        Using a As New SqlDataAdapter(sql, Conexion.ConnectionString)
-            a.Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Sub Ejecutar(ByVal sql As String)
-        Using c As New SqlConnection(Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
-            c.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        AlAbrirse(Function(f) TypeOf f Is T, Sub(f)
+                                                 Rellenar(CType(f, T))
+                                                 Pulsar(f, Boton)
+                                             End Sub)
     End Sub
 #End Region
 
@@ -207,7 +169,7 @@ Public Class DialogosTests
     Public Sub LosPreciosDeUnArticuloSeRecalculanYGuardanDesdeUnaEntrada()
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CosteR, Coste, Beneficio, Precio, PVP, Impuestos, ImpuestosR, Recargo, PrecioActual) VALUES ('999901', 'ARTICULO DE PRUEBA', 10, 12.1, 0, 10, 12.1, 21, 21, 0, 0)")
         Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
-        Comun.GetField("VersionTPV").SetValue(Nothing, CShort(1))
+        Comun.VersionTPV = 1
         Dim v As TPV.frmEntradas = Abrir(Of TPV.frmEntradas)(False)
         Control(v, "lblCodArtPrecios").Text = "999901"
         Contestar(Of TPV.dlgPreciosArticulos)(Sub(d) Textos(d, "txtBeneficio1", "50"))
@@ -322,14 +284,9 @@ Public Class DialogosTests
     <Fact>
     Public Sub ConVariosFormatosDeEtiquetaSeOfrecenTodos()
         Dim Formatos As String() = {IO.Path.GetTempFileName(), IO.Path.GetTempFileName()}
-        Dim Buffer As FieldInfo = Comun.GetField("BufferEtiq")
-        Dim Etiquetas As Array = Array.CreateInstance(Buffer.FieldType.GetElementType, 2)
-        ' Como ValueType (no Object) la estructura no se copia al pasarla a SetValue.
-        Dim Etiqueta As ValueType = CType(Etiquetas.GetValue(0), ValueType)
-        Etiqueta.GetType.GetField("RutaEtiq").SetValue(Etiqueta, Formatos(1))
-        Etiquetas.SetValue(Etiqueta, 0)
-        Dim Anterior As Object = Buffer.GetValue(Nothing)
-        Buffer.SetValue(Nothing, Etiquetas)
+        Dim Anterior As Comun.Etiq() = Comun.BufferEtiq
+        Comun.BufferEtiq = New Comun.Etiq(1) {}
+        Comun.BufferEtiq(0).RutaEtiq = Formatos(1)
         Dim Ofrecidos As New List(Of String)
         Try
             Dim v As TPV.dlgImprimirEtiquetas = Abrir(Of TPV.dlgImprimirEtiquetas)(False)
@@ -344,7 +301,7 @@ Public Class DialogosTests
             Pulsar(v, "btnImprimir")
             Assert.Equal({Formatos(0), Formatos(1), Formatos(0)}, Ofrecidos.ToArray)
         Finally
-            Buffer.SetValue(Nothing, Anterior)
+            Comun.BufferEtiq = Anterior
             For Each f As String In Formatos
                 IO.File.Delete(f)
             Next

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Globalization
 Imports System.IO
 Imports System.Linq
 Imports System.Threading
@@ -18,7 +16,7 @@ Public Class DispositivosTests
     Private Caja As TPV.frmTPV
 
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Preparar()
         Directory.CreateDirectory(Carpeta)
         Environment.SetEnvironmentVariable("TPV_SPOOL", Carpeta)
         Environment.SetEnvironmentVariable("TPV_CORREO", Carpeta)
@@ -38,30 +36,6 @@ Public Class DispositivosTests
         Directory.Delete(Carpeta, True)
     End Sub
 
-    ' Installer.Install de Mono no hace nada: como installutil, se lanza el evento que crea las bases.
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
-    ' Contra el sustituto de SQL Server (./tpv test lo arranca); si aún no hay base TPVStandar, la crea el instalador.
-    Private Shared Sub Ejecutar(ByVal sql As String)
-        Using c As New SqlConnection(TPV.Comun.Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
-            Try
-                c.Open()
-            Catch ex As SqlException
-                Using instalador As New Instalador
-                    instalador.Instalar()
-                End Using
-                c.Open()
-            End Try
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub Esperar(ByVal Condicion As Func(Of Boolean))
         Dim Limite As Date = Now.AddSeconds(10)
         While Not Condicion() AndAlso Now < Limite
@@ -77,22 +51,6 @@ Public Class DispositivosTests
         Socat.Add(Process.Start(New ProcessStartInfo("socat", Sentido & " pty,raw,echo=0,ignoreeof,link=" & Enlace & " OPEN:" & Otro & ",creat,append,ignoreeof") With {.UseShellExecute = False}))
         Environment.SetEnvironmentVariable("TPV_COM" & n, Enlace)
         Esperar(Function() File.Exists(Enlace))
-    End Sub
-
-    ' Cuando se abre el formulario de título Titulo (un diálogo modal), Accion actúa en él.
-    Private Shared Sub AlAbrirse(ByVal Titulo As String, ByVal Accion As Action(Of Form))
-        Dim Reloj As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Reloj.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms
-                    If Not f.IsDisposed AndAlso f.Text = Titulo Then
-                        Reloj.Dispose()
-                        Accion(f)
-                        Exit For
-                    End If
-                Next
-            End Sub
-        Reloj.Start()
     End Sub
 
     ' Una entrada de caja abre el cajón: sus códigos (los de fábrica, ESC p 0 50 250) van en bruto a la impresora
@@ -185,7 +143,7 @@ Public Class DispositivosTests
     Public Sub UnaFotoDeLaCamaraQuedaEnLaFicha()
         Using Foto As New TPV.dlgAñadirFotoCliente
             Foto.Show()
-            AlAbrirse("Capturar Imagen", Sub(Camara) CType(Camara, TPV.dlgWebCam).btnCapturar.PerformClick())
+            AlAbrirse(Function(f) f.Text = "Capturar Imagen", Sub(Camara) CType(Camara, TPV.dlgWebCam).btnCapturar.PerformClick())
             Foto.btnCapturar.PerformClick()
             Assert.NotNull(Foto.Imagen1)
             Assert.NotNull(Foto.Imagen.Image)
@@ -203,7 +161,7 @@ Public Class DispositivosTests
         Using Dialogo As New TPV.dlgImprimir
             Dialogo.Impresora.ReportSource = Informe
             Dialogo.Show()
-            AlAbrirse("Archivo adjunto",
+            AlAbrirse(Function(f) f.Text = "Archivo adjunto",
                 Sub(Pregunta)
                     Pregunta.Controls.OfType(Of TextBox)().First().Text = "Factura"
                     Pregunta.AcceptButton.PerformClick()

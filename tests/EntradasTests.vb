@@ -1,35 +1,12 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
-
-' Albaranes de entrada (frmEntradas) contra el sustituto de SQL Server (./tpv test lo arranca; si aún
-' no hay base TPVStandar, la crea el instalador, que deja el almacén '01' y la serie 'A').
+' Albaranes de entrada (frmEntradas) contra el sustituto de SQL Server: el instalador
+' deja el almacén '01' y la serie 'A'.
 Public Class EntradasTests
     Implements IDisposable
 
     Private Ventana As TPV.frmEntradas
 
-    ' Installer.Install de Mono no hace nada: como installutil, se lanza el AfterInstall que crea las bases.
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        TPV.Comun.CadenaConexion = TPV.Comun.Conexion.ConnectionString
-        Try
-            TPV.Comun.Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New Instalador
-                instalador.Instalar()
-            End Using
-            SqlConnection.ClearPool(TPV.Comun.Conexion)
-        Finally
-            TPV.Comun.Conexion.Close()
-        End Try
+        Preparar()
         Borrar()
         Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre) VALUES (@p, 'PROVEEDOR DE PRUEBA')")
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Compuesto, PVP) VALUES (@a, 'ARTICULO DE PRUEBA', 0, 3)")
@@ -49,19 +26,8 @@ Public Class EntradasTests
     End Sub
 
     Private Function Ejecutar(ByVal sql As String) As Object
-        Using c As New SqlConnection(TPV.Comun.CadenaConexion), cmd As New SqlCommand(sql, c)
-            cmd.Parameters.AddWithValue("@p", "99990")
-            cmd.Parameters.AddWithValue("@a", "E99990")
-            cmd.Parameters.AddWithValue("@c", If(Ventana Is Nothing, "", Ventana.lbNEntrada.Text))
-            c.Open()
-            Return cmd.ExecuteScalar()
-        End Using
+        Return Valor(sql, "@p", "99990", "@a", "E99990", "@c", If(Ventana Is Nothing, "", Ventana.lbNEntrada.Text))
     End Function
-
-    ' Pulsa el botón n de la barra, como un clic.
-    Private Sub Pulsar(ByVal n As Integer)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ventana.BarraEnt, New Object() {New ToolBarButtonClickEventArgs(Ventana.BarraEnt.Buttons(n))})
-    End Sub
 
     ' Nuevo, proveedor, un artículo con cantidad y precio, Añadir y Guardar: el albarán queda con su
     ' línea y el stock del almacén sube en la cantidad recibida.
@@ -69,13 +35,13 @@ Public Class EntradasTests
     Public Sub GuardarUnAlbaranAñadeSusLineasYElStock()
         Ventana = New TPV.frmEntradas
         Ventana.Show()
-        Pulsar(3)
+        PulsarBoton(Ventana.BarraEnt, 3)
         Ventana.txtProveedor.Text = "99990"
         Ventana.lblCodArticulo.Text = "E99990"
         Ventana.txtCantidad.Text = "5"
         Ventana.txtPrecio.Text = "2"
         Ventana.btnAñadir.PerformClick()
-        Pulsar(5)
+        PulsarBoton(Ventana.BarraEnt, 5)
 
         Assert.Equal(10.0, CDbl(Ejecutar("SELECT Importe FROM AlbaranesLineas WHERE Serie='A' AND CodAlbaran=@c AND CodArticulo=@a AND Cantidad=5")))
         Assert.Equal(5.0, CDbl(Ejecutar("SELECT Cantidad FROM Stock WHERE CodArticulo=@a AND CodAlmacen='01'")))

@@ -1,44 +1,29 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
-
 ' La ventana de GESTIÓN (frmGestion): sus entradas abren las ventanas de gestión como hijas MDI, y
 ' éstas abren y retitulan en ella sus documentos (AbrirForm, CambiarNombreForm). Contra el sustituto
-' de SQL Server (./tpv test lo arranca); si aún no hay base TPVStandar, la crea el instalador.
+' de SQL Server.
 Public Class GestionTests
     Implements IDisposable
 
-    ' El módulo Comun es Friend: sus variables globales se leen y ponen por reflexión.
-    Private Shared ReadOnly Comun As Type = GetType(TPV.frmGestion).Assembly.GetType("TPV.Comun")
-    Private ReadOnly Conexion As SqlConnection = CType(Comun.GetField("Conexion").GetValue(Nothing), SqlConnection)
-    Private ReadOnly VersionTPV As Object = Comun.GetField("VersionTPV").GetValue(Nothing)
+    Private ReadOnly VersionTPV As Short = Comun.VersionTPV
     Private ReadOnly Albaran As String = "A" & Format(Now, "yy") & "00001"
     Private Gestion As TPV.frmGestion
 
     Public Sub New()
-        Comun.GetField("CadenaConexion").SetValue(Nothing, Conexion.ConnectionString)
-        Try
-            Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New BDAplicacion.Installer
-                instalador.Install(New Hashtable)
-            End Using
-        Finally
-            Conexion.Close()
-        End Try
+        Preparar()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Gestion IsNot Nothing Then Gestion.Dispose()
-        Comun.GetField("VersionTPV").SetValue(Nothing, VersionTPV)
-        Ejecutar("DELETE FROM AlbaranesS WHERE Codigo=@a")
+        Comun.VersionTPV = VersionTPV
+        Ejecutar("DELETE FROM AlbaranesS WHERE Codigo=@a", "@a", Albaran)
         Ejecutar("DELETE FROM Clientes WHERE NCliente='99999'")
     End Sub
 
     ' Como Form1.btnGestion_Click: la ventana queda en Comun.MDIGestion y se muestra.
     Private Sub Abrir(ByVal version As Short)
-        Comun.GetField("VersionTPV").SetValue(Nothing, version)
+        Comun.VersionTPV = version
         Gestion = New TPV.frmGestion
-        Comun.GetField("MDIGestion").SetValue(Nothing, Gestion)
+        Comun.MDIGestion = Gestion
         Gestion.Show()
     End Sub
 
@@ -55,17 +40,7 @@ Public Class GestionTests
 
     ' Pulsa el botón n de la barra de herramientas de la ventana, como un clic.
     Private Shared Sub Pulsar(ByVal ventana As Form, ByVal barra As String, ByVal n As Integer)
-        Dim b As ToolBar = CType(ventana.Controls.Find(barra, True)(0), ToolBar)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, New Object() {New ToolBarButtonClickEventArgs(b.Buttons(n))})
-    End Sub
-
-    Private Sub Ejecutar(ByVal sql As String)
-        Using c As New SqlConnection(Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
-            cmd.Parameters.AddWithValue("@a", Albaran)
-            cmd.Parameters.AddWithValue("@f", Today)
-            c.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        PulsarBoton(ventana.Controls.Find(barra, True)(0), n)
     End Sub
 
     ' frmTransportistas enfoca Me.MdiParent al cargarse: sólo funciona abierta como hija de GESTIÓN.
@@ -84,7 +59,7 @@ Public Class GestionTests
     <Fact>
     Public Sub UnAlbaranSeAbreYSeRetitulaEnGestion()
         Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99999', 'CLIENTE DE PRUEBA')")
-        Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Facturado, Transpaso) VALUES (@a, '99999', @f, 'No', 0)")
+        Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Facturado, Transpaso) VALUES (@a, '99999', @f, 'No', 0)", "@a", Albaran, "@f", Today)
         Abrir(3)
         Entrada("Ventas", "Albaranes").PerformClick()
         Dim lista As Form = Assert.Single(Gestion.MdiChildren)

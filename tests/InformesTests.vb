@@ -1,35 +1,10 @@
-Imports System.Data.SqlClient
-
 ' Los listados se ven en el visor de informes (el sustituto de Crystal Reports): el listado de cobros de su propio
 ' diálogo muestra las ventas y devoluciones del día que el programa apuntó en Movimientos, con sus totales.
-' Contra el sustituto de SQL Server (./tpv test lo arranca); si aún no hay base TPVStandar, la crea el instalador.
+' Contra el sustituto de SQL Server.
 Public Class InformesTests
 
-    ' El módulo Comun es Friend: sus variables y su Sub Movimientos se alcanzan por reflexión.
-    Private Shared ReadOnly Comun As Type = GetType(TPV.Form1).Assembly.GetType("TPV.Comun")
-    Private ReadOnly Conexion As SqlConnection = CType(Comun.GetField("Conexion").GetValue(Nothing), SqlConnection)
-
-    ' Installer.Install de Mono no hace nada: como installutil, se lanza el evento que atiende Instalacion.vb.
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
     Public Sub New()
-        Try
-            Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New Instalador
-                instalador.Instalar()
-            End Using
-            ' El grupo de conexiones recordaría el fallo de Open.
-            SqlConnection.ClearPool(Conexion)
-        Finally
-            Conexion.Close()
-        End Try
+        Preparar()
     End Sub
 
     ' Lo que muestra la rejilla de la pestaña «tabla» del visor: una línea por fila con las columnas dadas, separadas por ";".
@@ -48,18 +23,13 @@ Public Class InformesTests
 
     <Fact>
     Public Sub ElListadoDeCobrosMuestraLasVentasYDevolucionesDeHoyDelTerminal()
-        Comun.GetField("CodigoTerminal").SetValue(Nothing, "T9")
-        Using cn As New SqlConnection(Conexion.ConnectionString), borrar As New SqlCommand("DELETE FROM Movimientos WHERE CodTerminal = @t", cn)
-            borrar.Parameters.AddWithValue("@t", "T9")
-            cn.Open()
-            borrar.ExecuteNonQuery()
-        End Using
+        Comun.CodigoTerminal = "T9"
+        Ejecutar("DELETE FROM Movimientos WHERE CodTerminal = @t", "@t", "T9")
         ' Fecha, Operacion, Ticket, Concepto, CodVendedor, Saldo, Estado, Cobrado, Pendiente, Pago (1 efectivo, 2 tarjeta), Tarjeta
-        Dim apuntar As Reflection.MethodInfo = Comun.GetMethod("Movimientos")
-        apuntar.Invoke(Nothing, New Object() {Today.AddSeconds(1), "4", "T9-1", "Venta", "01", 10.0, "C", 10.0, 0.0, 1, ""})
-        apuntar.Invoke(Nothing, New Object() {Today.AddSeconds(2), "5", "T9-2", "Devolución", "01", 4.0, "C", 4.0, 0.0, 2, ""})
-        apuntar.Invoke(Nothing, New Object() {Today.AddSeconds(3), "2", "", "Entrada de caja", "01", 50.0, "C", 0.0, 0.0, 1, ""})
-        apuntar.Invoke(Nothing, New Object() {Today.AddDays(-3), "4", "T9-0", "Venta", "01", 7.0, "C", 7.0, 0.0, 1, ""})
+        Comun.Movimientos(Today.AddSeconds(1), "4", "T9-1", "Venta", "01", 10.0, "C", 10.0, 0.0, 1, "")
+        Comun.Movimientos(Today.AddSeconds(2), "5", "T9-2", "Devolución", "01", 4.0, "C", 4.0, 0.0, 2, "")
+        Comun.Movimientos(Today.AddSeconds(3), "2", "", "Entrada de caja", "01", 50.0, "C", 0.0, 0.0, 1, "")
+        Comun.Movimientos(Today.AddDays(-3), "4", "T9-0", "Venta", "01", 7.0, "C", 7.0, 0.0, 1, "")
 
         Using dlg As New TPV.dlgListadoCobros
             dlg.Show()

@@ -1,13 +1,10 @@
-Imports System.Data.SqlClient
-Imports System.Globalization
-
 ' Reglas de las funciones comunes del programa (ModuloComun), con la configuración regional española con la que se
 ' ejecuta (LANG=es_ES.UTF-8). Las pruebas de la región «Base de datos» necesitan el servidor SQL sustituto en marcha con
 ' la base TPVStandar creada por el instalador; las de controles crean controles de Windows Forms (Xvfb).
 Public Class ModuloComunTests
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Preparar()
     End Sub
 
 #Region "Nulos y valores por defecto"
@@ -171,12 +168,6 @@ Public Class ModuloComunTests
 #End Region
 
 #Region "Base de datos (servidor SQL sustituto y base TPVStandar)"
-    Private Shared ReadOnly Comun As Type = GetType(ModuloComun).Assembly.GetType("TPV.Comun")
-
-    Private Shared Function Conexion() As SqlConnection
-        Return CType(Comun.GetField("Conexion").GetValue(Nothing), SqlConnection)
-    End Function
-
     <Fact>
     Public Sub ConsultaSQLDejaEnElDataSetSoloElResultadoNuevo()
         Dim Ds As New DataSet
@@ -189,24 +180,23 @@ Public Class ModuloComunTests
     <Fact>
     Public Sub EjecutaSQLCierraLaConexionSoloConSuIndicadorOSiLaAbrioElla()
         ModuloComun.EjecutaSQL("DELETE FROM Movimientos WHERE CodTerminal='M9'")
-        Assert.Equal(ConnectionState.Closed, Conexion.State)
-        Conexion.Open()
+        Assert.Equal(ConnectionState.Closed, Comun.Conexion.State)
+        Comun.Conexion.Open()
         ModuloComun.EjecutaSQL("DELETE FROM Movimientos WHERE CodTerminal='M9'", False)
-        Assert.Equal(ConnectionState.Open, Conexion.State)
+        Assert.Equal(ConnectionState.Open, Comun.Conexion.State)
         ModuloComun.EjecutaSQL("DELETE FROM Movimientos WHERE CodTerminal='M9'", True)
-        Assert.Equal(ConnectionState.Closed, Conexion.State)
+        Assert.Equal(ConnectionState.Closed, Comun.Conexion.State)
     End Sub
 
     <Fact>
     Public Sub LosTicketsDeUnCierreSonLosQueHayDesdeElCierreAnterior()
         ModuloComun.EjecutaSQL("DELETE FROM Movimientos WHERE CodTerminal='M8'", True)
-        Comun.GetField("CodigoTerminal").SetValue(Nothing, "M8")
-        Comun.GetField("CodigoCajon").SetValue(Nothing, "01")
-        Comun.GetField("CajaActual").SetValue(Nothing, "T")
-        Dim Apuntar As Reflection.MethodInfo = Comun.GetMethod("Movimientos")
+        Comun.CodigoTerminal = "M8"
+        Comun.CodigoCajon = "01"
+        Comun.CajaActual = "T"
         ' Fecha, Operacion (3 cierre, 4 ticket), Ticket (o número de cierre), Concepto, CodVendedor, Saldo, Estado, Cobrado, Pendiente, Pago, Tarjeta
         For Each Apunte As String() In {New String() {"3", "1"}, New String() {"4", "T-0001"}, New String() {"4", "T-0002"}, New String() {"3", "2"}, New String() {"4", "T-0003"}}
-            Apuntar.Invoke(Nothing, New Object() {Now, Apunte(0), Apunte(1), "", "01", 1.0, "C", 1.0, 0.0, 1, ""})
+            Comun.Movimientos(Now, Apunte(0), Apunte(1), "", "01", 1.0, "C", 1.0, 0.0, 1, "")
         Next
         Dim Ini As String = "", Fin As String = ""
         ModuloComun.ObtenerTicketsIniFinCierre("2", "M8", "T", "01", Ini, Fin)

@@ -1,6 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
-
 ' Factura emitida desde el TPV (trabajos 38 y 75): dlgNuevaFactura (IVA único) y dlgNuevaFacturaDesgloseIVA
 ' (desglose de IVA) se abren como los abre frmTPV (FacturaTPV, Nueva y las líneas del ticket en Tabla), el
 ' usuario elige cliente, serie y tipos, y GUARDAR (botón 5 de la barra) escribe la factura con su propio código
@@ -9,28 +6,11 @@ Public Class NuevaFacturaTests
     Implements IDisposable
 
     Private ReadOnly Guardadas As New Dictionary(Of String, Object)
-    Private ReadOnly Respuestas As New Queue(Of DialogResult)
+    Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Abiertas As New List(Of Form)
 
-    ' Installer.Install de Mono no lanza AfterInstall, que es donde Instalacion.vb crea las bases.
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        TPV.Comun.CadenaConexion = TPV.Comun.Conexion.ConnectionString
-        Try
-            TPV.Comun.Conexion.Open()
-        Catch ex As SqlException
-            Call New Instalador().Instalar()
-            SqlConnection.ClearPool(TPV.Comun.Conexion)
-        Finally
-            TPV.Comun.Conexion.Close()
-        End Try
+        Preparar()
         Guardadas("CodigoTerminal") = TPV.Comun.CodigoTerminal
         Guardadas("VersionTPV") = TPV.Comun.VersionTPV
         TPV.Comun.CodigoTerminal = "98"
@@ -44,7 +24,7 @@ Public Class NuevaFacturaTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.Idle, AddressOf Contestar
+        Respuestas.Dispose()
         For Each f As Form In Abiertas
             f.Dispose()
         Next
@@ -61,36 +41,6 @@ Public Class NuevaFacturaTests
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99997'")
         Ejecutar("DELETE FROM TiposIVA WHERE Codigo IN ('Z1', 'Z2')")
         Ejecutar("DELETE FROM TiposRetensionIngresos WHERE Codigo = 'Z1'")
-    End Sub
-
-    Private Shared Function Filas(ByVal sql As String, ByVal codigo As String) As DataTable
-        Dim t As New DataTable
-        Using da As New SqlDataAdapter(sql, TPV.Comun.Conexion.ConnectionString)
-            da.SelectCommand.Parameters.AddWithValue("@c", codigo)
-            da.Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Shared Sub Ejecutar(ByVal sql As String)
-        Filas(sql, "")
-    End Sub
-
-    ' Contesta, en orden, los MsgBox (MessageBoxForm en Mono) que abra el código del programa.
-    Private Sub Responder(ParamArray resultados() As DialogResult)
-        For Each r In resultados
-            Respuestas.Enqueue(r)
-        Next
-        AddHandler Application.Idle, AddressOf Contestar
-    End Sub
-
-    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None AndAlso Respuestas.Count > 0 Then
-                f.DialogResult = Respuestas.Dequeue()
-                Exit For
-            End If
-        Next
     End Sub
 
     Private Shared Function Ctl(ByVal ventana As Control, ByVal nombre As String) As Object
@@ -116,9 +66,8 @@ Public Class NuevaFacturaTests
     End Function
 
     Private Sub Guardar(ByVal f As Form)
-        Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, imprimir recibos
-        Dim b As ToolBar = CType(Ctl(f, "Barra"), ToolBar)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, New Object() {New ToolBarButtonClickEventArgs(b.Buttons(5))})
+        Respuestas.Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, imprimir recibos
+        PulsarBoton(Ctl(f, "Barra"), 5)
         Assert.Empty(Respuestas)
         Assert.True(CBool(CallByName(f, "Guardada", CallType.Get)))
     End Sub
@@ -137,19 +86,19 @@ Public Class NuevaFacturaTests
 
         Dim codigo As String = f.NumFacturaTPV
         Assert.Equal("Z" & Format(Now, "yy") & "9800001", codigo)
-        Dim cab As DataRow = Filas("SELECT * FROM Facturas WHERE Codigo = @c", codigo).Rows(0)
+        Dim cab As DataRow = Leer("SELECT * FROM Facturas WHERE Codigo = @c", "@c", codigo).Rows(0)
         Assert.Equal("99997", cab("Cliente"))
         Assert.Equal(30.0, CDbl(cab("BaseImponible")))
         Assert.Equal(21.0, CDbl(cab("IVA")))
         Assert.Equal(6.3, CDbl(cab("CuotaIVA")), 2)
         Assert.Equal(-4.5, CDbl(cab("CuotaRetension")), 2)
         Assert.Equal(31.8, CDbl(cab("Total")), 2)
-        Dim det As DataTable = Filas("SELECT Indice, Cantidad, Concepto, Importe FROM DetalleFacturas WHERE Codigo = @c ORDER BY Indice", codigo)
+        Dim det As DataTable = Leer("SELECT Indice, Cantidad, Concepto, Importe FROM DetalleFacturas WHERE Codigo = @c ORDER BY Indice", "@c", codigo)
         Assert.Equal(2, det.Rows.Count)
         Assert.Equal("CAMISA FACTURADA", det.Rows(0)("Concepto"))
         Assert.Equal(2.0, CDbl(det.Rows(0)("Cantidad")))
         Assert.Equal(10.0, CDbl(det.Rows(1)("Importe")))
-        Dim venc As DataTable = Filas("SELECT Total, Cobrado FROM Vencimientos WHERE NFactura = @c", codigo)
+        Dim venc As DataTable = Leer("SELECT Total, Cobrado FROM Vencimientos WHERE NFactura = @c", "@c", codigo)
         Assert.Equal(1, venc.Rows.Count)
         Assert.Equal(31.8, CDbl(venc.Rows(0)("Total")), 2)
         Assert.True(CBool(venc.Rows(0)("Cobrado")))
@@ -165,15 +114,15 @@ Public Class NuevaFacturaTests
         Guardar(f)
 
         Dim codigo As String = f.NumFacturaTPV
-        Dim cab As DataRow = Filas("SELECT * FROM Facturas WHERE Codigo = @c", codigo).Rows(0)
+        Dim cab As DataRow = Leer("SELECT * FROM Facturas WHERE Codigo = @c", "@c", codigo).Rows(0)
         Assert.Equal(30.0, CDbl(cab("BaseImponible")))
         Assert.Equal(5.2, CDbl(cab("CuotaIVA")), 2)
         Assert.Equal(35.2, CDbl(cab("Total")), 2)
-        Dim det As DataTable = Filas("SELECT TipoIva, Total FROM DetalleFacturas WHERE Codigo = @c ORDER BY Indice", codigo)
+        Dim det As DataTable = Leer("SELECT TipoIva, Total FROM DetalleFacturas WHERE Codigo = @c ORDER BY Indice", "@c", codigo)
         Assert.Equal(2, det.Rows.Count)
         Assert.Equal(21.0, CDbl(det.Rows(0)("TipoIva")))
         Assert.Equal(10.0, CDbl(det.Rows(1)("TipoIva")))
         Assert.Equal(11.0, CDbl(det.Rows(1)("Total")))
-        Assert.Equal(35.2, CDbl(Filas("SELECT Total FROM Vencimientos WHERE NFactura = @c", codigo).Rows(0)("Total")), 2)
+        Assert.Equal(35.2, CDbl(Leer("SELECT Total FROM Vencimientos WHERE NFactura = @c", "@c", codigo).Rows(0)("Total")), 2)
     End Sub
 End Class

@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Reflection
 Imports System.Runtime.CompilerServices
 
 ' Segundo sustituto de SQL Server (otro puerto, su propia carpeta, el esquema del instalador), que hace de
@@ -56,19 +55,16 @@ End Class
 Public Class RemotoTests
     Implements IClassFixture(Of ServidorRemoto), IDisposable
 
-    Private ReadOnly Configuracion As New DataTable
+    Private ReadOnly Configuracion As DataTable
     Private ReadOnly Abiertas As New List(Of Form)
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        TPV.Comun.CadenaConexion = TPV.Comun.Conexion.ConnectionString
+        Preparar()
         TPV.Comun.CodigoTerminal = "01"
-        Using a As New SqlDataAdapter("SELECT * FROM Configuracion", TPV.Comun.CadenaConexion)
-            a.Fill(Configuracion)
-        End Using
+        Configuracion = Leer("SELECT * FROM Configuracion")
         Borrar()
-        Local("INSERT INTO Configuracion (ActuTermRemoto, Servidor, BaseDatos, Usuario, Pass, DescargaManual) VALUES (1, '" & ServidorRemoto.Direccion & "', 'TPVStandar', 'sa', 'x', 1)")
-        Local("INSERT INTO lstTerminales (NTerminal, DireccionIP, Descripcion, ProvTerm) VALUES ('02', '" & ServidorRemoto.Direccion & "', 'TERMINAL 2', '99390')")
+        Ejecutar("INSERT INTO Configuracion (ActuTermRemoto, Servidor, BaseDatos, Usuario, Pass, DescargaManual) VALUES (1, '" & ServidorRemoto.Direccion & "', 'TPVStandar', 'sa', 'x', 1)")
+        Ejecutar("INSERT INTO lstTerminales (NTerminal, DireccionIP, Descripcion, ProvTerm) VALUES ('02', '" & ServidorRemoto.Direccion & "', 'TERMINAL 2', '99390')")
         AddHandler Application.Idle, AddressOf Contestar
     End Sub
 
@@ -87,23 +83,15 @@ Public Class RemotoTests
     End Sub
 
     Private Sub Borrar()
-        Local("DELETE FROM Configuracion")
-        Local("DELETE FROM lstTerminales WHERE NTerminal='02'")
-        Local("DELETE FROM CabTicket WHERE NTicket LIKE 'T__0_9939%'")
-        Local("DELETE FROM Tickets WHERE NTicket LIKE 'T__0_9939%'")
-        Local("DELETE FROM Albaranes WHERE CodProveedor='99390'")
+        Ejecutar("DELETE FROM Configuracion")
+        Ejecutar("DELETE FROM lstTerminales WHERE NTerminal='02'")
+        Ejecutar("DELETE FROM CabTicket WHERE NTicket LIKE 'T__0_9939%'")
+        Ejecutar("DELETE FROM Tickets WHERE NTicket LIKE 'T__0_9939%'")
+        Ejecutar("DELETE FROM Albaranes WHERE CodProveedor='99390'")
         For Each t As String In {"AlbaranesLineas", "Stock", "Articulos", "CodigosBarrasT"}
-            Local("DELETE FROM " & t & " WHERE CodArticulo LIKE 'R9939_'")
+            Ejecutar("DELETE FROM " & t & " WHERE CodArticulo LIKE 'R9939_'")
         Next
     End Sub
-
-    Private Shared Function Local(ByVal sql As String) As DataTable
-        Dim t As New DataTable
-        Using a As New SqlDataAdapter(sql, TPV.Comun.CadenaConexion)
-            a.Fill(t)
-        End Using
-        Return t
-    End Function
 
     ' Los MsgBox del programa (MessageBoxForm en Mono) se contestan Sí.
     Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
@@ -115,18 +103,14 @@ Public Class RemotoTests
         Next
     End Sub
 
-    Private Shared Sub Pulsar(ByVal Barra As ToolBar, ByVal n As Integer)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Barra, New Object() {New ToolBarButtonClickEventArgs(Barra.Buttons(n))})
-    End Sub
-
     ' Un ticket vendido en este terminal llega al servidor con su línea, y el stock del artículo con
     ' el código de este terminal, en la primera vuelta del hilo de envío.
     <Fact>
     Public Sub ElHiloDeEnvioSubeLosTicketsNuevosAlServidor()
         Dim NTicket As String = "T" & Format(Now, "yy") & "01" & "99390001"
-        Local("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado, Modificado) VALUES ('" & NTicket & "', GETDATE(), 12, 1, 'C', 0)")
-        Local("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, CodAlmacen, GrupoTallas, Talla) VALUES ('" & NTicket & "', '1', 2, 'CAMISA', 6, 'R99390', '01', '', '')")
-        Local("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, GrupoTallas, Talla) VALUES ('R99390', '01', 3, '', '')")
+        Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado, Modificado) VALUES ('" & NTicket & "', GETDATE(), 12, 1, 'C', 0)")
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, CodAlmacen, GrupoTallas, Talla) VALUES ('" & NTicket & "', '1', 2, 'CAMISA', 6, 'R99390', '01', '', '')")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, GrupoTallas, Talla) VALUES ('R99390', '01', 3, '', '')")
         Dim Hilo As New Threading.Thread(AddressOf TPV.HiloEnvioDatos.EnvioNuevosDatos)
         Hilo.IsBackground = True
         Hilo.Start()
@@ -158,13 +142,13 @@ Public Class RemotoTests
         Abiertas.Add(Lista)
         Lista.Show()
         Lista.Tabla.Items(0).Selected = True
-        Pulsar(Lista.BarraFacturar, 5)
+        PulsarBoton(Lista.BarraFacturar, 5)
 
-        Dim Alb As DataTable = Local("SELECT CodAlbaran, AlbaranProveedor FROM Albaranes WHERE CodProveedor='99390'")
+        Dim Alb As DataTable = Leer("SELECT CodAlbaran, AlbaranProveedor FROM Albaranes WHERE CodProveedor='99390'")
         Assert.Equal(Codigo, Alb.Rows(0)("AlbaranProveedor"))
-        Assert.Equal(2.5, CDbl(Local("SELECT Importe FROM AlbaranesLineas WHERE Cantidad=4 AND CodAlbaran='" & Alb.Rows(0)("CodAlbaran") & "'").Rows(0)(0)))
-        Assert.Equal(4.0, CDbl(Local("SELECT Cantidad FROM Stock WHERE CodArticulo='R99391' AND CodAlmacen='01'").Rows(0)(0)))
-        Assert.Equal("CAMISA REMOTA", Local("SELECT Nombre FROM Articulos WHERE CodArticulo='R99391'").Rows(0)(0))
+        Assert.Equal(2.5, CDbl(Leer("SELECT Importe FROM AlbaranesLineas WHERE Cantidad=4 AND CodAlbaran='" & Alb.Rows(0)("CodAlbaran") & "'").Rows(0)(0)))
+        Assert.Equal(4.0, CDbl(Leer("SELECT Cantidad FROM Stock WHERE CodArticulo='R99391' AND CodAlmacen='01'").Rows(0)(0)))
+        Assert.Equal("CAMISA REMOTA", Leer("SELECT Nombre FROM Articulos WHERE CodArticulo='R99391'").Rows(0)(0))
         Dim Remoto As DataRow = ServidorRemoto.Ejecutar("SELECT Transpaso, AlbaranTerm FROM AlbaranesS WHERE Codigo='" & Codigo & "'").Rows(0)
         Assert.True(CBool(Remoto("Transpaso")))
         Assert.Equal(Alb.Rows(0)("CodAlbaran"), Remoto("AlbaranTerm"))
@@ -178,17 +162,17 @@ Public Class RemotoTests
         Dim NTicket As String = "T" & Format(Now, "yy") & "02" & "99390002"
         ServidorRemoto.Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado) VALUES ('" & NTicket & "', GETDATE(), 8, 1, 'C')")
         ServidorRemoto.Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo) VALUES ('" & NTicket & "', '1', 1, 'GORRA', 8, 'R99393')")
-        Local("INSERT INTO Articulos (CodArticulo, Nombre, PVP) VALUES ('R99392', 'CAMISA LOCAL', 6)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, PVP) VALUES ('R99392', 'CAMISA LOCAL', 6)")
         Dim Dialogo As New TPV.dlgComTerminales
         Abiertas.Add(Dialogo)
         Dialogo.Show()
         Dialogo.cmbTerminales.SelectedItem = "TERMINAL 2 - 02"
         Dialogo.ckTickets.Checked = True
         Dialogo.ckArticulos.Checked = True
-        Pulsar(Dialogo.BarraTipo, 4)
+        PulsarBoton(Dialogo.BarraTipo, 4)
 
-        Assert.Equal(8.0, CDbl(Local("SELECT Total FROM CabTicket WHERE NTicket='" & NTicket & "'").Rows(0)(0)))
-        Assert.Equal("GORRA", Local("SELECT Concepto FROM Tickets WHERE NTicket='" & NTicket & "'").Rows(0)(0))
+        Assert.Equal(8.0, CDbl(Leer("SELECT Total FROM CabTicket WHERE NTicket='" & NTicket & "'").Rows(0)(0)))
+        Assert.Equal("GORRA", Leer("SELECT Concepto FROM Tickets WHERE NTicket='" & NTicket & "'").Rows(0)(0))
         Assert.Equal("CAMISA LOCAL", ServidorRemoto.Ejecutar("SELECT Nombre FROM Articulos WHERE CodArticulo='R99392'").Rows(0)(0))
     End Sub
 End Class

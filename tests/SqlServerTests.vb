@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ' El SQL del programa, con sus propias llamadas (Comun.Conexion, ConsultaSQL, EjecutaSQL, SqlDataAdapter,
 ' SqlCommandBuilder, SqlTransaction), contra el sustituto de SQL Server (./tpv test lo arranca) por la cadena de
-' conexión del programa, (local)\QUAVORIA; si aún no hay base TPVStandar, la crea el instalador.
+' conexión del programa, (local)\QUAVORIA.
 Public Class SqlServerTests
     Implements IDisposable
 
@@ -10,26 +10,8 @@ Public Class SqlServerTests
     Private ReadOnly BD2 As String = TPV.Comun.DataBaseTPV2
     Private ReadOnly Terminal As String = TPV.Comun.CodigoTerminal
 
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        Try
-            Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New Instalador
-                instalador.Instalar()
-            End Using
-            SqlConnection.ClearPool(Conexion)
-        Finally
-            Conexion.Close()
-        End Try
+        Preparar()
         TPV.Comun.CodigoTerminal = "S9"
         Limpiar()
     End Sub

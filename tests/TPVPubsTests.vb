@@ -1,36 +1,17 @@
-Imports System.Data.SqlClient
-
 ' TPV de hostelería (frmTPV_PUBS, frmTPV_PUBS_NOCHE) y TPV táctil (frmTPVTactil), trabajos 46 y 51-61:
-' contra el sustituto de SQL Server con la base TPVStandar (si no existe, la crea el instalador) y bajo
-' Xvfb. El TPV abre sus ventanas con ShowDialog y la prueba las contesta cuando aparecen (Responder).
+' contra el sustituto de SQL Server con la base TPVStandar y bajo Xvfb. El TPV abre sus ventanas con
+' ShowDialog y la prueba las contesta cuando aparecen (Respuestas).
 ' Mesas 901 (predeterminada) y 902, familia 99 con CAÑA (2,00), BOCADILLO (4,50, a cocina) y MENU
 ' (pide precio); los tickets salen del terminal 09.
 Public Class TPVPubsTests
     Implements IDisposable
 
     Private ReadOnly Globales As Object() = {VersionTPV, CodigoTerminal, AlmacenDefecto, CadenaConexion, Ticket, ImpresorasDef}
-    Private ReadOnly Respuestas As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Abiertas As New List(Of Form)
 
-    ' Installer.Install de Mono no lanza AfterInstall, que es donde Instalacion.vb crea las bases.
-    Private Class Instalador
-        Inherits BDAplicacion.Installer
-        Public Sub Instalar()
-            OnAfterInstall(New Hashtable)
-        End Sub
-    End Class
-
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        CadenaConexion = Conexion.ConnectionString
-        Try
-            Conexion.Open()
-        Catch ex As SqlException
-            Call New Instalador().Instalar()
-            SqlConnection.ClearAllPools()
-        Finally
-            Conexion.Close()
-        End Try
+        Preparar()
         VersionTPV = 3
         CodigoTerminal = "09"
         AlmacenDefecto = "01"
@@ -52,7 +33,7 @@ Public Class TPVPubsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.Idle, AddressOf Contestar
+        Respuestas.Dispose()
         For Each f As Form In Abiertas
             f.Dispose()
         Next
@@ -70,40 +51,6 @@ Public Class TPVPubsTests
         Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99991_'")
         Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_'")
         Ejecutar("DELETE FROM Familias WHERE Codigo = '99'")
-    End Sub
-
-    Private Function Valor(ByVal sql As String) As Object
-        Using c As New SqlConnection(Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
-            c.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Sub Ejecutar(ByVal sql As String)
-        Valor(sql)
-    End Sub
-
-    ' Contesta la próxima ventana de esa clase que se abra (MessageBoxForm para un MsgBox).
-    Private Sub Responder(ByVal ventana As String, ByVal accion As Action(Of Form))
-        If Respuestas.Count = 0 Then AddHandler Application.Idle, AddressOf Contestar
-        Respuestas.Enqueue(New KeyValuePair(Of String, Action(Of Form))(ventana, accion))
-    End Sub
-
-    Private Sub Responder(Of T As Form)(ByVal accion As Action(Of T))
-        Responder(GetType(T).Name, Sub(f) accion(CType(f, T)))
-    End Sub
-
-    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
-        If Respuestas.Count = 0 Then Exit Sub
-        For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.GetType.Name = Respuestas.Peek.Key AndAlso Not Abiertas.Contains(f) Then
-                Abiertas.Add(f)
-                Dim accion As Action(Of Form) = Respuestas.Dequeue.Value
-                If Respuestas.Count = 0 Then RemoveHandler Application.Idle, AddressOf Contestar
-                accion(f)
-                Exit Sub
-            End If
-        Next
     End Sub
 
     Private Function Abrir(Of T As {Form, New})() As T
@@ -136,11 +83,11 @@ Public Class TPVPubsTests
     End Function
 
     Private Sub Cobrar(Of T As TPV.frmVenta)(ByVal efectivo As String)
-        Responder(Of T)(Sub(d)
-                            d.txtEfectivo.Text = efectivo
-                            d.btnAceptar.PerformClick()
-                        End Sub)
-        Responder(Of TPV.dlgUltimaVentaPubs)(Sub(d) d.btnCancelar.PerformClick())
+        Respuestas.Responder(Of T)(Sub(d)
+                                       d.txtEfectivo.Text = efectivo
+                                       d.btnAceptar.PerformClick()
+                                   End Sub)
+        Respuestas.Responder(Of TPV.dlgUltimaVentaPubs)(Sub(d) d.btnCancelar.PerformClick())
     End Sub
 
     ' Trabajo 51: cada artículo tocado queda en el ticket abierto de la mesa.
@@ -157,10 +104,10 @@ Public Class TPVPubsTests
     Public Sub PasarACocinaMarcaLasLineasDeCocina()
         Dim tpv = Pedido("999911", "999912")
         Dim enviadas As Integer
-        Responder(Of TPV.dlgACocina)(Sub(d)
-                                    enviadas = d.DatosCocina.Tables(0).Rows.Count
-                                    d.btnAceptar.PerformClick()
-                                End Sub)
+        Respuestas.Responder(Of TPV.dlgACocina)(Sub(d)
+                                               enviadas = d.DatosCocina.Tables(0).Rows.Count
+                                               d.btnAceptar.PerformClick()
+                                           End Sub)
         tpv.btnACocina.PerformClick()
         Assert.Equal(1, enviadas)
         Assert.Equal("BOCADILLO", Valor("SELECT Concepto FROM TicketsActual WHERE EnCocina = 1 AND NTicket LIKE '___09%'"))
@@ -187,10 +134,10 @@ Public Class TPVPubsTests
     <Fact>
     Public Sub LaVentaParcialCobraLoMarcadoYDejaElResto()
         Dim tpv = Pedido("999911", "999912")
-        Responder(Of TPV.dlgVentaParcial)(Sub(d)
-                                         d.lstTicket.Items(1).Selected = True
-                                         d.btnAceptar.PerformClick()
-                                     End Sub)
+        Respuestas.Responder(Of TPV.dlgVentaParcial)(Sub(d)
+                                                    d.lstTicket.Items(1).Selected = True
+                                                    d.btnAceptar.PerformClick()
+                                                End Sub)
         Cobrar(Of TPV.frmVentaPubs)("4,5")
         tpv.btnVentaParcial.PerformClick()
         Assert.Empty(Respuestas)
@@ -204,29 +151,29 @@ Public Class TPVPubsTests
     <Fact>
     Public Sub ElTicketAparcadoSeRecuperaEnLaMesaElegida()
         Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
-        Responder(Of TPV.dlgMesas)(Sub(d)
-                                       For Each i As ListViewItem In d.lstMesas.Items
-                                           i.Selected = (i.Text = "902")
-                                       Next
-                                       d.btnAceptar.PerformClick()
-                                   End Sub)
+        Respuestas.Responder(Of TPV.dlgMesas)(Sub(d)
+                                                  For Each i As ListViewItem In d.lstMesas.Items
+                                                      i.Selected = (i.Text = "902")
+                                                  Next
+                                                  d.btnAceptar.PerformClick()
+                                              End Sub)
         tpv.btnMesa.PerformClick()
         Tocar(tpv.TablaFamilias, "99")
         Tocar(tpv.TablaArticulos, "999911")
         tpv.btnAparcar.PerformClick()
         Assert.Equal("902", Valor("SELECT CodMesa FROM CabTicketAparc WHERE NTicket LIKE '___09%'"))
         Dim propuesta As String = ""
-        Responder(Of TPV.dlgAparcadosPubs)(Sub(d)
-                                               d.Tabla.Items(0).Selected = True
-                                               d.btnDesaparcar.PerformClick()
-                                           End Sub)
-        Responder(Of TPV.dlgAsignarMesa)(Sub(d)
-                                             propuesta = d.lstMesas.SelectedItems(0).Text
-                                             For Each i As ListViewItem In d.lstMesas.Items
-                                                 i.Selected = (i.Text = "901")
-                                             Next
-                                             d.btnAceptar.PerformClick()
-                                         End Sub)
+        Respuestas.Responder(Of TPV.dlgAparcadosPubs)(Sub(d)
+                                                          d.Tabla.Items(0).Selected = True
+                                                          d.btnDesaparcar.PerformClick()
+                                                      End Sub)
+        Respuestas.Responder(Of TPV.dlgAsignarMesa)(Sub(d)
+                                                        propuesta = d.lstMesas.SelectedItems(0).Text
+                                                        For Each i As ListViewItem In d.lstMesas.Items
+                                                            i.Selected = (i.Text = "901")
+                                                        Next
+                                                        d.btnAceptar.PerformClick()
+                                                    End Sub)
         tpv.btnDesAparcar.PerformClick()
         Assert.Empty(Respuestas)
         Assert.Equal("902", propuesta)
@@ -239,16 +186,16 @@ Public Class TPVPubsTests
     Public Sub LaMesaTocadaEnElPlanoPasaAlTPV()
         Ticket.MesasGraficas = True
         Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
-        Responder(Of TPV.dlgMesasGrafico)(Sub(d)
-                                              For Each c As Control In d.Panel3.Controls
-                                                  For Each l As Control In c.Controls
-                                                      If l.Text.StartsWith("MESA 902") Then
-                                                          GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(l, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
-                                                      End If
-                                                  Next
-                                              Next
-                                              d.btnAceptar.PerformClick()
-                                          End Sub)
+        Respuestas.Responder(Of TPV.dlgMesasGrafico)(Sub(d)
+                                                         For Each c As Control In d.Panel3.Controls
+                                                             For Each l As Control In c.Controls
+                                                                 If l.Text.StartsWith("MESA 902") Then
+                                                                     GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(l, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                                                                 End If
+                                                             Next
+                                                         Next
+                                                         d.btnAceptar.PerformClick()
+                                                     End Sub)
         tpv.btnMesa.PerformClick()
         Assert.Empty(Respuestas)
         Assert.Equal("    MESA(F3): 902 - MESA 902", tpv.btnMesa.Text)
@@ -262,12 +209,12 @@ Public Class TPVPubsTests
             If i.Text = "901" Or i.Text = "902" Then i.Selected = True
         Next
         Dim grupo As String = ""
-        Responder(Of TPV.dlgCrearGrupo)(Sub(d)
-                                       grupo = d.lblPrefijo.Text & d.txtCodigo.Text
-                                       d.txtNombre.Text = "TERRAZA"
-                                       d.cmbPrecio.SelectedIndex = 0
-                                       d.btnAceptar.PerformClick()
-                                   End Sub)
+        Respuestas.Responder(Of TPV.dlgCrearGrupo)(Sub(d)
+                                                  grupo = d.lblPrefijo.Text & d.txtCodigo.Text
+                                                  d.txtNombre.Text = "TERRAZA"
+                                                  d.cmbPrecio.SelectedIndex = 0
+                                                  d.btnAceptar.PerformClick()
+                                              End Sub)
         config.btnAgrupar.PerformClick()
         Assert.Empty(Respuestas)
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM Mesas WHERE CodAgrupacion = '" & grupo & "' AND NomAgrupacion = 'TERRAZA'")))
@@ -284,7 +231,7 @@ Public Class TPVPubsTests
         Dim n As String = Valor("SELECT NTicket FROM CabTicket WHERE CodMesa = '901'")
         Assert.Equal(2.0, CDbl(Valor("SELECT Total FROM CabTicket WHERE NTicket = '" & n & "'")))
         Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
-        Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.Yes)
+        Respuestas.Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.Yes)
         tpv.btnDeshacer.PerformClick()
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicket WHERE NTicket = '" & n & "'")))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Tickets WHERE NTicket = '" & n & "'")))
@@ -298,10 +245,10 @@ Public Class TPVPubsTests
         VersionTPV = 6
         Dim tpv = Abrir(Of TPV.frmTPVTactil)()
         Tocar(tpv.PanelFamMarc, "99")
-        Responder(Of TPV.dlgModPrecioPubs)(Sub(d)
-                                          d.txtPrecio.Text = "7,5"
-                                          d.btnAceptar.PerformClick()
-                                      End Sub)
+        Respuestas.Responder(Of TPV.dlgModPrecioPubs)(Sub(d)
+                                                     d.txtPrecio.Text = "7,5"
+                                                     d.btnAceptar.PerformClick()
+                                                 End Sub)
         Tocar(tpv.PanelArticulos, "999913")
         Cobrar(Of TPV.frmVenta)("10")
         tpv.btnVenta.PerformClick()

@@ -1,39 +1,21 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
-
 ' TPV de comercio (frmTPV y las ventanas que abre): los diálogos que corrigen la línea al añadir un
 ' artículo, la devolución, el cierre y el crédito de clientes. Contra el sustituto de SQL Server con la
-' base TPVStandar (si no existe, la crea el instalador) y bajo Xvfb: el código del programa abre sus
-' diálogos con ShowDialog y la prueba los contesta, en orden, cuando aparecen (Responder).
+' base TPVStandar y bajo Xvfb: el código del programa abre sus diálogos con ShowDialog y la prueba los
+' contesta, en orden, cuando aparecen (Respuestas).
 Public Class TPVTests
     Implements IDisposable
 
-    ' El módulo Comun es Friend: sus variables globales se leen y ponen por reflexión.
-    Private Shared ReadOnly Comun As Type = GetType(TPV.frmTPV).Assembly.GetType("TPV.Comun")
-    Private ReadOnly Conexion As SqlConnection = CType(Comun.GetField("Conexion").GetValue(Nothing), SqlConnection)
-    Private ReadOnly Guardadas As New Dictionary(Of String, Object)
+    Private ReadOnly Globales As Object() = {Comun.CodigoTerminal, Comun.VersionTPV, Comun.AlmacenDefecto, Comun.Ticket}
     Private ReadOnly NTicket As String = "T" & Format(Now, "yy") & "01" & "99000001"
-    Private ReadOnly Respuestas As New Queue(Of KeyValuePair(Of String, Action(Of Object)))
-    Private ReadOnly Contestadas As New List(Of Form)
+    Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Abiertas As New List(Of Form)
     Private FilaInicial As Integer
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        Comun.GetField("CadenaConexion").SetValue(Nothing, Conexion.ConnectionString)
-        Try
-            Conexion.Open()
-        Catch ex As SqlException
-            Using instalador As New BDAplicacion.Installer
-                instalador.Install(New Hashtable)
-            End Using
-        Finally
-            Conexion.Close()
-        End Try
-        AddHandler Application.Idle, AddressOf Contestar
-        Poner("CodigoTerminal", "01")
-        Poner("VersionTPV", CShort(1))
-        Poner("AlmacenDefecto", "97")
+        Preparar()
+        Comun.CodigoTerminal = "01"
+        Comun.VersionTPV = 1
+        Comun.AlmacenDefecto = "97"
         FilaInicial = CInt(Valor("SELECT ISNULL(MAX(Fila), 0) FROM Movimientos"))
         Borrar()
         Ejecutar("INSERT INTO Usuarios (Codigo, Nombre, Defecto) VALUES ('99', 'VENDEDOR DE PRUEBA', 1)")
@@ -53,14 +35,12 @@ Public Class TPVTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.Idle, AddressOf Contestar
+        Respuestas.Dispose()
         For Each f As Form In Abiertas
             f.Dispose()
         Next
         Borrar()
-        For Each v In Guardadas
-            Comun.GetField(v.Key).SetValue(Nothing, v.Value)
-        Next
+        Comun.CodigoTerminal = Globales(0) : Comun.VersionTPV = Globales(1) : Comun.AlmacenDefecto = Globales(2) : Comun.Ticket = Globales(3)
     End Sub
 
     Private Sub Borrar()
@@ -76,42 +56,12 @@ Public Class TPVTests
         Ejecutar("DELETE FROM Usuarios WHERE Codigo = '99'")
     End Sub
 
-    Private Sub Poner(ByVal campo As String, ByVal valor As Object)
-        If Not Guardadas.ContainsKey(campo) Then Guardadas(campo) = Comun.GetField(campo).GetValue(Nothing)
-        Comun.GetField(campo).SetValue(Nothing, valor)
-    End Sub
-
     Private Function Valor(ByVal sql As String) As Object
-        Using c As New SqlConnection(Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
-            cmd.Parameters.AddWithValue("@t", NTicket)
-            cmd.Parameters.AddWithValue("@f", Now)
-            cmd.Parameters.AddWithValue("@fila", FilaInicial)
-            c.Open()
-            Return cmd.ExecuteScalar()
-        End Using
+        Return Entorno.Valor(sql, "@t", NTicket, "@f", Now, "@fila", FilaInicial)
     End Function
 
     Private Sub Ejecutar(ByVal sql As String)
         Valor(sql)
-    End Sub
-
-    ' Contesta la próxima ventana de esa clase que se abra (MessageBoxForm para un MsgBox). Un MsgBox
-    ' que no se espera se cierra con Cancelar, para que la prueba falle en vez de quedarse esperando.
-    Private Sub Responder(ByVal ventana As String, ByVal accion As Action(Of Object))
-        Respuestas.Enqueue(New KeyValuePair(Of String, Action(Of Object))(ventana, accion))
-    End Sub
-
-    Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
-        Dim esperada As String = If(Respuestas.Count > 0, Respuestas.Peek.Key, "")
-        Dim ventana As Form = Nothing
-        Dim accion As Action(Of Object) = Sub(m) m.DialogResult = DialogResult.Cancel
-        For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso Not Contestadas.Contains(f) AndAlso (f.GetType.Name = esperada OrElse f.GetType.Name = "MessageBoxForm") Then ventana = f
-        Next
-        If ventana Is Nothing Then Exit Sub
-        Contestadas.Add(ventana)
-        If ventana.GetType.Name = esperada Then accion = Respuestas.Dequeue.Value
-        accion(ventana)
     End Sub
 
     Private Shared Function Ctl(ByVal ventana As Control, ByVal nombre As String) As Object
@@ -133,29 +83,24 @@ Public Class TPVTests
         Return CType(Ctl(tpv, "lstTicket1"), DataGridView).Rows(0)
     End Function
 
-    Private Shared Sub Pulsar(ByVal ventana As Form, ByVal barra As String, ByVal n As Integer)
-        Dim b As ToolBar = CType(Ctl(ventana, barra), ToolBar)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, New Object() {New ToolBarButtonClickEventArgs(b.Buttons(n))})
-    End Sub
-
 #Region "Línea del ticket (trabajos 27 y 28)"
     ' El artículo pide cantidad, precio y descripción: la línea lleva lo escrito; DEVOLUCIÓN la hace negativa.
     <Fact>
     Public Sub UnArticuloQuePideCantidadPrecioYDescripcionEntraConLoEscrito()
         Dim tpv = Abrir(Of TPV.frmTPV)()
-        Responder("dlgModCantidad", Sub(d)
-                                        Ctl(d, "txtCantidad").Text = "2"
-                                        Ctl(d, "ckDevolucion").Checked = True
-                                        Ctl(d, "btnAceptar").PerformClick()
-                                    End Sub)
-        Responder("dlgModPrecio", Sub(d)
-                                      Ctl(d, "txtPrecio").Text = "7,5"
-                                      Ctl(d, "btnAceptar").PerformClick()
-                                  End Sub)
-        Responder("dlgModDescripcion", Sub(d)
-                                           Ctl(d, "txtDescripcion").Text = "CAMISA REBAJADA"
-                                           Ctl(d, "btnAceptar").PerformClick()
-                                       End Sub)
+        Respuestas.Responder("dlgModCantidad", Sub(d)
+                                                   Ctl(d, "txtCantidad").Text = "2"
+                                                   Ctl(d, "ckDevolucion").Checked = True
+                                                   Ctl(d, "btnAceptar").PerformClick()
+                                               End Sub)
+        Respuestas.Responder("dlgModPrecio", Sub(d)
+                                                 Ctl(d, "txtPrecio").Text = "7,5"
+                                                 Ctl(d, "btnAceptar").PerformClick()
+                                             End Sub)
+        Respuestas.Responder("dlgModDescripcion", Sub(d)
+                                                      Ctl(d, "txtDescripcion").Text = "CAMISA REBAJADA"
+                                                      Ctl(d, "btnAceptar").PerformClick()
+                                                  End Sub)
         Dim linea = AñadirArticulo(tpv, "99990101")
         Assert.Empty(Respuestas)
         Assert.Equal("-2", CStr(linea.Cells("cCantidad1").Value))
@@ -169,13 +114,13 @@ Public Class TPVTests
         Dim tpv = Abrir(Of TPV.frmTPV)()
         Ejecutar("UPDATE Articulos SET PedirCantidad = 0, PedirPrecio = 0, PedirDescripcion = 0 WHERE CodArticulo = '999901'")
         Ctl(tpv, "btnAlmacen").PerformClick()
-        Responder("dlgModAlmacen", Sub(d)
-                                       Dim tabla = Ctl(d, "Tabla")
-                                       For i As Integer = 1 To tabla.Rows - 1
-                                           If tabla.get_TextMatrix(i, 1) = "98" Then tabla.Row = i
-                                       Next
-                                       Ctl(d, "btnAceptar").PerformClick()
-                                   End Sub)
+        Respuestas.Responder("dlgModAlmacen", Sub(d)
+                                                  Dim tabla = Ctl(d, "Tabla")
+                                                  For i As Integer = 1 To tabla.Rows - 1
+                                                      If tabla.get_TextMatrix(i, 1) = "98" Then tabla.Row = i
+                                                  Next
+                                                  Ctl(d, "btnAceptar").PerformClick()
+                                              End Sub)
         Dim linea = AñadirArticulo(tpv, "99990101")
         Assert.Empty(Respuestas)
         Assert.Equal("98", linea.Cells("cCodAlmacen1").Value)
@@ -184,16 +129,16 @@ Public Class TPVTests
     ' Tallas y colores (VersionTPV 2): la talla se elige entre las del grupo del artículo.
     <Fact>
     Public Sub LaTallaSeEligeEntreLasDelGrupo()
-        Poner("VersionTPV", CShort(2))
+        Comun.VersionTPV = 2
         Dim tpv = Abrir(Of TPV.frmTPV)()
         Dim tallas As New List(Of String)
-        Responder("dlgIndicarTalla", Sub(d)
-                                         For Each t As ListViewItem In Ctl(d, "Tabla").Items
-                                             tallas.Add(t.Text)
-                                         Next
-                                         Ctl(d, "Tabla").Items(1).Selected = True
-                                         Ctl(d, "btnAceptar").PerformClick()
-                                     End Sub)
+        Respuestas.Responder("dlgIndicarTalla", Sub(d)
+                                                    For Each t As ListViewItem In Ctl(d, "Tabla").Items
+                                                        tallas.Add(t.Text)
+                                                    Next
+                                                    Ctl(d, "Tabla").Items(1).Selected = True
+                                                    Ctl(d, "btnAceptar").PerformClick()
+                                                End Sub)
         Dim linea = AñadirArticulo(tpv, "99990202")
         Assert.Equal({"M", "S"}, tallas)
         Assert.Equal("S", linea.Cells("cTalla1").Value)
@@ -205,11 +150,11 @@ Public Class TPVTests
     <Fact>
     Public Sub UnConceptoEncuentraElTicketQueSeDevuelve()
         Dim devolucion = Abrir(Of TPV.frmDevolucion)()
-        Responder("dlgBuscarConceptosTickets", Sub(d)
-                                                   Ctl(d, "txtConcepto").Text = "PANTALON DE PRUEBA"
-                                                   Ctl(d, "btnBuscar").PerformClick()
-                                                   Ctl(d, "btnAceptar").PerformClick()
-                                               End Sub)
+        Respuestas.Responder("dlgBuscarConceptosTickets", Sub(d)
+                                                              Ctl(d, "txtConcepto").Text = "PANTALON DE PRUEBA"
+                                                              Ctl(d, "btnBuscar").PerformClick()
+                                                              Ctl(d, "btnAceptar").PerformClick()
+                                                          End Sub)
         Ctl(devolucion, "btnBuscarTicket").PerformClick()
         Assert.Empty(Respuestas)
         Assert.Equal("99000001", Ctl(devolucion, "txtNTicket").Text)
@@ -222,11 +167,11 @@ Public Class TPVTests
         Dim devolucion = Abrir(Of TPV.frmDevolucion)()
         Ctl(devolucion, "txtNTicket").Text = "99000001"
         Dim total As String = ""
-        Responder("dlgModificarDto", Sub(d)
-                                         Ctl(d, "txtDescuento").Text = "10"
-                                         total = Ctl(d, "txtTotal").Text
-                                         Ctl(d, "btnAceptar").PerformClick()
-                                     End Sub)
+        Respuestas.Responder("dlgModificarDto", Sub(d)
+                                                    Ctl(d, "txtDescuento").Text = "10"
+                                                    total = Ctl(d, "txtTotal").Text
+                                                    Ctl(d, "btnAceptar").PerformClick()
+                                                End Sub)
         Ctl(devolucion, "btnModificarDto").PerformClick()
         Assert.Equal("90,00", total)
         Assert.Equal(90D, CDec(Valor("SELECT Total FROM CabTicket WHERE NTicket = @t")))
@@ -240,18 +185,16 @@ Public Class TPVTests
     ' Con caja a cero y pantalla de cambio, el cambio escrito es el que vuelve a entrar en caja.
     <Fact>
     Public Sub ElCierreDejaEnCajaElCambioIndicado()
-        Dim ticket As ValueType = CType(Comun.GetField("Ticket").GetValue(Nothing), ValueType) ' (As Object lo copiaría)
-        ticket.GetType.GetField("CajaACeroCierre").SetValue(ticket, True)
-        ticket.GetType.GetField("PantallaCambioCierre").SetValue(ticket, True)
-        Poner("Ticket", ticket)
+        Comun.Ticket.CajaACeroCierre = True
+        Comun.Ticket.PantallaCambioCierre = True
         Dim tpv = Abrir(Of TPV.frmTPV)()
-        Responder("frmCierre", Sub(d) Ctl(d, "btnAceptar").PerformClick())
-        Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.Yes)
-        Responder("dlgCambioEnCaja", Sub(d)
-                                         Ctl(d, "txtCantidad").Text = "50"
-                                         Ctl(d, "btnAceptar").PerformClick()
-                                     End Sub)
-        Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.No)
+        Respuestas.Responder("frmCierre", Sub(d) Ctl(d, "btnAceptar").PerformClick())
+        Respuestas.Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.Yes)
+        Respuestas.Responder("dlgCambioEnCaja", Sub(d)
+                                                    Ctl(d, "txtCantidad").Text = "50"
+                                                    Ctl(d, "btnAceptar").PerformClick()
+                                                End Sub)
+        Respuestas.Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.No)
         Ctl(tpv, "btnCierre").PerformClick()
         Assert.Empty(Respuestas)
         Assert.Equal(50D, CDec(Valor("SELECT Saldo FROM Movimientos WHERE Fila > @fila AND Operacion = '2' AND Concepto = 'CAMBIO EN CAJA'")))
@@ -271,12 +214,12 @@ Public Class TPVTests
     <Fact>
     Public Sub CobrarConTarjetaCierraElTicketPendiente()
         Dim ventana = Credito()
-        Responder("dlgCobrarTickets", Sub(d)
-                                          Ctl(d, "OpTarjeta").Checked = True
-                                          Ctl(d, "ckImprimir").Checked = False
-                                          Ctl(d, "btnAceptar").PerformClick()
-                                      End Sub)
-        Pulsar(ventana, "BarraTipo", 4)
+        Respuestas.Responder("dlgCobrarTickets", Sub(d)
+                                                     Ctl(d, "OpTarjeta").Checked = True
+                                                     Ctl(d, "ckImprimir").Checked = False
+                                                     Ctl(d, "btnAceptar").PerformClick()
+                                                 End Sub)
+        PulsarBoton(Ctl(ventana, "BarraTipo"), 4)
         Assert.Empty(Respuestas)
         Assert.Equal("C", Valor("SELECT Estado FROM CabTicket WHERE NTicket = @t"))
         Assert.Equal("VISA", Valor("SELECT Tarjeta FROM CabTicket WHERE NTicket = @t"))
@@ -288,7 +231,7 @@ Public Class TPVTests
     <Fact>
     Public Sub VerTicketMuestraSusLineas()
         Dim ventana = Credito()
-        Pulsar(ventana, "BarraTipo", 3)
+        PulsarBoton(Ctl(ventana, "BarraTipo"), 3)
         Dim ver As Form = Nothing
         For Each f As Form In Application.OpenForms
             If TypeOf f Is TPV.dlgVerTicket Then ver = f

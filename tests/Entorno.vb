@@ -1,0 +1,109 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+' Lo que comparten las pruebas: el programa como lo deja Form1 al arrancar, la base TPVStandar del sustituto de
+' SQL Server (./tpv test la crea con installutil antes de las pruebas) y las ventanas que el programa abre con
+' ShowDialog, que la prueba contesta cuando aparecen.
+Friend Module Entorno
+
+    ' Como Form1 al arrancar: cultura española (coma decimal, fechas día/mes/año) y Comun.CadenaConexion.
+    Sub Preparar()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        TPV.Comun.CadenaConexion = TPV.Comun.Conexion.ConnectionString
+    End Sub
+
+    ' SQL contra la base del programa, con sus parámetros por parejas (nombre, valor): la primera columna de la primera fila.
+    Function Valor(ByVal sql As String, ByVal ParamArray parametros() As Object) As Object
+        Using c As New SqlConnection(TPV.Comun.Conexion.ConnectionString), cmd As New SqlCommand(sql, c)
+            For i As Integer = 0 To parametros.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
+            Next
+            c.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Sub Ejecutar(ByVal sql As String, ByVal ParamArray parametros() As Object)
+        Valor(sql, parametros)
+    End Sub
+
+    ' Las filas de una consulta, con sus parámetros por parejas (nombre, valor).
+    Function Leer(ByVal sql As String, ByVal ParamArray parametros() As Object) As DataTable
+        Dim t As New DataTable
+        Using a As New SqlDataAdapter(sql, TPV.Comun.Conexion.ConnectionString)
+            For i As Integer = 0 To parametros.Length - 1 Step 2
+                a.SelectCommand.Parameters.AddWithValue(parametros(i), parametros(i + 1))
+            Next
+            a.Fill(t)
+        End Using
+        Return t
+    End Function
+
+    ' Pulsa el botón n de una barra, como un clic.
+    Sub PulsarBoton(ByVal barra As ToolBar, ByVal n As Integer)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(barra, New Object() {New ToolBarButtonClickEventArgs(barra.Buttons(n))})
+    End Sub
+
+    ' En cuanto está a la vista una ventana que cumple Es (un diálogo modal, desde dentro de su ShowDialog), Accion actúa en ella.
+    Sub AlAbrirse(ByVal Es As Func(Of Form, Boolean), ByVal Accion As Action(Of Form))
+        Dim Reloj As New Timer With {.Interval = 50}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Visible AndAlso Es(f) Then
+                                           Reloj.Dispose()
+                                           Accion(f)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
+    End Sub
+
+    ' Contesta en orden, en cuanto aparecen, las ventanas que el programa abre con ShowDialog (MessageBoxForm para
+    ' un MsgBox), hasta Dispose, que libera las contestadas. Un MsgBox que no se espera se cierra con Cancelar,
+    ' para que la prueba falle en vez de quedarse esperando.
+    Class Contestador
+        Inherits Queue(Of KeyValuePair(Of String, Action(Of Form)))
+        Implements IDisposable
+
+        Private ReadOnly Contestadas As New List(Of Form)
+
+        Public Sub New()
+            AddHandler Application.Idle, AddressOf Contestar
+        End Sub
+
+        ' La próxima ventana de esa clase.
+        Public Sub Responder(ByVal ventana As String, ByVal accion As Action(Of Form))
+            Enqueue(New KeyValuePair(Of String, Action(Of Form))(ventana, accion))
+        End Sub
+
+        Public Sub Responder(Of T As Form)(ByVal accion As Action(Of T))
+            Responder(GetType(T).Name, Sub(f) accion(CType(f, T)))
+        End Sub
+
+        ' Los próximos MsgBox, con estos botones.
+        Public Sub Responder(ByVal ParamArray botones() As DialogResult)
+            For Each b As DialogResult In botones
+                Responder("MessageBoxForm", Sub(m) m.DialogResult = b)
+            Next
+        End Sub
+
+        Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
+            Dim esperada As String = If(Count > 0, Peek.Key, "")
+            Dim ventana As Form = Nothing
+            For Each f As Form In Application.OpenForms
+                If f.Visible AndAlso Not Contestadas.Contains(f) AndAlso (f.GetType.Name = esperada OrElse f.GetType.Name = "MessageBoxForm") Then ventana = f
+            Next
+            If ventana Is Nothing Then Exit Sub
+            Contestadas.Add(ventana)
+            If ventana.GetType.Name = esperada Then Dequeue.Value.Invoke(ventana) Else ventana.DialogResult = DialogResult.Cancel
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            RemoveHandler Application.Idle, AddressOf Contestar
+            For Each f As Form In Contestadas
+                f.Dispose()
+            Next
+        End Sub
+    End Class
+End Module
