@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Reflection
 Imports Microsoft.Win32
 
@@ -10,7 +9,6 @@ Imports Microsoft.Win32
 Public Class Form1Tests
     Implements IDisposable
 
-    Private Shared ReadOnly ModComun As Type = GetType(TPV.Form1).Assembly.GetType("TPV.Comun")
     Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath, "Form1Tests")
     Private ReadOnly Tablas As New Dictionary(Of String, DataTable)
     Private ReadOnly Claves As New Dictionary(Of String, Dictionary(Of String, Object))
@@ -18,20 +16,20 @@ Public Class Form1Tests
     Private ReadOnly Respuestas As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly Contestadas As New List(Of Form)
     Private ReadOnly Mensajes As New List(Of String)
-    Private ReadOnly Abiertas As New List(Of Form)
+    Private ReadOnly Abiertas As New List(Of TPV.Form1)
     Private Shared ReadOnly Si As Action(Of Form) = Sub(m) m.DialogResult = DialogResult.Yes
     Private Shared ReadOnly Aceptar As Action(Of Form) = Sub(m) m.DialogResult = DialogResult.OK
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Preparar()
         For Each t In {"ActualizacionDB", "Terminal", "Pas", "Configuracion"}
-            Tablas(t) = Consulta("SELECT * FROM " & t)
+            Tablas(t) = Leer("SELECT * FROM " & t)
         Next
         For Each c In {"DiscoTPV\SQL", "DiscoTPV\Cajon", "DiscoTPV\TranspasoDatos", "DiscoTPV\VersionProducto", "ValleDex\Copia"}
             Dim k = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\" & c)
             Claves(c) = If(k Is Nothing, Nothing, k.GetValueNames.ToDictionary(Function(n) n, Function(n) k.GetValue(n)))
         Next
-        For Each g In ModComun.GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) Not c.IsLiteral AndAlso Not c.IsInitOnly)
+        For Each g In GetType(TPV.Comun).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) Not c.IsLiteral AndAlso Not c.IsInitOnly)
             Globales(g) = g.GetValue(Nothing)
         Next
         IO.Directory.CreateDirectory(Carpeta)
@@ -39,8 +37,9 @@ Public Class Form1Tests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Abiertas
-            f.Dispose()
+        For Each f As TPV.Form1 In Abiertas
+            f.IconoAlb.Visible = False ' como al salir (Form1_FormClosing); si no, Mono falla al finalizarlo
+            Cerrar(f)
         Next
         RemoveHandler Application.Idle, AddressOf Contestar
         For Each g In Globales
@@ -54,7 +53,7 @@ Public Class Form1Tests
             Ejecutar("DELETE FROM " & t.Key)
             For Each r As DataRow In t.Value.Rows
                 Dim cols = t.Value.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)
-                Ejecutar("INSERT INTO " & t.Key & " (" & String.Join(",", cols) & ") VALUES (" & String.Join(",", r.ItemArray.Select(Function(v, i) If(IsDBNull(v), "NULL", "@p" & i))) & ")", r.ItemArray)
+                Ejecutar("INSERT INTO " & t.Key & " (" & String.Join(",", cols) & ") VALUES (" & String.Join(",", r.ItemArray.Select(Function(v, i) If(IsDBNull(v), "NULL", "@p" & i))) & ")", r.ItemArray.SelectMany(Function(v, i) {"@p" & i, v}).ToArray)
             Next
         Next
         For Each c In Claves
@@ -70,24 +69,14 @@ Public Class Form1Tests
         IO.Directory.Delete(Carpeta, True)
     End Sub
 
-    Private Function Consulta(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
-        Dim t As New DataTable
-        Using a As New SqlDataAdapter(sql, "data source=(local)\QUAVORIA;user id=sa;pwd=x;initial catalog=TPVStandar")
-            For i As Integer = 0 To valores.Length - 1
-                a.SelectCommand.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            a.Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Sub Ejecutar(ByVal sql As String, ByVal ParamArray valores() As Object)
-        Consulta(sql, valores)
+    ' Los diálogos que el programa abre con Owner siguen vivos tras ShowDialog: se liberan antes que su
+    ' dueño, pues Mono los quitaría de él al finalizarlos, con el dueño ya liberado.
+    Private Shared Sub Cerrar(ByVal f As Form)
+        For Each o As Form In f.OwnedForms
+            Cerrar(o)
+        Next
+        f.Dispose()
     End Sub
-
-    Private Function Valor(ByVal sql As String) As Object
-        Return Consulta(sql).Rows(0)(0)
-    End Function
 
     Private Shared Function Clave(ByVal ruta As String, ByVal nombre As String) As Object
         Return Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\" & ruta).GetValue(nombre)
@@ -229,7 +218,7 @@ Public Class Form1Tests
     Public Sub UnaBaseNuevaSeActualizaUnaSolaVez()
         Ejecutar("DELETE FROM ActualizacionDB")
         Arrancar()
-        Dim Anotada = Consulta("SELECT Version, Fecha FROM ActualizacionDB")
+        Dim Anotada = Leer("SELECT Version, Fecha FROM ActualizacionDB")
         Assert.Equal(GetType(TPV.Form1).Assembly.GetCustomAttribute(Of AssemblyInformationalVersionAttribute).InformationalVersion, Anotada.Rows.Cast(Of DataRow).Single()(0))
         Threading.Thread.Sleep(1100)
         Arrancar()
@@ -280,8 +269,8 @@ Public Class Form1Tests
     <Fact>
     Public Sub LaCopiaDeSeguridadSeCreaYSeRestaura()
         Dim Instancia = "SOFTWARE\Microsoft\Microsoft SQL Server\QUAVORIA"
-        Dim Poner = Registry.LocalMachine.OpenSubKey(Instancia) Is Nothing
-        If Poner Then Registry.LocalMachine.CreateSubKey(Instancia & "\Setup").SetValue("SQLPath", Carpeta)
+        Dim Creada = {"SOFTWARE\Microsoft\Microsoft SQL Server", Instancia}.FirstOrDefault(Function(k) Registry.LocalMachine.OpenSubKey(k) Is Nothing)
+        If Creada IsNot Nothing Then Registry.LocalMachine.CreateSubKey(Instancia & "\Setup").SetValue("SQLPath", Carpeta)
         Try
             Dim f = Arrancar()
             Responder("dlgCopiasSeguridad", Sub(d)
@@ -301,7 +290,7 @@ Public Class Form1Tests
             Assert.True(IO.File.Exists(IO.Path.Combine(Carpeta, "QuavoriaTPVCopia2.dat")))
             Assert.Equal(0, Valor("SELECT COUNT(*) FROM Almacenes WHERE Codigo = '96'"))
         Finally
-            If Poner Then Registry.LocalMachine.DeleteSubKeyTree(Instancia)
+            If Creada IsNot Nothing Then Registry.LocalMachine.DeleteSubKeyTree(Creada)
         End Try
     End Sub
 
@@ -310,7 +299,7 @@ Public Class Form1Tests
     Public Sub LasVentasExportadasSeImportanDelFichero()
         Dim Dia As New Date(2001, 1, 1), Cobro As New Date(2001, 1, 1, 10, 31, 0)
         Dim Fichero = IO.Path.Combine(Carpeta, "Transpaso.tpv")
-        Ejecutar("INSERT INTO CabTicket (NTicket, Total, Pago, Fecha_Hora, Vendedor, Estado, Cobrado, Pendiente, FechaCobro) VALUES ('T0101990001', 12.5, 1, @p0, '01', 'C', 12.5, 0, @p1)", Dia.AddHours(10), Cobro)
+        Ejecutar("INSERT INTO CabTicket (NTicket, Total, Pago, Fecha_Hora, Vendedor, Estado, Cobrado, Pendiente, FechaCobro) VALUES ('T0101990001', 12.5, 1, @f, '01', 'C', 12.5, 0, @c)", "@f", Dia.AddHours(10), "@c", Cobro)
         Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, Cobrar) VALUES ('T0101990001', '1', 2, 'CAFE CON LECHE', 6.25, '', 1)")
         Dim f = Arrancar()
         Responder("dlgTranspasoDatos", Sub(d)
@@ -351,7 +340,7 @@ Public Class Form1Tests
         Dim f = Arrancar()
         Ejecutar("DELETE FROM Configuracion")
         Ejecutar("INSERT INTO Configuracion (ActuTermRemoto, Servidor, Usuario, Pass, BaseDatos, DescargaManual) VALUES (1, '(local)\QUAVORIA', 'sa', 'x', 'TPVStandar', 1)")
-        Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Transpaso, CodTerminal) VALUES ('A0199001', '1', GETDATE(), 0, @p0)", TPV.Comun.CodigoTerminal)
+        Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Transpaso, CodTerminal) VALUES ('A0199001', '1', GETDATE(), 0, @t)", "@t", TPV.Comun.CodigoTerminal)
         f.lbEstadoAlbaranes.Text = "Comprobar albarnes pendientes"
         f.lbEstadoAlbaranes.PerformClick()
         Assert.Equal("Hay 1 albaranes para importar. Haga click aqui para importarlos.", f.lbEstadoAlbaranes.Text)
