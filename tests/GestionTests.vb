@@ -1,11 +1,16 @@
-' La ventana de GESTIÓN (frmGestion): sus entradas abren las ventanas de gestión como hijas MDI, y
-' éstas abren y retitulan en ella sus documentos (AbrirForm, CambiarNombreForm). Contra el sustituto
-' de SQL Server.
+Imports System.Reflection
+
+' La ventana de GESTIÓN (frmGestion) y los trabajos de sus entradas (salvo Listados): cada prueba pulsa
+' la entrada del menú y usa los botones y el código de la ventana que se abre, contra el sustituto de
+' SQL Server, y mira las filas que deja. Las hijas MDI se usan tras abrirse; los diálogos modales,
+' desde dentro de su ShowDialog en cuanto están a la vista.
 Public Class GestionTests
     Implements IDisposable
 
     Private ReadOnly VersionTPV As Short = Comun.VersionTPV
-    Private ReadOnly Albaran As String = "A" & Format(Now, "yy") & "00001"
+    Private ReadOnly Impresoras As Comun.Impr = Comun.ImpresorasDef
+    Private ReadOnly Respuestas As New Contestador
+    Private ReadOnly Limpieza As New List(Of String)
     Private Gestion As TPV.frmGestion
 
     Public Sub New()
@@ -13,12 +18,16 @@ Public Class GestionTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Respuestas.Dispose()
         If Gestion IsNot Nothing Then Gestion.Dispose()
         Comun.VersionTPV = VersionTPV
-        Ejecutar("DELETE FROM AlbaranesS WHERE Codigo=@a", "@a", Albaran)
-        Ejecutar("DELETE FROM Clientes WHERE NCliente='99999'")
+        Comun.ImpresorasDef = Impresoras
+        For Each sql As String In Limpieza
+            Ejecutar(sql)
+        Next
     End Sub
 
+#Region "Ayudas"
     ' Como Form1.btnGestion_Click: la ventana queda en Comun.MDIGestion y se muestra.
     Private Sub Abrir(ByVal version As Short)
         Comun.VersionTPV = version
@@ -38,40 +47,126 @@ Public Class GestionTests
         Throw New ArgumentException(menu & " > " & texto)
     End Function
 
-    ' Pulsa el botón n de la barra de herramientas de la ventana, como un clic.
-    Private Shared Sub Pulsar(ByVal ventana As Form, ByVal barra As String, ByVal n As Integer)
-        PulsarBoton(ventana.Controls.Find(barra, True)(0), n)
+    ' Pulsa la entrada, que abre su ventana como hija de GESTIÓN, y la devuelve.
+    Private Function Hija(Of T As Form)(ByVal menu As String, ByVal texto As String) As T
+        Entrada(menu, texto).PerformClick()
+        Application.DoEvents()
+        Return CType(Array.Find(Gestion.MdiChildren, Function(f) TypeOf f Is T), T)
+    End Function
+
+    ' Pulsa la entrada, que abre su ventana como diálogo modal: Trabajo la usa en cuanto está a la vista, y se cierra.
+    Private Sub Dialogo(Of T As Form)(ByVal menu As String, ByVal texto As String, ByVal Trabajo As Action(Of T))
+        Dim Usada As Boolean = False
+        Dim Fallo As Exception = Nothing
+        AlAbrirse(Function(f) TypeOf f Is T AndAlso Mostrada(f), Sub(f)
+                                                                      Usada = True
+                                                 Try
+                                                     Trabajo(CType(f, T))
+                                                 Catch ex As Exception
+                                                     Fallo = ex
+                                                 Finally
+                                                     f.Close()
+                                                 End Try
+                                             End Sub)
+        Entrada(menu, texto).PerformClick()
+        Assert.True(Usada)
+        If Fallo IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Fallo).Throw()
     End Sub
 
-    ' frmTransportistas enfoca Me.MdiParent al cargarse: sólo funciona abierta como hija de GESTIÓN.
-    <Fact>
-    Public Sub UnaEntradaAbreSuVentanaComoHijaMDIConSuTitulo()
-        Abrir(3)
-        Entrada("Archivos", "Transportistas").PerformClick()
-        Dim hija As Form = Assert.Single(Gestion.MdiChildren)
-        Assert.IsType(Of TPV.frmTransportistas)(hija)
-        Assert.Same(Gestion, hija.MdiParent)
-        Assert.Equal("Transportistas", hija.Text)
+    ' La ventana ya pasó su Load (Mono la da por visible antes, y un Load que llama a DoEvents deja actuar en ella a medias).
+    Private Shared Function Mostrada(ByVal f As Form) As Boolean
+        Return CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    Private Shared Function Control(ByVal ventana As Form, ByVal nombre As String) As Control
+        Return ventana.Controls.Find(nombre, True)(0)
+    End Function
+
+    ' Pulsa un botón (a la vista y activo), o el botón n de una barra, contestando en orden los MsgBox que abra.
+    Private Sub Pulsar(ByVal ventana As Form, ByVal nombre As String, Optional ByVal n As Integer = -1, Optional ByVal Respuesta As DialogResult = DialogResult.None)
+        If Respuesta <> DialogResult.None Then Respuestas.Responder(Respuesta)
+        If n < 0 Then
+            Dim b As Button = CType(Control(ventana, nombre), Button)
+            Dim c As Control = b.Parent ' a la vista su pestaña, como haría el usuario
+            While c IsNot Nothing
+                If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+                c = c.Parent
+            End While
+            Assert.True(b.CanSelect, nombre)
+            b.PerformClick()
+        Else
+            Dim barra As ToolBar = CType(Control(ventana, nombre), ToolBar)
+            Assert.True(barra.Buttons(n).Enabled, nombre & " " & n)
+            PulsarBoton(barra, n)
+        End If
     End Sub
 
-    ' Ventas > Albaranes, Ver sobre un albarán: se abre en GESTIÓN con su número (AbrirForm), y
-    ' Nuevo en el albarán lo retitula (CambiarNombreForm).
-    <Fact>
-    Public Sub UnAlbaranSeAbreYSeRetitulaEnGestion()
-        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99999', 'CLIENTE DE PRUEBA')")
-        Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Facturado, Transpaso) VALUES (@a, '99999', @f, 'No', 0)", "@a", Albaran, "@f", Today)
-        Abrir(3)
-        Entrada("Ventas", "Albaranes").PerformClick()
-        Dim lista As Form = Assert.Single(Gestion.MdiChildren)
-        For Each fila As ListViewItem In CType(lista.Controls.Find("Tabla", True)(0), ListView).Items
-            fila.Selected = (fila.SubItems(1).Text = Albaran)
+    ' Escribe en los controles por parejas (nombre, texto).
+    Private Shared Sub Textos(ByVal ventana As Form, ByVal ParamArray parejas() As String)
+        For i As Integer = 0 To parejas.Length - 1 Step 2
+            Control(ventana, parejas(i)).Text = parejas(i + 1)
         Next
-        Pulsar(lista, "BarraFacturar", 3)
-        Dim documento As Form = Array.Find(Gestion.MdiChildren, Function(f) TypeOf f Is TPV.dlgAlbaran)
-        Assert.Same(Gestion, documento.MdiParent)
-        Assert.Equal("Albarán Emitido '" & Albaran & "'", documento.Text)
-        Pulsar(documento, "Barra", 3)
-        Assert.Equal("Nuevo Albarán Emitido", documento.Text)
+    End Sub
+
+    ' En cuanto se abra el diálogo T, Rellenar lo llena y se pulsa su botón.
+    Private Shared Sub Contestar(Of T As Form)(ByVal Rellenar As Action(Of T), Optional ByVal Boton As String = "btnAceptar")
+        AlAbrirse(Function(f) TypeOf f Is T AndAlso Mostrada(f), Sub(f)
+                                                                      Rellenar(CType(f, T))
+                                                 CType(Control(f, Boton), Button).PerformClick()
+                                             End Sub)
+    End Sub
+
+    ' Selecciona en una lista la fila cuya columna c dice texto.
+    Private Shared Sub Elegir(ByVal ventana As Form, ByVal lista As String, ByVal texto As String, Optional ByVal c As Integer = 0)
+        For Each fila As ListViewItem In CType(Control(ventana, lista), ListView).Items
+            fila.Selected = (fila.SubItems(c).Text = texto)
+        Next
+    End Sub
+
+    ' Pone la celda actual en la fila de una rejilla cuya primera columna dice texto.
+    Private Shared Sub ElegirCelda(ByVal ventana As Form, ByVal rejilla As String, ByVal texto As String)
+        Dim r As DataGridView = CType(Control(ventana, rejilla), DataGridView)
+        For Each f As DataGridViewRow In r.Rows
+            If CStr(f.Cells(0).Value) = texto Then r.CurrentCell = f.Cells(0)
+        Next
+    End Sub
+#End Region
+
+#Region "La ventana"
+    ' Las entradas cuyas ventanas se prueban en otros ficheros (o no tienen aquí prueba propia) abren su ventana: las que
+    ' viven en GESTIÓN como hijas MDI, las demás como diálogo modal sobre ella. Cada entrada: menú>texto>clase.
+    <Fact>
+    Public Sub CadaEntradaAbreSuVentana()
+        Abrir(3)
+        Dim Hijas As String() = {"Archivos>Clientes>frmClientes", "Compras>Pedidos de Material>frmPedidos", "Compras>Albaranes de Entrada>frmEntradas"}
+        Dim Dialogos As String() = {"Archivos>Vendedores>frmVendedores", "Archivos>Marcas>frmMarcas", "Archivos>Departamentos>frmDepartamentos",
+            "Archivos>Diseños>dlgDiseños", "Archivos>Grupos de Colores>dlgGruposColores", "Archivos>Tratamientos>dlgListadoTratamientos",
+            "Archivos>Provincias>dlgProvincias", "Archivos>Poblaciones>dlgPoblaciones", "Utilidades>Comunicación con Terminales>dlgComTerminales",
+            "Utilidades>Comunicación con Servidor Remoto>dlgComRemoto", "Configuración>Identificacion Terminales>frmTerminales",
+            "Configuración>Ejercicio Actual>frmEjercicio", "Configuración>Configuracion General del TPV>frmConfiguracion",
+            "Configuración>Tipos de IVA (Ventas)>dlgTiposIVA", "Configuración>Tipos de IVA (Compras)>dlgTiposIVACompra",
+            "Configuración>Tipos de Retenciones en Ingresos>dlgTiposRetencionesIngresos", "Configuración>Configurar Formas de Pago>dlgFpago",
+            "Configuración>Series de Facturación  de Proveedores>dlgSeriesFacProveedores", "Configuración>Series de Albaranes de Entrada>dlgSeriesAlbEntrada",
+            "Configuración>Series de Facturacion a Clientes>dlgSeriesFacturacion", "Configuración>Series de Albaranes de Salida>dlgSeriesAlbaranes",
+            "Configuración>Series de Pedidos>dlgSeriesPedidos", "Configuración>Asignar Series de Facturación>dlgConfigSeries",
+            "Configuración>Configurar Cabecera en Documentos de Venta>dlgCabeceraFactura", "Configuración>Configurar Impresoras>dlgConfigImpresoras"}
+        For Each h As String In Hijas
+            Dim e As String() = h.Split(">"c)
+            Entrada(e(0), e(1)).PerformClick()
+            Dim v As Form = Assert.Single(Gestion.MdiChildren)
+            Assert.Equal(e(2), v.GetType.Name)
+            v.Dispose()
+        Next
+        For Each d As String In Dialogos
+            Dim e As String() = d.Split(">"c)
+            Dim Abierta As String = ""
+            AlAbrirse(Function(f) f IsNot Gestion AndAlso Mostrada(f), Sub(f)
+                                                                            Abierta = f.GetType.Name & IIf(f.Modal And f.Owner Is Gestion, "", " no modal sobre GESTIÓN")
+                                                                            f.Close()
+                                                                        End Sub)
+            Entrada(e(0), e(1)).PerformClick()
+            Assert.Equal(e(2), Abierta)
+        Next
     End Sub
 
     ' Los tratamientos son de la versión de belleza (VersionTPV 5), como en frmClientes.
@@ -83,4 +178,538 @@ Public Class GestionTests
         Abrir(5)
         Assert.True(Entrada("Archivos", "Tratamientos").Visible)
     End Sub
+#End Region
+
+#Region "Archivos"
+    ' Trabajo 64: un proveedor nuevo se guarda con su número siguiente; eliminarlo lo borra con sus contactos.
+    <Fact>
+    Public Sub UnProveedorNuevoSeGuardaYSeElimina()
+        Limpieza.Add("DELETE FROM Proveedores WHERE Nombre='PROVEEDOR DE PRUEBA'")
+        Abrir(3)
+        Dim v As TPV.frmProveedores = Hija(Of TPV.frmProveedores)("Archivos", "Proveedores")
+        Pulsar(v, "BarraProveedores", 3)
+        Dim Numero As String = Control(v, "txtNProveedor").Text
+        Textos(v, "txtNombre", "PROVEEDOR DE PRUEBA", "txtPoblacion", "VALENCIA")
+        Pulsar(v, "BarraProveedores", 5, DialogResult.Yes)
+        Assert.Equal("VALENCIA", Valor("SELECT Poblacion FROM Proveedores WHERE NProveedor=@n AND Nombre='PROVEEDOR DE PRUEBA'", "@n", Numero))
+        Ejecutar("INSERT INTO ContactosProveedores (NProveedor, NContacto, Contacto) VALUES (@n, '001', 'ANA')", "@n", Numero)
+        Pulsar(v, "BarraProveedores", 7, DialogResult.Yes)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Proveedores WHERE NProveedor=@n", "@n", Numero)) + CInt(Valor("SELECT COUNT(*) FROM ContactosProveedores WHERE NProveedor=@n", "@n", Numero)))
+    End Sub
+
+    ' Trabajo 71: frmTransportistas enfoca Me.MdiParent al cargarse; el transportista nuevo queda en la tabla.
+    <Fact>
+    Public Sub UnTransportistaNuevoSeGuarda()
+        Limpieza.Add("DELETE FROM Transportistas WHERE Nombre='TRANSPORTISTA DE PRUEBA'")
+        Abrir(3)
+        Dim v As TPV.frmTransportistas = Hija(Of TPV.frmTransportistas)("Archivos", "Transportistas")
+        Pulsar(v, "BarraProveedores", 3)
+        Dim Numero As String = Control(v, "txtNProveedor").Text
+        Textos(v, "txtNombre", "TRANSPORTISTA DE PRUEBA", "txtTelefono", "961234567")
+        Pulsar(v, "BarraProveedores", 5, DialogResult.Yes)
+        Assert.Equal("961234567", Valor("SELECT Telefono FROM Transportistas WHERE NTransportista=@n AND Nombre='TRANSPORTISTA DE PRUEBA'", "@n", Numero))
+    End Sub
+
+    ' Trabajo 66: una familia nueva (versión 1, con su marca de la web) queda con el código siguiente.
+    <Fact>
+    Public Sub UnaFamiliaNuevaQuedaConElCodigoSiguiente()
+        Limpieza.Add("DELETE FROM Familias WHERE Familia='FAMILIA DE PRUEBA'")
+        Dim Siguiente As String = Format(CInt(Valor("SELECT ISNULL(MAX(CAST(Codigo AS INT)), 0) + 1 FROM Familias")), "0000")
+        Abrir(1)
+        Dialogo(Of TPV.frmFamilias)("Archivos", "Familias", Sub(v)
+                                                                Contestar(Of TPV.dlgAñadirFamilia)(Sub(d)
+                                                                                                      Textos(d, "txtFamilia", "FAMILIA DE PRUEBA")
+                                                                                                      CType(Control(d, "ckMostrarEnWEB"), CheckBox).Checked = True
+                                                                                                  End Sub)
+                                                                Pulsar(v, "btnAñadir")
+                                                            End Sub)
+        Assert.Equal(New Object() {Siguiente, True}, Leer("SELECT Codigo, PasarAWeb FROM Familias WHERE Familia='FAMILIA DE PRUEBA'").Rows(0).ItemArray)
+    End Sub
+
+    ' Trabajo 67: una sección que usa un artículo no se elimina; sin artículos, sí.
+    <Fact>
+    Public Sub UnaSeccionSoloSeEliminaSiNingunArticuloLaUsa()
+        Ejecutar("INSERT INTO Secciones (Codigo, Seccion) VALUES ('Z', 'SECCION DE PRUEBA')")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoSeccion) VALUES ('999902', 'ARTICULO DE PRUEBA', 'Z')")
+        Limpieza.Add("DELETE FROM Secciones WHERE Codigo='Z'")
+        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999902'")
+        Abrir(3)
+        Dialogo(Of TPV.frmSecciones)("Archivos", "Secciones", Sub(v)
+                                                                  Elegir(v, "lstSecciones", "Z")
+                                                                  Respuestas.Responder(DialogResult.OK)
+                                                                  Pulsar(v, "btnQuitar", , DialogResult.Yes)
+                                                                  Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Secciones WHERE Codigo='Z'")))
+                                                                  Ejecutar("DELETE FROM Articulos WHERE CodArticulo='999902'")
+                                                                  Pulsar(v, "btnQuitar", , DialogResult.Yes)
+                                                              End Sub)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Secciones WHERE Codigo='Z'")))
+    End Sub
+
+    ' Trabajo 67: una colección nueva queda con su código de cuatro cifras.
+    <Fact>
+    Public Sub UnaColeccionNuevaQueda()
+        Limpieza.Add("DELETE FROM Colecciones WHERE Coleccion='COLECCION DE PRUEBA'")
+        Dim Codigo As String = ""
+        Abrir(3)
+        Dialogo(Of TPV.dlgColecciones)("Archivos", "Colecciones", Sub(v)
+                                                                      Contestar(Of TPV.dlgAñadirColeccion)(Sub(d)
+                                                                                                              Codigo = Control(d, "lblCodigo").Text
+                                                                                                              Textos(d, "txtColeccion", "COLECCION DE PRUEBA")
+                                                                                                          End Sub)
+                                                                      Pulsar(v, "btnAñadir")
+                                                                  End Sub)
+        Assert.Equal(4, Codigo.Length)
+        Assert.Equal(Codigo, Valor("SELECT Codigo FROM Colecciones WHERE Coleccion='COLECCION DE PRUEBA'"))
+    End Sub
+
+    ' Trabajo 68: un grupo de tallas nuevo queda con sus tallas.
+    <Fact>
+    Public Sub UnGrupoDeTallasNuevoQuedaConSusTallas()
+        Limpieza.Add("DELETE FROM Tallas WHERE GrupoTallas IN (SELECT Codigo FROM GruposTallas WHERE Nombre='TALLAS DE PRUEBA')")
+        Limpieza.Add("DELETE FROM GruposTallas WHERE Nombre='TALLAS DE PRUEBA'")
+        Abrir(3)
+        Dialogo(Of TPV.dlgGruposTallas)("Archivos", "Grupos de Tallas", Sub(v)
+                                                                            Contestar(Of TPV.dlgAñadirGrupoTallas)(Sub(d)
+                                                                                                                      Textos(d, "txtNombre", "TALLAS DE PRUEBA")
+                                                                                                                      For Each t As String In {"1S", "2M"}
+                                                                                                                          Contestar(Of TPV.dlgAñadirTalla)(Sub(a) Textos(a, "txtCodigo", t(0), "txtDescripcion", t.Substring(1)))
+                                                                                                                          Pulsar(d, "btnAñadir")
+                                                                                                                      Next
+                                                                                                                  End Sub)
+                                                                            Pulsar(v, "BarraTipo", 3)
+                                                                        End Sub)
+        Dim Tallas As DataTable = Leer("SELECT t.Descripcion FROM Tallas t JOIN GruposTallas g ON t.GrupoTallas=g.Codigo WHERE g.Nombre='TALLAS DE PRUEBA' ORDER BY t.Codigo")
+        Assert.Equal({"S", "M"}, Array.ConvertAll(Tallas.Select(), Function(r) CStr(r(0))))
+    End Sub
+
+    ' Trabajo 69: un almacén nuevo toma el código siguiente; al eliminarlo se va con su stock.
+    <Fact>
+    Public Sub UnAlmacenNuevoSeAñadeYSeEliminaConSuStock()
+        Limpieza.Add("DELETE FROM Almacenes WHERE Nombre='ALMACEN DE PRUEBA'")
+        Abrir(3)
+        Dim Codigo As String = ""
+        Dialogo(Of TPV.dlgAlmacenes)("Archivos", "Almacenes", Sub(v)
+                                                                  Contestar(Of TPV.dlgAñadirAlmacen)(Sub(d) Textos(d, "txtTexto", "ALMACEN DE PRUEBA"))
+                                                                  Pulsar(v, "BarraTipo", 3)
+                                                                  Codigo = CStr(Valor("SELECT Codigo FROM Almacenes WHERE Nombre='ALMACEN DE PRUEBA'"))
+                                                                  Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999903', @c, 5)", "@c", Codigo)
+                                                                  Elegir(v, "Tabla", Codigo)
+                                                                  Pulsar(v, "BarraTipo", 4, DialogResult.Yes)
+                                                              End Sub)
+        Assert.Equal(2, Codigo.Length)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Almacenes WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM Stock WHERE CodAlmacen=@c", "@c", Codigo)))
+    End Sub
+
+    ' Trabajo 72: un país nuevo queda con el código siguiente; eliminarlo se lleva sus provincias.
+    <Fact>
+    Public Sub UnPaisNuevoSeGuardaYSeEliminaConSusProvincias()
+        Limpieza.Add("DELETE FROM Paises WHERE Nombre='PAIS DE PRUEBA'")
+        Abrir(3)
+        Dim Codigo As String = ""
+        Dialogo(Of TPV.dlgPaises)("Archivos", "Países", Sub(v)
+                                                            Pulsar(v, "BarraContactosCli", 3)
+                                                            Codigo = Control(v, "txtCodigo").Text
+                                                            Textos(v, "txtNombre", "PAIS DE PRUEBA")
+                                                            Pulsar(v, "BarraContactosCli", 5)
+                                                            Assert.Equal(Codigo, Valor("SELECT Codigo FROM Paises WHERE Nombre='PAIS DE PRUEBA'"))
+                                                            Ejecutar("INSERT INTO Provincias (NPais, Codigo, Nombre) VALUES (@p, '001', 'PROVINCIA DE PRUEBA')", "@p", Codigo)
+                                                            Elegir(v, "Tabla", Codigo)
+                                                            Pulsar(v, "BarraContactosCli", 7, DialogResult.Yes)
+                                                        End Sub)
+        Assert.Equal(3, Codigo.Length)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Paises WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM Provincias WHERE NPais=@c", "@c", Codigo)))
+    End Sub
+
+    ' Trabajo 74: un formato de hoja de etiquetas nuevo queda con sus medidas y sus campos.
+    <Fact>
+    Public Sub UnFormatoDeEtiquetaNuevoQuedaConSusCampos()
+        Limpieza.Add("DELETE FROM DetalleEtiquetas WHERE Codigo IN (SELECT Codigo FROM Etiquetas WHERE Nombre='ETIQUETA DE PRUEBA')")
+        Limpieza.Add("DELETE FROM Etiquetas WHERE Nombre='ETIQUETA DE PRUEBA'")
+        Comun.ImpresorasDef.ImpresoraEtiq = "PDF" ' la impresora de etiquetas da los tamaños de papel
+        Abrir(3)
+        Dialogo(Of TPV.dlgConfigEtiqueta)("Archivos", "Tipos de Etiqueta", Sub(v)
+                                                                               Pulsar(v, "Barra", 3)
+                                                                               Textos(v, "txtNombre", "ETIQUETA DE PRUEBA", "txtMargenY", "10", "txtMargenX", "5", "txtEtiquetaY", "30", "txtEtiquetaX", "60",
+                                                                                      "txtFilas", "8", "txtColumnas", "3", "txtSeparacionY", "0", "txtSeparacionX", "2,5", "lblFuente", "Arial; 10", "cmbDisponibles", "PVP")
+                                                                               Pulsar(v, "btnAñadir")
+                                                                               Pulsar(v, "Barra", 5)
+                                                                           End Sub)
+        Dim Formato As DataRow = Leer("SELECT Codigo, Filas, SeparacionX FROM Etiquetas WHERE Nombre='ETIQUETA DE PRUEBA'").Rows(0)
+        Assert.Equal({8.0, 2.5}, {CDbl(Formato(1)), CDbl(Formato(2))})
+        Assert.Equal("PVP", Valor("SELECT Nombre FROM DetalleEtiquetas WHERE Codigo=@c AND Indice=1", "@c", Formato(0)))
+    End Sub
+#End Region
+
+#Region "Ventas"
+    ' Una factura con una línea del artículo 999904 (2 unidades del almacén 01), un vencimiento y un albarán facturado en ella.
+    Private Sub Factura(ByVal Codigo As String)
+        Ejecutar("INSERT INTO Facturas (Codigo, Cliente, Fecha, BaseImponible, Total, Cobrada, FacRectificativa, Contabilizado) VALUES (@c, '99999', @f, 20, 24.2, 'No', '', 0)", "@c", Codigo, "@f", Today)
+        Ejecutar("INSERT INTO DetalleFacturas (Codigo, Indice, CodArticulo, Cantidad, Concepto, CodAlmacen, Importe, TipoIva, Total) VALUES (@c, 1, '999904', 2, 'ARTICULO DE PRUEBA', '01', 20, 21, 24.2)", "@c", Codigo)
+        Ejecutar("INSERT INTO Vencimientos (NFactura, Indice, Fecha, Total, Cobrado) VALUES (@c, 1, @f, 24.2, 0)", "@c", Codigo, "@f", Today)
+        For Each t As String In {"Facturas WHERE Codigo", "DetalleFacturas WHERE Codigo", "Vencimientos WHERE NFactura"}
+            Limpieza.Add("DELETE FROM " & t & "='" & Codigo & "'")
+            Limpieza.Add("DELETE FROM TPVStandar2.." & t & "='" & Codigo & "'")
+        Next
+    End Sub
+
+    ' Trabajo 75: eliminar una factura devuelve su stock y deja libres sus albaranes.
+    <Fact>
+    Public Sub EliminarUnaFacturaDevuelveElStockYLiberaSusAlbaranes()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900001"
+        Factura(Codigo)
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999904', '01', 5)")
+        Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Facturado, Factura) VALUES ('A9900001', '99999', @f, 'Si', @c)", "@f", Today, "@c", Codigo)
+        Limpieza.Add("DELETE FROM Stock WHERE CodArticulo='999904'")
+        Limpieza.Add("DELETE FROM AlbaranesS WHERE Codigo='A9900001'")
+        Abrir(3)
+        Dim v As TPV.frmFacturar = Hija(Of TPV.frmFacturar)("Ventas", "Facturación")
+        Elegir(v, "Tabla", Codigo, 1)
+        Respuestas.Responder(DialogResult.Yes, DialogResult.Yes)
+        Pulsar(v, "BarraFacturar", 5)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Facturas WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM DetalleFacturas WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM Vencimientos WHERE NFactura=@c", "@c", Codigo)))
+        Assert.Equal(7.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999904'")))
+        Assert.Equal("No", Valor("SELECT Facturado FROM AlbaranesS WHERE Codigo='A9900001'"))
+    End Sub
+
+    ' Trabajos 75 y 77: archivar una factura la pasa con sus líneas y vencimientos a la base de archivo; desde Archivadas vuelve.
+    <Fact>
+    Public Sub UnaFacturaArchivadaSeDevuelveDesdeArchivadas()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900002"
+        Factura(Codigo)
+        Abrir(3)
+        Dim v As TPV.frmFacturar = Hija(Of TPV.frmFacturar)("Ventas", "Facturación")
+        Elegir(v, "Tabla", Codigo, 1)
+        Pulsar(v, "BarraFacturar", 9, DialogResult.Yes)
+        Dim Cuenta As Func(Of String, Integer) = Function(b) CInt(Valor("SELECT COUNT(*) FROM " & b & "Facturas WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM " & b & "DetalleFacturas WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM " & b & "Vencimientos WHERE NFactura=@c", "@c", Codigo))
+        Assert.Equal({0, 3}, {Cuenta(""), Cuenta("TPVStandar2..")})
+        Pulsar(v, "BarraFacturar", 10)
+        Dim a As TPV.frmFacturasArchivadas = CType(Gestion.ActiveMdiChild, TPV.frmFacturasArchivadas)
+        Assert.Equal("Facturas Emitidas Archivadas", a.Text)
+        Elegir(a, "Tabla", Codigo, 1)
+        Pulsar(a, "BarraFacturar", 5, DialogResult.Yes)
+        Assert.Equal({3, 0}, {Cuenta(""), Cuenta("TPVStandar2..")})
+    End Sub
+
+    ' Trabajo 78: un albarán nuevo de traspaso a otro almacén se guarda con sus líneas y pasa el stock de un almacén al otro.
+    <Fact>
+    Public Sub UnAlbaranDeTraspasoGuardaSusLineasYPasaElStock()
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99999', 'CLIENTE DE PRUEBA')")
+        Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('98', 'ALMACEN DE DESTINO')")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999905', '01', 10)")
+        For Each t As String In {"Clientes WHERE NCliente='99999'", "Almacenes WHERE Codigo='98'", "Stock WHERE CodArticulo='999905'", "AlbaranesLineasS WHERE CodArticulo='999905'", "AlbaranesS WHERE Cliente='99999'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Abrir(3)
+        Pulsar(Hija(Of TPV.frmAlbaranes)("Ventas", "Albaranes"), "BarraFacturar", 3)
+        Dim v As TPV.dlgAlbaran = CType(Gestion.ActiveMdiChild, TPV.dlgAlbaran)
+        Assert.Equal("Nuevo Albarán Emitido", v.Text)
+        Pulsar(v, "Barra", 3)
+        Textos(v, "txtNCliente", "99999")
+        CType(Control(v, "ckTranspaso"), CheckBox).Checked = True
+        Dim Almacen As ComboBox = CType(Control(v, "cmbAlmacen"), ComboBox)
+        Almacen.SelectedIndex = Almacen.FindString("98")
+        Contestar(Of TPV.dlgAñadirConceptoAl)(Sub(d) Textos(d, "lblArticulo", "999905", "txtConcepto", "ARTICULO DE PRUEBA", "txtCantidad", "3", "txtPrecio", "2"))
+        Pulsar(v, "btnAñadir")
+        Respuestas.Responder("DialogForm", Sub(f) f.DialogResult = DialogResult.Cancel) ' sin fichero del traspaso
+        Respuestas.Responder(DialogResult.No) ' sin imprimir
+        Pulsar(v, "Barra", 5)
+        Dim Codigo As String = CStr(Valor("SELECT Codigo FROM AlbaranesS WHERE Cliente='99999' AND Transpaso=1 AND AlmTerm='98'"))
+        Assert.Equal("Albarán Emitido '" & Codigo & "'", v.Text)
+        Assert.Equal(New Object() {1, 3.0, "01"}, Leer("SELECT CdLinea, Cantidad, CodAlmacen FROM AlbaranesLineasS WHERE CodAlbaran=@c AND CodArticulo='999905'", "@c", Codigo).Rows(0).ItemArray)
+        Assert.Equal({7.0, 3.0}, {CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999905' AND CodAlmacen='01'")), CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999905' AND CodAlmacen='98'"))})
+    End Sub
+
+    ' Trabajo 76: cobrar del todo el único vencimiento de una factura lo marca cobrado y la factura queda cobrada.
+    <Fact>
+    Public Sub CobrarElVencimientoDeUnaFacturaLaDejaCobrada()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900003"
+        Factura(Codigo)
+        Abrir(3)
+        Dialogo(Of TPV.dlgVencimientos)("Ventas", "Vencimientos", Sub(v)
+                                                                      ElegirCelda(v, "dgVencimientos", Codigo)
+                                                                      Contestar(Of TPV.dlgCobrarVencimiento)(Sub(d)
+                                                                                                                CType(Control(d, "dtFechaCobro"), DateTimePicker).Checked = True
+                                                                                                                CType(Control(d, "opCobroTotal"), RadioButton).Checked = True
+                                                                                                            End Sub)
+                                                                      Pulsar(v, "Barra", 10)
+                                                                  End Sub)
+        Assert.Equal(New Object() {True, 24.2, Today}, Leer("SELECT Cobrado, Total, FechaCobro FROM Vencimientos WHERE NFactura=@c", "@c", Codigo).Rows(0).ItemArray)
+        Assert.Equal("Si", Valor("SELECT Cobrada FROM Facturas WHERE Codigo=@c", "@c", Codigo))
+    End Sub
+
+    ' Trabajo 79: anular un ticket de venta borra cabecera, líneas y movimientos, y devuelve el stock.
+    <Fact>
+    Public Sub AnularUnTicketDevuelveSuStock()
+        Dim Ticket As String = "T" & Format(Now, "yy") & "0199901"
+        Ejecutar("INSERT INTO CabTicket (NTicket, Total, Fecha_Hora, Cobrado) VALUES (@t, 9, @f, 9)", "@t", Ticket, "@f", Now)
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo, CodAlmacen) VALUES (@t, '1', 2, '999906', '01')", "@t", Ticket)
+        Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Fecha, Saldo) VALUES ('VENTA', @t, @f, 9)", "@t", Ticket, "@f", Now)
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999906', '01', 5)")
+        For Each t As String In {"CabTicket WHERE NTicket", "Tickets WHERE NTicket", "Movimientos WHERE Ticket"}
+            Limpieza.Add("DELETE FROM " & t & "='" & Ticket & "'")
+        Next
+        Limpieza.Add("DELETE FROM Stock WHERE CodArticulo='999906'")
+        Abrir(3)
+        Dim v As TPV.frmTicketsControl = Hija(Of TPV.frmTicketsControl)("Ventas", "Control de Tickets y Cierres de Caja")
+        Elegir(v, "Tabla", Ticket, 1)
+        Pulsar(v, "BarraTipo", 4, DialogResult.Yes)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicket WHERE NTicket=@t", "@t", Ticket)) + CInt(Valor("SELECT COUNT(*) FROM Tickets WHERE NTicket=@t", "@t", Ticket)) + CInt(Valor("SELECT COUNT(*) FROM Movimientos WHERE Ticket=@t", "@t", Ticket)))
+        Assert.Equal(7.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999906'")))
+    End Sub
+
+    ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas.
+    <Fact>
+    Public Sub ElMailingSacaLasEtiquetasDeLosClientesQueCompraron()
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Direccion, FechaNacimiento) VALUES ('99998', 'CLIENTE DE PRUEBA', 'CALLE MAYOR 1', '15/06/1980')")
+        Ejecutar("INSERT INTO CabTicket (NTicket, Cliente, Fecha_Hora, TotalDescuento) VALUES ('T9999999', '99998', @f, 30)", "@f", Now)
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo) VALUES ('T9999999', '1', 1, '999907')")
+        For Each t As String In {"Clientes WHERE NCliente='99998'", "CabTicket WHERE NTicket='T9999999'", "Tickets WHERE NTicket='T9999999'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Abrir(3)
+        Dialogo(Of TPV.dlgFiltroMailingClientes)("Ventas", "Mailing Clientes", Sub(v)
+                                                                                   CType(Control(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
+                                                                                   CType(Control(v, "dtInicioNacim"), DateTimePicker).Value = #1/1/1980#
+                                                                                   CType(Control(v, "dtFinNacim"), DateTimePicker).Value = #12/31/1980#
+                                                                                   Textos(v, "txtVentasDesde", "10", "txtVentasHasta", "100")
+                                                                                   Respuestas.Responder(Of TPV.dlgImprimirEtiquetaDevolucionHoja)(Sub(d) d.Close())
+                                                                                   Pulsar(v, "btnAceptar")
+                                                                               End Sub)
+        Assert.Equal({"CLIENTE DE PRUEBA", "CALLE MAYOR 1"}, {ModuloComun.BufferEtiqDevolucion(0).RazonSocial, ModuloComun.BufferEtiqDevolucion(0).Direccion})
+    End Sub
+#End Region
+
+#Region "Compras"
+    ' Pulsa Intro en un cuadro de texto, como el usuario.
+    Private Shared Sub Intro(ByVal ventana As Form, ByVal nombre As String)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(ventana, nombre), New Object() {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    ' Trabajo 83: una factura de proveedor (IVA único) guarda cabecera, línea y vencimiento y entra el stock; al eliminarla desde la lista sale.
+    <Fact>
+    Public Sub UnaFacturaDeProveedorEntraElStockYAlEliminarlaSale()
+        Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
+        Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre, FPago) VALUES ('99901', 'PROVEEDOR DE PRUEBA', 0)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, CosteR, Beneficio, PVP) VALUES ('999908', 'ARTICULO DE PRUEBA', '8499999999908', 2, 50, 3.63)")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999908', '01', 5)")
+        For Each t As String In {"Proveedores WHERE NProveedor='99901'", "Articulos WHERE CodArticulo='999908'", "Stock WHERE CodArticulo='999908'", "ProveedoresArt WHERE NProveedor='99901'",
+                                 "VencimCompra WHERE NFactura IN (SELECT Codigo FROM FacturasPro WHERE Proveedor='99901')", "DetalleFacturasPro WHERE CodArticulo='999908'", "FacturasPro WHERE Proveedor='99901'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Try
+            Comun.ConfigTPV.IvaUnico = True
+            Abrir(3)
+            Dim Lista As TPV.frmFacturacionPro = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
+            Pulsar(Lista, "BarraFacturar", 3)
+            Dim v As TPV.dlgFacturaPro2 = CType(Gestion.ActiveMdiChild, TPV.dlgFacturaPro2)
+            Assert.Equal("Nueva Factura de Proveedor", v.Text)
+            Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
+            Intro(v, "txtCodArticulo")
+            Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
+            Pulsar(v, "btnAñadir")
+            CType(Control(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
+            Textos(v, "txtImporte", "10")
+            Pulsar(v, "Barra", 5)
+            Dim Factura As DataRow = Leer("SELECT Serie, Codigo, Importe, Total FROM FacturasPro WHERE Proveedor='99901'").Rows(0)
+            Assert.Equal("Factura de Proveedor '" & CStr(Factura(0)) & CStr(Factura(1)) & "'", v.Text)
+            Assert.Equal({10.0, 11.6}, {CDbl(Factura(2)), CDbl(Factura(3))})
+            Assert.Equal(New Object() {4.0, 2.5, "01"}, Leer("SELECT Cantidad, PrecioUNI, CodAlmacen FROM DetalleFacturasPro WHERE Codigo=@c", "@c", Factura(1)).Rows(0).ItemArray)
+            Assert.Equal(11.6, CDbl(Valor("SELECT SUM(Total) FROM VencimCompra WHERE NFactura=@c", "@c", Factura(1))))
+            Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
+            v.Close()
+            Lista.Close() ' la lista se rehace al activarse, y sin gestor de ventanas no se activa: se vuelve a abrir
+            Lista = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
+            Elegir(Lista, "Tabla", CStr(Factura(0)) & CStr(Factura(1)), 1)
+            Pulsar(Lista, "BarraFacturar", 5, DialogResult.Yes)
+            Assert.Equal(5.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM FacturasPro WHERE Proveedor='99901'")) + CInt(Valor("SELECT COUNT(*) FROM DetalleFacturasPro WHERE CodArticulo='999908'")))
+        Finally
+            Comun.ConfigTPV.IvaUnico = IvaUnico
+        End Try
+    End Sub
+
+    ' Trabajo 84: pagar en parte un vencimiento de compra deja pagado lo pagado y un vencimiento nuevo con el resto.
+    <Fact>
+    Public Sub PagarEnParteUnVencimientoDeCompraDejaOtroConElResto()
+        Ejecutar("INSERT INTO FacturasPro (Serie, Codigo, Fecha, Proveedor, Total, Cobrada) VALUES ('A', '99000001', @f, '99901', 100, 'No')", "@f", Today)
+        Ejecutar("INSERT INTO VencimCompra (Serie, NFactura, Indice, Fecha, Total, Cobrado) VALUES ('A', '99000001', 1, @f, 100, 0)", "@f", Today)
+        Limpieza.Add("DELETE FROM FacturasPro WHERE Codigo='99000001'")
+        Limpieza.Add("DELETE FROM VencimCompra WHERE NFactura='99000001'")
+        Abrir(3)
+        Dialogo(Of TPV.dlgVencimCompra)("Compras", "Vencimientos en Facturas de Compra", Sub(v)
+                                                                                             ElegirCelda(v, "dgVencimientos", "A99000001")
+                                                                                             Contestar(Of TPV.dlgPagarVencimiento)(Sub(d)
+                                                                                                                                      CType(Control(d, "dtFechaCobro"), DateTimePicker).Checked = True
+                                                                                                                                      CType(Control(d, "opCobroParcial"), RadioButton).Checked = True
+                                                                                                                                      Textos(d, "txtCantidad", "40")
+                                                                                                                                  End Sub)
+                                                                                             Pulsar(v, "Barra", 9)
+                                                                                             Respuestas.Responder(DialogResult.No) ' la rejilla muestra lo pagado: al cerrar pregunta si se guarda
+                                                                                             Assert.Equal({"40,00", "60,00"}, {Control(v, "lblTotalCobrado").Text, Control(v, "lblTotalNoCobrado").Text})
+                                                                                         End Sub)
+        Dim Plazos As DataTable = Leer("SELECT Indice, Total, Cobrado, FechaCobro FROM VencimCompra WHERE NFactura='99000001' ORDER BY Indice")
+        Assert.Equal(New Object() {1, 40.0, True, Today}, Plazos.Rows(0).ItemArray)
+        Assert.Equal(New Object() {2, 60.0, False, DBNull.Value}, Plazos.Rows(1).ItemArray)
+        Assert.Equal("No", Valor("SELECT Cobrada FROM FacturasPro WHERE Codigo='99000001'"))
+    End Sub
+#End Region
+
+#Region "Utilidades"
+    ' Trabajo 106: el traspaso de las facturas emitidas escribe su asiento (cobro, IVA e ingreso) y las deja contabilizadas.
+    <Fact>
+    Public Sub ElTraspasoAContabilidadEscribeElAsientoDeUnaFactura()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900004"
+        Dim Asientos As String = IO.Path.GetTempFileName, Subcuentas As String = IO.Path.GetTempFileName
+        IO.File.Delete(Asientos)
+        Factura(Codigo)
+        Abrir(3)
+        Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
+        CType(Control(v, "TabControl1"), TabControl).SelectedTab = CType(Control(v, "tpIngresos"), TabPage)
+        Textos(v, "lblRuta", Asientos, "lblRuta2", Subcuentas)
+        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
+        Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
+        Pulsar(v, "btnAceptar")
+        Dim Lineas As String() = Array.FindAll(IO.File.ReadAllLines(Asientos), Function(l) l.EndsWith(";" & Codigo))
+        Assert.Equal({"24,20;0,00", "0,00;4,20", "0,00;20,00"}, Array.ConvertAll(Lineas, Function(l) String.Join(";", l.Split(";"c), 4, 2)))
+        Assert.StartsWith("7000000;", Lineas(2).Split(New Char() {";"c}, 3)(2))
+        Assert.True(CBool(Valor("SELECT Contabilizado FROM Facturas WHERE Codigo=@c", "@c", Codigo)))
+    End Sub
+
+    ' Trabajo 107: una fichada nueva del usuario 01 queda con su entrada y salida, y la lista suma sus horas.
+    <Fact>
+    Public Sub UnaFichadaNuevaQuedaYSumaSusHoras()
+        Dim Dia As Date = Today.AddDays(-1)
+        Limpieza.Add("DELETE FROM Fichajes WHERE Usuario='01'")
+        Abrir(3)
+        Dialogo(Of TPV.dlgControlFichador)("Utilidades", "Control del Fichador", Sub(v)
+                                                                                     CType(Control(v, "dpDesde"), DateTimePicker).Value = Dia
+                                                                                     Contestar(Of TPV.dlgAñadirFichaje)(Sub(d)
+                                                                                                                           Textos(d, "txtUsuario", "01")
+                                                                                                                           CType(Control(d, "dpInicio"), DateTimePicker).Value = Dia.AddHours(8)
+                                                                                                                           CType(Control(d, "dpFin"), DateTimePicker).Value = Dia.AddHours(10.5)
+                                                                                                                       End Sub)
+                                                                                     Pulsar(v, "BarraTipo", 3)
+                                                                                     Assert.Equal("2,50", Control(v, "lblHoras").Text)
+                                                                                 End Sub)
+        Assert.Equal(New Object() {Dia.AddHours(8), Dia.AddHours(10.5)}, Leer("SELECT FechaIni, FechaFin FROM Fichajes WHERE Usuario='01'").Rows(0).ItemArray)
+    End Sub
+
+    ' Pulsa Aceptar en la ventana de exportar y guarda, en el diálogo de guardar que abre, en una carpeta temporal; lee el fichero.
+    Private Function Exportar(ByVal v As Form, ByVal Guardar As FileDialog) As String()
+        Dim Fichero As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName, "Exportado.txt")
+        Dim Campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Guardar)
+        Respuestas.Responder("DialogForm", Sub(f)
+                                               CType(Campo("fileNameComboBox"), ComboBox).Text = Fichero
+                                               CType(Campo("openSaveButton"), Button).PerformClick()
+                                           End Sub)
+        Pulsar(v, "btnAceptar")
+        Try
+            Return IO.File.ReadAllLines(Fichero)
+        Finally
+            IO.Directory.Delete(IO.Path.GetDirectoryName(Fichero), True)
+        End Try
+    End Function
+
+    ' Trabajo 110: la exportación de tickets escribe una línea por línea de ticket, con la devolución en negativo.
+    <Fact>
+    Public Sub LaExportacionDeTicketsEscribeSusLineas()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, RefFab, PVP) VALUES ('999909', 'ARTICULO DE PRUEBA', 'REF-9', 6)")
+        Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Vendedor, Estado) VALUES ('T9999998', @f, '01', 'C'), ('D9999998', @f, '01', 'C')", "@f", Now)
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo, PVPDescuento, Talla) VALUES ('T9999998', '1', 3, '999909', 5, 'M'), ('D9999998', '1', 1, '999909', 5, 'M')")
+        For Each t As String In {"Articulos WHERE CodArticulo='999909'", "CabTicket WHERE NTicket LIKE '_9999998'", "Tickets WHERE NTicket LIKE '_9999998'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Dim Lineas As String() = Nothing
+        Abrir(3)
+        Dialogo(Of TPV.dlgExportacionTickets)("Utilidades", "Exportación de Tickets", Sub(v) Lineas = Exportar(v, v.SaveFileDialog1))
+        Assert.StartsWith("FECHA;HORA;Nº TICKET;", Lineas(0))
+        Dim Campos = Array.ConvertAll(Array.FindAll(Lineas, Function(l) l.Contains(";REF-9;")), Function(l) l.Split(";"c))
+        Assert.Equal({"T9999998", "D9999998"}, Array.ConvertAll(Campos, Function(c) c(2)))
+        Assert.Equal({"3,00;6,00;15,00", "-1,00;6,00;-5,00"}, Array.ConvertAll(Campos, Function(c) String.Join(";", c, 22, 3)))
+    End Sub
+
+    ' Trabajo 111: la exportación de artículos da por artículo, talla y color lo pedido, recibido, vendido y pendiente.
+    <Fact>
+    Public Sub LaExportacionDeArticulosCuentaPedidosEntradasYVentas()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre) VALUES ('999910', 'ARTICULO DE PRUEBA')")
+        Ejecutar("INSERT INTO Temporadas (Codigo, Temporada) VALUES ('99', 'TEMPORADA DE PRUEBA')")
+        Ejecutar("INSERT INTO Pedidos (Serie, CodPedido, Fecha, NTemporada) VALUES ('A', '99000001', @f, '99')", "@f", Today)
+        Ejecutar("INSERT INTO PedidosLineas (Serie, CodPedido, CdLinea, CodArticulo, Cantidad, Importe, Talla, Color) VALUES ('A', '99000001', 1, '999910', 10, 40, 'M', 'AZUL')")
+        Ejecutar("INSERT INTO Albaranes (Serie, CodAlbaran, Fecha, NTemporada, SinPedido) VALUES ('A', '99000001', @f, '99', 0)", "@f", Today)
+        Ejecutar("INSERT INTO AlbaranesLineas (Serie, CodAlbaran, CdLinea, CodArticulo, Cantidad, Importe, Talla, Color) VALUES ('A', '99000001', 1, '999910', 6, 24, 'M', 'AZUL')")
+        Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora) VALUES ('T9999997', @f)", "@f", Now)
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo, PVPDescuento, Talla, Color) VALUES ('T9999997', '1', 2, '999910', 7.5, 'M', 'AZUL')")
+        For Each t As String In {"Articulos WHERE CodArticulo='999910'", "Temporadas WHERE Codigo='99'", "Pedidos WHERE CodPedido='99000001'", "PedidosLineas WHERE CodPedido='99000001'",
+                                 "Albaranes WHERE CodAlbaran='99000001'", "AlbaranesLineas WHERE CodAlbaran='99000001'", "CabTicket WHERE NTicket='T9999997'", "Tickets WHERE NTicket='T9999997'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Dim Lineas As String() = Nothing
+        Abrir(3)
+        Dialogo(Of TPV.dlgExportacionVentas)("Utilidades", "Exportación de Artículos", Sub(v)
+                                                                                           CType(Control(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
+                                                                                           Lineas = Exportar(v, v.SaveFileDialog1)
+                                                                                       End Sub)
+        Dim Linea As String = Assert.Single(Array.FindAll(Lineas, Function(l) l.Contains(";999910;")))
+        Assert.EndsWith(";M;AZUL;6;24,00;2;15,00;4;10;40,00;4", Linea)
+    End Sub
+
+    ' Trabajo 86: un descuento del 15 % sobre el PVP 20, redondeado a 95 céntimos, queda en el PVP1, que pasa a ser el activo.
+    <Fact>
+    Public Sub UnDescuentoRedondeadoQuedaEnElPrecioElegidoYLoActiva()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, PVP, PVP1, PrecioActual) VALUES ('999911', 'ARTICULO DE PRUEBA', 20, 0, 0)")
+        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999911'")
+        Abrir(3)
+        Dialogo(Of TPV.dlgAplicarDescuentos)("Utilidades", "Aplicar Descuentos a Artículos", Sub(v)
+                                                                                                 Pulsar(v, "btnFiltrar")
+                                                                                                 Elegir(v, "Tabla", "999911")
+                                                                                                 For Each c As String In {"ckActualizarPVP", "opDto", "chRedondeo", "chActivar"}
+                                                                                                     CType(Control(v, c), Object).Checked = True
+                                                                                                 Next
+                                                                                                 Textos(v, "txtDescuento", "15", "txtRedondeo", "95")
+                                                                                                 CType(Control(v, "cbTipoPVP"), ComboBox).SelectedIndex = 1
+                                                                                                 CType(Control(v, "cbTipoPVP2"), ComboBox).SelectedIndex = 1
+                                                                                                 Pulsar(v, "btnAceptar", , DialogResult.Yes)
+                                                                                             End Sub)
+        Assert.Equal(New Object() {20.0, 17.95, 1}, Leer("SELECT PVP, PVP1, PrecioActual FROM Articulos WHERE CodArticulo='999911'").Rows(0).ItemArray)
+    End Sub
+
+    ' Trabajo 112: un gasto de envío de la web queda con sus tramos de importe.
+    <Fact>
+    Public Sub UnGastoDeEnvioDeLaWebQuedaConSuTramo()
+        Limpieza.Add("DELETE FROM BaremosGastosWeb WHERE CodGasto IN (SELECT Codigo FROM GastosEnvioWeb WHERE Nombre='ENVIO DE PRUEBA')")
+        Limpieza.Add("DELETE FROM GastosEnvioWeb WHERE Nombre='ENVIO DE PRUEBA'")
+        Abrir(3)
+        Dialogo(Of TPV.dlgGenerarWEB)("Utilidades", "Generar WEB", Sub(v)
+                                                                       Contestar(Of TPV.dlgAñadirGastoWeb)(Sub(d)
+                                                                                                              Textos(d, "txtNombre", "ENVIO DE PRUEBA")
+                                                                                                              Contestar(Of TPV.dlgAñadirBaremoWeb)(Sub(b) Textos(b, "txtDesde", "0", "txtHasta", "50", "txtPrecio", "4,5"))
+                                                                                                              Pulsar(d, "btnAñadir")
+                                                                                                          End Sub)
+                                                                       Pulsar(v, "btnAñadir")
+                                                                   End Sub)
+        Assert.Equal(New Object() {0.0, 50.0, 4.5}, Leer("SELECT b.Desde, b.Hasta, b.Precio FROM BaremosGastosWeb b JOIN GastosEnvioWeb g ON b.CodGasto=g.Codigo WHERE g.Nombre='ENVIO DE PRUEBA'").Rows(0).ItemArray)
+    End Sub
+
+    ' Copias de seguridad: la copia guarda las dos bases en la carpeta, y al restaurarla vuelven los datos de entonces.
+    <Fact>
+    Public Sub UnaCopiaDeSeguridadSeRestauraConSusDatos()
+        Dim Carpeta As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+        Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('97', 'ALMACEN DE LA COPIA')")
+        Limpieza.Add("DELETE FROM Almacenes WHERE Codigo='97'")
+        Abrir(3)
+        Try
+            Dialogo(Of TPV.dlgCopiasSeguridad)("Utilidades", "Copias de Seguridad", Sub(v)
+                                                                                        Textos(v, "txtRuta", Carpeta)
+                                                                                        Pulsar(v, "btnCrearCopia", , DialogResult.OK)
+                                                                                        Assert.True(IO.File.Exists(IO.Path.Combine(Carpeta, "QuavoriaTPVCopia.dat")) And IO.File.Exists(IO.Path.Combine(Carpeta, "QuavoriaTPVCopia2.dat")))
+                                                                                        Ejecutar("DELETE FROM Almacenes WHERE Codigo='97'")
+                                                                                        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
+                                                                                        Pulsar(v, "btnRestaurar")
+                                                                                    End Sub)
+            Assert.Equal("ALMACEN DE LA COPIA", Valor("SELECT Nombre FROM Almacenes WHERE Codigo='97'"))
+        Finally
+            IO.Directory.Delete(Carpeta, True)
+        End Try
+    End Sub
+#End Region
 End Class

@@ -27,7 +27,7 @@ Public Class TPVPubsTests
         Ejecutar("INSERT INTO Mesas (CodMesa, Nombre, CodAgrupacion, NomAgrupacion, CodCamarero, NomCamarero, Predeterminada, PVP) VALUES ('902', 'MESA 902', '', '', '', '', 0, 0)")
         Ejecutar("INSERT INTO Familias (Codigo, Familia, MostrarTPV) VALUES ('99', 'AAA PRUEBA', 1)")
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999911', 'CAÑA', '99', 2, 10, 0, 0, 0, 0, 1)")
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999912', 'BOCADILLO', '99', 4.5, 10, 0, 0, 0, 1, 0)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999912', 'BOCADILLO', '', '99', 4.5, 10, 0, 0, 0, 1, 0)")
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Impuestos, PedirPrecio, PedirDescripcion, UsarEnvases, ACocina, Noche) VALUES ('999913', 'MENU', '99', 9, 10, 1, 0, 0, 0, 0)")
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin, GrupoTallas, Talla, CodEnvase) VALUES ('999911', '01', 10, 0, '', '', '')")
     End Sub
@@ -49,7 +49,7 @@ Public Class TPVPubsTests
         Ejecutar("DELETE FROM Movimientos WHERE Ticket LIKE '___09%'")
         Ejecutar("DELETE FROM Mesas WHERE CodMesa IN ('901', '902') OR CodMesa IN (SELECT CodAgrupacion FROM Mesas WHERE CodMesa = '901')")
         Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99991_'")
-        Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_'")
+        Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_' OR CodArticulo LIKE '9998__'")
         Ejecutar("DELETE FROM Familias WHERE Codigo = '99'")
     End Sub
 
@@ -130,12 +130,12 @@ Public Class TPVPubsTests
         Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 
-    ' Trabajo 57: VENTA PARCIAL cobra la línea marcada y deja la otra abierta en la mesa.
+    ' Trabajo 57: VENTA PARCIAL cobra la línea marcada y deja las otras abiertas en la mesa.
     <Fact>
     Public Sub LaVentaParcialCobraLoMarcadoYDejaElResto()
-        Dim tpv = Pedido("999911", "999912")
+        Dim tpv = Pedido("999912", "999911", "999911")
         Respuestas.Responder(Of TPV.dlgVentaParcial)(Sub(d)
-                                                    d.lstTicket.Items(1).Selected = True
+                                                    d.lstTicket.Items(0).Selected = True
                                                     d.btnAceptar.PerformClick()
                                                 End Sub)
         Cobrar(Of TPV.frmVentaPubs)("4,5")
@@ -143,7 +143,8 @@ Public Class TPVPubsTests
         Assert.Empty(Respuestas)
         Assert.Equal(4.5, CDbl(Valor("SELECT Total FROM CabTicket WHERE CodMesa = '901'")))
         Assert.Equal("BOCADILLO", Valor("SELECT t.Concepto FROM Tickets t JOIN CabTicket c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
-        Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Tickets t JOIN CabTicket c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'")))
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901' AND t.Concepto = 'CAÑA'")))
     End Sub
 
     ' Trabajos 53 y 59: el ticket aparcado en la mesa 902 (MESA) se recupera en la mesa que se elige en
@@ -256,5 +257,66 @@ Public Class TPVPubsTests
         Dim n As String = Valor("SELECT NTicket FROM CabTicket WHERE Vendedor = '01' AND NTicket LIKE '___09%'")
         Assert.Equal(7.5, CDbl(Valor("SELECT Total FROM CabTicket WHERE NTicket = '" & n & "'")))
         Assert.Equal(7.5, CDbl(Valor("SELECT PVP FROM Tickets WHERE NTicket = '" & n & "' AND CodArticulo = '999913'")))
+    End Sub
+
+    ' Trabajo 51: las flechas de productos pintan la página siguiente de la familia y vuelven a la primera.
+    <Fact>
+    Public Sub LasFlechasPasanLaPaginaDeProductos()
+        Dim tpv = Pedido()
+        Dim botones As Integer = tpv.TablaArticulos.Controls.Count
+        ' Por nombre, tras BOCADILLO, CAÑA y MENU van ZZ20, ZZ21...: la segunda página son las tres últimas.
+        For i As Integer = 20 To 19 + botones
+            Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP) VALUES (@c, @n, '99', 1)", "@c", "9998" & i, "@n", "ZZ" & i)
+        Next
+        Tocar(tpv.TablaFamilias, "99")
+        tpv.btnProdDelante.PerformClick()
+        Assert.Equal({"ZZ" & (17 + botones), "ZZ" & (18 + botones), "ZZ" & (19 + botones)}, From b As Control In tpv.TablaArticulos.Controls Where b.Visible Select b.Text)
+        tpv.btnProdDetras.PerformClick()
+        Assert.Equal("BOCADILLO", tpv.TablaArticulos.Controls(0).Text)
+    End Sub
+
+    ' Trabajo 51: con DESCRIP. pulsado, la línea lleva la descripción escrita en dlgModDescripcion.
+    <Fact>
+    Public Sub ConDescripcionLaLineaLlevaLaEscrita()
+        Dim tpv = Pedido()
+        tpv.btnDescripcion.PerformClick()
+        Respuestas.Responder(Of TPV.dlgModDescripcion)(Sub(d)
+                                                          d.txtDescripcion.Text = "CAÑA CON LIMON"
+                                                          d.btnAceptar.PerformClick()
+                                                      End Sub)
+        Tocar(tpv.TablaArticulos, "999911")
+        Assert.Empty(Respuestas)
+        Assert.Equal("CAÑA CON LIMON", Valor("SELECT Concepto FROM TicketsActual WHERE NTicket LIKE '___09%'"))
+    End Sub
+
+    ' Trabajo 46: BUSCAR del táctil añade el artículo elegido en frmBusArt1.
+    <Fact>
+    Public Sub ElTactilAñadeElArticuloBuscado()
+        VersionTPV = 6
+        Dim tpv = Abrir(Of TPV.frmTPVTactil)()
+        Respuestas.Responder(Of TPV.frmBusArt1)(Sub(d) d.txtCodArticulo.Text = "999912")
+        AlAbrirse(Function(f) TypeOf f Is TPV.frmBusArt1 AndAlso CType(f, TPV.frmBusArt1).Tabla.Items.Count = 1, Sub(f) CType(f, TPV.frmBusArt1).btnAceptar.PerformClick())
+        tpv.btnBusqueda.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("BOCADILLO", tpv.lstTicket.Items(0).SubItems(1).Text)
+    End Sub
+
+    ' Trabajo 46: C. MANUAL del táctil añade la línea escrita en frmConManual, con el IVA elegido.
+    <Fact>
+    Public Sub ElTactilAñadeElConceptoManual()
+        VersionTPV = 6
+        Dim tpv = Abrir(Of TPV.frmTPVTactil)()
+        Respuestas.Responder(Of TPV.frmConManual)(Sub(d)
+                                                     d.txtCantidad.Text = "2"
+                                                     d.txtConcepto.Text = "PORTES"
+                                                     d.txtPrecio.Text = "3,5"
+                                                     d.btnAceptar.PerformClick()
+                                                 End Sub)
+        tpv.btnConManual.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim linea = tpv.lstTicket.Items(0)
+        Assert.Equal("PORTES", linea.SubItems(1).Text)
+        Assert.Equal("7,00", linea.SubItems(3).Text)
+        Assert.Equal(CDbl(Valor("SELECT TOP 1 Valor FROM TiposIVA ORDER BY Defecto DESC, Valor")), CDbl(linea.SubItems(9).Text))
     End Sub
 End Class

@@ -1,37 +1,54 @@
-' TPV de comercio (frmTPV y las ventanas que abre): los diálogos que corrigen la línea al añadir un
-' artículo, la devolución, el cierre y el crédito de clientes. Contra el sustituto de SQL Server con la
-' base TPVStandar y bajo Xvfb: el código del programa abre sus diálogos con ShowDialog y la prueba los
-' contesta, en orden, cuando aparecen (Respuestas).
+Imports System.IO
+
+' TPV de comercio (frmTPV y las ventanas que abre), trabajos 26-43: contra el sustituto de SQL Server con la base
+' TPVStandar y bajo Xvfb, en la demo del sector estándar (VersionTPV 1). El código del programa abre sus diálogos
+' con ShowDialog y la prueba los contesta, en orden, cuando aparecen (Respuestas). Todo sale del terminal 97:
+' tickets ___97…, movimientos y facturas Y__97…; el ticket pendiente T..9799000001 es del cliente 99998.
 Public Class TPVTests
     Implements IDisposable
 
-    Private ReadOnly Globales As Object() = {Comun.CodigoTerminal, Comun.VersionTPV, Comun.AlmacenDefecto, Comun.Ticket}
-    Private ReadOnly NTicket As String = "T" & Format(Now, "yy") & "01" & "99000001"
+    Private ReadOnly Globales As Object() = {Comun.CodigoTerminal, Comun.VersionTPV, Comun.TipoVersionTPV, Comun.VersionDemostrativa, Comun.AlmacenDefecto, Comun.CajaActual, Comun.Ticket, Comun.ImpresorasDef, Comun.ConfigTPV, Comun.CodigoCajon}
+    Private ReadOnly NTicket As String = "T" & Format(Now, "yy") & "97" & "99000001"
+    Private ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "tpv-comercio-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Abiertas As New List(Of Form)
-    Private FilaInicial As Integer
 
     Public Sub New()
         Preparar()
-        Comun.CodigoTerminal = "01"
+        Comun.CodigoTerminal = "97"
         Comun.VersionTPV = 1
+        Comun.TipoVersionTPV = 1
+        Comun.VersionDemostrativa = True
         Comun.AlmacenDefecto = "97"
-        FilaInicial = CInt(Valor("SELECT ISNULL(MAX(Fila), 0) FROM Movimientos"))
+        Comun.CajaActual = "T"
+        Comun.CodigoCajon = "01"
+        Comun.Ticket.Cajon = False : Comun.Ticket.Ticket = False : Comun.Ticket.Visor = False : Comun.Ticket.PDA = False
+        With Comun.Ticket ' los códigos del cajón que Form1 lee del registro (los de fábrica)
+            .CodCajon1 = "27" : .CodCajon2 = "112" : .CodCajon3 = "0" : .CodCajon4 = "50" : .CodCajon5 = "250"
+            .CodCajon6 = "255" : .CodCajon7 = "255" : .CodCajon8 = "255" : .CodCajon9 = "255" : .CodCajon10 = "0"
+        End With
+        Comun.ImpresorasDef.Tickets = "TICKETS"
+        Directory.CreateDirectory(Carpeta)
+        Environment.SetEnvironmentVariable("TPV_SPOOL", Carpeta)
         Borrar()
         Ejecutar("INSERT INTO Usuarios (Codigo, Nombre, Defecto) VALUES ('99', 'VENDEDOR DE PRUEBA', 1)")
         Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('97', 'ALMACEN 97')")
         Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('98', 'ALMACEN 98')")
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas) VALUES ('999901', 'CAMISA', '99990101', 10, 0, 21, 0, 1, 1, 1, 0)")
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas, GrupoTallas) VALUES ('999902', 'PANTALON', '99990202', 20, 0, 21, 0, 0, 0, 0, 1, '99')")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas) VALUES ('999901', 'CAMISA', '', '99990101', 10, 0, 21, 0, 1, 1, 1, 0)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas, GrupoTallas) VALUES ('999902', 'PANTALON', '', '99990202', 20, 0, 21, 0, 0, 0, 0, 1, '99')")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PVP1, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas) VALUES ('999903', 'CALCETINES', '', '99990303', 5, 4, 0, 16, 0, 0, 0, 0, 0)")
+        Ejecutar("INSERT INTO CodigosBarras (CodArticulo, CodigoBarras) VALUES ('999903', '99990399')")
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin) VALUES ('999901', '97', 5, 0)")
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin) VALUES ('999901', '98', 5, 0)")
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin, GrupoTallas, Talla) VALUES ('999902', '97', 5, 0, '99', 'M')")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin) VALUES ('999903', '97', 5, 0)")
         Ejecutar("INSERT INTO GruposTallas (Codigo, Nombre) VALUES ('99', 'TALLAS DE PRUEBA')")
         Ejecutar("INSERT INTO Tallas (Codigo, GrupoTallas, Descripcion) VALUES ('S', '99', 'PEQUEÑA')")
         Ejecutar("INSERT INTO Tallas (Codigo, GrupoTallas, Descripcion) VALUES ('M', '99', 'MEDIANA')")
-        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99998', 'CLIENTE DE PRUEBA')")
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, CIF, TarifaDefecto) VALUES ('99998', 'CLIENTE DE PRUEBA', 'B99999998', '1')")
+        Ejecutar("INSERT INTO SeriesFacturacion (Serie, IsVis) VALUES ('Y', 1)")
         Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Vendedor, Cliente, Descuento, TotalSinDescuento, Total, Cobrado, Pendiente, Estado) VALUES (@t, @f, '99', '99998', 0, 100, 100, 0, 100, 'P')")
-        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, CodArticulo, CodAlmacen, Cobrar, ValorIva, ValorRecargo) VALUES (@t, '01', 1, 'PANTALON DE PRUEBA', 100, 100, '999902', '97', 1, 21, 0)")
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, CodArticulo, CodAlmacen, GrupoTallas, Talla, Cobrar, ValorIva, ValorRecargo) VALUES (@t, '01', 1, 'PANTALON DE PRUEBA', 100, 100, '999902', '97', '99', 'M', 1, 21, 0)")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -40,24 +57,34 @@ Public Class TPVTests
             f.Dispose()
         Next
         Borrar()
-        Comun.CodigoTerminal = Globales(0) : Comun.VersionTPV = Globales(1) : Comun.AlmacenDefecto = Globales(2) : Comun.Ticket = Globales(3)
+        Comun.CodigoTerminal = Globales(0) : Comun.VersionTPV = Globales(1) : Comun.TipoVersionTPV = Globales(2) : Comun.VersionDemostrativa = Globales(3)
+        Comun.AlmacenDefecto = Globales(4) : Comun.CajaActual = Globales(5) : Comun.Ticket = Globales(6) : Comun.ImpresorasDef = Globales(7) : Comun.ConfigTPV = Globales(8) : Comun.CodigoCajon = Globales(9)
+        Directory.Delete(Carpeta, True)
     End Sub
 
     Private Sub Borrar()
-        Ejecutar("DELETE FROM Movimientos WHERE Ticket = @t OR (Fila > @fila AND Concepto IN ('CIERRE DE CAJA', 'SALIDA DEL SALDO EN CAJA', 'CAMBIO EN CAJA'))")
-        Ejecutar("DELETE FROM Tickets WHERE NTicket = @t")
-        Ejecutar("DELETE FROM CabTicket WHERE NTicket = @t")
+        For Each tabla As String In {"Tickets", "CabTicket", "TicketsAparc", "CabTicketAparc"}
+            Ejecutar("DELETE FROM " & tabla & " WHERE NTicket LIKE '___97%'")
+        Next
+        Ejecutar("DELETE FROM Movimientos WHERE CodTerminal = '97'")
+        Ejecutar("DELETE FROM Vencimientos WHERE NFactura LIKE 'Y__97%'")
+        Ejecutar("DELETE FROM DetalleFacturas WHERE Codigo LIKE 'Y__97%'")
+        Ejecutar("DELETE FROM Facturas WHERE Codigo LIKE 'Y__97%'")
+        Ejecutar("DELETE FROM SeriesFacturacion WHERE Serie = 'Y'")
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99998'")
         Ejecutar("DELETE FROM Tallas WHERE GrupoTallas = '99'")
         Ejecutar("DELETE FROM GruposTallas WHERE Codigo = '99'")
-        Ejecutar("DELETE FROM Stock WHERE CodArticulo IN ('999901', '999902')")
-        Ejecutar("DELETE FROM Articulos WHERE CodArticulo IN ('999901', '999902')")
+        Ejecutar("DELETE FROM ImagenesArt WHERE CodArticulo LIKE '99990_'")
+        Ejecutar("DELETE FROM PreciosArticulos WHERE CodArticulo LIKE '99990_'")
+        Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99990_'")
+        Ejecutar("DELETE FROM CodigosBarras WHERE CodArticulo LIKE '99990_'")
+        Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99990_'")
         Ejecutar("DELETE FROM Almacenes WHERE Codigo IN ('97', '98')")
         Ejecutar("DELETE FROM Usuarios WHERE Codigo = '99'")
     End Sub
 
     Private Function Valor(ByVal sql As String) As Object
-        Return Entorno.Valor(sql, "@t", NTicket, "@f", Now, "@fila", FilaInicial)
+        Return Entorno.Valor(sql, "@t", NTicket, "@f", Now)
     End Function
 
     Private Sub Ejecutar(ByVal sql As String)
@@ -68,6 +95,15 @@ Public Class TPVTests
         Return ventana.Controls.Find(nombre, True)(0)
     End Function
 
+    ' Mueve los mensajes hasta que se cumple la condición (los temporizadores de búsqueda de las ventanas).
+    Private Shared Sub Esperar(ByVal Condicion As Func(Of Boolean))
+        Dim Limite As Date = Now.AddSeconds(10)
+        While Not Condicion() AndAlso Now < Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
     Private Function Abrir(Of T As {Form, New})() As T
         Dim ventana As New T
         Abiertas.Add(ventana)
@@ -76,14 +112,80 @@ Public Class TPVTests
         Return ventana
     End Function
 
-    ' Escribe el código en TPV como el cajero y lo añade (Intro en txtBuscarCodigo pulsa AÑADIR).
+    ' Escribe el código en TPV como el cajero y lo añade (Intro en txtBuscarCodigo pulsa AÑADIR): la línea añadida.
     Private Shared Function AñadirArticulo(ByVal tpv As TPV.frmTPV, ByVal codigo As String) As DataGridViewRow
-        Ctl(tpv, "txtBuscarCodigo").Text = codigo
-        Ctl(tpv, "btnAñadir").PerformClick()
-        Return CType(Ctl(tpv, "lstTicket1"), DataGridView).Rows(0)
+        tpv.txtBuscarCodigo.Text = codigo
+        tpv.btnAñadir.PerformClick()
+        Return tpv.lstTicket1.Rows(tpv.lstTicket1.Rows.Count - 2)
     End Function
 
-#Region "Línea del ticket (trabajos 27 y 28)"
+    ' HACER VENTA (F5) y en frmVenta lo entregado en efectivo.
+    Private Sub Vender(ByVal tpv As TPV.frmTPV, ByVal efectivo As String)
+        Respuestas.Responder(Of TPV.frmVenta)(Sub(v)
+                                                  v.txtEfectivo.Text = efectivo
+                                                  v.btnAceptar.PerformClick()
+                                              End Sub)
+        tpv.btnVenta.PerformClick()
+        Assert.Empty(Respuestas)
+    End Sub
+
+    Private Function Lineas(ByVal tpv As TPV.frmTPV) As String()
+        Return (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select CStr(f.Cells("cConcepto1").Value)).ToArray
+    End Function
+
+#Region "Venta (trabajos 26, 27 y 30)"
+    ' Por código de barras y por código de barras adicional; la segunda línea NO COBRAR. La venta escribe cabecera,
+    ' líneas (la no cobrada con Cobrar 0), el cobro en efectivo sin el cambio y resta el stock de las dos.
+    <Fact>
+    Public Sub LaVentaEscribeTicketLineasCobroYStock()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        AñadirArticulo(tpv, "99990303")
+        tpv.lstTicket1.CurrentCell = AñadirArticulo(tpv, "99990399").Cells("cConcepto1")
+        tpv.btnNoCobrar.PerformClick()
+        Assert.Equal("5,00", tpv.lbTotalImporte.Text)
+        Vender(tpv, "20")
+        Dim cab As DataRow = Leer("SELECT * FROM CabTicket WHERE NTicket LIKE 'T__97000%'").Rows(0)
+        Assert.Equal(5D, CDec(cab("Total")))
+        Assert.Equal(15D, CDec(cab("Cambio")))
+        Assert.Equal("C", cab("Estado"))
+        Assert.Equal("99", cab("Vendedor"))
+        Dim lin As DataTable = Leer("SELECT Cobrar, BaseImp, CuotaIva FROM Tickets WHERE NTicket = @n ORDER BY Indice", "@n", cab("NTicket"))
+        Assert.Equal({True, False}, (From f As DataRow In lin.Rows Select CBool(f("Cobrar"))).ToArray)
+        Assert.Equal(4.310345D, CDec(lin.Rows(0)("BaseImp")))
+        Dim mov As DataRow = Leer("SELECT Operacion, Saldo, Pago FROM Movimientos WHERE Ticket = @n", "@n", cab("NTicket")).Rows(0)
+        Assert.Equal({"4", "5", "1"}, {CStr(mov("Operacion")), CStr(CDec(mov("Saldo"))), CStr(mov("Pago"))})
+        Assert.Equal(3D, CDec(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999903'")))
+        Assert.Empty(Lineas(tpv))
+    End Sub
+
+    ' BUSCAR (F9): el artículo elegido en frmBusArt1 entra en el ticket.
+    <Fact>
+    Public Sub ElArticuloBuscadoEntraEnElTicket()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.frmBusArt1)(Sub(b)
+                                                    b.txtArticulo.Text = "CALCETI"
+                                                    Esperar(Function() b.Tabla.Items.Count > 0)
+                                                    b.btnAceptar.PerformClick()
+                                                End Sub)
+        tpv.btnBusqueda.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal({"CALCETINES"}, Lineas(tpv))
+    End Sub
+#End Region
+
+    ' Joyería (VersionTPV 4): el código propio de una línea de precios pone su precio, su IVA y su código de precio.
+    <Fact>
+    Public Sub ElCodigoPropioPoneElPrecioDeSuLinea()
+        Comun.VersionTPV = 4
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas, UsarPrecios) VALUES ('999904', 'ANILLO', '', '', 0, 0, 16, 0, 0, 0, 0, 0, 1)")
+        Ejecutar("INSERT INTO PreciosArticulos (CodArticulo, Indice, CodPropio, PVP, TipoIvaVenta, BaseImpVenta) VALUES ('999904', 1, 'AN1', 116, 16, 100)")
+        Ejecutar("INSERT INTO PreciosArticulos (CodArticulo, Indice, CodPropio, PVP, TipoIvaVenta, BaseImpVenta) VALUES ('999904', 2, 'AN2', 290, 16, 250)")
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Dim linea = AñadirArticulo(tpv, "an2")
+        Assert.Equal({"ANILLO", "290,00", "290,00", "0,00", "AN2", "16"}, {linea.Cells("cConcepto1").Value, linea.Cells("cPVP1").Value, linea.Cells("cPrecio1").Value, CStr(linea.Cells("cDto1").Value), linea.Cells("cCodPrecio1").Value, CStr(linea.Cells("cValorIVA1").Value)})
+    End Sub
+
+#Region "Línea del ticket (trabajos 27-29)"
     ' El artículo pide cantidad, precio y descripción: la línea lleva lo escrito; DEVOLUCIÓN la hace negativa.
     <Fact>
     Public Sub UnArticuloQuePideCantidadPrecioYDescripcionEntraConLoEscrito()
@@ -143,9 +245,96 @@ Public Class TPVTests
         Assert.Equal({"M", "S"}, tallas)
         Assert.Equal("S", linea.Cells("cTalla1").Value)
     End Sub
+
+    ' C. MANUAL (May+F3): la línea lleva la cantidad, el concepto, el precio y el IVA elegido.
+    <Fact>
+    Public Sub UnConceptoManualEntraConSuIva()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Dim iva As String = ""
+        Respuestas.Responder(Of TPV.frmConManual)(Sub(m)
+                                                      m.txtCantidad.Text = "2"
+                                                      m.txtConcepto.Text = "ARREGLO"
+                                                      m.txtPrecio.Text = "3,5"
+                                                      m.cmbTipoIVA.SelectedIndex = m.cmbTipoIVA.Items.Count - 1
+                                                      iva = Valor("SELECT Valor FROM TiposIVA WHERE Descripcion = '" & m.cmbTipoIVA.Text & "'").ToString
+                                                      m.btnAceptar.PerformClick()
+                                                  End Sub)
+        tpv.btnConManual.PerformClick()
+        Dim linea = tpv.lstTicket1.Rows(0)
+        Assert.Equal({"2", "ARREGLO", "3,50", "7,00", CStr(CDec(iva))}, {CStr(linea.Cells("cCantidad1").Value), linea.Cells("cConcepto1").Value, linea.Cells("cPVP1").Value, linea.Cells("cImporte1").Value, CStr(linea.Cells("cValorIVA1").Value)})
+    End Sub
+#End Region
+
+#Region "Aparcar y vendedores (trabajos 31 y 32)"
+    ' APARCAR guarda el ticket y deja la pantalla vacía; RECUPERAR lo devuelve y lo quita de los aparcados.
+    <Fact>
+    Public Sub ElTicketAparcadoSeRecupera()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        AñadirArticulo(tpv, "99990303")
+        tpv.btnAparcar.PerformClick()
+        Assert.Empty(Lineas(tpv))
+        Assert.Equal("CALCETINES", Valor("SELECT Concepto FROM TicketsAparc WHERE NTicket LIKE '___97%'"))
+        Respuestas.Responder(Of TPV.dlgAparcados)(Sub(a)
+                                                      a.Tabla.Items(0).Selected = True
+                                                      a.btnDesaparcar.PerformClick()
+                                                  End Sub)
+        tpv.btnDesAparcar.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal({"CALCETINES"}, Lineas(tpv))
+        Assert.Equal("5,00", tpv.lbTotalImporte.Text)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketAparc WHERE NTicket LIKE '___97%'")))
+    End Sub
+
+    ' VENDEDOR (F1): cada vendedor conserva su ticket abierto, también cuando lo ha vaciado.
+    <Fact>
+    Public Sub CadaVendedorConservaSuTicket()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Dim Cambiar = Sub(codigo As String)
+                          Respuestas.Responder(Of TPV.frmVendedor)(Sub(v)
+                                                                       For Each i As ListViewItem In v.lstVendedores.Items
+                                                                           i.Selected = (i.Text = codigo)
+                                                                       Next
+                                                                       v.btnAceptar.PerformClick()
+                                                                   End Sub)
+                          tpv.btnVendedor.PerformClick()
+                      End Sub
+        AñadirArticulo(tpv, "99990303")
+        Cambiar("01")
+        Assert.Empty(Lineas(tpv))
+        Cambiar("99")
+        Assert.Equal({"CALCETINES"}, Lineas(tpv))
+        tpv.btnCanVenta.PerformClick()
+        Cambiar("01")
+        Cambiar("99")
+        Assert.Empty(Respuestas)
+        Assert.Empty(Lineas(tpv))
+    End Sub
 #End Region
 
 #Region "Devolución (trabajo 33)"
+    ' DEVOLUC. desde el TPV: el ticket del cliente se devuelve entero en efectivo; queda el ticket D, su
+    ' movimiento de devolución y el stock vuelve a la talla.
+    <Fact>
+    Public Sub LaDevolucionEscribeSuTicketSuMovimientoYElStock()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.frmDevolucion)(Sub(d)
+                                                       d.txtNTicket.Text = "99000001"
+                                                       d.btnPasaTodo.PerformClick()
+                                                       d.opDevolucion.Checked = True
+                                                       d.btnAceptar.PerformClick()
+                                                   End Sub)
+        Respuestas.Responder(DialogResult.Yes)
+        Respuestas.Responder(Of TPV.dlgGenerarDevolucion)(Sub(g) g.btnAceptar.PerformClick())
+        tpv.btnDevolucion.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim cab As DataRow = Leer("SELECT * FROM CabTicket WHERE NTicket LIKE 'D__97%'").Rows(0)
+        Assert.Equal({"-100", NTicket, "99998", "C"}, {CStr(CDec(cab("Total"))), cab("NTicketOriginal"), cab("Cliente"), cab("Estado")})
+        Assert.Equal("PANTALON DE PRUEBA", Valor("SELECT Concepto FROM Tickets WHERE NTicket LIKE 'D__97%'"))
+        Assert.Equal(100D, CDec(Valor("SELECT Saldo FROM Movimientos WHERE Operacion = '5' AND CodTerminal = '97'")))
+        Assert.Equal(6D, CDec(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999902' AND Talla = 'M'")))
+        Assert.Empty(Lineas(tpv))
+    End Sub
+
     ' BUSCAR TICKET: un concepto de sus líneas encuentra el ticket y la devolución lo carga.
     <Fact>
     Public Sub UnConceptoEncuentraElTicketQueSeDevuelve()
@@ -181,7 +370,50 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Cierre de caja (trabajo 36)"
+#Region "Caja: movimientos, cajón y cierre (trabajos 34-36)"
+    ' MOVIMIENTOS (May+F9): una salida de caja queda como operación 1 con su concepto e importe.
+    <Fact>
+    Public Sub UnaSalidaDeCajaQuedaEnMovimientos()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.frmMovimientos)(Sub(m)
+                                                        m.opSalida.Checked = True
+                                                        m.txtMovimiento.Text = "PAGO A PROVEEDOR"
+                                                        m.txtImporte.Text = "12,5"
+                                                        m.Button1.PerformClick()
+                                                    End Sub)
+        tpv.btnMovimientos.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim mov As DataRow = Leer("SELECT Operacion, Saldo, CodVendedor FROM Movimientos WHERE CodTerminal = '97' AND Concepto = 'PAGO A PROVEEDOR'").Rows(0)
+        Assert.Equal({"1", "12,5", "99"}, {CStr(mov("Operacion")), CStr(CDec(mov("Saldo"))), CStr(mov("CodVendedor"))})
+    End Sub
+
+    ' ABR. CAJÓN (Alt+B): los códigos del cajón van a la impresora de tickets y la apertura queda anotada.
+    <Fact>
+    Public Sub AbrirElCajonLoAnotaYLoManda()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        tpv.btnAbrirCajon.PerformClick()
+        Dim Trabajo As String = Assert.Single(Directory.GetFiles(Path.Combine(Carpeta, "TICKETS")))
+        Assert.Equal(New Byte() {27, 112, 0, 50, 250, 255, 255, 255, 255, 0}, File.ReadAllBytes(Trabajo))
+        Assert.Equal("6", CStr(Valor("SELECT Operacion FROM Movimientos WHERE CodTerminal = '97' AND Concepto = 'ABRIR CAJON'")))
+    End Sub
+
+    ' CIERRE sin caja a cero, impreso como ticket: el saldo (ventas + entradas) se imprime y queda en la operación 3.
+    <Fact>
+    Public Sub ElCierreImpresoEnTicketLlevaElSaldo()
+        Comun.Ticket.CajaACeroCierre = False
+        Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Concepto, Fecha, CodVendedor, Saldo, CodTerminal, CodCajon, Caja, Estado, Pago) VALUES ('4', @t, 'COBRO TICKET', @f, '99', 10, '97', '01', 'T', 'C', 1)")
+        Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Concepto, Fecha, CodVendedor, Saldo, CodTerminal, CodCajon, Caja, Estado, Pago) VALUES ('2', '', 'FONDO', @f, '99', 5, '97', '01', 'T', 'C', 0)")
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.frmCierre)(Sub(c) c.btnAceptar.PerformClick())
+        Respuestas.Responder(DialogResult.Yes, DialogResult.Yes)
+        Respuestas.Responder(Of TPV.dlgImpCierre)(Sub(i) i.btnTicket.PerformClick())
+        tpv.btnCierre.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim Texto As String = File.ReadAllText(Assert.Single(Directory.GetFiles(Path.Combine(Carpeta, "TICKETS"))))
+        Assert.Contains("SALDO ACTUAL:       " & "15,00".PadLeft(15), Texto)
+        Assert.Equal(15D, CDec(Valor("SELECT Saldo FROM Movimientos WHERE CodTerminal = '97' AND Operacion = '3'")))
+    End Sub
+
     ' Con caja a cero y pantalla de cambio, el cambio escrito es el que vuelve a entrar en caja.
     <Fact>
     Public Sub ElCierreDejaEnCajaElCambioIndicado()
@@ -197,7 +429,135 @@ Public Class TPVTests
         Respuestas.Responder("MessageBoxForm", Sub(d) d.DialogResult = DialogResult.No)
         Ctl(tpv, "btnCierre").PerformClick()
         Assert.Empty(Respuestas)
-        Assert.Equal(50D, CDec(Valor("SELECT Saldo FROM Movimientos WHERE Fila > @fila AND Operacion = '2' AND Concepto = 'CAMBIO EN CAJA'")))
+        Assert.Equal(50D, CDec(Valor("SELECT Saldo FROM Movimientos WHERE CodTerminal = '97' AND Operacion = '2' AND Concepto = 'CAMBIO EN CAJA'")))
+    End Sub
+#End Region
+
+#Region "Tickets del día, facturas y cliente (trabajos 37-39 y 41)"
+    ' TICKETS (May+F7), ANULAR: el ticket desaparece con sus líneas y movimientos y el stock vuelve.
+    <Fact>
+    Public Sub AnularUnTicketDelDiaDevuelveElStock()
+        Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Concepto, Fecha, CodVendedor, Saldo, CodTerminal, CodCajon, Caja, Estado, Pago) VALUES ('4', @t, 'COBRO TICKET', @f, '99', 100, '97', '01', 'T', 'C', 1)")
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.dlgTickets)(Sub(d)
+                                                    For Each i As ListViewItem In d.Tabla.Items
+                                                        i.Selected = (i.SubItems(1).Text = NTicket)
+                                                    Next
+                                                    d.btnAnular.PerformClick()
+                                                    d.btnCancelar.PerformClick()
+                                                End Sub)
+        Respuestas.Responder(DialogResult.Yes)
+        tpv.btnTickets.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicket WHERE NTicket = @t")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Tickets WHERE NTicket = @t")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Movimientos WHERE Ticket = @t")))
+        Assert.Equal(6D, CDec(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999902' AND Talla = 'M'")))
+    End Sub
+
+    ' HACER FACTURA (May+F6): la ventana de factura llega con las líneas del ticket; guardada, el ticket se vacía.
+    <Fact>
+    Public Sub ElTicketSeConvierteEnFactura()
+        Comun.ConfigTPV.IvaUnico = False
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        AñadirArticulo(tpv, "99990303")
+        Respuestas.Responder("dlgNuevaFacturaDesgloseIVA", Sub(f)
+                                                               Ctl(f, "txtNCliente").Text = "99998"
+                                                               Ctl(f, "cmbSerie").SelectedIndex = Ctl(f, "cmbSerie").FindStringExact("Y")
+                                                               Respuestas.Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, recibos
+                                                               PulsarBoton(Ctl(f, "Barra"), 5)
+                                                               PulsarBoton(Ctl(f, "Barra"), 1)
+                                                           End Sub)
+        tpv.btnFactura.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim cab As DataRow = Leer("SELECT Codigo, Cliente, Total FROM Facturas WHERE Codigo LIKE 'Y__97%'").Rows(0)
+        Assert.Equal({"99998", "5"}, {CStr(cab("Cliente")), CStr(CDec(cab("Total")))})
+        Assert.Equal("CALCETINES", Valor("SELECT Concepto FROM DetalleFacturas WHERE Codigo = '" & CStr(cab("Codigo")) & "'"))
+        Assert.Empty(Lineas(tpv))
+    End Sub
+
+    ' BUSCAR FACTURA (May+F4): la factura encontrada se abre en su ventana.
+    <Fact>
+    Public Sub LaFacturaBuscadaSeAbre()
+        Dim codigo As String = "Y" & Format(Now, "yy") & "9700001"
+        Entorno.Ejecutar("INSERT INTO Facturas (Codigo, Fecha, Cliente, BaseImponible, IVA, CuotaIVA, Total) VALUES (@c, @f, '99998', 10, 21, 2.1, 12.1)", "@c", codigo, "@f", Now.Date)
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Dim abierta As String = ""
+        Respuestas.Responder(Of TPV.dlgBuscarFactura2)(Sub(b)
+                                                           b.cmbSerie.SelectedIndex = b.cmbSerie.FindStringExact("Y")
+                                                           Esperar(Function() b.Tabla.Items.Count > 0)
+                                                           b.Tabla.Items(0).Selected = True
+                                                           PulsarBoton(b.BarraBuscarFac, 3)
+                                                           b.Close()
+                                                       End Sub)
+        Respuestas.Responder("dlgNuevaFactura", Sub(f)
+                                                    abierta = Ctl(f, "txtNCliente").Text
+                                                    f.Close()
+                                                End Sub)
+        tpv.btnBuscarFac.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("99998", abierta)
+    End Sub
+
+    ' CLIENTE: el cliente elegido queda en el ticket y sus artículos van a su tarifa (PVP1).
+    <Fact>
+    Public Sub ElClienteDelTicketPoneSuTarifa()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
+                                                          b.txtNCliente.Text = "99998"
+                                                          Esperar(Function() b.Tabla.Items.Count > 0)
+                                                          b.Tabla.Items(0).Selected = True
+                                                          PulsarBoton(b.BarraBuscarCli, 3)
+                                                      End Sub)
+        tpv.btnCliente.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("CLIENTE:CLIENTE DE PRUEBA", tpv.btnCliente.Text)
+        Assert.Equal("4,00", AñadirArticulo(tpv, "99990303").Cells("cPVP1").Value)
+    End Sub
+#End Region
+
+#Region "Serie, stock e imagen (trabajos 42 y 43)"
+    ' SERIE CAJA: con la serie R el número del ticket siguiente empieza por R.
+    <Fact>
+    Public Sub LaSerieRCambiaElNumeroDeTicket()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.dlgCajaActualPubs)(Sub(c)
+                                                           GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c.lblCajaR, {EventArgs.Empty})
+                                                           c.btnAceptar.PerformClick()
+                                                       End Sub)
+        tpv.btnSerie.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("VENTA Nº: R" & Format(Now, "yy") & "9700000001", tpv.lbNTicket.Text)
+    End Sub
+
+    ' Tallas (VersionTPV 2): VER STOCK da el stock de cada talla; IMAGEN muestra la foto del artículo.
+    <Fact>
+    Public Sub ElStockPorTallasYLaImagenDelArticulo()
+        Comun.VersionTPV = 2
+        Using foto As New Bitmap(40, 20), datos As New MemoryStream
+            foto.Save(datos, Imaging.ImageFormat.Png)
+            Entorno.Ejecutar("INSERT INTO ImagenesArt (CodArticulo, Imagen) VALUES ('999902', @i)", "@i", datos.ToArray)
+        End Using
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder("dlgIndicarTalla", Sub(d)
+                                                    Ctl(d, "Tabla").Items(0).Selected = True
+                                                    Ctl(d, "btnAceptar").PerformClick()
+                                                End Sub)
+        AñadirArticulo(tpv, "99990202")
+        Dim stock As New List(Of String), imagen As Image = Nothing
+        Respuestas.Responder(Of TPV.dlgStockTallas)(Sub(s)
+                                                        stock.AddRange(From i As ListViewItem In s.Tabla.Items Select i.Text & "=" & i.SubItems(2).Text)
+                                                        s.Close()
+                                                    End Sub)
+        Respuestas.Responder(Of TPV.dlgVerImagen)(Sub(v)
+                                                      imagen = v.Imagen.Image
+                                                      v.Close()
+                                                  End Sub)
+        tpv.btnStockTallas.PerformClick()
+        tpv.btnImagenArticulo.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal({"M=5", "S=0"}, stock)
+        Assert.NotNull(imagen)
     End Sub
 #End Region
 

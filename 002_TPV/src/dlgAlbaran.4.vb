@@ -169,12 +169,12 @@ Partial Public Class dlgAlbaran
                 ' The warehouse code is the first two characters of the combo text, and the stock
                 ' row is matched on lblArticulo, not on the typed code.
                 ConsultaSQL("Select cantidadMin,cantidad from stock where codArticulo='" & Replace(dlgAux.lblArticulo.Text, "'", "''") & "' and codAlmacen='" & Replace(Microsoft.VisualBasic.Left(dlgAux.cmbAlmacen.Text, 2), "'", "''") & "'", Dtslocal)
-                If Dtslocal.Tables(0).Rows.Count > 0 Then
+                If Dtslocal.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(Dtslocal.Tables(0).Rows(0).Item("CantidadMin")) Then
                     ' The warning fires when the stock left after this line would fall below the
                     ' minimum. For example, with Cantidad 10, CantidadMin 5 and 6 units entered,
                     ' 10 - 6 = 4 is under 5, so it warns. The message shows the quantity before
                     ' subtracting. The line is still added, and with no stock row for this article
-                    ' and warehouse there is no warning.
+                    ' and warehouse, or no minimum set, there is no warning.
                     If Dtslocal.Tables(0).Rows(0).Item("CantidadMin") > CDbl(Dtslocal.Tables(0).Rows(0).Item("Cantidad") - TextoNumerico(dlgAux.txtCantidad.Text)) Then
                         MsgBox("Atencion, el stock es inferior al mínimo configurado" & vbNewLine & "Cantidad actual: " & Dtslocal.Tables(0).Rows(0).Item("Cantidad") & vbNewLine & "Cantidad minima: " & Dtslocal.Tables(0).Rows(0).Item("CantidadMin"), vbInformation)
                     End If

@@ -263,9 +263,9 @@ Public Class dlgEstadistVenta
                    & "ISNULL(Familias.Familia, '<Sin Familia>') AS NomFamilia, " _
                    & "ISNULL(Articulos.CodigoMarca, '')  AS CodMarca, ISNULL(Marcas.Marca, " _
                    & "'<Sin Marca>') AS NomMarca, Articulos.CosteR AS Coste,  SUM(DetalleFacturas.Importe * (1 + " _
-                   & "ISNULL(Articulos.Impuestos, 16))) AS ImporteIva, PreciosEnvases.CodEnvase, " _
+                   & "ISNULL(Articulos.Impuestos, 16) / 100)) AS ImporteIva, PreciosEnvases.CodEnvase, " _
                    & "Envases.Descripcion,  PreciosEnvases.baseimpcompra " _
-                   & "FROM DetalleFacturas INNER JOIN " _
+                   & "FROM DetalleFacturas LEFT OUTER JOIN " _
                    & "Envases ON DetalleFacturas.CodEnvase = Envases.CodEnvase AND " _
                    & "DetalleFacturas.CodArticulo = Envases.CodArticulo LEFT OUTER JOIN " _
                    & "PreciosEnvases ON DetalleFacturas.CodArticulo = PreciosEnvases.CodArticulo AND  " _
@@ -285,9 +285,9 @@ Public Class dlgEstadistVenta
                    & "ISNULL(Articulos.CodigoFam, '') AS CodFamilia, ISNULL(Familias.Familia, '<Sin Familia>')  AS NomFamilia, " _
                    & "ISNULL(Articulos.CodigoMarca, '') AS CodMarca, ISNULL(Marcas.Marca, " _
                    & "'<Sin Marca>') AS NomMarca, Articulos.CosteR AS Coste,  SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe * (1 + " _
-                   & "ISNULL(Articulos.Impuestos, 16))) AS ImporteIva, PreciosEnvases.CodEnvase,  " _
+                   & "ISNULL(Articulos.Impuestos, 16) / 100)) AS ImporteIva, PreciosEnvases.CodEnvase,  " _
                    & "Envases.Descripcion, PreciosEnvases.baseimpcompra " _
-                   & "FROM " & DataBaseTPV2 & "..DetalleFacturas INNER JOIN " _
+                   & "FROM " & DataBaseTPV2 & "..DetalleFacturas LEFT OUTER JOIN " _
                    & "Envases ON " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo = Envases.CodArticulo AND  " _
                    & DataBaseTPV2 & "..DetalleFacturas.CodEnvase = Envases.CodEnvase LEFT OUTER JOIN " _
                    & "PreciosEnvases ON " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo = PreciosEnvases.CodArticulo AND " _

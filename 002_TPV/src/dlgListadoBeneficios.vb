@@ -204,7 +204,7 @@ Public Class dlgListadoBeneficios
              "SUM(((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * (Tickets.PVP * (1-(cabticket.descuento/100)) ))/((isnull(Articulos.Impuestos,18)/100) + 1)) AS Importe," & _
              "SUM(((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * (Tickets.PVP * (1-(cabticket.descuento/100)))))  AS ImporteConIVA, " & _
              "isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca,Tickets.Talla,Tickets.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
-             IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor,sum(Articulos.Coster*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as coste,sum(Articulos.Coste*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as costeConIVA ") & _
+             IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as coste,sum(Articulos.Coste*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as costeConIVA " & _
              "FROM Tickets LEFT OUTER JOIN " & _
              "Articulos ON Tickets.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
              "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN CabTicket ON Tickets.NTicket = CabTicket.NTicket " & CodNProv & _
@@ -212,7 +212,7 @@ Public Class dlgListadoBeneficios
       'TAQUILLA
       SqlTPV2 = "SELECT DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre,SUM(DetalleFacturas.Cantidad) AS Cantidad,SUM(DetalleFacturas.Importe) AS Importe,SUM(DetalleFacturas.Importe * (1+(Facturas.IVA/100))) AS ImporteConIVA, " & _
                 " isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca,DetalleFacturas.Talla,DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
-                IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor,sum(Articulos.Coster*DetalleFacturas.cantidad) as coste,sum(Articulos.Coste*DetalleFacturas.cantidad) as costeConIVA ") & _
+                IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*DetalleFacturas.cantidad) as coste,sum(Articulos.Coste*DetalleFacturas.cantidad) as costeConIVA " & _
                 "FROM DetalleFacturas LEFT OUTER JOIN " & _
                 "Articulos ON DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
@@ -225,7 +225,7 @@ Public Class dlgListadoBeneficios
       ' stamped at midnight of that next day also matches.
       SqlTicket = "SELECT " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Cantidad) AS Cantidad,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe) AS Importe,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe * (1+(" & DataBaseTPV2 & "..Facturas.IVA/100))) AS ImporteConIVA, " & _
                   " isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca," & DataBaseTPV2 & "..DetalleFacturas.Talla," & DataBaseTPV2 & "..DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
-                  IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor,sum(Articulos.Coster*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as coste ,sum(Articulos.Coste*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as costeConIVA ") & _
+                  IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as coste ,sum(Articulos.Coste*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as costeConIVA " & _
                   "FROM " & DataBaseTPV2 & "..DetalleFacturas LEFT OUTER JOIN " & _
                   "Articulos ON " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                   "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
@@ -240,7 +240,7 @@ Public Class dlgListadoBeneficios
             "SUM(((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * (Tickets.PVP * (1-(cabticket.descuento/100)) ))/((isnull(Articulos.Impuestos,18)/100) + 1)) AS Importe," & _
             "SUM(((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * (Tickets.PVP * (1-(cabticket.descuento/100)))))  AS ImporteConIVA, " & _
             "isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca,Tickets.Talla,Tickets.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
-            IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor,sum(Articulos.Coster*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as coste,sum(Articulos.Coste*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as costeConIVA ") & _
+            IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as coste,sum(Articulos.Coste*(CASE LEFT(Tickets.NTicket, 1) WHEN 'D' THEN ((- 1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) as costeConIVA " & _
             "FROM Tickets LEFT OUTER JOIN Articulos ON Tickets.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
             "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
             "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN CabTicket ON Tickets.NTicket = CabTicket.NTicket " & CodNProv & _
@@ -248,7 +248,7 @@ Public Class dlgListadoBeneficios
       'TPV2
       SqlTPV2 = "SELECT DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre,SUM(DetalleFacturas.Cantidad) AS Cantidad,SUM(DetalleFacturas.Importe) AS Importe,SUM(DetalleFacturas.Importe * (1+(Facturas.IVA/100))) AS ImporteConIVA, " & _
                 " isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca,DetalleFacturas.Talla,DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
-                IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor,sum(Articulos.Coster*DetalleFacturas.cantidad) as coste,sum(Articulos.Coste*DetalleFacturas.cantidad) as costeConIVA ") & _
+                IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*DetalleFacturas.cantidad) as coste,sum(Articulos.Coste*DetalleFacturas.cantidad) as costeConIVA " & _
                 "FROM DetalleFacturas LEFT OUTER JOIN Articulos ON DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
                 "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN Facturas ON DetalleFacturas.Codigo = Facturas.Codigo " & CodNProv & _
@@ -257,7 +257,7 @@ Public Class dlgListadoBeneficios
       'TPV2
       SqlTicket = "SELECT " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Cantidad) AS Cantidad,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe) AS Importe,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe * (1+(" & DataBaseTPV2 & "..Facturas.IVA/100))) AS ImporteConIVA, " & _
                   " isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca," & DataBaseTPV2 & "..DetalleFacturas.Talla," & DataBaseTPV2 & "..DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
-                  IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor,sum(Articulos.Coster*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as coste ,sum(Articulos.Coste*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as costeConIVA ") & _
+                  IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as coste ,sum(Articulos.Coste*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as costeConIVA " & _
                   "FROM " & DataBaseTPV2 & "..DetalleFacturas LEFT OUTER JOIN " & _
                   "Articulos ON " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                   "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN " & _
@@ -304,12 +304,8 @@ Public Class dlgListadoBeneficios
     If cbFamilias.SelectedIndex <= 0 Then
       condiFamilia = ""
     Else
-      'Aqui comprobamos si el nomnbre de la familia es numerico para poner dos o seis caracteres
-      If IsNumeric(Mid(cbFamilias.SelectedItem, 1, 6)) Then
-        condiFamilia = " AND Articulos.CodigoFam like '" & Replace(Mid(cbFamilias.SelectedItem, 1, 6), "'", "''") & "'"
-      Else
-        condiFamilia = " AND Articulos.CodigoFam like '" & Replace(Mid(cbFamilias.SelectedItem, 1, 2), "'", "''") & "'"
-      End If
+      'El código de la familia es lo que va antes de " - "
+      condiFamilia = " AND Articulos.CodigoFam like '" & Replace(Split(cbFamilias.SelectedItem, " - ")(0), "'", "''") & "'"
     End If
 
     'Comprobamos si se ha seleccionao algun tipo de Sexo

@@ -116,13 +116,8 @@ Public Class dlgListadoStock
         If cbFamilias.SelectedIndex <= 0 Then
             txFiltro = txFiltro + ""
         Else
-            ' Family codes are read as 6 characters when those are numeric, otherwise as the first
-            ' 2.
-            If IsNumeric(Mid(cbFamilias.SelectedItem, 1, 6)) Then
-                txFiltro = txFiltro + " AND Articulos.CodigoFam like '" + Mid(cbFamilias.SelectedItem, 1, 6) + "'"
-            Else
-                txFiltro = txFiltro + " AND Articulos.CodigoFam like '" + Mid(cbFamilias.SelectedItem, 1, 2) + "'"
-            End If
+            ' The family code is what comes before " - " in the item.
+            txFiltro = txFiltro + " AND Articulos.CodigoFam like '" + Split(cbFamilias.SelectedItem, " - ")(0) + "'"
         End If
 
         If cbMarcas.SelectedIndex <= 0 Then

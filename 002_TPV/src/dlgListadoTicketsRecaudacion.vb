@@ -199,7 +199,7 @@ Partial Public Class dlgListadoTicketsRecaudacion
             TotalCobrado = IIf(ExtraeCampo(objRs.Item("Cobrar"), True, "dd/MM/yy"), IIf(Mid(ExtraeCampo(objRs.Item("NTicket"), "", "dd/MM/yy"), 1, 1) = "D", -1, 1) * ExtraeCampo(objRs.Item("TotalSinDescuento"), 0, "dd/MM/yy"), 0)
             BaseImp = IIf(ExtraeCampo(objRs.Item("Cobrar"), True, "dd/MM/yy"), IIf(Mid(ExtraeCampo(objRs.Item("NTicket"), "", "dd/MM/yy"), 1, 1) = "D", -1, 1) * ExtraeCampo(objRs.Item("BaseImp"), 0, "dd/MM/yy"), 0)
             CuotaIva = IIf(ExtraeCampo(objRs.Item("Cobrar"), True, "dd/MM/yy"), IIf(Mid(ExtraeCampo(objRs.Item("NTicket"), "", "dd/MM/yy"), 1, 1) = "D", -1, 1) * ExtraeCampo(objRs.Item("CuotaIva"), 0, "dd/MM/yy"), 0)
-            TotalTicket = ExtraeCampo(objRs.Item("TotalTicket"), 0, "dd/MM/yy")
+            TotalTicket = IIf(Mid(ExtraeCampo(objRs.Item("NTicket"), "", "dd/MM/yy"), 1, 1) = "D", -1, 1) * ExtraeCampo(objRs.Item("TotalTicket"), 0, "dd/MM/yy")
             ImpuestosTicket = ExtraeCampo(objRs.Item("ValorIva"), 0, "dd/MM/yy")
             RecargoTicket = ExtraeCampo(objRs.Item("ValorRecargo"), 0, "dd/MM/yy")
             TotalEfectivoLinea = 0

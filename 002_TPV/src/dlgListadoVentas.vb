@@ -193,7 +193,7 @@ Public Class dlgListadoVentas
         ' BETWEEN.
         SQL = "SELECT Tickets.CodArticulo AS CodArticulo,Articulos.Nombre" & _
                 IIf(VersionTPV = 3, " + ' ' + isnull(Envases.CodEnvase,'')", "") & _
-                ",SUM((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) AS Cantidad," & _
+                " AS Nombre,SUM((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) AS Cantidad," & _
                 "SUM(((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * case when cobrar=1 then  Tickets.PVP else 0 end)) AS Importe, " & _
                 "isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca " & _
                 "FROM Tickets LEFT OUTER JOIN Articulos ON Tickets.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
@@ -205,7 +205,7 @@ Public Class dlgListadoVentas
         ' Invoice lines are summed as stored, with no sign change.
         SQL2 = "SELECT DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre" & _
                 IIf(VersionTPV = 3, " + ' ' + isnull(Envases.CodEnvase,'')", "") & _
-                ",SUM(DetalleFacturas.Cantidad) AS Cantidad,SUM(DetalleFacturas.Importe) AS Importe, " & _
+                " AS Nombre,SUM(DetalleFacturas.Cantidad) AS Cantidad,SUM(DetalleFacturas.Importe) AS Importe, " & _
                 "isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca " & _
                 "FROM DetalleFacturas LEFT OUTER JOIN Articulos ON DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _

@@ -507,6 +507,7 @@ Public Class dlgVencimCompra
         dgVencimientos.Rows.Item(fila).Cells(cVencimTotal.Name).Value = IIf(dlg.FechaCobro = "", dlg.ImporteVto, dlg.CantidadCobrada)
         dgVencimientos.Rows.Item(fila).Cells(cFCobro.Name).Value = IIf(dlg.FechaCobro <> "", dlg.dtFechaCobro.Value, DBNull.Value)
         dgVencimientos.Rows.Item(fila).DefaultCellStyle.BackColor = IIf(dlg.FechaCobro <> "", Color.LightGreen, Color.LightCoral)
+        CalcularTotales()
 
     End Sub
 

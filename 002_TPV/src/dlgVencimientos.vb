@@ -693,6 +693,7 @@ Public Class dlgVencimientos
         Me.dgVencimientos.Rows(Fila).Cells(cVencimTotal.Name).Value = IIf(NuevoDlg.FechaCobro = "", NuevoDlg.ImporteVto, NuevoDlg.CantidadCobrada)
         Me.dgVencimientos.Rows(Fila).Cells(cFCobro.Name).Value = IIf(NuevoDlg.FechaCobro <> "", NuevoDlg.dtFechaCobro.Value, System.DBNull.Value)
         dgVencimientos.Rows(Fila).DefaultCellStyle.BackColor = CType(IIf(NuevoDlg.FechaCobro <> "", Color.LightGreen, Color.LightCoral), Color)
+        CalcularTotales()
     End Sub
 
     ''' <summary>

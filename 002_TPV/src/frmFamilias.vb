@@ -100,6 +100,7 @@ Public Class frmFamilias
             Else
                 frm.txtNFamilia.Text = "0001"
             End If
+            If CInt(frm.txtNFamilia.Text) <= 0 Then frm.txtNFamilia.Text = "0001"
 
             ' MODIFICACION PARA TAMAÑO DE CODIGOS DE FAMILIAS
             If Len(frm.txtNFamilia.Text) <> 4 Then

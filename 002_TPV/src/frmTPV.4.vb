@@ -107,9 +107,10 @@ Partial Public Class frmTPV
             Exit Function
         End If
         If VersionTPV = 4 And CodPrecio <> "" Then
-            ' This branch searches by the code shown in lblCdArticulo, not by the CodArticulo
-            ' argument, and takes the first column, PVP.
-            ConsultaSQL("SELECT TOP 1 PVP,CodPropio,TipoIvaVenta FROM PreciosArticulos WHERE CodArticulo='" & TextoSQL(lblCdArticulo.Text) & "'", dra)
+            ' This branch reads the price line of the chosen own code (CodPrecio) of the article
+            ' shown in lblCdArticulo, not of the CodArticulo argument, and takes its PVP.
+            ConsultaSQLParametros("SELECT TOP 1 PVP,CodPropio,TipoIvaVenta FROM PreciosArticulos WHERE CodArticulo=@CodArticulo AND CodPropio=@CodPrecio", dra, _
+                                  New SqlClient.SqlParameter("@CodArticulo", "" & lblCdArticulo.Text), New SqlClient.SqlParameter("@CodPrecio", CodPrecio))
             If dra.Tables(0).Rows.Count > 0 Then
                 Precio2 = ExtraeCampo(dra.Tables(0).Rows(0).Item(0), False, "dd/MM/yy")
             End If

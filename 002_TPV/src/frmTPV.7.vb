@@ -83,9 +83,8 @@ Partial Public Class frmTPV
             Fact.Nueva()
             For i = 0 To lstTicket1.Rows.Count - 2
                 Dim Pvp, Importe As String
-                ' An empty result from TextoNumerico falls back to 16%, the same default as in the
-                ' single-VAT branch.
-                If TextoNumerico(CStr(lstTicket1.Rows(i).Cells("cValorIVA1").Value), "0", -1) = "" Then
+                ' An empty VAT cell falls back to 16%, the same default as in the single-VAT branch.
+                If CStr(lstTicket1.Rows(i).Cells("cValorIVA1").Value) = "" Then
                     IvaVal = 16
                 Else
                     IvaVal = CDec(TextoNumerico(CStr(lstTicket1.Rows(i).Cells("cValorIVA1").Value), "16", -1))

@@ -267,9 +267,9 @@ Partial Public Class frmTPV
             ' the value must stay identical in all three places.
             Vendedor(NVendedor, i).NoCobrar = IIf(lstTicket1.Rows(i).DefaultCellStyle.BackColor.Name = Color.FromArgb(-16192).Name, True, False)
         Next i
-        ' CargaVendedor stops at the first "#" or Nothing Concepto. The second dimension of
-        ' Vendedor must be larger than Rows.Count or this write throws.
-        Vendedor(NVendedor, lstTicket1.Rows.Count).Concepto = "#"
+        ' CargaVendedor stops at the first "#" or Nothing Concepto, so the mark goes right after
+        ' the last saved line. The second dimension of Vendedor must reach Rows.Count - 1.
+        Vendedor(NVendedor, lstTicket1.Rows.Count - 1).Concepto = "#"
     End Sub
 
     Private Sub CargaVendedor(ByVal NVendedor As Integer)

@@ -364,4 +364,19 @@ Partial Public Class frmTPVTactil
         SetFocus2(txtBuscarCodigo)
     End Sub
 
+    Private Sub btnConManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConManual.Click
+        If Mid(btnVendedor.Text, 18, 2) = "" Then
+            MsgBox("SELECCIONE UN USUARIO PARA REALIZAR LA OPERACIÓN", vbExclamation)
+        Else
+            Dim frmConManual As New frmConManual
+            frmConManual.Owner = Me
+            Aceptar = False
+            frmConManual.ShowDialog()
+            If Aceptar Then
+                AñadirLinTicket(frmConManual.txtCantidad.Text, frmConManual.txtConcepto.Text, frmConManual.txtPrecio.Text, "", "", "", "", "", frmConManual.ValorIva)
+            End If
+        End If
+        SetFocus2(txtBuscarCodigo)
+    End Sub
+
 End Class

@@ -594,6 +594,53 @@ Partial Public Class frmTPVTactil
 
 #Region "Búsqueda de productos"
 
+    Private Sub btnBusqueda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBusqueda.Click
+        ' With the code box empty, btnAñadir opens frmBusArt1 and adds the article chosen there.
+        txtBuscarCodigo.Text = ""
+        btnAñadir_Click(sender, e)
+    End Sub
+
+    Private Sub frmTPV_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+        ' The keys shown on the button captions; the Alt ones are the captions' own accelerators.
+        If e.Shift = False Then
+            Select Case e.KeyCode
+                Case Keys.F1
+                    btnVendedor.PerformClick()
+                Case Keys.F2
+                    btnMarcFam.PerformClick()
+                Case Keys.F4
+                    btnPropiedades.PerformClick()
+                Case Keys.F5
+                    btnVenta.PerformClick()
+                Case Keys.F6
+                    SetFocus2(txtBuscarCodigo)
+                Case Keys.F9
+                    btnBusqueda.PerformClick()
+                Case Keys.F11
+                    btnModificar.PerformClick()
+                Case Keys.Escape
+                    btnSalir.PerformClick()
+            End Select
+        Else
+            Select Case e.KeyCode
+                Case Keys.F1
+                    btnCanVenta.PerformClick()
+                Case Keys.F2
+                    btnQuitar.PerformClick()
+                Case Keys.F3
+                    btnConManual.PerformClick()
+                Case Keys.F4
+                    btnBuscarFac.PerformClick()
+                Case Keys.F6
+                    btnFactura.PerformClick()
+                Case Keys.F7
+                    btnAcciones.PerformClick()
+                Case Keys.F8
+                    btnNoCobrar.PerformClick()
+            End Select
+        End If
+    End Sub
+
     Private Sub txtBuscarCodigo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuscarCodigo.TextChanged
         Call FormatoTextBox(sender, 55)
     End Sub

@@ -489,4 +489,86 @@ Partial Public Class frmTPV_PUBS
         End If
 
     End Sub
+
+    Private Sub btnFamDelante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFamDelante.Click
+
+        Dim ImagenBoton As System.Drawing.Image
+        Dim RsFam As DataRow
+        Dim i As Integer
+        If TablaFamilias.Controls.Count <= 0 Then Exit Sub
+        If DatosFamMarc.Tables.Count <= 0 Then Exit Sub
+        '//Sin filas después de esta página no hay otra
+        If MinFamMarc + TablaFamilias.Controls.Count >= DatosFamMarc.Tables(0).Rows.Count Then Exit Sub
+
+        MinFamMarc = MinFamMarc + TablaFamilias.Controls.Count
+        LlenaTablaBotonesFamilias(True)
+        '//Pinto los botones de Familia o Marca
+        For i = MinFamMarc To Math.Min(DatosFamMarc.Tables(0).Rows.Count, MinFamMarc + TablaFamilias.Controls.Count) - 1
+            RsFam = DatosFamMarc.Tables(0).Rows(i)
+            TablaFamilias.Controls(i - MinFamMarc).Text = ExtraeCampo(RsFam.Item(0), "", "dd/MM/yy")
+            TablaFamilias.Controls(i - MinFamMarc).Tag = ExtraeCampo(RsFam.Item(1), "", "dd/MM/yy")
+            TablaFamilias.Controls(i - MinFamMarc).BackColor = Color.FromArgb(ExtraeCampo(RsFam.Item(3), -1, "dd/MM/yy"))
+            TablaFamilias.Controls(i - MinFamMarc).ForeColor = Color.FromArgb(ExtraeCampo(RsFam.Item(4), Color.Black.ToArgb, "dd/MM/yy"))
+
+            ImagenBoton = LeerImagenSQL(RsFam.Item(2))
+            If Not ImagenBoton Is Nothing Then
+                Try
+                    ImagenBoton = TamañoImagen(ImagenBoton, 60, 65)
+                    ImagenBotonFamMarc(TablaFamilias.Controls(i - MinFamMarc).Name, ImagenBoton, TablaFamilias.Controls(i - MinFamMarc))
+                Catch ex As System.Exception
+
+                End Try
+            End If
+            TablaFamilias.Controls(i - MinFamMarc).Visible = True
+        Next
+        MaxFamMarc = i - 1
+    End Sub
+
+    Private Sub btnProdDelante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdDelante.Click
+        If DatosArticulos Is Nothing Then Exit Sub
+        If MinArticulo + TablaArticulos.Controls.Count >= DatosArticulos.Tables(0).Rows.Count Then Exit Sub
+        PintarArticulos(MinArticulo + TablaArticulos.Controls.Count)
+    End Sub
+
+    Private Sub btnProdDetras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdDetras.Click
+        If DatosArticulos Is Nothing Or MinArticulo <= 0 Then Exit Sub
+        PintarArticulos(Math.Max(MinArticulo - TablaArticulos.Controls.Count, 0))
+    End Sub
+
+    'Pinta la página de artículos que empieza en la fila Desde de DatosArticulos
+    Private Sub PintarArticulos(ByVal Desde As Integer)
+        Dim Imagen As System.Drawing.Image
+        Dim i As Integer
+
+        LlenaTablaBotones(True)
+        MinArticulo = Desde
+        For i = Desde To Math.Min(DatosArticulos.Tables(0).Rows.Count, Desde + TablaArticulos.Controls.Count) - 1
+            With DatosArticulos.Tables(0).Rows(i)
+                TablaArticulos.Controls(i - Desde).Text = ExtraeCampo(.Item(0), "", "dd/MM/yy")
+                TablaArticulos.Controls(i - Desde).Tag = ExtraeCampo(.Item(1), "", "dd/MM/yy")
+                TablaArticulos.Controls(i - Desde).BackColor = Color.FromArgb(ExtraeCampo(.Item(3), -1, "dd/MM/yy"))
+                TablaArticulos.Controls(i - Desde).ForeColor = Color.FromArgb(ExtraeCampo(.Item(4), Color.Black.ToArgb, "dd/MM/yy"))
+                Imagen = LeerImagenSQL(.Item(2))
+            End With
+            If Not Imagen Is Nothing Then
+                Try
+                    Imagen = TamañoImagen(Imagen, 60, 65)
+                    ImagenBotonArticulo(TablaArticulos.Controls(i - Desde).Name, Imagen, TablaArticulos.Controls(i - Desde))
+                Catch ex As System.Exception
+
+                End Try
+            End If
+            TablaArticulos.Controls(i - Desde).Visible = True
+        Next
+        MaxArticulo = i - 1
+    End Sub
+
+    Private Sub btnDescripcion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDescripcion.Click
+        ' Like btnPropiedades: Brown asks for the description of the next articles.
+        If btnDescripcion.BackColor.Name = Color.Navy.Name Then
+            btnDescripcion.BackColor = Color.Brown
+        Else
+            btnDescripcion.BackColor = Color.Navy
+        End If
+    End Sub
 End Class

@@ -73,9 +73,9 @@ Partial Public Class frmTPV_PUBS
                 btnQuitar.PerformClick()
                 Application.DoEvents()
                 GuardarTicket()
-                For Each ItemVentaParcial In DatosParcial.lstTicket.Items
-                    If ItemVentaParcial.Selected = False Then
-                        DatosParcial.lstTicket.Items.Remove(ItemVentaParcial)
+                For i = DatosParcial.lstTicket.Items.Count - 1 To 0 Step -1
+                    If DatosParcial.lstTicket.Items(i).Selected = False Then
+                        DatosParcial.lstTicket.Items.RemoveAt(i)
                     End If
                 Next
                 RegularStock(DatosParcial.lstTicket)
@@ -92,9 +92,10 @@ Partial Public Class frmTPV_PUBS
             Next
             btnQuitar.PerformClick()
             Application.DoEvents()
-            For Each ItemVentaParcial In DatosParcial.lstTicket.Items
-                If ItemVentaParcial.Selected = False Then
-                    DatosParcial.lstTicket.Items.Remove(ItemVentaParcial)
+            ' Backwards by index: removing during For Each skips the line after each one removed (Mono).
+            For i = DatosParcial.lstTicket.Items.Count - 1 To 0 Step -1
+                If DatosParcial.lstTicket.Items(i).Selected = False Then
+                    DatosParcial.lstTicket.Items.RemoveAt(i)
                 End If
             Next
             Call ConsultaSQL("SELECT NTicket FROM CabTicket WHERE NTicket='" & Mid(Me.lbNTicket.Text, 11) & "' " &

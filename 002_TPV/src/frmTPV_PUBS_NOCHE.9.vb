@@ -106,8 +106,8 @@ Partial Public Class frmTPV_PUBS_NOCHE
                 Application.DoEvents()
                 GuardarTicket()
 
-                For Each lista In dlgLector.lstTicket.Items
-                    If Not lista.Selected Then dlgLector.lstTicket.Items.Remove(lista)
+                For Cantidad = dlgLector.lstTicket.Items.Count - 1 To 0 Step -1
+                    If Not dlgLector.lstTicket.Items(Cantidad).Selected Then dlgLector.lstTicket.Items.RemoveAt(Cantidad)
                 Next
 
                 RegularStock(dlgLector.lstTicket)
@@ -137,8 +137,9 @@ Partial Public Class frmTPV_PUBS_NOCHE
                     btnQuitar.PerformClick()
                     Application.DoEvents()
 
-                    For Each lista In dlgLector.lstTicket.Items
-                        If Not lista.Selected Then dlgLector.lstTicket.Items.Remove(lista)
+                    ' Backwards by index: removing during For Each skips the line after each one removed (Mono).
+                    For Cantidad = dlgLector.lstTicket.Items.Count - 1 To 0 Step -1
+                        If Not dlgLector.lstTicket.Items(Cantidad).Selected Then dlgLector.lstTicket.Items.RemoveAt(Cantidad)
                     Next
 
                     ' Mid(…, 11) drops the 10-character "VENTA Nº: " prefix. If that number is

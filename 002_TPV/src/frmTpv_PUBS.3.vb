@@ -384,6 +384,8 @@ Partial Public Class frmTPV_PUBS
                     btnAcciones.PerformClick()
                 Case Keys.F8
                     btnNoCobrar.PerformClick()
+                Case Keys.F12
+                    btnDescripcion.PerformClick()
             End Select
         End If
     End Sub

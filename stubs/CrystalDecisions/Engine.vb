@@ -28,7 +28,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         ''' <summary>Prints the rows on PrintOptions.PrinterName (the default printer when empty). Pages count from 1;
         ''' a start page of 0 means the first one, an end page of 0 the last one.</summary>
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
-            Dim Lineas As List(Of String) = Texto()
+            Dim Lineas As List(Of String) = Nothing
             Dim Pagina As Integer = Math.Max(startPageN, 1)
             Dim Fuente As New Font("Courier New", 9)
             Dim Documento As New PrintDocument
@@ -38,6 +38,20 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Documento.PrinterSettings.Collate = collated
             AddHandler Documento.PrintPage,
                 Sub(sender As Object, e As PrintPageEventArgs)
+                    ' Mono's printing surface takes the page's 1/100 inch units for points (1/72 inch), so
+                    ' the page's lower and right parts fell off it; scaled back, the page holds its bounds.
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+                    If Lineas Is Nothing Then
+                        ' A line wider than the page goes on in the lines below it, so no field is cut off.
+                        Dim PorLinea As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Width * 100 / e.Graphics.MeasureString(New String("M"c, 100), Fuente).Width)))
+                        Lineas = New List(Of String)
+                        For Each Linea As String In Texto()
+                            Do
+                                Lineas.Add(Left(Linea, PorLinea))
+                                Linea = Mid(Linea, PorLinea + 1)
+                            Loop While Linea <> ""
+                        Next
+                    End If
                     Dim Alto As Single = Fuente.GetHeight(e.Graphics)
                     Dim PorPagina As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / Alto)))
                     Dim Primera As Integer = (Pagina - 1) * PorPagina
