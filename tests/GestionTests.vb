@@ -11,6 +11,7 @@ Public Class GestionTests
     Private ReadOnly Impresoras As Comun.Impr = Comun.ImpresorasDef
     Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Limpieza As New List(Of String)
+    Private ReadOnly Carpetas As New List(Of String)
     Private Gestion As TPV.frmGestion
 
     Public Sub New()
@@ -25,6 +26,9 @@ Public Class GestionTests
         For Each sql As String In Limpieza
             Ejecutar(sql)
         Next
+        For Each c As String In Carpetas
+            IO.Directory.Delete(c, True)
+        Next
     End Sub
 
 #Region "Ayudas"
@@ -35,6 +39,12 @@ Public Class GestionTests
         Comun.MDIGestion = Gestion
         Gestion.Show()
     End Sub
+
+    ' Una carpeta temporal vacía, que se borra al acabar.
+    Private Function Carpeta() As String
+        Carpetas.Add(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName)
+        Return Carpetas.Last
+    End Function
 
     Private Function Entrada(ByVal menu As String, ByVal texto As String) As MenuItem
         For Each m As MenuItem In Gestion.Menu.MenuItems
@@ -54,22 +64,23 @@ Public Class GestionTests
         Return CType(Array.Find(Gestion.MdiChildren, Function(f) TypeOf f Is T), T)
     End Function
 
-    ' Pulsa la entrada, que abre su ventana como diálogo modal: Trabajo la usa en cuanto está a la vista, y se cierra.
+    ' Pulsa la entrada, que abre su ventana como diálogo modal: Trabajo la usa en cuanto está a la vista, y se cierra y libera.
     Private Sub Dialogo(Of T As Form)(ByVal menu As String, ByVal texto As String, ByVal Trabajo As Action(Of T))
-        Dim Usada As Boolean = False
+        Dim Usada As Form = Nothing
         Dim Fallo As Exception = Nothing
         AlAbrirse(Function(f) TypeOf f Is T AndAlso Mostrada(f), Sub(f)
-                                                                      Usada = True
-                                                 Try
-                                                     Trabajo(CType(f, T))
-                                                 Catch ex As Exception
-                                                     Fallo = ex
-                                                 Finally
-                                                     f.Close()
-                                                 End Try
-                                             End Sub)
+                                                                      Usada = f
+                                                                      Try
+                                                                          Trabajo(CType(f, T))
+                                                                      Catch ex As Exception
+                                                                          Fallo = ex
+                                                                      Finally
+                                                                          f.Close()
+                                                                      End Try
+                                                                  End Sub)
         Entrada(menu, texto).PerformClick()
-        Assert.True(Usada)
+        Assert.NotNull(Usada)
+        Usada.Dispose() ' con sus temporizadores, que si no siguen saltando en la prueba siguiente
         If Fallo IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Fallo).Throw()
     End Sub
 
@@ -112,8 +123,8 @@ Public Class GestionTests
     Private Shared Sub Contestar(Of T As Form)(ByVal Rellenar As Action(Of T), Optional ByVal Boton As String = "btnAceptar")
         AlAbrirse(Function(f) TypeOf f Is T AndAlso Mostrada(f), Sub(f)
                                                                       Rellenar(CType(f, T))
-                                                 CType(Control(f, Boton), Button).PerformClick()
-                                             End Sub)
+                                                                      CType(Control(f, Boton), Button).PerformClick()
+                                                                  End Sub)
     End Sub
 
     ' Selecciona en una lista la fila cuya columna c dice texto.
@@ -121,6 +132,11 @@ Public Class GestionTests
         For Each fila As ListViewItem In CType(Control(ventana, lista), ListView).Items
             fila.Selected = (fila.SubItems(c).Text = texto)
         Next
+    End Sub
+
+    ' Pulsa Intro en un cuadro de texto, como el usuario.
+    Private Shared Sub Intro(ByVal ventana As Form, ByVal nombre As String)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(ventana, nombre), New Object() {New KeyEventArgs(Keys.Enter)})
     End Sub
 
     ' Pone la celda actual en la fila de una rejilla cuya primera columna dice texto.
@@ -236,8 +252,9 @@ Public Class GestionTests
         Abrir(3)
         Dialogo(Of TPV.frmSecciones)("Archivos", "Secciones", Sub(v)
                                                                   Elegir(v, "lstSecciones", "Z")
-                                                                  Respuestas.Responder(DialogResult.OK)
-                                                                  Pulsar(v, "btnQuitar", , DialogResult.Yes)
+                                                                  Respuestas.Responder(DialogResult.Yes, DialogResult.OK) ' se pregunta y se avisa de que no
+                                                                  Pulsar(v, "btnQuitar")
+                                                                  Assert.Empty(Respuestas)
                                                                   Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Secciones WHERE Codigo='Z'")))
                                                                   Ejecutar("DELETE FROM Articulos WHERE CodArticulo='999902'")
                                                                   Pulsar(v, "btnQuitar", , DialogResult.Yes)
@@ -341,7 +358,7 @@ Public Class GestionTests
 #End Region
 
 #Region "Ventas"
-    ' Una factura con una línea del artículo 999904 (2 unidades del almacén 01), un vencimiento y un albarán facturado en ella.
+    ' Una factura del cliente 99999 de hoy: una línea de 2 unidades del artículo 999904 del almacén 01 (20 + 21 % de IVA) y un vencimiento.
     Private Sub Factura(ByVal Codigo As String)
         Ejecutar("INSERT INTO Facturas (Codigo, Cliente, Fecha, BaseImponible, Total, Cobrada, FacRectificativa, Contabilizado) VALUES (@c, '99999', @f, 20, 24.2, 'No', '', 0)", "@c", Codigo, "@f", Today)
         Ejecutar("INSERT INTO DetalleFacturas (Codigo, Indice, CodArticulo, Cantidad, Concepto, CodAlmacen, Importe, TipoIva, Total) VALUES (@c, 1, '999904', 2, 'ARTICULO DE PRUEBA', '01', 20, 21, 24.2)", "@c", Codigo)
@@ -443,7 +460,7 @@ Public Class GestionTests
         Dim Ticket As String = "T" & Format(Now, "yy") & "0199901"
         Ejecutar("INSERT INTO CabTicket (NTicket, Total, Fecha_Hora, Cobrado) VALUES (@t, 9, @f, 9)", "@t", Ticket, "@f", Now)
         Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo, CodAlmacen) VALUES (@t, '1', 2, '999906', '01')", "@t", Ticket)
-        Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Fecha, Saldo) VALUES ('VENTA', @t, @f, 9)", "@t", Ticket, "@f", Now)
+        Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Fecha, Saldo) VALUES ('4', @t, @f, 9)", "@t", Ticket, "@f", Now)
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999906', '01', 5)")
         For Each t As String In {"CabTicket WHERE NTicket", "Tickets WHERE NTicket", "Movimientos WHERE Ticket"}
             Limpieza.Add("DELETE FROM " & t & "='" & Ticket & "'")
@@ -455,6 +472,36 @@ Public Class GestionTests
         Pulsar(v, "BarraTipo", 4, DialogResult.Yes)
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicket WHERE NTicket=@t", "@t", Ticket)) + CInt(Valor("SELECT COUNT(*) FROM Tickets WHERE NTicket=@t", "@t", Ticket)) + CInt(Valor("SELECT COUNT(*) FROM Movimientos WHERE Ticket=@t", "@t", Ticket)))
         Assert.Equal(7.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999906'")))
+    End Sub
+
+    ' Trabajo 79: un cierre de caja sale en su pestaña con el saldo de sus ventas menos devoluciones, y Ver abre su control de caja.
+    <Fact>
+    Public Sub UnCierreSaleConSuSaldoYSeVeSuControlDeCaja()
+        Dim Terminal As String() = {Comun.CodigoTerminal, Comun.CodigoCajon}
+        Comun.CodigoTerminal = "97"
+        Comun.CodigoCajon = "01" ' como lo deja Form1 al arrancar
+        Limpieza.Add("DELETE FROM Movimientos WHERE CodTerminal='97'")
+        For Each m As String() In {New String() {"4", "350"}, New String() {"5", "120"}, New String() {"3", "0"}}
+            Ejecutar("INSERT INTO Movimientos (Operacion, Ticket, Fecha, Saldo, CodTerminal, CodCajon, Caja) VALUES (@o, 'T9799001', @f, @s, '97', '01', 'T')", "@o", m(0), "@f", Now, "@s", CDbl(m(1)))
+        Next
+        Dim Caja As String = ""
+        Try
+            Abrir(3)
+            Dim v As TPV.frmTicketsControl = Hija(Of TPV.frmTicketsControl)("Ventas", "Control de Tickets y Cierres de Caja")
+            CType(Control(v, "TabControl1"), TabControl).SelectedIndex = 1
+            Dim Cierre As ListViewItem = Assert.Single(CType(Control(v, "lstCierres"), ListView).Items.Cast(Of ListViewItem).Where(Function(f) f.SubItems(3).Text = "97"))
+            Assert.Equal("230,00", Cierre.SubItems(8).Text)
+            Cierre.Selected = True
+            AlAbrirse(Function(f) TypeOf f Is TPV.dlgControlCaja AndAlso Mostrada(f), Sub(f)
+                                                                                           Caja = Control(f, "lbSumTickets").Text & " " & Control(f, "lbSumDevoluciones").Text
+                                                                                           f.Close()
+                                                                                       End Sub)
+            Pulsar(v, "BarraTipo", 3)
+        Finally
+            Comun.CodigoTerminal = Terminal(0)
+            Comun.CodigoCajon = Terminal(1)
+        End Try
+        Assert.Equal("350,00 120,00", Caja)
     End Sub
 
     ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas.
@@ -480,12 +527,8 @@ Public Class GestionTests
 #End Region
 
 #Region "Compras"
-    ' Pulsa Intro en un cuadro de texto, como el usuario.
-    Private Shared Sub Intro(ByVal ventana As Form, ByVal nombre As String)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(ventana, nombre), New Object() {New KeyEventArgs(Keys.Enter)})
-    End Sub
-
     ' Trabajo 83: una factura de proveedor (IVA único) guarda cabecera, línea y vencimiento y entra el stock; al eliminarla desde la lista sale.
+    ' Trabajo 85, desde ella: las etiquetas de sus líneas.
     <Fact>
     Public Sub UnaFacturaDeProveedorEntraElStockYAlEliminarlaSale()
         Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
@@ -516,6 +559,16 @@ Public Class GestionTests
             Assert.Equal(New Object() {4.0, 2.5, "01"}, Leer("SELECT Cantidad, PrecioUNI, CodAlmacen FROM DetalleFacturasPro WHERE Codigo=@c", "@c", Factura(1)).Rows(0).ItemArray)
             Assert.Equal(11.6, CDbl(Valor("SELECT SUM(Total) FROM VencimCompra WHERE NFactura=@c", "@c", Factura(1))))
             Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
+            ' Trabajo 85: Etiquetas saca una por unidad de cada línea, con su precio, a la hoja de etiquetas.
+            Dim Etiquetas As New List(Of String)
+            AlAbrirse(Function(f) TypeOf f Is TPV.dlgImprimirEtiquetasHoja AndAlso Mostrada(f), Sub(f)
+                                                                                                     For Each e As ListViewItem In CType(Control(f, "Tabla"), ListView).Items
+                                                                                                         Etiquetas.Add(e.SubItems(1).Text & " " & e.SubItems(4).Text)
+                                                                                                     Next
+                                                                                                     f.Close()
+                                                                                                 End Sub)
+            Pulsar(v, "Barra", 9)
+            Assert.Equal(Enumerable.Repeat("999908 3,63", 4), Etiquetas)
             v.Close()
             Lista.Close() ' la lista se rehace al activarse, y sin gestor de ventanas no se activa: se vuelve a abrir
             Lista = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
@@ -559,13 +612,12 @@ Public Class GestionTests
     <Fact>
     Public Sub ElTraspasoAContabilidadEscribeElAsientoDeUnaFactura()
         Dim Codigo As String = "A" & Format(Now, "yy") & "9900004"
-        Dim Asientos As String = IO.Path.GetTempFileName, Subcuentas As String = IO.Path.GetTempFileName
-        IO.File.Delete(Asientos)
+        Dim Ruta As String = Carpeta(), Asientos As String = IO.Path.Combine(Ruta, "Contab.txt")
         Factura(Codigo)
         Abrir(3)
         Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
         CType(Control(v, "TabControl1"), TabControl).SelectedTab = CType(Control(v, "tpIngresos"), TabPage)
-        Textos(v, "lblRuta", Asientos, "lblRuta2", Subcuentas)
+        Textos(v, "lblRuta", Asientos, "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
         Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
         Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
         Pulsar(v, "btnAceptar")
@@ -596,18 +648,14 @@ Public Class GestionTests
 
     ' Pulsa Aceptar en la ventana de exportar y guarda, en el diálogo de guardar que abre, en una carpeta temporal; lee el fichero.
     Private Function Exportar(ByVal v As Form, ByVal Guardar As FileDialog) As String()
-        Dim Fichero As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName, "Exportado.txt")
+        Dim Fichero As String = IO.Path.Combine(Carpeta, "Exportado.txt")
         Dim Campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Guardar)
         Respuestas.Responder("DialogForm", Sub(f)
                                                CType(Campo("fileNameComboBox"), ComboBox).Text = Fichero
                                                CType(Campo("openSaveButton"), Button).PerformClick()
                                            End Sub)
         Pulsar(v, "btnAceptar")
-        Try
-            Return IO.File.ReadAllLines(Fichero)
-        Finally
-            IO.Directory.Delete(IO.Path.GetDirectoryName(Fichero), True)
-        End Try
+        Return IO.File.ReadAllLines(Fichero)
     End Function
 
     ' Trabajo 110: la exportación de tickets escribe una línea por línea de ticket, con la devolución en negativo.
@@ -693,23 +741,19 @@ Public Class GestionTests
     ' Copias de seguridad: la copia guarda las dos bases en la carpeta, y al restaurarla vuelven los datos de entonces.
     <Fact>
     Public Sub UnaCopiaDeSeguridadSeRestauraConSusDatos()
-        Dim Carpeta As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+        Dim Ruta As String = Carpeta()
         Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('97', 'ALMACEN DE LA COPIA')")
         Limpieza.Add("DELETE FROM Almacenes WHERE Codigo='97'")
         Abrir(3)
-        Try
-            Dialogo(Of TPV.dlgCopiasSeguridad)("Utilidades", "Copias de Seguridad", Sub(v)
-                                                                                        Textos(v, "txtRuta", Carpeta)
-                                                                                        Pulsar(v, "btnCrearCopia", , DialogResult.OK)
-                                                                                        Assert.True(IO.File.Exists(IO.Path.Combine(Carpeta, "QuavoriaTPVCopia.dat")) And IO.File.Exists(IO.Path.Combine(Carpeta, "QuavoriaTPVCopia2.dat")))
-                                                                                        Ejecutar("DELETE FROM Almacenes WHERE Codigo='97'")
-                                                                                        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
-                                                                                        Pulsar(v, "btnRestaurar")
-                                                                                    End Sub)
-            Assert.Equal("ALMACEN DE LA COPIA", Valor("SELECT Nombre FROM Almacenes WHERE Codigo='97'"))
-        Finally
-            IO.Directory.Delete(Carpeta, True)
-        End Try
+        Dialogo(Of TPV.dlgCopiasSeguridad)("Utilidades", "Copias de Seguridad", Sub(v)
+                                                                                    Textos(v, "txtRuta", Ruta)
+                                                                                    Pulsar(v, "btnCrearCopia", , DialogResult.OK)
+                                                                                    Assert.True(IO.File.Exists(IO.Path.Combine(Ruta, "QuavoriaTPVCopia.dat")) And IO.File.Exists(IO.Path.Combine(Ruta, "QuavoriaTPVCopia2.dat")))
+                                                                                    Ejecutar("DELETE FROM Almacenes WHERE Codigo='97'")
+                                                                                    Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
+                                                                                    Pulsar(v, "btnRestaurar")
+                                                                                End Sub)
+        Assert.Equal("ALMACEN DE LA COPIA", Valor("SELECT Nombre FROM Almacenes WHERE Codigo='97'"))
     End Sub
 #End Region
 End Class

@@ -2,8 +2,9 @@ Imports System.IO
 
 ' Los listados (menú Listados de frmGestion) y los documentos se ven en el visor de informes (el sustituto de Crystal
 ' Reports): cada listado, desde su propio diálogo, muestra las filas que su código calcula de lo que el programa
-' apuntó. Contra el sustituto de SQL Server, con los datos de un día de 2001 del terminal «T8» (ventas, devolución,
-' cierre, factura, albaranes, compras y artículos de la familia 9701) que ninguna otra prueba usa.
+' apuntó. Contra el sustituto de SQL Server, con los datos de un día de 2001 del terminal «96» (ventas, devolución,
+' cierre, factura, albaranes, compras y artículos de la familia 9701) que ninguna otra prueba usa. Una lista exportada
+' desde dlgImprimir y una factura impresa (en la impresora PDF de CUPS) llevan también sus filas.
 Public Class InformesTests
     Implements IDisposable
 
@@ -14,7 +15,7 @@ Public Class InformesTests
 
     Public Sub New()
         Preparar()
-        Comun.CodigoTerminal = "T8"
+        Comun.CodigoTerminal = "96"
         Comun.VersionTPV = 1
         Comun.CodigoCajon = "01"
         Borrar()
@@ -36,16 +37,16 @@ Public Class InformesTests
             "INSERT INTO Proveedores (NProveedor, Nombre) VALUES ('97001', 'PROVEEDOR INFORMES')",
             "INSERT INTO ProveedoresArt (CodArticulo, NProveedor) VALUES ('970001', '97001')",
             "INSERT INTO Clientes (NCliente, Nombre, CIF, FPago) VALUES ('97001', 'CLIENTE INFORMES', 'B97000001', 0)",
-            "INSERT INTO CabTicket (NTicket, Fecha_Hora, Vendedor, Cliente, Descuento, Total) VALUES ('T01T8000001', @f, '01', '97001', 0, 36.3)",
-            "INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, BaseImp, ValorIva, ValorRecargo, CodArticulo, CodAlmacen, Cobrar) VALUES ('T01T8000001', '01', 1, 'CAMISA', 12.1, 12.1, 10, 21, 0, '970001', '01', 1)",
-            "INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, BaseImp, ValorIva, ValorRecargo, CodArticulo, CodAlmacen, Cobrar) VALUES ('T01T8000001', '02', 1, 'PANTALON', 24.2, 24.2, 20, 21, 0, '970002', '01', 1)",
-            "INSERT INTO CabTicket (NTicket, Fecha_Hora, Vendedor, Cliente, Descuento, Total) VALUES ('D01T8000001', @f, '01', '97001', 0, 12.1)",
-            "INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, BaseImp, ValorIva, ValorRecargo, CodArticulo, CodAlmacen, Cobrar) VALUES ('D01T8000001', '01', 1, 'CAMISA', 12.1, 12.1, 10, 21, 0, '970001', '01', 1)",
-            "INSERT INTO Facturas (Codigo, Cliente, Fecha, BaseImponible, IVA, CuotaIVA, Total, Cobrada) VALUES ('A01T8000001', '97001', @f, 40, 21, 8.4, 48.4, 'No')",
-            "INSERT INTO DetalleFacturas (Codigo, Indice, CodArticulo, Cantidad, Concepto, Importe, TipoIva, Total, CodAlmacen) VALUES ('A01T8000001', 1, '970002', 2, 'PANTALON', 40, 21, 48.4, '01')",
-            "INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Facturado) VALUES ('A01T8000001', '97001', @f, 'No')",
-            "INSERT INTO AlbaranesLineasS (CodAlbaran, CdLinea, CodArticulo, Cantidad, Importe) VALUES ('A01T8000001', 1, '970001', 3, 30)",
-            "INSERT INTO AlbaranesLineasS (CodAlbaran, CdLinea, CodArticulo, Cantidad, Importe) VALUES ('A01T8000001', 2, '970002', 1, 20)",
+            "INSERT INTO CabTicket (NTicket, Fecha_Hora, Vendedor, Cliente, Descuento, Total) VALUES ('T0196000001', @f, '01', '97001', 0, 36.3)",
+            "INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, BaseImp, ValorIva, ValorRecargo, CodArticulo, CodAlmacen, Cobrar) VALUES ('T0196000001', '01', 1, 'CAMISA', 12.1, 12.1, 10, 21, 0, '970001', '01', 1)",
+            "INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, BaseImp, ValorIva, ValorRecargo, CodArticulo, CodAlmacen, Cobrar) VALUES ('T0196000001', '02', 1, 'PANTALON', 24.2, 24.2, 20, 21, 0, '970002', '01', 1)",
+            "INSERT INTO CabTicket (NTicket, Fecha_Hora, Vendedor, Cliente, Descuento, Total) VALUES ('D0196000001', @f, '01', '97001', 0, 12.1)",
+            "INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, PVPDescuento, BaseImp, ValorIva, ValorRecargo, CodArticulo, CodAlmacen, Cobrar) VALUES ('D0196000001', '01', 1, 'CAMISA', 12.1, 12.1, 10, 21, 0, '970001', '01', 1)",
+            "INSERT INTO Facturas (Codigo, Cliente, Fecha, BaseImponible, IVA, CuotaIVA, Total, Cobrada) VALUES ('A019600001', '97001', @f, 40, 21, 8.4, 48.4, 'No')",
+            "INSERT INTO DetalleFacturas (Codigo, Indice, CodArticulo, Cantidad, Concepto, Importe, TipoIva, Total, CodAlmacen) VALUES ('A019600001', 1, '970002', 2, 'PANTALON', 40, 21, 48.4, '01')",
+            "INSERT INTO AlbaranesS (Codigo, Cliente, Fecha, Facturado) VALUES ('A019600001', '97001', @f, 'No')",
+            "INSERT INTO AlbaranesLineasS (CodAlbaran, CdLinea, CodArticulo, Cantidad, Importe) VALUES ('A019600001', 1, '970001', 3, 30)",
+            "INSERT INTO AlbaranesLineasS (CodAlbaran, CdLinea, CodArticulo, Cantidad, Importe) VALUES ('A019600001', 2, '970002', 1, 20)",
             "INSERT INTO Albaranes (Serie, CodAlbaran, AlbaranProveedor, CodProveedor, Fecha) VALUES ('A', '970001', 'P-97', '97001', @f)",
             "INSERT INTO AlbaranesLineas (Serie, CodAlbaran, CdLinea, CodArticulo, Cantidad, Precio, Importe) VALUES ('A', '970001', 1, '970001', 5, 5, 25)",
             "INSERT INTO FacturasPro (Serie, Codigo, Fecha, Proveedor, Factura, Importe, CuotaIVA, Total, ValorIva) VALUES ('A', '970001', @f, '97001', 'FP-97', 20, 4.2, 24.2, 21)",
@@ -53,8 +54,8 @@ Public Class InformesTests
             Ejecutar(sql, "@f", Dia)
         Next
         ' Fecha, Operacion, Ticket, Concepto, CodVendedor, Saldo, Estado, Cobrado, Pendiente, Pago (1 efectivo, 2 tarjeta)
-        Comun.Movimientos(Dia, "4", "T01T8000001", "Venta", "01", 36.3, "C", 36.3, 0, 1)
-        Comun.Movimientos(Dia.AddMinutes(1), "5", "D01T8000001", "Devolución", "01", 12.1, "C", 12.1, 0, 2)
+        Comun.Movimientos(Dia, "4", "T0196000001", "Venta", "01", 36.3, "C", 36.3, 0, 1)
+        Comun.Movimientos(Dia.AddMinutes(1), "5", "D0196000001", "Devolución", "01", 12.1, "C", 12.1, 0, 2)
         Comun.Movimientos(Dia.AddMinutes(2), "2", "", "Entrada de caja", "01", 50, "C", 0, 0, 1)
         Comun.Movimientos(Dia.AddMinutes(3), "3", "", "CIERRE DE CAJA", "01", 74.2, "C", 0, 0, 1)
     End Sub
@@ -69,10 +70,10 @@ Public Class InformesTests
     End Sub
 
     Private Shared Sub Borrar()
-        For Each sql As String In {"DELETE FROM Movimientos WHERE CodTerminal = 'T8'", "DELETE FROM Tickets WHERE NTicket LIKE '___T8%'",
-                "DELETE FROM CabTicket WHERE NTicket LIKE '___T8%'", "DELETE FROM Vencimientos WHERE NFactura LIKE 'A__T8%'",
-                "DELETE FROM DetalleFacturas WHERE Codigo LIKE 'A__T8%'", "DELETE FROM Facturas WHERE Codigo LIKE 'A__T8%'",
-                "DELETE FROM AlbaranesLineasS WHERE CodAlbaran = 'A01T8000001'", "DELETE FROM AlbaranesS WHERE Codigo = 'A01T8000001'",
+        For Each sql As String In {"DELETE FROM Movimientos WHERE CodTerminal = '96'", "DELETE FROM Tickets WHERE NTicket LIKE '___96%'",
+                "DELETE FROM CabTicket WHERE NTicket LIKE '___96%'", "DELETE FROM Vencimientos WHERE NFactura LIKE 'A__96%'",
+                "DELETE FROM DetalleFacturas WHERE Codigo LIKE 'A__96%'", "DELETE FROM Facturas WHERE Codigo LIKE 'A__96%'",
+                "DELETE FROM AlbaranesLineasS WHERE CodAlbaran = 'A019600001'", "DELETE FROM AlbaranesS WHERE Codigo = 'A019600001'",
                 "DELETE FROM AlbaranesLineas WHERE CodAlbaran = '970001'", "DELETE FROM Albaranes WHERE CodAlbaran = '970001'",
                 "DELETE FROM DetalleFacturasPro WHERE Codigo = '970001'", "DELETE FROM FacturasPro WHERE Codigo = '970001'",
                 "DELETE FROM Stock WHERE CodArticulo LIKE '97000_'", "DELETE FROM ProveedoresArt WHERE CodArticulo LIKE '97000_'",
@@ -168,7 +169,7 @@ Public Class InformesTests
     <Fact>
     Public Sub LaRecaudacionDeTicketsRepartePorLineaYPorIva()
         Dim visor = Listar(Of TPV.dlgListadoTicketsRecaudacion)("cmbTerminales", 1)
-        Assert.Equal({"D01T8000001;01;-12,1;0;-12,1", "T01T8000001;01;12,1;12,1;0", "T01T8000001;02;24,2;24,2;0"},
+        Assert.Equal({"D0196000001;01;-12,1;0;-12,1", "T0196000001;01;12,1;12,1;0", "T0196000001;02;24,2;24,2;0"},
                      Filas(visor, "TicketsRecaudacion", "NTicket", "Indice", "TotalCobrado", "Efectivo", "Tarjeta"))
         Assert.Equal({"24,2;21"}, Filas(visor, "DetCierre", "Total", "Impuestos"))
     End Sub
@@ -183,7 +184,7 @@ Public Class InformesTests
     <Fact>
     Public Sub ElResumenDeCierresDaLosTicketsDeCadaCierre()
         Dim visor = Listar(Of TPV.dlgListadoResumenCierres)()
-        Assert.Equal({"Ticket T01T8000001 a T01T8000001;36,3;74,2"}, Filas(visor, "Cierre", "Vendedor", "TotalTickets", "SaldoActual"))
+        Assert.Equal({"Ticket T0196000001 a T0196000001;36,3;74,2"}, Filas(visor, "Cierre", "Vendedor", "TotalTickets", "SaldoActual"))
     End Sub
 
     <Fact>
@@ -195,15 +196,15 @@ Public Class InformesTests
     <Fact>
     Public Sub ElListadoDeTicketsDaCabecerasYLineas()
         Dim visor = Listar(Of TPV.dlgListadoTickets)("cmbTerminales", 1, "cmbTipoTicket", 2)
-        Assert.Equal({"D01T8000001;12,1;-12,1"}, Filas(visor, "LstTickets", "NTicket", "Total", "Tarjeta"))
-        Assert.Equal({"D01T8000001;-1;-12,1"}, Filas(visor, "Tickets", "NTicket", "Cantidad", "Total"))
+        Assert.Equal({"D0196000001;12,1;-12,1"}, Filas(visor, "LstTickets", "NTicket", "Total", "Tarjeta"))
+        Assert.Equal({"D0196000001;-1;-12,1"}, Filas(visor, "Tickets", "NTicket", "Cantidad", "Total"))
     End Sub
 
     ' Facturas emitidas, por tipo de IVA de sus líneas.
     <Fact>
     Public Sub ElListadoDeFacturasDaBaseYTotalPorTipo()
         Dim visor = Listar(Of TPV.dlgListadoFacturas)("cmbTerminales", 1)
-        Assert.Equal({"A01T8000001;CLIENTE INFORMES;40;48,4;21"}, Filas(visor, "Facturas", "Codigo", "Nombre", "BaseImponible", "Total", "TipoIva"))
+        Assert.Equal({"A019600001;CLIENTE INFORMES;40;48,4;21"}, Filas(visor, "Facturas", "Codigo", "Nombre", "BaseImponible", "Total", "TipoIva"))
     End Sub
 
     <Fact>
@@ -222,7 +223,7 @@ Public Class InformesTests
     <Fact>
     Public Sub ElListadoDeAlbaranesDaElTotalDeSusLineas()
         Dim visor = Listar(Of TPV.dlgListadoAlbaranes)()
-        Assert.Contains("A01T8000001;CLIENTE INFORMES;No;50", Filas(visor, "Albaranes", "Codigo", "Nombre", "Facturado", "Total"))
+        Assert.Contains("A019600001;CLIENTE INFORMES;No;50", Filas(visor, "Albaranes", "Codigo", "Nombre", "Facturado", "Total"))
     End Sub
 
     <Fact>
@@ -271,6 +272,8 @@ Public Class InformesTests
     ' La lista de clientes enviada desde su ficha: el archivo exportado lleva sus filas.
     <Fact>
     Public Sub LaListaDeClientesExportadaLlevaSusFilas()
+        Dim Correo As String = Environment.GetEnvironmentVariable("TPV_CORREO")
+        Environment.SetEnvironmentVariable("TPV_CORREO", Path.Combine(Path.GetTempPath(), "tpv-informes-correo"))
         Dim Fichas As New TPV.frmClientes
         Abiertas.Add(Fichas)
         Fichas.Show()
@@ -288,6 +291,8 @@ Public Class InformesTests
         Dim Archivo As String = Path.GetTempPath() & "ClientesInformes.pdf"
         Dim Texto As String = File.ReadAllText(Archivo)
         File.Delete(Archivo)
+        Directory.Delete(Environment.GetEnvironmentVariable("TPV_CORREO"), True)
+        Environment.SetEnvironmentVariable("TPV_CORREO", Correo)
         Assert.Contains("97001;CLIENTE INFORMES;", Texto)
     End Sub
 
@@ -320,6 +325,7 @@ Public Class InformesTests
         Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & Pdf.FullName & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
         Dim Impreso As String = gs.StandardOutput.ReadToEnd()
         gs.WaitForExit()
+        Pdf.Delete()
         Assert.Contains("1;2;CAMISA INFORMES;10,00;0;20,00", Impreso)
         Assert.Contains(f.NumFacturaTPV & ";97001;CLIENTE INFORMES", Impreso)
     End Sub

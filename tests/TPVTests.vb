@@ -35,7 +35,7 @@ Public Class TPVTests
         Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('97', 'ALMACEN 97')")
         Ejecutar("INSERT INTO Almacenes (Codigo, Nombre) VALUES ('98', 'ALMACEN 98')")
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas) VALUES ('999901', 'CAMISA', '', '99990101', 10, 0, 21, 0, 1, 1, 1, 0)")
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas, GrupoTallas) VALUES ('999902', 'PANTALON', '', '99990202', 20, 0, 21, 0, 0, 0, 0, 1, '99')")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PVP1, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas, GrupoTallas) VALUES ('999902', 'PANTALON', '', '99990202', 20, 18, 0, 21, 0, 0, 0, 0, 1, '99')")
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Descripcion, CodigoBarras, PVP, PVP1, PrecioActual, Impuestos, RecargoVenta, PedirCantidad, PedirPrecio, PedirDescripcion, UsarTallas) VALUES ('999903', 'CALCETINES', '', '99990303', 5, 4, 0, 16, 0, 0, 0, 0, 0)")
         Ejecutar("INSERT INTO CodigosBarras (CodArticulo, CodigoBarras) VALUES ('999903', '99990399')")
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, CantidadMin) VALUES ('999901', '97', 5, 0)")
@@ -285,7 +285,7 @@ Public Class TPVTests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM CabTicketAparc WHERE NTicket LIKE '___97%'")))
     End Sub
 
-    ' VENDEDOR (F1): cada vendedor conserva su ticket abierto, también cuando lo ha vaciado.
+    ' VENDEDOR (F1): cada vendedor conserva su ticket abierto, también cuando lo ha vaciado (CANC. VENTA).
     <Fact>
     Public Sub CadaVendedorConservaSuTicket()
         Dim tpv = Abrir(Of TPV.frmTPV)()
@@ -304,6 +304,7 @@ Public Class TPVTests
         Cambiar("99")
         Assert.Equal({"CALCETINES"}, Lineas(tpv))
         tpv.btnCanVenta.PerformClick()
+        Assert.Equal("0,00", tpv.lbTotalImporte.Text)
         Cambiar("01")
         Cambiar("99")
         Assert.Empty(Respuestas)
@@ -499,10 +500,19 @@ Public Class TPVTests
         Assert.Equal("99998", abierta)
     End Sub
 
-    ' CLIENTE: el cliente elegido queda en el ticket y sus artículos van a su tarifa (PVP1).
+    ' CLIENTE (tallas, VersionTPV 2): las líneas ya puestas pasan a la tarifa del cliente (PVP1), cada una con su
+    ' talla y sin quedar dobles.
     <Fact>
     Public Sub ElClienteDelTicketPoneSuTarifa()
+        Comun.VersionTPV = 2
         Dim tpv = Abrir(Of TPV.frmTPV)()
+        For Each talla As Integer In {0, 1}
+            Respuestas.Responder("dlgIndicarTalla", Sub(d)
+                                                        Ctl(d, "Tabla").Items(talla).Selected = True
+                                                        Ctl(d, "btnAceptar").PerformClick()
+                                                    End Sub)
+            AñadirArticulo(tpv, "99990202")
+        Next
         Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
                                                           b.txtNCliente.Text = "99998"
                                                           Esperar(Function() b.Tabla.Items.Count > 0)
@@ -512,7 +522,8 @@ Public Class TPVTests
         tpv.btnCliente.PerformClick()
         Assert.Empty(Respuestas)
         Assert.Equal("CLIENTE:CLIENTE DE PRUEBA", tpv.btnCliente.Text)
-        Assert.Equal("4,00", AñadirArticulo(tpv, "99990303").Cells("cPVP1").Value)
+        Assert.Equal({"1 M 18,00", "1 S 18,00"}, (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select f.Cells("cCantidad1").Value & " " & f.Cells("cTalla1").Value & " " & f.Cells("cPVP1").Value).ToArray)
+        Assert.Equal("36,00", tpv.lbTotalImporte.Text)
     End Sub
 #End Region
 

@@ -403,17 +403,18 @@ Partial Public Class frmTPV
             ' Example: a quantity of 3 with 1 gifted unit appends a charged line of 2 and a gift
             ' line of 1.
             If N2 - Regalados > 0 Then _
-                AñadirLinTicket(N2 - Regalados, lstTicket1.Rows(L).Cells(cConcepto1.Index).Value, lstTicket1.Rows(L).Cells(cPrecio1.Index).Value, lstTicket1.Rows(L).Cells(cCodArticulo1.Index).Value, lstTicket1.Rows(L).Cells(cCodAlmacen1.Index).Value, "", "", "", lstTicket1.Rows(L).Cells(cValorIVA1.Index).Value, lstTicket1.Rows(L).Cells(cValorRecargo1.Index).Value)
+                AñadirLinTicket(N2 - Regalados, lstTicket1.Rows(L).Cells(cConcepto1.Index).Value, lstTicket1.Rows(L).Cells(cPrecio1.Index).Value, lstTicket1.Rows(L).Cells(cCodArticulo1.Index).Value, lstTicket1.Rows(L).Cells(cCodAlmacen1.Index).Value, lstTicket1.Rows(L).Cells(cGrupoTallas1.Index).Value, lstTicket1.Rows(L).Cells(cTalla1.Index).Value, lstTicket1.Rows(L).Cells(cCodPrecio1.Index).Value, lstTicket1.Rows(L).Cells(cValorIVA1.Index).Value, lstTicket1.Rows(L).Cells(cValorRecargo1.Index).Value)
             If Regalados > 0 Then
-                AñadirLinTicket(Regalados, lstTicket1.Rows(L).Cells(cConcepto1.Index).Value, lstTicket1.Rows(L).Cells(cPrecio1.Index).Value, lstTicket1.Rows(L).Cells(cCodArticulo1.Index).Value, lstTicket1.Rows(L).Cells(cCodAlmacen1.Index).Value, "", "", "", lstTicket1.Rows(L).Cells(cValorIVA1.Index).Value, lstTicket1.Rows(L).Cells(cValorRecargo1.Index).Value)
+                AñadirLinTicket(Regalados, lstTicket1.Rows(L).Cells(cConcepto1.Index).Value, lstTicket1.Rows(L).Cells(cPrecio1.Index).Value, lstTicket1.Rows(L).Cells(cCodArticulo1.Index).Value, lstTicket1.Rows(L).Cells(cCodAlmacen1.Index).Value, lstTicket1.Rows(L).Cells(cGrupoTallas1.Index).Value, lstTicket1.Rows(L).Cells(cTalla1.Index).Value, lstTicket1.Rows(L).Cells(cCodPrecio1.Index).Value, lstTicket1.Rows(L).Cells(cValorIVA1.Index).Value, lstTicket1.Rows(L).Cells(cValorRecargo1.Index).Value)
                 ' Rows.Count - 2 is the gift line just appended, since the last grid row is
                 ' excluded as above.
                 NoCobrarLinea(lstTicket1.Rows.Count - 2)
             End If
-            ' The source row is kept in the grid but set to zero, so its units now live only on
-            ' the appended lines.
+            ' The source row is set to zero, so its units now live only on the appended lines.
             lstTicket1.Rows(L).Cells(cCantidad1.Index).Value = 0
         Next
+        ' The emptied source rows are removed before the totals are worked out again.
+        LimpiarFilasA0()
         Calcular()
     End Sub
 

@@ -46,13 +46,14 @@ Partial Public Class frmTPV
         ' The last row is left out of the outer pass, but the inner loop still checks it.
         Filas = lstTicket1.Rows.Count - 1
 
-        ' Each earlier row takes the quantities of every other row with the same article code, and
-        ' those rows are set to 0. For example, rows A 2, B 1, A 3 become A 5, B 1, A 0. Rows are
-        ' only zeroed here, not removed.
+        ' Each earlier row takes the quantities of every other row with the same article code and
+        ' size, and those rows are set to 0. For example, rows A 2, B 1, A 3 become A 5, B 1, A 0.
+        ' Lines without a code (manual concepts) are left apart. Rows are only zeroed here, not
+        ' removed.
         For i = 0 To Filas - 1
             Cpto = CStr(lstTicket1.Rows(i).Cells(cCodArticulo1.Index).Value)
             For Each row In lstTicket1.Rows
-                If row.Cells(cCodArticulo1.Index).Value = Cpto And row.Index <> i Then
+                If row.Cells(cCodArticulo1.Index).Value = Cpto And row.Index <> i And Cpto <> "" And row.Cells(cTalla1.Index).Value = lstTicket1.Rows(i).Cells(cTalla1.Index).Value Then
                     lstTicket1.Rows(i).Cells(cCantidad1.Index).Value += CDbl(TextoNumerico(CStr(row.Cells(cCantidad1.Index).Value), "0", -1))
                     row.Cells(cCantidad1.Index).Value = 0
                 End If

@@ -254,6 +254,7 @@ Partial Public Class frmTPV
         'hay que borrar el ticket
         lstTicket1.Rows.Clear()
         btnVenta.Text = Mid(btnVenta.Text, 1, 33) & "00,00"
+        Calcular()
         SetFocus2(txtBuscarCodigo)
     End Sub
 #End Region
