@@ -650,6 +650,7 @@ Public Class GestionTests
     Private Function Exportar(ByVal v As Form, ByVal Guardar As FileDialog) As String()
         Dim Fichero As String = IO.Path.Combine(Carpeta, "Exportado.txt")
         Dim Campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Guardar)
+        Guardar.InitialDirectory = IO.Path.GetDirectoryName(Fichero) ' la de Mono parte de ~/Desktop, que puede no existir
         Respuestas.Responder("DialogForm", Sub(f)
                                                CType(Campo("fileNameComboBox"), ComboBox).Text = Fichero
                                                CType(Campo("openSaveButton"), Button).PerformClick()
