@@ -210,6 +210,18 @@ Public Class TPVTests
         Assert.Equal("CAMISA REBAJADA", linea.Cells("cConcepto1").Value)
     End Sub
 
+    ' QUITAR LIN. (May+F2): la línea elegida sale del ticket y el total baja.
+    <Fact>
+    Public Sub QuitarLineaLaSacaDelTicketYDelTotal()
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        tpv.lstTicket1.CurrentCell = AñadirArticulo(tpv, "99990303").Cells("cConcepto1")
+        AñadirArticulo(tpv, "99990202")
+        tpv.lstTicket1.CurrentCell = tpv.lstTicket1.Rows(0).Cells("cConcepto1")
+        tpv.btnQuitar.PerformClick()
+        Assert.Equal({"PANTALON"}, Lineas(tpv))
+        Assert.Equal("20,00", tpv.lbTotalImporte.Text)
+    End Sub
+
     ' ALMACÉN (F10): la línea sale del almacén elegido en dlgModAlmacen, no del marcado.
     <Fact>
     Public Sub LaLineaSaleDelAlmacenElegido()
