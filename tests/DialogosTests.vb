@@ -33,24 +33,20 @@ Public Class DialogosTests
         Return v
     End Function
 
-    Private Shared Function Control(ByVal Ventana As Form, ByVal Nombre As String) As Control
-        Return Ventana.Controls.Find(Nombre, True)(0)
-    End Function
-
     ' Pulsa un botón, aunque su pestaña no esté a la vista, o el botón n de una barra.
     Private Shared Sub Pulsar(ByVal Ventana As Form, ByVal Nombre As String, Optional ByVal n As Integer = -1)
         Const Oculto As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         If n < 0 Then
-            GetType(Control).GetMethod("OnClick", Oculto).Invoke(Control(Ventana, Nombre), New Object() {EventArgs.Empty})
+            GetType(Control).GetMethod("OnClick", Oculto).Invoke(Ctl(Ventana, Nombre), New Object() {EventArgs.Empty})
         Else
-            PulsarBoton(Control(Ventana, Nombre), n)
+            PulsarBoton(Ctl(Ventana, Nombre), n)
         End If
     End Sub
 
     ' Escribe en los controles por parejas (nombre, texto), como el usuario.
     Private Shared Sub Textos(ByVal Ventana As Form, ByVal ParamArray Parejas() As String)
         For i As Integer = 0 To Parejas.Length - 1 Step 2
-            Control(Ventana, Parejas(i)).Text = Parejas(i + 1)
+            Ctl(Ventana, Parejas(i)).Text = Parejas(i + 1)
         Next
     End Sub
 
@@ -93,7 +89,7 @@ Public Class DialogosTests
         Limpieza.Add("DELETE FROM lstTerminales WHERE Descripcion='TERMINAL DE PRUEBA'")
         Dim v As TPV.frmTerminales = Abrir(Of TPV.frmTerminales)()
         Contestar(Of TPV.dlgAñadirTerminal)(Sub(d)
-                                               Numero = Control(d, "txtCodigo").Text
+                                               Numero = Ctl(d, "txtCodigo").Text
                                                Textos(d, "txtDescripcion", "TERMINAL DE PRUEBA", "txtIP", "192.168.1.50")
                                            End Sub)
         Pulsar(v, "BarraTipo", 3)
@@ -108,7 +104,7 @@ Public Class DialogosTests
         Dim v As TPV.frmVendedores = Abrir(Of TPV.frmVendedores)()
         Contestar(Of TPV.dlgAñadirUsuario)(Sub(d)
                                               Textos(d, "txtNombre", "VENDEDOR DE PRUEBA", "txtTarjeta", "12345")
-                                              Control(d, "pColorSeleccionado").BackColor = Color.Orange
+                                              Ctl(d, "pColorSeleccionado").BackColor = Color.Orange
                                           End Sub)
         Pulsar(v, "BarraTipo", 3)
         Dim fila As DataRow = Leer("SELECT Tarjeta, Color FROM Usuarios WHERE Nombre='VENDEDOR DE PRUEBA'").Rows(0)
@@ -122,7 +118,7 @@ Public Class DialogosTests
         Dim v As TPV.frmConfiguracion = Abrir(Of TPV.frmConfiguracion)(False)
         Contestar(Of TPV.dlgAñadirPubliVisor)(Sub(d) Textos(d, "txtLinea1", "OFERTA DEL DIA", "txtLinea2", "CAFE 1 EURO"))
         Pulsar(v, "btnAñadir")
-        Dim fila As ListViewItem = CType(Control(v, "TablaPubli"), ListView).Items(0)
+        Dim fila As ListViewItem = CType(Ctl(v, "TablaPubli"), ListView).Items(0)
         Assert.Equal({"1", "OFERTA DEL DIA", "CAFE 1 EURO"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text})
     End Sub
 
@@ -143,7 +139,7 @@ Public Class DialogosTests
         Limpieza.Add("DELETE FROM Departamentos WHERE Departamento='DEPARTAMENTO DE PRUEBA'")
         Dim v As TPV.frmDepartamentos = Abrir(Of TPV.frmDepartamentos)()
         Contestar(Of TPV.dlgAñadirDepartamento)(Sub(d)
-                                                   Codigo = Control(d, "lblCodigo").Text
+                                                   Codigo = Ctl(d, "lblCodigo").Text
                                                    Textos(d, "txtDepartamento", "DEPARTAMENTO DE PRUEBA")
                                                End Sub)
         Pulsar(v, "btnAñadir")
@@ -156,7 +152,7 @@ Public Class DialogosTests
         Limpieza.Add("DELETE FROM Diseños WHERE Diseño='DISEÑO DE PRUEBA'")
         Dim v As TPV.dlgDiseños = Abrir(Of TPV.dlgDiseños)()
         Contestar(Of TPV.dlgAñadirDiseño)(Sub(d)
-                                             Codigo = Control(d, "lblCodigo").Text
+                                             Codigo = Ctl(d, "lblCodigo").Text
                                              Textos(d, "txtDiseño", "DISEÑO DE PRUEBA")
                                          End Sub)
         Pulsar(v, "btnAñadir")
@@ -171,7 +167,7 @@ Public Class DialogosTests
         Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
         Comun.VersionTPV = 1
         Dim v As TPV.frmEntradas = Abrir(Of TPV.frmEntradas)(False)
-        Control(v, "lblCodArtPrecios").Text = "999901"
+        Ctl(v, "lblCodArtPrecios").Text = "999901"
         Contestar(Of TPV.dlgPreciosArticulos)(Sub(d) Textos(d, "txtBeneficio1", "50"))
         Pulsar(v, "btnModPrecios")
         Dim fila As DataRow = Leer("SELECT Beneficio, Precio, PVP FROM Articulos WHERE CodArticulo='999901'").Rows(0)
@@ -182,10 +178,10 @@ Public Class DialogosTests
     <Fact>
     Public Sub UnPrecioNuevoDelArticuloEntraEnSuListaCalculado()
         Dim v As TPV.dlgNuevoArticulo = Abrir(Of TPV.dlgNuevoArticulo)(False)
-        Control(v, "lbCodigo").Text = "000123"
+        Ctl(v, "lbCodigo").Text = "000123"
         Contestar(Of TPV.dlgAñadirPrecio)(Sub(d) Textos(d, "txtCosteCompras", "10", "txtBeneficio1", "50", "txtPVP1", "16"))
         Pulsar(v, "btnAñadirPrecio")
-        Dim fila As ListViewItem = CType(Control(v, "lstPrecios"), ListView).Items(0)
+        Dim fila As ListViewItem = CType(Ctl(v, "lstPrecios"), ListView).Items(0)
         Assert.Equal({"0123AA", "15,00", "16,00"}, {fila.SubItems(3).Text, fila.SubItems(11).Text, fila.SubItems(14).Text})
     End Sub
 #End Region
@@ -196,7 +192,7 @@ Public Class DialogosTests
         Dim v As TPV.frmClientes = Abrir(Of TPV.frmClientes)(False)
         Contestar(Of TPV.dlgAñadirContacto)(Sub(d) Textos(d, "txtNombre", "ANA", "txtCargo", "COMPRAS", "txtTelefonos", "600000000"))
         Pulsar(v, "btnAñadirContacto")
-        Dim fila As ListViewItem = CType(Control(v, "ListaContactos"), ListView).Items(0)
+        Dim fila As ListViewItem = CType(Ctl(v, "ListaContactos"), ListView).Items(0)
         Assert.Equal({"001", "ANA", "COMPRAS", "600000000"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text, fila.SubItems(3).Text})
     End Sub
 
@@ -205,7 +201,7 @@ Public Class DialogosTests
         Dim v As TPV.frmClientes = Abrir(Of TPV.frmClientes)(False)
         Contestar(Of TPV.dlgAñadirHistorial)(Sub(d) Textos(d, "txtConcepto", "PRIMERA VISITA", "txtComentario", "SIN ALERGIAS"))
         Pulsar(v, "btnAñadirHistorial")
-        Dim fila As ListViewItem = CType(Control(v, "lstHistorial"), ListView).Items(0)
+        Dim fila As ListViewItem = CType(Ctl(v, "lstHistorial"), ListView).Items(0)
         Assert.Equal({"1", Today.ToString("dd/MM/yyyy"), "PRIMERA VISITA", "SIN ALERGIAS"}, {fila.Text, fila.SubItems(1).Text, fila.SubItems(2).Text, fila.SubItems(3).Text})
     End Sub
 
@@ -230,15 +226,15 @@ Public Class DialogosTests
         Ventanas.Add(v)
         v.Show()
         Contestar(Of TPV.dlgAñadirCita)(Sub(d)
-                                           CType(Control(d, "dtHora"), DateTimePicker).Value = #3/15/2030 10:30:00 AM#
-                                           CType(Control(d, "dtFin"), DateTimePicker).Value = #3/15/2030 11:00:00 AM#
+                                           CType(Ctl(d, "dtHora"), DateTimePicker).Value = #3/15/2030 10:30:00 AM#
+                                           CType(Ctl(d, "dtFin"), DateTimePicker).Value = #3/15/2030 11:00:00 AM#
                                            Textos(d, "txtConcepto", "REVISION")
                                        End Sub)
         Pulsar(v, "btnAñadir")
         Dim fila As DataRow = Leer("SELECT ID, Fecha, FechaFin, Concepto FROM CitasAgenda WHERE NCliente='99990'").Rows(0)
         Assert.Equal({#3/15/2030 10:30:00 AM#, #3/15/2030 11:00:00 AM#}, {CDate(fila(1)), CDate(fila(2))})
         Assert.Equal("REVISION", fila(3))
-        Assert.Equal(CInt(fila(0)), CInt(Assert.Single(CType(Control(v, "Tabla"), ListView).SelectedItems).Tag))
+        Assert.Equal(CInt(fila(0)), CInt(Assert.Single(CType(Ctl(v, "Tabla"), ListView).SelectedItems).Tag))
     End Sub
 
     ' Al modificarla, la cita guarda la nueva hora y concepto en su misma fila.
@@ -252,12 +248,12 @@ Public Class DialogosTests
         Dim v As New TPV.dlgVerCitas With {.DiaCitas = #3/17/2030#}
         Ventanas.Add(v)
         v.Show()
-        For Each fila As ListViewItem In CType(Control(v, "Tabla"), ListView).Items
+        For Each fila As ListViewItem In CType(Ctl(v, "Tabla"), ListView).Items
             fila.Selected = (CInt(fila.Tag) = ID)
         Next
         Contestar(Of TPV.dlgAñadirCita)(Sub(d)
-                                           CType(Control(d, "dtHora"), DateTimePicker).Value = #3/17/2030 12:00:00 PM#
-                                           CType(Control(d, "dtFin"), DateTimePicker).Value = #3/17/2030 12:45:00 PM#
+                                           CType(Ctl(d, "dtHora"), DateTimePicker).Value = #3/17/2030 12:00:00 PM#
+                                           CType(Ctl(d, "dtFin"), DateTimePicker).Value = #3/17/2030 12:45:00 PM#
                                            Textos(d, "txtConcepto", "SEGUNDA")
                                        End Sub)
         Pulsar(v, "btnModificar")
@@ -272,9 +268,9 @@ Public Class DialogosTests
         Ventanas.Add(v)
         v.Show()
         Try
-            Contestar(Of TPV.dlgConfigVistaAgenda)(Sub(d) CType(Control(d, "cmbVista"), ComboBox).SelectedItem = "HORAS")
+            Contestar(Of TPV.dlgConfigVistaAgenda)(Sub(d) CType(Ctl(d, "cmbVista"), ComboBox).SelectedItem = "HORAS")
             Pulsar(v, "btnConfigVista")
-            Assert.Equal(72, CType(Control(v, "Tabla"), ListView).Items.Count)
+            Assert.Equal(72, CType(Ctl(v, "Tabla"), ListView).Items.Count)
         Finally
             My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\VISTAAGENDA").SetValue("Vista", "CUARTOS DE HORA")
         End Try
@@ -290,9 +286,9 @@ Public Class DialogosTests
         Dim Ofrecidos As New List(Of String)
         Try
             Dim v As TPV.dlgImprimirEtiquetas = Abrir(Of TPV.dlgImprimirEtiquetas)(False)
-            Control(v, "lblRutaEtiqueta").Text = Formatos(0)
+            Ctl(v, "lblRutaEtiqueta").Text = Formatos(0)
             Contestar(Of TPV.dlgImprFormEtiq)(Sub(d)
-                                                 Dim c As ComboBox = CType(Control(d, "cmbFormatoEtiq"), ComboBox)
+                                                 Dim c As ComboBox = CType(Ctl(d, "cmbFormatoEtiq"), ComboBox)
                                                  For Each Formato As String In c.Items
                                                      Ofrecidos.Add(Formato)
                                                  Next

@@ -36,14 +36,6 @@ Public Class DispositivosTests
         Directory.Delete(Carpeta, True)
     End Sub
 
-    Private Shared Sub Esperar(ByVal Condicion As Func(Of Boolean))
-        Dim Limite As Date = Now.AddSeconds(10)
-        While Not Condicion() AndAlso Now < Limite
-            Application.DoEvents()
-            Thread.Sleep(20)
-        End While
-    End Sub
-
     ' El puerto COMn es un seudoterminal de socat; su otro extremo es Otro (un archivo). -u: del puerto al archivo;
     ' -U: del archivo al puerto.
     Private Sub Puerto(ByVal n As Integer, ByVal Sentido As String, ByVal Otro As String)

@@ -44,6 +44,20 @@ Friend Module Entorno
         GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(barra, New Object() {New ToolBarButtonClickEventArgs(barra.Buttons(n))})
     End Sub
 
+    ' El control de ese nombre, esté donde esté en la ventana.
+    Function Ctl(ByVal ventana As Control, ByVal nombre As String) As Object
+        Return ventana.Controls.Find(nombre, True)(0)
+    End Function
+
+    ' Mueve los mensajes hasta que se cumple la condición, diez segundos a lo más (los temporizadores de las ventanas).
+    Sub Esperar(ByVal Condicion As Func(Of Boolean))
+        Dim Limite As Date = Now.AddSeconds(10)
+        While Not Condicion() AndAlso Now < Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
     ' En cuanto está a la vista una ventana que cumple Es (un diálogo modal, desde dentro de su ShowDialog), Accion actúa en ella.
     Sub AlAbrirse(ByVal Es As Func(Of Form, Boolean), ByVal Accion As Action(Of Form))
         Dim Reloj As New Timer With {.Interval = 50}

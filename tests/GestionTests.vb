@@ -89,15 +89,11 @@ Public Class GestionTests
         Return CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
-    Private Shared Function Control(ByVal ventana As Form, ByVal nombre As String) As Control
-        Return ventana.Controls.Find(nombre, True)(0)
-    End Function
-
     ' Pulsa un botón (a la vista y activo), o el botón n de una barra, contestando en orden los MsgBox que abra.
     Private Sub Pulsar(ByVal ventana As Form, ByVal nombre As String, Optional ByVal n As Integer = -1, Optional ByVal Respuesta As DialogResult = DialogResult.None)
         If Respuesta <> DialogResult.None Then Respuestas.Responder(Respuesta)
         If n < 0 Then
-            Dim b As Button = CType(Control(ventana, nombre), Button)
+            Dim b As Button = CType(Ctl(ventana, nombre), Button)
             Dim c As Control = b.Parent ' a la vista su pestaña, como haría el usuario
             While c IsNot Nothing
                 If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
@@ -106,7 +102,7 @@ Public Class GestionTests
             Assert.True(b.CanSelect, nombre)
             b.PerformClick()
         Else
-            Dim barra As ToolBar = CType(Control(ventana, nombre), ToolBar)
+            Dim barra As ToolBar = CType(Ctl(ventana, nombre), ToolBar)
             Assert.True(barra.Buttons(n).Enabled, nombre & " " & n)
             PulsarBoton(barra, n)
         End If
@@ -115,7 +111,7 @@ Public Class GestionTests
     ' Escribe en los controles por parejas (nombre, texto).
     Private Shared Sub Textos(ByVal ventana As Form, ByVal ParamArray parejas() As String)
         For i As Integer = 0 To parejas.Length - 1 Step 2
-            Control(ventana, parejas(i)).Text = parejas(i + 1)
+            Ctl(ventana, parejas(i)).Text = parejas(i + 1)
         Next
     End Sub
 
@@ -123,25 +119,25 @@ Public Class GestionTests
     Private Shared Sub Contestar(Of T As Form)(ByVal Rellenar As Action(Of T), Optional ByVal Boton As String = "btnAceptar")
         AlAbrirse(Function(f) TypeOf f Is T AndAlso Mostrada(f), Sub(f)
                                                                       Rellenar(CType(f, T))
-                                                                      CType(Control(f, Boton), Button).PerformClick()
+                                                                      CType(Ctl(f, Boton), Button).PerformClick()
                                                                   End Sub)
     End Sub
 
     ' Selecciona en una lista la fila cuya columna c dice texto.
     Private Shared Sub Elegir(ByVal ventana As Form, ByVal lista As String, ByVal texto As String, Optional ByVal c As Integer = 0)
-        For Each fila As ListViewItem In CType(Control(ventana, lista), ListView).Items
+        For Each fila As ListViewItem In CType(Ctl(ventana, lista), ListView).Items
             fila.Selected = (fila.SubItems(c).Text = texto)
         Next
     End Sub
 
     ' Pulsa Intro en un cuadro de texto, como el usuario.
     Private Shared Sub Intro(ByVal ventana As Form, ByVal nombre As String)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(ventana, nombre), New Object() {New KeyEventArgs(Keys.Enter)})
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ctl(ventana, nombre), New Object() {New KeyEventArgs(Keys.Enter)})
     End Sub
 
     ' Pone la celda actual en la fila de una rejilla cuya primera columna dice texto.
     Private Shared Sub ElegirCelda(ByVal ventana As Form, ByVal rejilla As String, ByVal texto As String)
-        Dim r As DataGridView = CType(Control(ventana, rejilla), DataGridView)
+        Dim r As DataGridView = CType(Ctl(ventana, rejilla), DataGridView)
         For Each f As DataGridViewRow In r.Rows
             If CStr(f.Cells(0).Value) = texto Then r.CurrentCell = f.Cells(0)
         Next
@@ -204,7 +200,7 @@ Public Class GestionTests
         Abrir(3)
         Dim v As TPV.frmProveedores = Hija(Of TPV.frmProveedores)("Archivos", "Proveedores")
         Pulsar(v, "BarraProveedores", 3)
-        Dim Numero As String = Control(v, "txtNProveedor").Text
+        Dim Numero As String = Ctl(v, "txtNProveedor").Text
         Textos(v, "txtNombre", "PROVEEDOR DE PRUEBA", "txtPoblacion", "VALENCIA")
         Pulsar(v, "BarraProveedores", 5, DialogResult.Yes)
         Assert.Equal("VALENCIA", Valor("SELECT Poblacion FROM Proveedores WHERE NProveedor=@n AND Nombre='PROVEEDOR DE PRUEBA'", "@n", Numero))
@@ -220,7 +216,7 @@ Public Class GestionTests
         Abrir(3)
         Dim v As TPV.frmTransportistas = Hija(Of TPV.frmTransportistas)("Archivos", "Transportistas")
         Pulsar(v, "BarraProveedores", 3)
-        Dim Numero As String = Control(v, "txtNProveedor").Text
+        Dim Numero As String = Ctl(v, "txtNProveedor").Text
         Textos(v, "txtNombre", "TRANSPORTISTA DE PRUEBA", "txtTelefono", "961234567")
         Pulsar(v, "BarraProveedores", 5, DialogResult.Yes)
         Assert.Equal("961234567", Valor("SELECT Telefono FROM Transportistas WHERE NTransportista=@n AND Nombre='TRANSPORTISTA DE PRUEBA'", "@n", Numero))
@@ -235,7 +231,7 @@ Public Class GestionTests
         Dialogo(Of TPV.frmFamilias)("Archivos", "Familias", Sub(v)
                                                                 Contestar(Of TPV.dlgAñadirFamilia)(Sub(d)
                                                                                                       Textos(d, "txtFamilia", "FAMILIA DE PRUEBA")
-                                                                                                      CType(Control(d, "ckMostrarEnWEB"), CheckBox).Checked = True
+                                                                                                      CType(Ctl(d, "ckMostrarEnWEB"), CheckBox).Checked = True
                                                                                                   End Sub)
                                                                 Pulsar(v, "btnAñadir")
                                                             End Sub)
@@ -270,7 +266,7 @@ Public Class GestionTests
         Abrir(3)
         Dialogo(Of TPV.dlgColecciones)("Archivos", "Colecciones", Sub(v)
                                                                       Contestar(Of TPV.dlgAñadirColeccion)(Sub(d)
-                                                                                                              Codigo = Control(d, "lblCodigo").Text
+                                                                                                              Codigo = Ctl(d, "lblCodigo").Text
                                                                                                               Textos(d, "txtColeccion", "COLECCION DE PRUEBA")
                                                                                                           End Sub)
                                                                       Pulsar(v, "btnAñadir")
@@ -325,7 +321,7 @@ Public Class GestionTests
         Dim Codigo As String = ""
         Dialogo(Of TPV.dlgPaises)("Archivos", "Países", Sub(v)
                                                             Pulsar(v, "BarraContactosCli", 3)
-                                                            Codigo = Control(v, "txtCodigo").Text
+                                                            Codigo = Ctl(v, "txtCodigo").Text
                                                             Textos(v, "txtNombre", "PAIS DE PRUEBA")
                                                             Pulsar(v, "BarraContactosCli", 5)
                                                             Assert.Equal(Codigo, Valor("SELECT Codigo FROM Paises WHERE Nombre='PAIS DE PRUEBA'"))
@@ -422,8 +418,8 @@ Public Class GestionTests
         Assert.Equal("Nuevo Albarán Emitido", v.Text)
         Pulsar(v, "Barra", 3)
         Textos(v, "txtNCliente", "99999")
-        CType(Control(v, "ckTranspaso"), CheckBox).Checked = True
-        Dim Almacen As ComboBox = CType(Control(v, "cmbAlmacen"), ComboBox)
+        CType(Ctl(v, "ckTranspaso"), CheckBox).Checked = True
+        Dim Almacen As ComboBox = CType(Ctl(v, "cmbAlmacen"), ComboBox)
         Almacen.SelectedIndex = Almacen.FindString("98")
         Contestar(Of TPV.dlgAñadirConceptoAl)(Sub(d) Textos(d, "lblArticulo", "999905", "txtConcepto", "ARTICULO DE PRUEBA", "txtCantidad", "3", "txtPrecio", "2"))
         Pulsar(v, "btnAñadir")
@@ -445,8 +441,8 @@ Public Class GestionTests
         Dialogo(Of TPV.dlgVencimientos)("Ventas", "Vencimientos", Sub(v)
                                                                       ElegirCelda(v, "dgVencimientos", Codigo)
                                                                       Contestar(Of TPV.dlgCobrarVencimiento)(Sub(d)
-                                                                                                                CType(Control(d, "dtFechaCobro"), DateTimePicker).Checked = True
-                                                                                                                CType(Control(d, "opCobroTotal"), RadioButton).Checked = True
+                                                                                                                CType(Ctl(d, "dtFechaCobro"), DateTimePicker).Checked = True
+                                                                                                                CType(Ctl(d, "opCobroTotal"), RadioButton).Checked = True
                                                                                                             End Sub)
                                                                       Pulsar(v, "Barra", 10)
                                                                   End Sub)
@@ -488,12 +484,12 @@ Public Class GestionTests
         Try
             Abrir(3)
             Dim v As TPV.frmTicketsControl = Hija(Of TPV.frmTicketsControl)("Ventas", "Control de Tickets y Cierres de Caja")
-            CType(Control(v, "TabControl1"), TabControl).SelectedIndex = 1
-            Dim Cierre As ListViewItem = Assert.Single(CType(Control(v, "lstCierres"), ListView).Items.Cast(Of ListViewItem).Where(Function(f) f.SubItems(3).Text = "97"))
+            CType(Ctl(v, "TabControl1"), TabControl).SelectedIndex = 1
+            Dim Cierre As ListViewItem = Assert.Single(CType(Ctl(v, "lstCierres"), ListView).Items.Cast(Of ListViewItem).Where(Function(f) f.SubItems(3).Text = "97"))
             Assert.Equal("230,00", Cierre.SubItems(8).Text)
             Cierre.Selected = True
             AlAbrirse(Function(f) TypeOf f Is TPV.dlgControlCaja AndAlso Mostrada(f), Sub(f)
-                                                                                           Caja = Control(f, "lbSumTickets").Text & " " & Control(f, "lbSumDevoluciones").Text
+                                                                                           Caja = Ctl(f, "lbSumTickets").Text & " " & Ctl(f, "lbSumDevoluciones").Text
                                                                                            f.Close()
                                                                                        End Sub)
             Pulsar(v, "BarraTipo", 3)
@@ -515,9 +511,9 @@ Public Class GestionTests
         Next
         Abrir(3)
         Dialogo(Of TPV.dlgFiltroMailingClientes)("Ventas", "Mailing Clientes", Sub(v)
-                                                                                   CType(Control(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
-                                                                                   CType(Control(v, "dtInicioNacim"), DateTimePicker).Value = #1/1/1980#
-                                                                                   CType(Control(v, "dtFinNacim"), DateTimePicker).Value = #12/31/1980#
+                                                                                   CType(Ctl(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
+                                                                                   CType(Ctl(v, "dtInicioNacim"), DateTimePicker).Value = #1/1/1980#
+                                                                                   CType(Ctl(v, "dtFinNacim"), DateTimePicker).Value = #12/31/1980#
                                                                                    Textos(v, "txtVentasDesde", "10", "txtVentasHasta", "100")
                                                                                    Respuestas.Responder(Of TPV.dlgImprimirEtiquetaDevolucionHoja)(Sub(d) d.Close())
                                                                                    Pulsar(v, "btnAceptar")
@@ -550,7 +546,7 @@ Public Class GestionTests
             Intro(v, "txtCodArticulo")
             Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
             Pulsar(v, "btnAñadir")
-            CType(Control(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
+            CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
             Textos(v, "txtImporte", "10")
             Pulsar(v, "Barra", 5)
             Dim Factura As DataRow = Leer("SELECT Serie, Codigo, Importe, Total FROM FacturasPro WHERE Proveedor='99901'").Rows(0)
@@ -562,7 +558,7 @@ Public Class GestionTests
             ' Trabajo 85: Etiquetas saca una por unidad de cada línea, con su precio, a la hoja de etiquetas.
             Dim Etiquetas As New List(Of String)
             AlAbrirse(Function(f) TypeOf f Is TPV.dlgImprimirEtiquetasHoja AndAlso Mostrada(f), Sub(f)
-                                                                                                     For Each e As ListViewItem In CType(Control(f, "Tabla"), ListView).Items
+                                                                                                     For Each e As ListViewItem In CType(Ctl(f, "Tabla"), ListView).Items
                                                                                                          Etiquetas.Add(e.SubItems(1).Text & " " & e.SubItems(4).Text)
                                                                                                      Next
                                                                                                      f.Close()
@@ -592,13 +588,13 @@ Public Class GestionTests
         Dialogo(Of TPV.dlgVencimCompra)("Compras", "Vencimientos en Facturas de Compra", Sub(v)
                                                                                              ElegirCelda(v, "dgVencimientos", "A99000001")
                                                                                              Contestar(Of TPV.dlgPagarVencimiento)(Sub(d)
-                                                                                                                                      CType(Control(d, "dtFechaCobro"), DateTimePicker).Checked = True
-                                                                                                                                      CType(Control(d, "opCobroParcial"), RadioButton).Checked = True
+                                                                                                                                      CType(Ctl(d, "dtFechaCobro"), DateTimePicker).Checked = True
+                                                                                                                                      CType(Ctl(d, "opCobroParcial"), RadioButton).Checked = True
                                                                                                                                       Textos(d, "txtCantidad", "40")
                                                                                                                                   End Sub)
                                                                                              Pulsar(v, "Barra", 9)
                                                                                              Respuestas.Responder(DialogResult.No) ' la rejilla muestra lo pagado: al cerrar pregunta si se guarda
-                                                                                             Assert.Equal({"40,00", "60,00"}, {Control(v, "lblTotalCobrado").Text, Control(v, "lblTotalNoCobrado").Text})
+                                                                                             Assert.Equal({"40,00", "60,00"}, {Ctl(v, "lblTotalCobrado").Text, Ctl(v, "lblTotalNoCobrado").Text})
                                                                                          End Sub)
         Dim Plazos As DataTable = Leer("SELECT Indice, Total, Cobrado, FechaCobro FROM VencimCompra WHERE NFactura='99000001' ORDER BY Indice")
         Assert.Equal(New Object() {1, 40.0, True, Today}, Plazos.Rows(0).ItemArray)
@@ -616,7 +612,7 @@ Public Class GestionTests
         Factura(Codigo)
         Abrir(3)
         Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
-        CType(Control(v, "TabControl1"), TabControl).SelectedTab = CType(Control(v, "tpIngresos"), TabPage)
+        CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
         Textos(v, "lblRuta", Asientos, "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
         Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
         Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
@@ -634,14 +630,14 @@ Public Class GestionTests
         Limpieza.Add("DELETE FROM Fichajes WHERE Usuario='01'")
         Abrir(3)
         Dialogo(Of TPV.dlgControlFichador)("Utilidades", "Control del Fichador", Sub(v)
-                                                                                     CType(Control(v, "dpDesde"), DateTimePicker).Value = Dia
+                                                                                     CType(Ctl(v, "dpDesde"), DateTimePicker).Value = Dia
                                                                                      Contestar(Of TPV.dlgAñadirFichaje)(Sub(d)
                                                                                                                            Textos(d, "txtUsuario", "01")
-                                                                                                                           CType(Control(d, "dpInicio"), DateTimePicker).Value = Dia.AddHours(8)
-                                                                                                                           CType(Control(d, "dpFin"), DateTimePicker).Value = Dia.AddHours(10.5)
+                                                                                                                           CType(Ctl(d, "dpInicio"), DateTimePicker).Value = Dia.AddHours(8)
+                                                                                                                           CType(Ctl(d, "dpFin"), DateTimePicker).Value = Dia.AddHours(10.5)
                                                                                                                        End Sub)
                                                                                      Pulsar(v, "BarraTipo", 3)
-                                                                                     Assert.Equal("2,50", Control(v, "lblHoras").Text)
+                                                                                     Assert.Equal("2,50", Ctl(v, "lblHoras").Text)
                                                                                  End Sub)
         Assert.Equal(New Object() {Dia.AddHours(8), Dia.AddHours(10.5)}, Leer("SELECT FechaIni, FechaFin FROM Fichajes WHERE Usuario='01'").Rows(0).ItemArray)
     End Sub
@@ -695,7 +691,7 @@ Public Class GestionTests
         Dim Lineas As String() = Nothing
         Abrir(3)
         Dialogo(Of TPV.dlgExportacionVentas)("Utilidades", "Exportación de Artículos", Sub(v)
-                                                                                           CType(Control(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
+                                                                                           CType(Ctl(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
                                                                                            Lineas = Exportar(v, v.SaveFileDialog1)
                                                                                        End Sub)
         Dim Linea As String = Assert.Single(Array.FindAll(Lineas, Function(l) l.Contains(";999910;")))
@@ -712,11 +708,11 @@ Public Class GestionTests
                                                                                                  Pulsar(v, "btnFiltrar")
                                                                                                  Elegir(v, "Tabla", "999911")
                                                                                                  For Each c As String In {"ckActualizarPVP", "opDto", "chRedondeo", "chActivar"}
-                                                                                                     CType(Control(v, c), Object).Checked = True
+                                                                                                     CType(Ctl(v, c), Object).Checked = True
                                                                                                  Next
                                                                                                  Textos(v, "txtDescuento", "15", "txtRedondeo", "95")
-                                                                                                 CType(Control(v, "cbTipoPVP"), ComboBox).SelectedIndex = 1
-                                                                                                 CType(Control(v, "cbTipoPVP2"), ComboBox).SelectedIndex = 1
+                                                                                                 CType(Ctl(v, "cbTipoPVP"), ComboBox).SelectedIndex = 1
+                                                                                                 CType(Ctl(v, "cbTipoPVP2"), ComboBox).SelectedIndex = 1
                                                                                                  Pulsar(v, "btnAceptar", , DialogResult.Yes)
                                                                                              End Sub)
         Assert.Equal(New Object() {20.0, 17.95, 1}, Leer("SELECT PVP, PVP1, PrecioActual FROM Articulos WHERE CodArticulo='999911'").Rows(0).ItemArray)

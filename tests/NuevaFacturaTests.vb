@@ -43,10 +43,6 @@ Public Class NuevaFacturaTests
         Ejecutar("DELETE FROM TiposRetensionIngresos WHERE Codigo = 'Z1'")
     End Sub
 
-    Private Shared Function Ctl(ByVal ventana As Control, ByVal nombre As String) As Object
-        Return ventana.Controls.Find(nombre, True)(0)
-    End Function
-
     ' Como frmTPV.7 (HACER FACTURA): FacturaTPV, Nueva y las líneas del ticket; después se muestra la ventana.
     Private Function Abrir(Of T As {Form, New})(ByVal lineas As String()()) As T
         Dim f As New T

@@ -91,19 +91,6 @@ Public Class TPVTests
         Valor(sql)
     End Sub
 
-    Private Shared Function Ctl(ByVal ventana As Control, ByVal nombre As String) As Object
-        Return ventana.Controls.Find(nombre, True)(0)
-    End Function
-
-    ' Mueve los mensajes hasta que se cumple la condición (los temporizadores de búsqueda de las ventanas).
-    Private Shared Sub Esperar(ByVal Condicion As Func(Of Boolean))
-        Dim Limite As Date = Now.AddSeconds(10)
-        While Not Condicion() AndAlso Now < Limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     Private Function Abrir(Of T As {Form, New})() As T
         Dim ventana As New T
         Abiertas.Add(ventana)
