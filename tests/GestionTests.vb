@@ -688,14 +688,31 @@ Public Class GestionTests
                                  "Albaranes WHERE CodAlbaran='99000001'", "AlbaranesLineas WHERE CodAlbaran='99000001'", "CabTicket WHERE NTicket='T9999997'", "Tickets WHERE NTicket='T9999997'"}
             Limpieza.Add("DELETE FROM " & t)
         Next
+        Assert.EndsWith(";M;AZUL;6;24,00;2;15,00;4;10;40,00;4", LineaExportada("999910"))
+    End Sub
+
+    ' Exporta los artículos desde ayer (Utilidades > Exportación de Artículos) y devuelve la única línea del artículo.
+    Private Function LineaExportada(ByVal CodArticulo As String) As String
         Dim Lineas As String() = Nothing
         Abrir(3)
         Dialogo(Of TPV.dlgExportacionVentas)("Utilidades", "Exportación de Artículos", Sub(v)
                                                                                            CType(Ctl(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
                                                                                            Lineas = Exportar(v, v.SaveFileDialog1)
                                                                                        End Sub)
-        Dim Linea As String = Assert.Single(Array.FindAll(Lineas, Function(l) l.Contains(";999910;")))
-        Assert.EndsWith(";M;AZUL;6;24,00;2;15,00;4;10;40,00;4", Linea)
+        Return Assert.Single(Array.FindAll(Lineas, Function(l) l.Contains(";" & CodArticulo & ";")))
+    End Function
+
+    ' Issue 20: el TPV (frmTPV) guarda la línea del ticket sin Color; la exportación, que busca Color='', cuenta lo vendido.
+    <Fact>
+    Public Sub LaExportacionDeArticulosCuentaLoVendidoEnElTPVSinColor()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre) VALUES ('999914', 'ARTICULO DE PRUEBA')")
+        Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora) VALUES ('T9999995', @f)", "@f", Now)
+        Ejecutar("INSERT INTO Tickets(NTicket,Indice,Cantidad,Concepto,PVP,PVPDescuento,PrecioOriginal,BaseImp,CuotaIva,ValorIva,ValorRecargo,CodArticulo,CodAlmacen,Cobrar,GrupoTallas,Talla,CodPrecio) " &
+                 "VALUES('T9999995','00','3','ARTICULO DE PRUEBA','5','5','5','4.13','0.87','21','0','999914','01','1','','','')")
+        For Each t As String In {"Articulos WHERE CodArticulo='999914'", "CabTicket WHERE NTicket='T9999995'", "Tickets WHERE NTicket='T9999995'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Assert.EndsWith(";;;0;0,00;3;15,00;-3;0;0,00;0", LineaExportada("999914"))
     End Sub
 
     ' Trabajo 86: un descuento del 15 % sobre el PVP 20, redondeado a 95 céntimos, queda en el PVP1, que pasa a ser el activo.

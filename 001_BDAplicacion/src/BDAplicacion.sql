@@ -52,7 +52,7 @@ CREATE TABLE AlbaranesLineas (
     GrupoTallas      varchar(50),
     Talla            varchar(50),
     GrupoColores     varchar(50),
-    Color            varchar(50),
+    Color            varchar(50) DEFAULT '',
     CodAlmacen       varchar(50),
     UsarPeso         bit,
     Peso             float,
@@ -788,7 +788,7 @@ CREATE TABLE PedidosLineas (
     CodPrecio     varchar(50),
     Beneficio     float,
     PVP           float,
-    Color         varchar(50)
+    Color         varchar(50) DEFAULT ''
 );
 
 CREATE TABLE Poblaciones (
@@ -972,7 +972,7 @@ CREATE TABLE Tickets (
     GrupoTallas    varchar(50),
     Talla          varchar(50),
     GrupoColores   varchar(50),
-    Color          varchar(50),
+    Color          varchar(50) DEFAULT '',
     CodEnvase      varchar(50),
     EnCocina       bit,
     CodPrecio      varchar(50),
