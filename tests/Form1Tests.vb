@@ -375,6 +375,19 @@ Public Class Form1Tests
         Assert.False(f.mnConfiguracion.Visible)
     End Sub
 
+    ' Incidencia 22: cada cambio pone el título de su versión, y la avanzada vuelve a mostrar la identificación del terminal.
+    <Fact>
+    Public Sub CambiarDosVecesDeVersionPoneSuTituloYSusMenus()
+        Dim f = Arrancar("opGestionComercial", 0)
+        Demo("opEstandar", 0)
+        f.miCambiarLicencia.PerformClick()
+        Assert.StartsWith("APLICACIÓN DE TPV V. ", f.Text)
+        Demo("opEstandar", 1)
+        f.miCambiarLicencia.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.True(f.mnConfiguracion.Visible And f.MenuItem6.Visible)
+    End Sub
+
     ' Trabajo 9: salir pide confirmación; "No" deja la ventana abierta.
     <Fact>
     Public Sub SalirPideConfirmacion()

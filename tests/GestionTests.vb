@@ -752,5 +752,26 @@ Public Class GestionTests
                                                                                 End Sub)
         Assert.Equal("ALMACEN DE LA COPIA", Valor("SELECT Nombre FROM Almacenes WHERE Codigo='97'"))
     End Sub
+
+    ' Incidencia 22: el cobro va a la subcuenta propia del cliente y, si no la tiene (el 99999), a 430 y su número en 7 dígitos.
+    <Fact>
+    Public Sub ElTraspasoAContabilidadUsaLaSubcuentaDelClienteEnSusDigitos()
+        Dim Codigos As String() = {"A" & Format(Now, "yy") & "9900005", "A" & Format(Now, "yy") & "9900006"}
+        Dim Ruta As String = Carpeta(), Asientos As String = IO.Path.Combine(Ruta, "Contab.txt")
+        Factura(Codigos(0))
+        Factura(Codigos(1))
+        Ejecutar("UPDATE Facturas SET Cliente='99996' WHERE Codigo=@c", "@c", Codigos(1))
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Codigo) VALUES ('99996', 'CLIENTE CON SUBCUENTA', '4301234')")
+        Limpieza.Add("DELETE FROM Clientes WHERE NCliente='99996'")
+        Abrir(3)
+        Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
+        CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
+        Textos(v, "lblRuta", Asientos, "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
+        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
+        Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
+        Pulsar(v, "btnAceptar")
+        Dim Lineas As String() = IO.File.ReadAllLines(Asientos)
+        Assert.Equal({"4309999", "4301234"}, Array.ConvertAll(Codigos, Function(c) Array.Find(Lineas, Function(l) l.EndsWith(";" & c)).Split(";"c)(2)))
+    End Sub
 #End Region
 End Class

@@ -453,6 +453,8 @@ Public Class Form1
                 Me.mnuExportarVentas.Visible = True
                 Me.mnuImportarDatos.Visible = True
                 Me.lbInfoVersion.Text = "VERSIÓN AVANZADA"
+                Me.mnConfiguracion.Visible = True
+                Me.MenuItem6.Visible = True
                 Me.Text = "APLICACIÓN DE TPV V. " & Application.ProductVersion & "  (QUAVORIA TECHNOLOGY)"
             Case 3
                 Me.btnTPV.Visible = False
@@ -462,6 +464,8 @@ Public Class Form1
                 Me.mnuExportarVentas.Visible = True
                 Me.mnuImportarDatos.Visible = True
                 Me.lbInfoVersion.Text = "VERSIÓN AVANZADA"
+                Me.mnConfiguracion.Visible = True
+                Me.MenuItem6.Visible = True
                 Me.Text = "APLICACIÓN DE TPV V. " & Application.ProductVersion & "  (QUAVORIA TECHNOLOGY)"
             Case 4
                 Me.btnTPV.Visible = False
@@ -471,9 +475,10 @@ Public Class Form1
                 Me.mnuExportarVentas.Visible = False
                 Me.mnuImportarDatos.Visible = False
                 Me.lbInfoVersion.Text = "VERSIÓN AVANZADA"
+                Me.mnConfiguracion.Visible = True
+                Me.MenuItem6.Visible = True
                 Me.Text = "APLICACIÓN DE GESTIÓN COMERCIAL V. " & Application.ProductVersion & "  (QUAVORIA TECHNOLOGY)"
-            ' Case 5 leaves the window title as set in Form1_Load. It is the only case that hides
-            ' mnConfiguracion and MenuItem6.
+            ' Case 5 is the only case that hides mnConfiguracion and MenuItem6; the others show them again.
             Case 5
                 Me.btnTPV.Visible = True
                 Me.btnGestion.Visible = True
@@ -485,6 +490,7 @@ Public Class Form1
                 Me.mnuExportarVentas.Visible = False
                 Me.mnuImportarDatos.Visible = False
                 Me.MenuItem6.Visible = False
+                Me.Text = "APLICACIÓN DE TPV V. " & Application.ProductVersion & "  (QUAVORIA TECHNOLOGY)"
 
             Case Else
                 Me.btnTPV.Visible = True
@@ -496,6 +502,8 @@ Public Class Form1
                 Me.mnuExportarVentas.Visible = True
                 Me.mnuImportarDatos.Visible = True
                 Me.lbInfoVersion.Text = "VERSIÓN AVANZADA"
+                Me.mnConfiguracion.Visible = True
+                Me.MenuItem6.Visible = True
                 Me.Text = "APLICACIÓN DE TPV V. " & Application.ProductVersion & "  (QUAVORIA TECHNOLOGY)"
         End Select
 

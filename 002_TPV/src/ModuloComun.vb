@@ -578,12 +578,12 @@ Public Module ModuloComun
                 If TraspasarIngresos Then
                     For Each Item As ListViewItem In Ingresos.CheckedItems
                         Dim Codigo As String = Item.SubItems(1).Text
-                        ConsultaSQL("SELECT Facturas.Fecha, Facturas.Total, Facturas.Cliente, Clientes.Nombre FROM Facturas LEFT OUTER JOIN Clientes ON Facturas.Cliente=Clientes.NCliente WHERE Facturas.Codigo=@Codigo",
+                        ConsultaSQL("SELECT Facturas.Fecha, Facturas.Total, Facturas.Cliente, Clientes.Nombre, Clientes.Codigo FROM Facturas LEFT OUTER JOIN Clientes ON Facturas.Cliente=Clientes.NCliente WHERE Facturas.Codigo=@Codigo",
                             Datos, New SqlParameter("@Codigo", Codigo))
                         For Each F As DataRow In Datos.Tables(0).Rows
                             Dim IvaLineas As DataSet = Nothing
                             ConsultaSQL("SELECT TipoIva, SUM(Total)-SUM(Importe) FROM DetalleFacturas WHERE Codigo=@Codigo GROUP BY TipoIva", IvaLineas, New SqlParameter("@Codigo", Codigo))
-                            ApuntesVenta(Fichero, Asiento, F(0), SubcuentaTercero("430", ExtraeCampo(F(2), "")), SubEmitidas,
+                            ApuntesVenta(Fichero, Asiento, F(0), SubcuentaTercero("430", ExtraeCampo(F(2), ""), ExtraeCampo(F(4), "")), SubEmitidas,
                                 "FRA. " & Codigo & " " & ExtraeCampo(F(3), ""), ExtraeCampo(F(1), 0), IvaLineas.Tables(0), IvaVentas, Codigo)
                         Next
                         Marcas.Add(Marca("UPDATE Facturas SET Contabilizado=1 WHERE Codigo=@Codigo", New SqlParameter("@Codigo", Codigo)))
@@ -659,9 +659,10 @@ Public Module ModuloComun
         Marca.Parameters.AddRange(Parametros)
     End Function
 
-    'Subcuenta de un cliente (430) o proveedor (400): el grupo y su número con ceros hasta DigitosSubCuenta.
-    Private Function SubcuentaTercero(ByVal Grupo As String, ByVal Numero As String) As String
-        Return Grupo & RellenaCar(Numero, DigitosSubCuenta - Len(Grupo), "0")
+    'Subcuenta de un cliente (430) o proveedor (400): la suya propia si la tiene; si no, el grupo y su número en DigitosSubCuenta dígitos.
+    Private Function SubcuentaTercero(ByVal Grupo As String, ByVal Numero As String, Optional ByVal Propia As String = "") As String
+        If Propia <> "" Then Return Propia
+        Return Grupo & Right(RellenaCar(Numero, DigitosSubCuenta - Len(Grupo), "0"), DigitosSubCuenta - Len(Grupo))
     End Function
 
     ''' <summary>
@@ -673,10 +674,10 @@ Public Module ModuloComun
         Dim Datos As DataSet = Nothing
         Using Fichero As New IO.StreamWriter(Ruta, False, System.Text.Encoding.Default)
             For Each Item As ListViewItem In Lista.CheckedItems
-                ConsultaSQL("SELECT Clientes.NCliente, Clientes.Nombre, Clientes.CIF, Clientes.Direccion, Clientes.CPostal, Clientes.Poblacion, Clientes.Provincia" &
+                ConsultaSQL("SELECT Clientes.NCliente, Clientes.Nombre, Clientes.CIF, Clientes.Direccion, Clientes.CPostal, Clientes.Poblacion, Clientes.Provincia, Clientes.Codigo" &
                     " FROM Facturas INNER JOIN Clientes ON Facturas.Cliente=Clientes.NCliente WHERE Facturas.Codigo=@Codigo", Datos, New SqlParameter("@Codigo", Item.SubItems(1).Text))
                 For Each F As DataRow In Datos.Tables(0).Rows
-                    Dim Subcuenta As String = SubcuentaTercero("430", ExtraeCampo(F(0), ""))
+                    Dim Subcuenta As String = SubcuentaTercero("430", ExtraeCampo(F(0), ""), ExtraeCampo(F(7), ""))
                     If Escritas.Contains(Subcuenta) Then Continue For
                     Escritas.Add(Subcuenta)
                     Dim Campos As New List(Of String)
