@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 
 ' La ventana principal (Form1) desde el arranque: la licencia (el sustituto de Controld la rechaza
 ' siempre, así que se entra en la demo), la conexión, la comprobación de la base y los menús Terminal
-' y Ayuda. Contra el sustituto de SQL Server ((local)\QUAVORIA con las bases del instalador) y bajo
+' y Ayuda. Contra el sustituto de SQL Server (la instancia con nombre del programa, con las bases del instalador) y bajo
 ' Xvfb: el programa abre sus diálogos con ShowDialog y la prueba los contesta cuando aparecen
 ' (Responder). Las tablas, claves del registro y variables de Comun que se tocan se reponen al acabar.
 Public Class Form1Tests

@@ -702,7 +702,7 @@ Public Class GestionTests
         Return Assert.Single(Array.FindAll(Lineas, Function(l) l.Contains(";" & CodArticulo & ";")))
     End Function
 
-    ' Issue 20: el TPV (frmTPV) guarda la línea del ticket sin Color; la exportación, que busca Color='', cuenta lo vendido.
+    ' El TPV (frmTPV) guarda la línea del ticket sin Color; la exportación, que busca Color='', cuenta lo vendido.
     <Fact>
     Public Sub LaExportacionDeArticulosCuentaLoVendidoEnElTPVSinColor()
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre) VALUES ('999914', 'ARTICULO DE PRUEBA')")

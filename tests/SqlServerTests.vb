@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ' El SQL del programa, con sus propias llamadas (Comun.Conexion, ConsultaSQL, EjecutaSQL, SqlDataAdapter,
 ' SqlCommandBuilder, SqlTransaction), contra el sustituto de SQL Server (./tpv test lo arranca) por la cadena de
-' conexión del programa, (local)\QUAVORIA.
+' conexión del programa, la de su instancia con nombre.
 Public Class SqlServerTests
     Implements IDisposable
 
