@@ -6,7 +6,7 @@
 Public Class TPVPubsTests
     Implements IDisposable
 
-    Private ReadOnly Globales As Object() = {VersionTPV, CodigoTerminal, AlmacenDefecto, CadenaConexion, Ticket, ImpresorasDef}
+    Private ReadOnly Globales As Object() = {VersionTPV, CodigoTerminal, AlmacenDefecto, CadenaConexion, Ticket, ImpresorasDef, ConfigTPV}
     Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Abiertas As New List(Of Form)
 
@@ -39,7 +39,7 @@ Public Class TPVPubsTests
         Next
         Borrar()
         VersionTPV = Globales(0) : CodigoTerminal = Globales(1) : AlmacenDefecto = Globales(2)
-        CadenaConexion = Globales(3) : Ticket = Globales(4) : ImpresorasDef = Globales(5)
+        CadenaConexion = Globales(3) : Ticket = Globales(4) : ImpresorasDef = Globales(5) : ConfigTPV = Globales(6)
     End Sub
 
     Private Sub Borrar()
@@ -47,6 +47,10 @@ Public Class TPVPubsTests
             Ejecutar("DELETE FROM " & tabla & " WHERE NTicket LIKE '___09%'")
         Next
         Ejecutar("DELETE FROM Movimientos WHERE Ticket LIKE '___09%'")
+        For Each tabla As String In {"Vencimientos WHERE NFactura", "DetalleFacturas WHERE Codigo", "Facturas WHERE Codigo"}
+            Ejecutar("DELETE FROM " & tabla & " LIKE 'A__09%'")
+        Next
+        Ejecutar("DELETE FROM Clientes WHERE NCliente = '99996'")
         Ejecutar("DELETE FROM Mesas WHERE CodMesa IN ('901', '902') OR CodMesa IN (SELECT CodAgrupacion FROM Mesas WHERE CodMesa = '901')")
         Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99991_'")
         Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_' OR CodArticulo LIKE '9998__'")
@@ -318,5 +322,25 @@ Public Class TPVPubsTests
         Assert.Equal("PORTES", linea.SubItems(1).Text)
         Assert.Equal("7,00", linea.SubItems(3).Text)
         Assert.Equal(CDbl(Valor("SELECT TOP 1 Valor FROM TiposIVA ORDER BY Defecto DESC, Valor")), CDbl(linea.SubItems(9).Text))
+    End Sub
+
+    ' HACER FACTURA del táctil: la ventana de factura, al guardarse, resta el stock de lo facturado; una vez.
+    <Fact>
+    Public Sub LaFacturaDelTactilRestaElStockUnaVez()
+        VersionTPV = 6
+        ConfigTPV.IvaUnico = False
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99996', 'CLIENTE DE PRUEBA')")
+        Dim tpv = Abrir(Of TPV.frmTPVTactil)()
+        Tocar(tpv.PanelFamMarc, "99")
+        Tocar(tpv.PanelArticulos, "999911")
+        Respuestas.Responder("dlgNuevaFacturaDesgloseIVA", Sub(f)
+                                                               Ctl(f, "txtNCliente").Text = "99996"
+                                                               Respuestas.Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, recibos
+                                                               PulsarBoton(Ctl(f, "Barra"), 5)
+                                                               PulsarBoton(Ctl(f, "Barra"), 1)
+                                                           End Sub)
+        tpv.btnFactura.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 End Class

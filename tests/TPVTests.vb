@@ -70,6 +70,7 @@ Public Class TPVTests
         Ejecutar("DELETE FROM Vencimientos WHERE NFactura LIKE 'Y__97%'")
         Ejecutar("DELETE FROM DetalleFacturas WHERE Codigo LIKE 'Y__97%'")
         Ejecutar("DELETE FROM Facturas WHERE Codigo LIKE 'Y__97%'")
+        Ejecutar("DELETE FROM " & Comun.DataBaseTPV2 & "..Facturas WHERE Codigo LIKE 'Y__97%'")
         Ejecutar("DELETE FROM SeriesFacturacion WHERE Serie = 'Y'")
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99998'")
         Ejecutar("DELETE FROM Tallas WHERE GrupoTallas = '99'")
@@ -476,13 +477,9 @@ Public Class TPVTests
         Assert.Empty(Lineas(tpv))
     End Sub
 
-    ' BUSCAR FACTURA (May+F4): la factura encontrada se abre en su ventana.
-    <Fact>
-    Public Sub LaFacturaBuscadaSeAbre()
-        Dim codigo As String = "Y" & Format(Now, "yy") & "9700001"
-        Entorno.Ejecutar("INSERT INTO Facturas (Codigo, Fecha, Cliente, BaseImponible, IVA, CuotaIVA, Total) VALUES (@c, @f, '99998', 10, 21, 2.1, 12.1)", "@c", codigo, "@f", Now.Date)
+    ' BUSCAR FACTURA (May+F4): la primera factura de la serie Y se abre en la ventana de esa clase y Ver la usa.
+    Private Sub BuscarFactura(ByVal ventana As String, ByVal Ver As Action(Of Form))
         Dim tpv = Abrir(Of TPV.frmTPV)()
-        Dim abierta As String = ""
         Respuestas.Responder(Of TPV.dlgBuscarFactura2)(Sub(b)
                                                            b.cmbSerie.SelectedIndex = b.cmbSerie.FindStringExact("Y")
                                                            Esperar(Function() b.Tabla.Items.Count > 0)
@@ -490,13 +487,39 @@ Public Class TPVTests
                                                            PulsarBoton(b.BarraBuscarFac, 3)
                                                            b.Close()
                                                        End Sub)
-        Respuestas.Responder("dlgNuevaFactura", Sub(f)
-                                                    abierta = Ctl(f, "txtNCliente").Text
-                                                    f.Close()
-                                                End Sub)
+        Respuestas.Responder(ventana, Ver)
         tpv.btnBuscarFac.PerformClick()
         Assert.Empty(Respuestas)
+    End Sub
+
+    ' BUSCAR FACTURA: la factura encontrada se abre en su ventana (con desglose de IVA, la del desglose).
+    <Fact>
+    Public Sub LaFacturaBuscadaSeAbre()
+        Comun.ConfigTPV.IvaUnico = False
+        Dim codigo As String = "Y" & Format(Now, "yy") & "9700001"
+        Entorno.Ejecutar("INSERT INTO Facturas (Codigo, Fecha, Cliente, BaseImponible, IVA, CuotaIVA, Total) VALUES (@c, @f, '99998', 10, 21, 2.1, 12.1)", "@c", codigo, "@f", Now.Date)
+        Dim abierta As String = ""
+        BuscarFactura("dlgNuevaFacturaDesgloseIVA", Sub(f)
+                                                        abierta = Ctl(f, "txtNCliente").Text
+                                                        f.Close()
+                                                    End Sub)
         Assert.Equal("99998", abierta)
+    End Sub
+
+    ' Con desglose de IVA, la factura archivada se ve en la ventana del desglose: desde BUSCAR FACTURA y desde Ver de Archivadas.
+    <Fact>
+    Public Sub LaFacturaArchivadaSeVeConSuDesglose()
+        Comun.ConfigTPV.IvaUnico = False
+        Dim codigo As String = "Y" & Format(Now, "yy") & "9700002"
+        Entorno.Ejecutar("INSERT INTO " & Comun.DataBaseTPV2 & "..Facturas (Codigo, Fecha, Cliente, BaseImponible, IVA, CuotaIVA, Total) VALUES (@c, @f, '99998', 10, 21, 2.1, 12.1)", "@c", codigo, "@f", Now.Date)
+        BuscarFactura("dlgVerFacturaArcDesgloseIVA", Sub(f) f.Close())
+        Dim gestion = Abrir(Of TPV.frmGestion)()
+        Comun.MDIGestion = gestion
+        Dim archivadas As New TPV.frmFacturasArchivadas
+        gestion.AbrirForm(archivadas, "Facturas Emitidas Archivadas")
+        archivadas.Tabla.Items.Cast(Of ListViewItem).First(Function(f) f.SubItems(1).Text = codigo).Selected = True
+        PulsarBoton(archivadas.BarraFacturar, 3)
+        Assert.IsType(Of TPV.dlgVerFacturaArcDesgloseIVA)(gestion.ActiveMdiChild)
     End Sub
 
     ' CLIENTE (tallas, VersionTPV 2): las líneas ya puestas pasan a la tarifa del cliente (PVP1), cada una con su

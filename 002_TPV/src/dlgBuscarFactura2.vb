@@ -60,7 +60,7 @@ Public Class dlgBuscarFactura2
     End Sub
 
     Private Sub VerFactura()
-        Dim mVentanaFact As dlgNuevaFactura
+        Dim mVentanaFact As Object
         Dim mVentana As dlgVerFacturaArc
 
         If Tabla.SelectedItems.Count = 1 Then
@@ -73,17 +73,22 @@ Public Class dlgBuscarFactura2
             If Len(NFactura) <> 10 Then Exit Sub
 
             ' Estado picks the window: "Activa" rows open dlgNuevaFactura, and any other state
-            ' opens dlgVerFacturaArc.
+            ' opens dlgVerFacturaArc; without ConfigTPV.IvaUnico, their DesgloseIVA twins.
             If Estado = "Activa" Then
-                mVentanaFact = New dlgNuevaFactura
+                If ConfigTPV.IvaUnico Then mVentanaFact = New dlgNuevaFactura Else mVentanaFact = New dlgNuevaFacturaDesgloseIVA
                 mVentanaFact.Owner = Me
                 mVentanaFact.FacturaINI = NFactura
                 mVentanaFact.ShowDialog()
-            Else
+            ElseIf ConfigTPV.IvaUnico Then
                 mVentana = New dlgVerFacturaArc
                 mVentana.Owner = Me
                 mVentana.lblFactura.Text = NFactura
                 mVentana.ShowDialog()
+            Else
+                Dim mVentanaIva As New dlgVerFacturaArcDesgloseIVA
+                mVentanaIva.Owner = Me
+                mVentanaIva.lblFactura.Text = NFactura
+                mVentanaIva.ShowDialog()
             End If
 
         End If

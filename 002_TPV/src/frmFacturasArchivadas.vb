@@ -27,10 +27,15 @@ Public Class frmFacturasArchivadas
 
     Private Sub VerFactura()
         If NFactura = "" Then Exit Sub
-        Dim dFactura As New dlgVerFacturaArc
-
-        dFactura.lblFactura.Text = NFactura
-        MDIGestion.AbrirForm(dFactura, "Factura Emitida '" & NFactura & "'")
+        If ConfigTPV.IvaUnico Then
+            Dim dFactura As New dlgVerFacturaArc
+            dFactura.lblFactura.Text = NFactura
+            MDIGestion.AbrirForm(dFactura, "Factura Emitida '" & NFactura & "'")
+        Else
+            Dim dFactura As New dlgVerFacturaArcDesgloseIVA
+            dFactura.lblFactura.Text = NFactura
+            MDIGestion.AbrirForm(dFactura, "Factura Emitida '" & NFactura & "'")
+        End If
     End Sub
 
     ''' <summary>

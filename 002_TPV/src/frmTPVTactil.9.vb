@@ -281,8 +281,6 @@ Partial Public Class frmTPVTactil
             ' zero.
             btnVenta.Text = Mid(btnVenta.Text, 1, 33) & "00,00"
 
-            'Cambia el Stock de los Articulos Vendidos
-            RegularStock()
             'Borrar
             lstTicket.Items.Clear()
 
