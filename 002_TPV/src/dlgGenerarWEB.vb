@@ -244,7 +244,7 @@ Public Class dlgGenerarWEB
             Dim TextFiles() As String = IO.Directory.GetFiles(Application.StartupPath & "\WEB")
             For Each RutaFic In TextFiles
                 Try
-                    DirText = RutaFic.Split("\")
+                    DirText = RutaFic.Split("\"c, "/"c)
                     ' Takes the last path segment as the file name. If the path ended in a
                     ' backslash, that segment is empty and the previous one is used.
                     Fichero = DirText(DirText.GetUpperBound(0))
@@ -272,7 +272,7 @@ Public Class dlgGenerarWEB
             TextFiles = IO.Directory.GetDirectories(Application.StartupPath & "\WEB")
             For Each RutaFic In TextFiles
                 Try
-                    DirCarp = RutaFic.Split("\")
+                    DirCarp = RutaFic.Split("\"c, "/"c)
                     Fichero = DirCarp(DirCarp.GetUpperBound(0))
                     If Fichero = "" Then
                         Fichero = DirCarp(DirCarp.GetUpperBound(0) - 1)

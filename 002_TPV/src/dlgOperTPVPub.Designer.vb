@@ -285,7 +285,6 @@ Partial Class dlgOperTPVPub
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.Navy
-        Me.ClientSize = New System.Drawing.Size(229, 404)
         Me.ControlBox = False
         Me.Controls.Add(Me.grOperaciones)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -296,6 +295,8 @@ Partial Class dlgOperTPVPub
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Operaciones"
+        ' Mono only counts the title bar once Text is set (ControlBox is off), so the client size comes after it.
+        Me.ClientSize = New System.Drawing.Size(229, 404)
         Me.grOperaciones.ResumeLayout(False)
         Me.FlowLayoutPanel1.ResumeLayout(False)
         Me.ResumeLayout(False)
