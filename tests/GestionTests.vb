@@ -501,8 +501,11 @@ Public Class GestionTests
     End Sub
 
     ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas.
-    <Fact>
-    Public Sub ElMailingSacaLasEtiquetasDeLosClientesQueCompraron()
+    ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0 (issue 20).
+    <Theory>
+    <InlineData("10", "100", "CLIENTE DE PRUEBA", "CALLE MAYOR 1")>
+    <InlineData("", "", Nothing, Nothing)>
+    Public Sub ElMailingSacaLasEtiquetasDeLosClientesQueCompraron(ByVal Desde As String, ByVal Hasta As String, ByVal Nombre As String, ByVal Direccion As String)
         Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Direccion, FechaNacimiento) VALUES ('99998', 'CLIENTE DE PRUEBA', 'CALLE MAYOR 1', '15/06/1980')")
         Ejecutar("INSERT INTO CabTicket (NTicket, Cliente, Fecha_Hora, TotalDescuento) VALUES ('T9999999', '99998', @f, 30)", "@f", Now)
         Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo) VALUES ('T9999999', '1', 1, '999907')")
@@ -514,11 +517,11 @@ Public Class GestionTests
                                                                                    CType(Ctl(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
                                                                                    CType(Ctl(v, "dtInicioNacim"), DateTimePicker).Value = #1/1/1980#
                                                                                    CType(Ctl(v, "dtFinNacim"), DateTimePicker).Value = #12/31/1980#
-                                                                                   Textos(v, "txtVentasDesde", "10", "txtVentasHasta", "100")
+                                                                                   Textos(v, "txtVentasDesde", Desde, "txtVentasHasta", Hasta)
                                                                                    Respuestas.Responder(Of TPV.dlgImprimirEtiquetaDevolucionHoja)(Sub(d) d.Close())
                                                                                    Pulsar(v, "btnAceptar")
                                                                                End Sub)
-        Assert.Equal({"CLIENTE DE PRUEBA", "CALLE MAYOR 1"}, {ModuloComun.BufferEtiqDevolucion(0).RazonSocial, ModuloComun.BufferEtiqDevolucion(0).Direccion})
+        Assert.Equal({Nombre, Direccion}, {ModuloComun.BufferEtiqDevolucion(0).RazonSocial, ModuloComun.BufferEtiqDevolucion(0).Direccion})
     End Sub
 #End Region
 
@@ -640,6 +643,33 @@ Public Class GestionTests
                                                                                      Assert.Equal("2,50", Ctl(v, "lblHoras").Text)
                                                                                  End Sub)
         Assert.Equal(New Object() {Dia.AddHours(8), Dia.AddHours(10.5)}, Leer("SELECT FechaIni, FechaFin FROM Fichajes WHERE Usuario='01'").Rows(0).ItemArray)
+    End Sub
+
+    ' Issue 20: el listado de fichadas da el día de cada una (la consulta lo rehace como texto día/mes/año).
+    <Fact>
+    Public Sub ElListadoDeFichadasDaElDiaDeCadaUna()
+        Dim Dia As Date = Today.AddDays(-1)
+        Dim Fecha As Object = Nothing
+        Ejecutar("INSERT INTO Fichajes (Usuario, FechaIni, FechaFin) VALUES ('01', @i, @f)", "@i", Dia.AddHours(8), "@f", Dia.AddHours(10))
+        Limpieza.Add("DELETE FROM Fichajes WHERE Usuario='01'")
+        Abrir(3)
+        Dialogo(Of TPV.dlgControlFichador)("Utilidades", "Control del Fichador", Sub(v)
+                                                                                     CType(Ctl(v, "dpDesde"), DateTimePicker).Value = Dia
+                                                                                     Respuestas.Responder(Of TPV.dlgListadoFichadas)(Sub(l)
+                                                                                                                                        Try ' el error, a la prueba (y no a la ventana de error de Mono)
+                                                                                                                                            l.btnAceptar.PerformClick()
+                                                                                                                                        Catch ex As Exception
+                                                                                                                                            Fecha = ex.Message
+                                                                                                                                        End Try
+                                                                                                                                        l.Close()
+                                                                                                                                    End Sub)
+                                                                                     Respuestas.Responder(Of TPV.dlgImprimir)(Sub(i)
+                                                                                                                                 Fecha = Ctl(i, "Fichajes").Controls(0).DataSource.Rows(0)("Fecha")
+                                                                                                                                 i.Close()
+                                                                                                                             End Sub)
+                                                                                     Pulsar(v, "BarraTipo", 7)
+                                                                                 End Sub)
+        Assert.Equal(Of Object)(Dia, Fecha)
     End Sub
 
     ' Pulsa Aceptar en la ventana de exportar y guarda, en el diálogo de guardar que abre, en una carpeta temporal; lee el fichero.

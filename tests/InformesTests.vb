@@ -77,6 +77,7 @@ Public Class InformesTests
                 "DELETE FROM AlbaranesLineas WHERE CodAlbaran = '970001'", "DELETE FROM Albaranes WHERE CodAlbaran = '970001'",
                 "DELETE FROM DetalleFacturasPro WHERE Codigo = '970001'", "DELETE FROM FacturasPro WHERE Codigo = '970001'",
                 "DELETE FROM Stock WHERE CodArticulo LIKE '97000_'", "DELETE FROM ProveedoresArt WHERE CodArticulo LIKE '97000_'",
+                "DELETE FROM Envases WHERE CodArticulo LIKE '97000_'", "DELETE FROM PreciosEnvases WHERE CodArticulo LIKE '97000_'",
                 "DELETE FROM Articulos WHERE CodArticulo LIKE '97000_'", "DELETE FROM Tallas WHERE GrupoTallas = '97'",
                 "DELETE FROM GruposTallas WHERE Codigo = '97'", "DELETE FROM Colores WHERE GrupoColores = '97'",
                 "DELETE FROM GruposColores WHERE Codigo = '97'", "DELETE FROM Familias WHERE Codigo = '9701'",
@@ -267,6 +268,21 @@ Public Class InformesTests
     Public Sub ElListadoDeTarifasDaElPrecioSinIva()
         Dim visor = Listar(Of TPV.dlgListadoTarifas)("cbFamilias", "9701")
         Assert.Equal({"970001;10", "970002;20", "970003;24,79"}, Filas(visor, "ListaArticulos3", "CodArticulo", "ValorUnitario"))
+    End Sub
+
+    ' Restaurantes (VersionTPV 3): una fila por envase, con su precio; los tres listados juntan los envases con un FULL
+    ' OUTER JOIN.
+    <Fact>
+    Public Sub LosListadosDeRestaurantesDanLosArticulosConSusEnvases()
+        Comun.VersionTPV = 3
+        Ejecutar("INSERT INTO Envases (CodArticulo, CodEnvase) VALUES ('970002', 'BOT'), ('970002', 'COPA')")
+        Ejecutar("INSERT INTO PreciosEnvases (CodArticulo, CodEnvase, BaseImpVenta, BaseImpCompra) VALUES ('970002', 'BOT', 15, 7)")
+        Ejecutar("UPDATE Stock SET CodEnvase = 'BOT' WHERE CodArticulo = '970002'")
+        Assert.Equal({"CAMISA INFORMES ;50", "PANTALON INFORMES BOT;7", "JERSEY INFORMES ;40", "JERSEY INFORMES ;60"},
+                     Filas(Listar(Of TPV.dlgListadoArticulos)("cbFamilias", "9701"), "ListaArticulos", "Nombre", "Valor"))
+        Assert.Equal({"PANTALON INFORMES BOT;4;7"}, Filas(Listar(Of TPV.dlgListadoMinimos)("cbFamilias", "9701"), "ListaArticulos2", "Nombre", "CantidadPedir", "Valor"))
+        Assert.Equal({"CAMISA INFORMES ;10", "PANTALON INFORMES BOT;15", "PANTALON INFORMES COPA;20", "JERSEY INFORMES ;24,79"},
+                     Filas(Listar(Of TPV.dlgListadoTarifas)("cbFamilias", "9701"), "ListaArticulos3", "Nombre", "ValorUnitario"))
     End Sub
 
     ' La lista de clientes enviada desde su ficha: el archivo exportado lleva sus filas.

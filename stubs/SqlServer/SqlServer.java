@@ -1,4 +1,4 @@
-// Stand-in for Microsoft SQL Server, the named instance (local)\QUAVORIA that the program reaches through
+// Stand-in for Microsoft SQL Server, the program's named SQL Server instance that it reaches through
 // System.Data.SqlClient. A small TDS 7.4 server that hands every statement to H2 in its SQL Server mode, with one H2
 // file database in the data folder given on the command line; each SQL Server database is one H2 schema. It also
 // answers the SQL Browser (UDP 1434) for the instance, with its TCP port.
@@ -29,6 +29,7 @@ public final class SqlServer {
                     + "'master' THEN 1 ELSE 4 + ROW_NUMBER() OVER (ORDER BY SCHEMA_NAME) END AS dbid FROM "
                     + "INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME NOT IN ('INFORMATION_SCHEMA', 'PUBLIC')"); // 1-4 system
             s.execute("CREATE ALIAS IF NOT EXISTS master.ISNUMERIC FOR \"SqlServer.isNumeric\""); // found through the search path
+            s.execute("CREATE ALIAS IF NOT EXISTS master.DMY FOR \"SqlServer.dmy\"");
         }
         try {
             DatagramSocket ds = new DatagramSocket(1434, InetAddress.getLoopbackAddress());
@@ -51,6 +52,12 @@ public final class SqlServer {
     /** T-SQL ISNUMERIC, which H2 lacks. */
     public static int isNumeric(String s) {
         return s != null && s.trim().matches("[+-]?(\\d+\\.?\\d*|\\.\\d+)([eE][+-]?\\d+)?") ? 1 : 0;
+    }
+
+    /** A day/month/year text as SQL Server reads it with a Spanish login, in ISO form; any other text as it is. */
+    public static String dmy(String s) {
+        String d = s == null ? null : TSql.isoDate(s);
+        return d == null ? s : d;
     }
 
     /** SQL Browser: answers CLNT_UCAST_INST for the instance, and the list requests, with the TCP port. */
@@ -121,7 +128,7 @@ public final class SqlServer {
     static final int DONE = 0xfd, DONEPROC = 0xfe, DONEINPROC = 0xff;
     static final int MORE = 1, ERROR = 2, COUNT = 0x10, ATTN = 0x20;
     static final LocalDate BASE = LocalDate.of(1900, 1, 1);
-    static final Object EMPTY = new Object();
+    static final Object EMPTY = new Object(), COMPARED = new Object();
 
     static final class Session implements Runnable {
         final Socket so;
@@ -454,15 +461,18 @@ public final class SqlServer {
             if (v.equals("BACKUP") || v.equals("RESTORE")) { backup(st, token); return; }
             List<TSql.Tok> t = TSql.rewrite(st, n -> { try { String s = schema(n); return s == null ? n : s; } catch (SQLException e) { return n; } });
             List<Object> binds = new ArrayList<>();
-            boolean assign = v.equals("INSERT") || v.equals("UPDATE");
-            for (TSql.Tok k : t)
+            boolean assign = v.equals("INSERT") || v.equals("UPDATE"), query = v.equals("SELECT") || v.equals("DELETE");
+            for (int i = 0; i < t.size(); i++) {
+                TSql.Tok k = t.get(i), a = t.get(Math.max(i - 1, 0)), z = t.get(Math.min(i + 1, t.size() - 1));
                 if (params != null && k.kind == 'w' && k.text.startsWith("@") && params.containsKey(k.text.toLowerCase())) {
                     binds.add(params.get(k.text.toLowerCase()));
                     k.text = "?";
-                } else if (assign && k.kind == 's' && (k.text.equals("''") || k.text.equalsIgnoreCase("N''"))) {
-                    binds.add(EMPTY); // typed below by the column it goes to
+                } else if (k.kind == 's' && (k.text.equals("''") || k.text.equalsIgnoreCase("N''")) && (assign || query
+                        && (a.kind == 'p' && "=<>".contains(a.text) || z.kind == 'p' && "=<>!".contains(z.text)))) {
+                    binds.add(assign ? EMPTY : COMPARED); // typed below by the column it goes to or is compared with
                     k.text = "?";
                 }
+            }
             try (PreparedStatement ps = db.prepareStatement(TSql.text(t))) {
                 ParameterMetaData pm = binds.isEmpty() ? null : ps.getParameterMetaData();
                 for (int i = 0; i < binds.size(); i++) {
@@ -471,6 +481,9 @@ public final class SqlServer {
                     // '' into a number, bit or date column is 0 or 1900-01-01 in SQL Server; H2 refuses it
                     if (b == EMPTY) b = Set.of("TINYINT", "SMALLINT", "INTEGER", "BIGINT", "DOUBLE PRECISION", "REAL",
                             "NUMERIC", "BOOLEAN").contains(type) ? (Object) 0 : type.startsWith("TIMESTAMP") ? "1900-01-01" : "";
+                    // compared with an int or float, it is 0 too (H2 sums floats as DECFLOAT); with a decimal, an error
+                    if (b == COMPARED) b = Set.of("TINYINT", "SMALLINT", "INTEGER", "BIGINT", "DOUBLE PRECISION", "REAL",
+                            "DECFLOAT").contains(type) ? (Object) 0 : "";
                     // a day/month/year string becomes a date unless it goes to (or is compared with) a text column
                     if (b instanceof String && TSql.isoDate((String) b) != null && !type.equals("VARCHAR_IGNORECASE")
                             && !type.equals("CHARACTER")) b = TSql.isoDate((String) b);

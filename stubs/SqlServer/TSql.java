@@ -113,14 +113,14 @@ final class TSql {
         }
     }
 
-    /** Index of a word at parenthesis depth 0, or -1. */
+    /** Index of a word (or punctuation) at parenthesis depth 0, or -1. */
     static int find(List<Tok> t, String word, int from) {
         int depth = 0;
         for (int i = 0; i < t.size(); i++) {
             Tok k = t.get(i);
             if (k.isP("(")) depth++;
             else if (k.isP(")")) depth--;
-            else if (i >= from && depth == 0 && k.is(word)) return i;
+            else if (i >= from && depth == 0 && (k.is(word) || k.isP(word))) return i;
         }
         return -1;
     }
@@ -144,6 +144,28 @@ final class TSql {
     }
 
     private static boolean isName(Tok t) { return t.kind == 'w' || t.kind == 'q'; }
+
+    // A comparison of a column T.c (or of LEFT(T.c, n) and the like) with a literal: never true when T.c is NULL.
+    private static final Pattern REJECTS = Pattern.compile("(?i)(?:(?:LEFT|RIGHT|SUBSTRING|LTRIM|RTRIM|UPPER|LOWER)"
+            + "\\(\\s*)?\\[?(\\w+)]?\\.\\[?\\w+]?(?:\\s*,\\s*\\d+)*\\s*\\)?\\s*(?:[<>!]?=|<>|<|>)\\s*(?:N?'[^']*'|[\\d.]+)");
+
+    /** Whether a WHERE clause (up to its GROUP BY, HAVING or ORDER BY) holds, AND-ed at its top, such a comparison
+     *  on a column of one of the tables given. */
+    private static boolean rejectsNull(List<Tok> w, Set<String> tables) {
+        int d = 0, a = 0;
+        boolean found = false;
+        for (int i = 0; ; i++) {
+            Tok k = i < w.size() ? w.get(i) : null;
+            if (k == null || d == 0 && (k.is("AND") || k.is("GROUP") || k.is("HAVING") || k.is("ORDER"))) {
+                Matcher m = REJECTS.matcher(text(w.subList(a, i)));
+                found |= m.matches() && tables.contains(m.group(1).toUpperCase());
+                if (k == null || !k.is("AND")) return found;
+                a = i + 1;
+            } else if (k.isP("(")) d++;
+            else if (k.isP(")")) d--;
+            else if (d == 0 && k.is("OR")) return false;
+        }
+    }
 
     /** The rewrites; schema gives a database name as it is stored (names are case-insensitive in SQL Server). */
     static List<Tok> rewrite(List<Tok> in, UnaryOperator<String> schema) {
@@ -175,13 +197,22 @@ final class TSql {
                 t.remove(i + 1); t.remove(i); i--;
             }
         }
-        for (int i = 0; i + 1 < t.size(); i++) // CAST(x AS INT): SQL Server reads '' as 0, H2 refuses it
-            if (t.get(i).is("CAST") && t.get(i + 1).isP("(")) {
+        // CAST(x AS INT): SQL Server reads '' as 0, H2 refuses it. CAST(x AS DATETIME), CONVERT(DATETIME, x): a
+        // computed text is read day first too (a literal is already done above), by the function DMY (SqlServer.dmy).
+        for (int i = 0; i + 1 < t.size(); i++)
+            if ((t.get(i).is("CAST") || t.get(i).is("CONVERT")) && t.get(i + 1).isP("(")) {
                 int end = i + 1, d = 0;
                 do d += t.get(end).isP("(") ? 1 : t.get(end).isP(")") ? -1 : 0; while (d > 0 && ++end < t.size());
-                int as = find(t.subList(i + 2, Math.min(end, t.size())), "AS", 0) + i + 2;
-                if (end >= t.size() || as < i + 2 || as + 2 != end || !Set.of("INT", "INTEGER", "BIGINT", "SMALLINT")
-                        .contains(t.get(as + 1).text.toUpperCase())) continue;
+                if (end >= t.size()) continue;
+                boolean cast = t.get(i).is("CAST");
+                int b = cast ? i + 2 : i + 4, as = cast ? find(t.subList(b, end), "AS", 0) + b : end;
+                String type = cast ? (as >= b && as + 2 == end ? t.get(as + 1).text.toUpperCase() : "")
+                        : end > b && t.get(i + 3).isP(",") && find(t.subList(b, end), ",", 0) < 0 ? t.get(i + 2).text.toUpperCase() : "";
+                if (type.endsWith("DATETIME") && (as > b + 1 || t.get(b).kind != 's')) {
+                    t.add(as, new Tok("", ")", 'p'));
+                    t.addAll(b, tokens("DMY("));
+                }
+                if (!cast || !Set.of("INT", "INTEGER", "BIGINT", "SMALLINT").contains(type)) continue;
                 String x = text(t.subList(i + 2, as));
                 List<Tok> r = tokens("CASE WHEN RTRIM(" + x + ") = '' THEN 0 ELSE CAST(" + x + " AS " + t.get(as + 1).text + ") END");
                 r.get(0).ws = t.get(i).ws;
@@ -189,6 +220,32 @@ final class TSql {
                 t.addAll(i, r);
                 i += r.size() - 1;
             }
+        for (int i = 1; i + 3 < t.size(); i++) { // x BETWEEN '' AND y: (x >= '' AND x <= y), where H2 gives '' the type of x
+            int a = i > 2 && t.get(i - 2).isP(".") ? i - 3 : i - 1;
+            Tok p = a > 0 ? t.get(a - 1) : null, n = i + 4 < t.size() ? t.get(i + 4) : null; // x, y: a column, a literal
+            if (t.get(i).is("BETWEEN") && t.get(i + 2).is("AND") && isName(t.get(i - 1)) && !t.get(i - 1).is("NOT")
+                    && (t.get(i + 1).text.equals("''") || t.get(i + 3).text.equals("''")) && p != null
+                    && (p.kind == 'w' || p.isP("(")) && (n == null || n.kind == 'w' || n.isP(")"))) {
+                String x = text(t.subList(a, i));
+                List<Tok> r = tokens("(" + x + " >= " + t.get(i + 1).text + " AND " + x + " <= " + t.get(i + 3).text + ")");
+                r.get(0).ws = t.get(a).ws;
+                t.subList(a, i + 4).clear();
+                t.addAll(a, r);
+            }
+        }
+        // FULL JOIN, which H2 lacks: SQL Server makes it a LEFT JOIN when the WHERE rejects rows whose left side is
+        // NULL, that is, has an AND-ed comparison on a column of a table left of the join.
+        int where = find(t, "WHERE", 0);
+        for (int full = find(t, "FULL", 0); full > 0 && where > full && find(t, "UNION", 0) < 0; full = find(t, "FULL", full + 1)) {
+            Set<String> left = new HashSet<>();
+            for (int i = 0; i + 1 < full; i++)
+                if (t.get(i).is("FROM") || t.get(i).is("JOIN")) {
+                    int j = i + 1;
+                    while (j + 2 < full && t.get(j + 1).isP(".")) j += 2;
+                    left.add(t.get(j).name().toUpperCase());
+                }
+            if (rejectsNull(t.subList(where + 1, t.size()), left)) t.get(full).text = "LEFT";
+        }
         int from = find(t, "ORDER", 0);
         if (find(t, "UNION", 0) > 0 && from > 0) // ORDER BY T.col after a UNION names the output column col
             for (int i = from; i + 2 < t.size(); )
