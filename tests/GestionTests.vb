@@ -607,12 +607,9 @@ Public Class GestionTests
 #End Region
 
 #Region "Utilidades"
-    ' Trabajo 106: el traspaso de las facturas emitidas escribe su asiento (cobro, IVA e ingreso) y las deja contabilizadas.
-    <Fact>
-    Public Sub ElTraspasoAContabilidadEscribeElAsientoDeUnaFactura()
-        Dim Codigo As String = "A" & Format(Now, "yy") & "9900004"
+    ' Traspasa las facturas emitidas (Utilidades > Traspaso a Contabilidad, subcuenta de ventas 7000000) y devuelve las líneas del fichero de asientos.
+    Private Function Traspasar() As String()
         Dim Ruta As String = Carpeta(), Asientos As String = IO.Path.Combine(Ruta, "Contab.txt")
-        Factura(Codigo)
         Abrir(3)
         Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
         CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
@@ -620,7 +617,15 @@ Public Class GestionTests
         Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
         Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
         Pulsar(v, "btnAceptar")
-        Dim Lineas As String() = Array.FindAll(IO.File.ReadAllLines(Asientos), Function(l) l.EndsWith(";" & Codigo))
+        Return IO.File.ReadAllLines(Asientos)
+    End Function
+
+    ' Trabajo 106: el traspaso de las facturas emitidas escribe su asiento (cobro, IVA e ingreso) y las deja contabilizadas.
+    <Fact>
+    Public Sub ElTraspasoAContabilidadEscribeElAsientoDeUnaFactura()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900004"
+        Factura(Codigo)
+        Dim Lineas As String() = Array.FindAll(Traspasar(), Function(l) l.EndsWith(";" & Codigo))
         Assert.Equal({"24,20;0,00", "0,00;4,20", "0,00;20,00"}, Array.ConvertAll(Lineas, Function(l) String.Join(";", l.Split(";"c), 4, 2)))
         Assert.StartsWith("7000000;", Lineas(2).Split(New Char() {";"c}, 3)(2))
         Assert.True(CBool(Valor("SELECT Contabilizado FROM Facturas WHERE Codigo=@c", "@c", Codigo)))
@@ -804,20 +809,12 @@ Public Class GestionTests
     <Fact>
     Public Sub ElTraspasoAContabilidadUsaLaSubcuentaDelClienteEnSusDigitos()
         Dim Codigos As String() = {"A" & Format(Now, "yy") & "9900005", "A" & Format(Now, "yy") & "9900006"}
-        Dim Ruta As String = Carpeta(), Asientos As String = IO.Path.Combine(Ruta, "Contab.txt")
         Factura(Codigos(0))
         Factura(Codigos(1))
         Ejecutar("UPDATE Facturas SET Cliente='99996' WHERE Codigo=@c", "@c", Codigos(1))
         Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Codigo) VALUES ('99996', 'CLIENTE CON SUBCUENTA', '4301234')")
         Limpieza.Add("DELETE FROM Clientes WHERE NCliente='99996'")
-        Abrir(3)
-        Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
-        CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
-        Textos(v, "lblRuta", Asientos, "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
-        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
-        Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
-        Pulsar(v, "btnAceptar")
-        Dim Lineas As String() = IO.File.ReadAllLines(Asientos)
+        Dim Lineas As String() = Traspasar()
         Assert.Equal({"4309999", "4301234"}, Array.ConvertAll(Codigos, Function(c) Array.Find(Lineas, Function(l) l.EndsWith(";" & c)).Split(";"c)(2)))
     End Sub
 #End Region
