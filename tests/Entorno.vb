@@ -102,6 +102,13 @@ Friend Module Entorno
             Next
         End Sub
 
+        ' Guarda la ventana de factura que abre el TPV (cobrada, sin imprimir factura ni recibos) y la cierra.
+        Public Sub GuardarFactura(ByVal f As Form)
+            Responder(DialogResult.Yes, DialogResult.No, DialogResult.No)
+            PulsarBoton(Ctl(f, "Barra"), 5)
+            PulsarBoton(Ctl(f, "Barra"), 1)
+        End Sub
+
         Private Sub Contestar(ByVal sender As Object, ByVal e As EventArgs)
             Dim esperada As String = If(Count > 0, Peek.Key, "")
             Dim ventana As Form = Nothing

@@ -375,7 +375,7 @@ Public Class Form1Tests
         Assert.False(f.mnConfiguracion.Visible)
     End Sub
 
-    ' Incidencia 22: cada cambio pone el título de su versión, y la avanzada vuelve a mostrar la identificación del terminal.
+    ' Cambiar Nº de Licencia: cada cambio pone el título de su versión, y la avanzada vuelve a mostrar la identificación del terminal.
     <Fact>
     Public Sub CambiarDosVecesDeVersionPoneSuTituloYSusMenus()
         Dim f = Arrancar("opGestionComercial", 0)

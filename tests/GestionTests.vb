@@ -501,7 +501,7 @@ Public Class GestionTests
     End Sub
 
     ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas.
-    ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0 (issue 20).
+    ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0.
     <Theory>
     <InlineData("10", "100", "CLIENTE DE PRUEBA", "CALLE MAYOR 1")>
     <InlineData("", "", Nothing, Nothing)>
@@ -650,7 +650,7 @@ Public Class GestionTests
         Assert.Equal(New Object() {Dia.AddHours(8), Dia.AddHours(10.5)}, Leer("SELECT FechaIni, FechaFin FROM Fichajes WHERE Usuario='01'").Rows(0).ItemArray)
     End Sub
 
-    ' Issue 20: el listado de fichadas da el día de cada una (la consulta lo rehace como texto día/mes/año).
+    ' El listado de fichadas da el día de cada una (la consulta lo rehace como texto día/mes/año).
     <Fact>
     Public Sub ElListadoDeFichadasDaElDiaDeCadaUna()
         Dim Dia As Date = Today.AddDays(-1)
@@ -805,7 +805,7 @@ Public Class GestionTests
         Assert.Equal("ALMACEN DE LA COPIA", Valor("SELECT Nombre FROM Almacenes WHERE Codigo='97'"))
     End Sub
 
-    ' Incidencia 22: el cobro va a la subcuenta propia del cliente y, si no la tiene (el 99999), a 430 y su número en 7 dígitos.
+    ' Trabajo 106: el cobro va a la subcuenta propia del cliente y, si no la tiene (el 99999), a 430 y su número en 7 dígitos.
     <Fact>
     Public Sub ElTraspasoAContabilidadUsaLaSubcuentaDelClienteEnSusDigitos()
         Dim Codigos As String() = {"A" & Format(Now, "yy") & "9900005", "A" & Format(Now, "yy") & "9900006"}

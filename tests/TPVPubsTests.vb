@@ -335,9 +335,7 @@ Public Class TPVPubsTests
         Tocar(tpv.PanelArticulos, "999911")
         Respuestas.Responder("dlgNuevaFacturaDesgloseIVA", Sub(f)
                                                                Ctl(f, "txtNCliente").Text = "99996"
-                                                               Respuestas.Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, recibos
-                                                               PulsarBoton(Ctl(f, "Barra"), 5)
-                                                               PulsarBoton(Ctl(f, "Barra"), 1)
+                                                               Respuestas.GuardarFactura(f)
                                                            End Sub)
         tpv.btnFactura.PerformClick()
         Assert.Empty(Respuestas)

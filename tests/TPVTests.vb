@@ -465,9 +465,7 @@ Public Class TPVTests
         Respuestas.Responder("dlgNuevaFacturaDesgloseIVA", Sub(f)
                                                                Ctl(f, "txtNCliente").Text = "99998"
                                                                Ctl(f, "cmbSerie").SelectedIndex = Ctl(f, "cmbSerie").FindStringExact("Y")
-                                                               Respuestas.Responder(DialogResult.Yes, DialogResult.No, DialogResult.No) ' cobrada, imprimir factura, recibos
-                                                               PulsarBoton(Ctl(f, "Barra"), 5)
-                                                               PulsarBoton(Ctl(f, "Barra"), 1)
+                                                               Respuestas.GuardarFactura(f)
                                                            End Sub)
         tpv.btnFactura.PerformClick()
         Assert.Empty(Respuestas)
