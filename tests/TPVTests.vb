@@ -475,6 +475,22 @@ Public Class TPVTests
         Assert.Empty(Lineas(tpv))
     End Sub
 
+    ' HACER FACTURA con un solo tipo de IVA por factura: la ventana de factura sin desglose llega con la línea del ticket.
+    <Fact>
+    Public Sub ConIvaUnicoElTicketLlegaALaFacturaSinDesglose()
+        Comun.ConfigTPV.IvaUnico = True
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        AñadirArticulo(tpv, "99990303")
+        Dim concepto As String = ""
+        Respuestas.Responder(Of TPV.dlgNuevaFactura)(Sub(f)
+                                                         concepto = f.Tabla.Items(0).SubItems(2).Text
+                                                         f.Close()
+                                                     End Sub)
+        tpv.btnFactura.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("CALCETINES", concepto)
+    End Sub
+
     ' BUSCAR FACTURA (May+F4): la primera factura de la serie Y se abre en la ventana de esa clase y Ver la usa.
     Private Sub BuscarFactura(ByVal ventana As String, ByVal Ver As Action(Of Form))
         Dim tpv = Abrir(Of TPV.frmTPV)()

@@ -44,7 +44,7 @@ Partial Public Class frmTPV
                 Dim Pvp, Importe As String
                 ' A line with no VAT value is taken as 16%; otherwise "16" is what TextoNumerico
                 ' is given as its fallback.
-                If lstTicket1.Rows(i).Cells("cValorIVA1").Value = "" Then
+                If CStr(lstTicket1.Rows(i).Cells("cValorIVA1").Value) = "" Then
                     IvaVal = 16
                 Else
                     IvaVal = CDec(TextoNumerico(CStr(lstTicket1.Rows(i).Cells("cValorIVA1").Value), "16", -1))
