@@ -70,6 +70,7 @@ Public Class TPVTests
         Ejecutar("DELETE FROM Vencimientos WHERE NFactura LIKE 'Y__97%'")
         Ejecutar("DELETE FROM DetalleFacturas WHERE Codigo LIKE 'Y__97%'")
         Ejecutar("DELETE FROM Facturas WHERE Codigo LIKE 'Y__97%'")
+        Ejecutar("DELETE FROM " & Comun.DataBaseTPV2 & "..DetalleFacturas WHERE Codigo LIKE 'Y__97%'")
         Ejecutar("DELETE FROM " & Comun.DataBaseTPV2 & "..Facturas WHERE Codigo LIKE 'Y__97%'")
         Ejecutar("DELETE FROM SeriesFacturacion WHERE Serie = 'Y'")
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99998'")
@@ -504,12 +505,14 @@ Public Class TPVTests
         Assert.Equal("99998", abierta)
     End Sub
 
-    ' Con desglose de IVA, la factura archivada se ve en la ventana del desglose: desde BUSCAR FACTURA y desde Ver de Archivadas.
+    ' Con desglose de IVA, la factura archivada se ve en la ventana del desglose: desde BUSCAR FACTURA y desde Ver de Archivadas,
+    ' con el tipo de IVA y el total de cada línea y el desglose por tipo.
     <Fact>
     Public Sub LaFacturaArchivadaSeVeConSuDesglose()
         Comun.ConfigTPV.IvaUnico = False
         Dim codigo As String = "Y" & Format(Now, "yy") & "9700002"
-        Entorno.Ejecutar("INSERT INTO " & Comun.DataBaseTPV2 & "..Facturas (Codigo, Fecha, Cliente, BaseImponible, IVA, CuotaIVA, Total) VALUES (@c, @f, '99998', 10, 21, 2.1, 12.1)", "@c", codigo, "@f", Now.Date)
+        Entorno.Ejecutar("INSERT INTO " & Comun.DataBaseTPV2 & "..Facturas (Codigo, Fecha, Cliente, BaseImponible, IVA, CuotaIVA, Total) VALUES (@c, @f, '99998', 10, 16, 1.6, 11.6)", "@c", codigo, "@f", Now.Date)
+        Entorno.Ejecutar("INSERT INTO " & Comun.DataBaseTPV2 & "..DetalleFacturas (Codigo, Indice, Cantidad, Concepto, Precio, Importe, TipoIva, Recargo, Total) VALUES (@c, 1, 1, 'CAMISA', 10, 10, 16, 0, 11.6)", "@c", codigo)
         BuscarFactura("dlgVerFacturaArcDesgloseIVA", Sub(f) f.Close())
         Dim gestion = Abrir(Of TPV.frmGestion)()
         Comun.MDIGestion = gestion
@@ -517,7 +520,9 @@ Public Class TPVTests
         gestion.AbrirForm(archivadas, "Facturas Emitidas Archivadas")
         archivadas.Tabla.Items.Cast(Of ListViewItem).First(Function(f) f.SubItems(1).Text = codigo).Selected = True
         PulsarBoton(archivadas.BarraFacturar, 3)
-        Assert.IsType(Of TPV.dlgVerFacturaArcDesgloseIVA)(gestion.ActiveMdiChild)
+        Dim ver = Assert.IsType(Of TPV.dlgVerFacturaArcDesgloseIVA)(gestion.ActiveMdiChild)
+        Assert.Equal({"16% IVA", "11,60"}, {ver.Tabla.Items(0).SubItems(7).Text, ver.Tabla.Items(0).SubItems(8).Text})
+        Assert.Equal("10,00 16% IVA 1,60 11,60", String.Join(" ", ver.lstTotal.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text)))
     End Sub
 
     ' CLIENTE (tallas, VersionTPV 2): las líneas ya puestas pasan a la tarifa del cliente (PVP1), cada una con su

@@ -210,7 +210,7 @@ Partial Public Class dlgVerFacturaArcDesgloseIVA
         ' from the header.
         Call Encabezado()
 
-        Call ConsultaSQL("SELECT " & DataBaseTPV2 & "..DetalleFacturas.CodigoRef," & DataBaseTPV2 & "..DetalleFacturas.Cantidad as Cantidad," & DataBaseTPV2 & "..DetalleFacturas.Concepto as Concepto," & DataBaseTPV2 & "..DetalleFacturas.Precio as Precio," & DataBaseTPV2 & "..DetalleFacturas.Descuento as Descuento," & DataBaseTPV2 & "..DetalleFacturas.Importe as Importe," & DataBaseTPV2 & "..DetalleFacturas.Talla as Talla FROM " & DataBaseTPV2 & "..DetalleFacturas WHERE " & DataBaseTPV2 & "..DetalleFacturas.Codigo = '" & Replace(lblFactura.Text, "'", "''") & "' ORDER BY " & DataBaseTPV2 & "..DetalleFacturas.Indice", RsDet)
+        Call ConsultaSQL("SELECT " & DataBaseTPV2 & "..DetalleFacturas.CodigoRef," & DataBaseTPV2 & "..DetalleFacturas.Cantidad as Cantidad," & DataBaseTPV2 & "..DetalleFacturas.Concepto as Concepto," & DataBaseTPV2 & "..DetalleFacturas.Precio as Precio," & DataBaseTPV2 & "..DetalleFacturas.Descuento as Descuento," & DataBaseTPV2 & "..DetalleFacturas.Importe as Importe," & DataBaseTPV2 & "..DetalleFacturas.Talla as Talla,TiposIVA.Descripcion as TipoIva," & DataBaseTPV2 & "..DetalleFacturas.Total as Total FROM " & DataBaseTPV2 & "..DetalleFacturas LEFT OUTER JOIN TiposIVA ON " & DataBaseTPV2 & "..DetalleFacturas.TipoIVA=TiposIVA.Valor AND isnull(" & DataBaseTPV2 & "..DetalleFacturas.Recargo,0)=TiposIVA.Recargo WHERE " & DataBaseTPV2 & "..DetalleFacturas.Codigo = '" & Replace(lblFactura.Text, "'", "''") & "' ORDER BY " & DataBaseTPV2 & "..DetalleFacturas.Indice", RsDet)
         If RsDet.Tables(0).Rows.Count > 0 Then
 
             For Each RowDet In RsDet.Tables(0).Rows
@@ -223,6 +223,8 @@ Partial Public Class dlgVerFacturaArcDesgloseIVA
                     .SubItems.Add(Format(CDbl(TextoNumerico(ExtraeCampo(RowDet("Precio"), , "dd/MM/yy"), "0")), DecimVenta))                 'Precio
                     .SubItems.Add(Format(CDbl(TextoNumerico(ExtraeCampo(RowDet("Descuento"), , "dd/MM/yy"), "0")), "#########0.00")) 'Descuento
                     .SubItems.Add(Format(CDbl(TextoNumerico(ExtraeCampo(RowDet("Importe"), , "dd/MM/yy"), "0")), DecimVenta))               'Importe
+                    .SubItems.Add(ExtraeCampo(RowDet("TipoIva"), , "dd/MM/yy"))                             'Tipo IVA
+                    .SubItems.Add(Format(CDbl(TextoNumerico(ExtraeCampo(RowDet("Total"), , "dd/MM/yy"), "0")), DecimVenta))                 'Total
                 End With
             Next
 
