@@ -58,6 +58,22 @@ Friend Module Entorno
         End While
     End Sub
 
+    ' El texto del PDF que la impresora PDF (CUPS) dejó en ~/PDF desde Antes, treinta segundos a lo más; el PDF se borra.
+    Function ImpresoEnPdf(ByVal Antes As Date) As String
+        Dim Carpeta As String = IO.Path.Combine(IO.File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        Dim Pdf As IO.FileInfo = Nothing
+        For i As Integer = 1 To 60
+            Pdf = If(IO.Directory.Exists(Carpeta), New IO.DirectoryInfo(Carpeta).GetFiles("*.pdf").Where(Function(a) a.LastWriteTime >= Antes).FirstOrDefault(), Nothing)
+            If Pdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(Pdf)
+        Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & Pdf.FullName & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+        ImpresoEnPdf = gs.StandardOutput.ReadToEnd()
+        gs.WaitForExit()
+        Pdf.Delete()
+    End Function
+
     ' En cuanto está a la vista una ventana que cumple Es (un diálogo modal, desde dentro de su ShowDialog), Accion actúa en ella.
     Sub AlAbrirse(ByVal Es As Func(Of Form, Boolean), ByVal Accion As Action(Of Form))
         Dim Reloj As New Timer With {.Interval = 50}

@@ -12,6 +12,7 @@ Public Class GestionTests
     Private ReadOnly Respuestas As New Contestador
     Private ReadOnly Limpieza As New List(Of String)
     Private ReadOnly Carpetas As New List(Of String)
+    Private ReadOnly Claves As New List(Of Action)
     Private Gestion As TPV.frmGestion
 
     Public Sub New()
@@ -28,6 +29,9 @@ Public Class GestionTests
         Next
         For Each c As String In Carpetas
             IO.Directory.Delete(c, True)
+        Next
+        For Each c As Action In Claves
+            c()
         Next
     End Sub
 
@@ -56,6 +60,21 @@ Public Class GestionTests
         Next
         Throw New ArgumentException(menu & " > " & texto)
     End Function
+
+    ' La clave del registro (bajo SOFTWARE\Microsoft) vuelve al acabar a como estaba.
+    Private Sub Registro(ByVal ruta As String)
+        Dim Clave As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\" & ruta)
+        Dim Valores As Dictionary(Of String, Object) = If(Clave Is Nothing, Nothing, Clave.GetValueNames.ToDictionary(Function(n) n, Function(n) Clave.GetValue(n)))
+        Claves.Add(Sub()
+                       My.Computer.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Microsoft\" & ruta, False)
+                       If Valores Is Nothing Then Exit Sub
+                       Clave = My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\" & ruta)
+                       For Each v In Valores
+                           Clave.SetValue(v.Key, v.Value)
+                       Next
+                       Clave.Close()
+                   End Sub)
+    End Sub
 
     ' Pulsa la entrada, que abre su ventana como hija de GESTIÓN, y la devuelve.
     Private Function Hija(Of T As Form)(ByVal menu As String, ByVal texto As String) As T
@@ -500,28 +519,44 @@ Public Class GestionTests
         Assert.Equal("350,00 120,00", Caja)
     End Sub
 
-    ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas.
+    ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas, y
+    ' las imprime en la hoja de la impresora de etiquetas que se fija en Configurar Impresoras (la impresora PDF).
     ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0.
     <Theory>
-    <InlineData("10", "100", "CLIENTE DE PRUEBA", "CALLE MAYOR 1")>
-    <InlineData("", "", Nothing, Nothing)>
-    Public Sub ElMailingSacaLasEtiquetasDeLosClientesQueCompraron(ByVal Desde As String, ByVal Hasta As String, ByVal Nombre As String, ByVal Direccion As String)
+    <InlineData("10", "100", "CLIENTE DE PRUEBA CALLE MAYOR 1")>
+    <InlineData("", "", "")>
+    Public Sub ElMailingSacaLasEtiquetasDeLosClientesQueCompraron(ByVal Desde As String, ByVal Hasta As String, ByVal Impreso As String)
         Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Direccion, FechaNacimiento) VALUES ('99998', 'CLIENTE DE PRUEBA', 'CALLE MAYOR 1', '15/06/1980')")
-        Ejecutar("INSERT INTO CabTicket (NTicket, Cliente, Fecha_Hora, TotalDescuento) VALUES ('T9999999', '99998', @f, 30)", "@f", Now)
+        Ejecutar("INSERT INTO CabTicket (NTicket, Cliente, Fecha_Hora, Total) VALUES ('T9999999', '99998', @f, 30)", "@f", Now) ' el total, como lo guardan los TPV
         Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo) VALUES ('T9999999', '1', 1, '999907')")
-        For Each t As String In {"Clientes WHERE NCliente='99998'", "CabTicket WHERE NTicket='T9999999'", "Tickets WHERE NTicket='T9999999'"}
+        ' Una hoja de 8 x 3 con el nombre y, debajo, la dirección (campos que el editor de formatos no ofrece).
+        Ejecutar("INSERT INTO Etiquetas (Codigo, Nombre, Papel, MargenY, MargenX, EtiquetaY, EtiquetaX, Filas, Columnas, SeparacionY, SeparacionX) VALUES ('99', 'ETIQUETA MAILING', 'A4', 10, 5, 30, 60, 8, 3, 0, 0)")
+        Ejecutar("INSERT INTO DetalleEtiquetas (Codigo, Indice, Nombre, PosX, PosY, Fuente) VALUES ('99', 1, 'Razon social', 0, 0, 'Arial;10'), ('99', 2, 'Direccion', 0, 6, 'Arial;10')")
+        For Each t As String In {"Clientes WHERE NCliente='99998'", "CabTicket WHERE NTicket='T9999999'", "Tickets WHERE NTicket='T9999999'", "Etiquetas WHERE Codigo='99'", "DetalleEtiquetas WHERE Codigo='99'"}
             Limpieza.Add("DELETE FROM " & t)
         Next
-        Abrir(3)
+        Registro("DiscoTPV\Impresoras")
+        Registro("DiscoTPVTC\EtiquetaDevolucionHoja")
+        Abrir(1) ' la impresora de etiquetas no se ofrece en la versión 3
+        Dialogo(Of TPV.dlgConfigImpresoras)("Configuración", "Configurar Impresoras", Sub(v)
+                                                                                         CType(Ctl(v, "opImpresora"), RadioButton).Checked = True
+                                                                                         CType(Ctl(v, "cmbImpresoraEtiq"), ComboBox).SelectedItem = "PDF"
+                                                                                         Pulsar(v, "btnAceptar")
+                                                                                     End Sub)
+        Dim Antes As Date = Now.AddSeconds(-1)
         Dialogo(Of TPV.dlgFiltroMailingClientes)("Ventas", "Mailing Clientes", Sub(v)
                                                                                    CType(Ctl(v, "dtInicio"), DateTimePicker).Value = Today.AddDays(-1)
                                                                                    CType(Ctl(v, "dtInicioNacim"), DateTimePicker).Value = #1/1/1980#
                                                                                    CType(Ctl(v, "dtFinNacim"), DateTimePicker).Value = #12/31/1980#
                                                                                    Textos(v, "txtVentasDesde", Desde, "txtVentasHasta", Hasta)
-                                                                                   Respuestas.Responder(Of TPV.dlgImprimirEtiquetaDevolucionHoja)(Sub(d) d.Close())
+                                                                                   Respuestas.Responder(Of TPV.dlgImprimirEtiquetaDevolucionHoja)(Sub(d)
+                                                                                                                                                      Textos(d, "lbNEtiqueta", "99") ' como lo deja Examinar
+                                                                                                                                                      Pulsar(d, "btnImprimir")
+                                                                                                                                                      d.Close()
+                                                                                                                                                  End Sub)
                                                                                    Pulsar(v, "btnAceptar")
                                                                                End Sub)
-        Assert.Equal({Nombre, Direccion}, {ModuloComun.BufferEtiqDevolucion(0).RazonSocial, ModuloComun.BufferEtiqDevolucion(0).Direccion})
+        Assert.Equal(Impreso, String.Join(" ", ImpresoEnPdf(Antes).Split((" " & vbCrLf).ToCharArray, StringSplitOptions.RemoveEmptyEntries)))
     End Sub
 #End Region
 

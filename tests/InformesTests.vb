@@ -315,7 +315,6 @@ Public Class InformesTests
     ' Una factura impresa al guardarla sale por la impresora PDF (CUPS) con sus líneas.
     <Fact>
     Public Sub LaFacturaImpresaSaleEnLaImpresoraPdf()
-        Dim Carpeta As String = Path.Combine(File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
         Dim Antes As Date = Now.AddSeconds(-1)
         Dim f As New TPV.dlgNuevaFactura
         Abiertas.Add(f)
@@ -332,16 +331,7 @@ Public Class InformesTests
         PulsarBoton(CType(f.Controls.Find("Barra", True)(0), ToolBar), 5)
         Assert.Empty(Respuestas)
 
-        Dim Pdf As FileInfo = Nothing
-        For i As Integer = 1 To 60
-            Pdf = If(Directory.Exists(Carpeta), New DirectoryInfo(Carpeta).GetFiles("*.pdf").Where(Function(a) a.LastWriteTime >= Antes).FirstOrDefault(), Nothing)
-            If Pdf IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & Pdf.FullName & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
-        Dim Impreso As String = gs.StandardOutput.ReadToEnd()
-        gs.WaitForExit()
-        Pdf.Delete()
+        Dim Impreso As String = ImpresoEnPdf(Antes)
         Assert.Contains("1;2;CAMISA INFORMES;10,00;0;20,00", Impreso)
         Assert.Contains(f.NumFacturaTPV & ";97001;CLIENTE INFORMES", Impreso)
     End Sub

@@ -40,8 +40,8 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         End If
         ClaveAbierta.Close()
 
-        ClaveAbierta = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras", True)
-        If ClaveAbierta Is Nothing Then ClaveAbierta = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras")
+        ClaveAbierta = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
+        If ClaveAbierta Is Nothing Then ClaveAbierta = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
         If Not ClaveAbierta Is Nothing Then
             Impresora = ClaveAbierta.GetValue("ImpresoraEtiq", "")
         End If
