@@ -787,6 +787,30 @@ Public Class GestionTests
         Assert.Equal(New Object() {0.0, 50.0, 4.5}, Leer("SELECT b.Desde, b.Hasta, b.Precio FROM BaremosGastosWeb b JOIN GastosEnvioWeb g ON b.CodGasto=g.Codigo WHERE g.Nombre='ENVIO DE PRUEBA'").Rows(0).ItemArray)
     End Sub
 
+    ' Generar WEB: el Datos\Datos.mdb de la carpeta lleva los artículos de la familia marcada, la familia y el título.
+    <Fact>
+    Public Sub LaWebLlevaLosArticulosDeLaFamiliaMarcada()
+        Dim Ruta As String = Carpeta()
+        Ejecutar("INSERT INTO Familias (Codigo, Familia) VALUES ('9801', 'FAMILIA WEB'), ('9802', 'OTRA FAMILIA WEB')")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam) VALUES ('999915', 'CAMISA WEB', '9801'), ('999916', 'PANTALON WEB', '9801'), ('999917', 'JERSEY WEB', '9802')")
+        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo IN ('999915', '999916', '999917')")
+        Limpieza.Add("DELETE FROM Familias WHERE Codigo IN ('9801', '9802')")
+        Abrir(3)
+        Dialogo(Of TPV.dlgGenerarWEB)("Utilidades", "Generar WEB", Sub(v)
+                                                                       Pulsar(v, "btnDeSelMarcas")
+                                                                       For Each fila As ListViewItem In CType(Ctl(v, "lstFamilias"), ListView).Items
+                                                                           fila.Checked = (fila.Text = "9801")
+                                                                       Next
+                                                                       Textos(v, "txtTitulo", "TIENDA DE PRUEBA", "txtRutaWeb", Ruta, "txtEmail", "tienda@prueba.es")
+                                                                       Pulsar(v, "btnAceptar")
+                                                                   End Sub)
+        Dim Web As New DataSet
+        Web.ReadXml(IO.Path.Combine(Ruta, "Datos", "Datos.mdb"), XmlReadMode.ReadSchema)
+        Assert.Equal({"999915", "999916"}, Array.ConvertAll(Web.Tables("Articulos").Select("", "CodArticulo"), Function(f) CStr(f("CodArticulo"))))
+        Assert.Equal(New Object() {"9801", "FAMILIA WEB"}, Assert.Single(Web.Tables("Familias").Rows).ItemArray)
+        Assert.Equal("TIENDA DE PRUEBA", Assert.Single(Web.Tables("Configuracion").Rows)("Titulo"))
+    End Sub
+
     ' Copias de seguridad: la copia guarda las dos bases en la carpeta, y al restaurarla vuelven los datos de entonces.
     <Fact>
     Public Sub UnaCopiaDeSeguridadSeRestauraConSusDatos()
