@@ -58,6 +58,21 @@ Friend Module Entorno
         End While
     End Sub
 
+    ' Lo que devuelve la clave del registro (bajo SOFTWARE\Microsoft) a como está ahora: sus valores, o que no exista.
+    Function ClaveComoEsta(ByVal ruta As String) As Action
+        Dim Clave As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\" & ruta)
+        Dim Valores As Dictionary(Of String, Object) = If(Clave Is Nothing, Nothing, Clave.GetValueNames.ToDictionary(Function(n) n, Function(n) Clave.GetValue(n)))
+        Return Sub()
+                   Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Microsoft\" & ruta, False)
+                   If Valores Is Nothing Then Exit Sub
+                   Clave = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\" & ruta)
+                   For Each v In Valores
+                       Clave.SetValue(v.Key, v.Value)
+                   Next
+                   Clave.Close()
+               End Sub
+    End Function
+
     ' El texto del PDF que la impresora PDF (CUPS) dejó en ~/PDF desde Antes, treinta segundos a lo más; el PDF se borra.
     Function ImpresoEnPdf(ByVal Antes As Date) As String
         Dim Carpeta As String = IO.Path.Combine(IO.File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")

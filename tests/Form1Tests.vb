@@ -11,7 +11,7 @@ Public Class Form1Tests
 
     Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath, "Form1Tests")
     Private ReadOnly Tablas As New Dictionary(Of String, DataTable)
-    Private ReadOnly Claves As New Dictionary(Of String, Dictionary(Of String, Object))
+    Private ReadOnly Claves As New List(Of Action)
     Private ReadOnly Globales As New Dictionary(Of FieldInfo, Object)
     Private ReadOnly Respuestas As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly Contestadas As New List(Of Form)
@@ -26,8 +26,7 @@ Public Class Form1Tests
             Tablas(t) = Leer("SELECT * FROM " & t)
         Next
         For Each c In {"DiscoTPV\SQL", "DiscoTPV\Cajon", "DiscoTPV\TranspasoDatos", "DiscoTPV\VersionProducto", "ValleDex\Copia"}
-            Dim k = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\" & c)
-            Claves(c) = If(k Is Nothing, Nothing, k.GetValueNames.ToDictionary(Function(n) n, Function(n) k.GetValue(n)))
+            Claves.Add(ClaveComoEsta(c))
         Next
         For Each g In GetType(TPV.Comun).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) Not c.IsLiteral AndAlso Not c.IsInitOnly)
             Globales(g) = g.GetValue(Nothing)
@@ -57,14 +56,7 @@ Public Class Form1Tests
             Next
         Next
         For Each c In Claves
-            Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Microsoft\" & c.Key, False)
-            If c.Value IsNot Nothing Then
-                Dim k = Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\" & c.Key)
-                For Each v In c.Value
-                    k.SetValue(v.Key, v.Value)
-                Next
-                k.Close()
-            End If
+            c()
         Next
         IO.Directory.Delete(Carpeta, True)
     End Sub

@@ -61,21 +61,6 @@ Public Class GestionTests
         Throw New ArgumentException(menu & " > " & texto)
     End Function
 
-    ' La clave del registro (bajo SOFTWARE\Microsoft) vuelve al acabar a como estaba.
-    Private Sub Registro(ByVal ruta As String)
-        Dim Clave As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\" & ruta)
-        Dim Valores As Dictionary(Of String, Object) = If(Clave Is Nothing, Nothing, Clave.GetValueNames.ToDictionary(Function(n) n, Function(n) Clave.GetValue(n)))
-        Claves.Add(Sub()
-                       My.Computer.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Microsoft\" & ruta, False)
-                       If Valores Is Nothing Then Exit Sub
-                       Clave = My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\" & ruta)
-                       For Each v In Valores
-                           Clave.SetValue(v.Key, v.Value)
-                       Next
-                       Clave.Close()
-                   End Sub)
-    End Sub
-
     ' Pulsa la entrada, que abre su ventana como hija de GESTIÓN, y la devuelve.
     Private Function Hija(Of T As Form)(ByVal menu As String, ByVal texto As String) As T
         Entrada(menu, texto).PerformClick()
@@ -535,8 +520,8 @@ Public Class GestionTests
         For Each t As String In {"Clientes WHERE NCliente='99998'", "CabTicket WHERE NTicket='T9999999'", "Tickets WHERE NTicket='T9999999'", "Etiquetas WHERE Codigo='99'", "DetalleEtiquetas WHERE Codigo='99'"}
             Limpieza.Add("DELETE FROM " & t)
         Next
-        Registro("DiscoTPV\Impresoras")
-        Registro("DiscoTPVTC\EtiquetaDevolucionHoja")
+        Claves.Add(ClaveComoEsta("DiscoTPV\Impresoras"))
+        Claves.Add(ClaveComoEsta("DiscoTPVTC\EtiquetaDevolucionHoja"))
         Abrir(1) ' la impresora de etiquetas no se ofrece en la versión 3
         Dialogo(Of TPV.dlgConfigImpresoras)("Configuración", "Configurar Impresoras", Sub(v)
                                                                                          CType(Ctl(v, "opImpresora"), RadioButton).Checked = True
