@@ -199,7 +199,7 @@ Public Class dlgConfigEtiqueta
             ' The new field gets the next index, position 0,0, the current default font and no
             ' prefix text.
             Etiqueta.Impresion.AddImpresionRow(Etiqueta.Impresion.Rows.Count + 1, cmbDisponibles.Text, 0, 0, lblFuente.Text, "")
-            Tabla.Refresh()
+            CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
             If Etiqueta.Impresion.Rows.Count > 0 Then
                 btnQuitar.Enabled = True
             End If
@@ -226,6 +226,7 @@ Public Class dlgConfigEtiqueta
             End If
             'renumeramos la tabla
             RenumeraTabla()
+            CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
         End If
     End Sub
 
@@ -724,7 +725,7 @@ Public Class dlgConfigEtiqueta
         End If
         lblFuente.Text = ""
         Etiqueta.Impresion.Rows.Clear()
-        Tabla.Refresh()
+        CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
     End Sub
 
 
@@ -828,6 +829,7 @@ Public Class dlgConfigEtiqueta
         End If
         ConsultaSQL4("SELECT Indice, Nombre, PosX, PosY, Fuente, TextoPrevio FROM DetalleEtiquetas WHERE Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'", Etiqueta, "Impresion")
         Tabla.SetDataBinding(Etiqueta, "Impresion")
+        CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
     End Sub
 
     Private Sub cmbImpresoras_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
