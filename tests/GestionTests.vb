@@ -355,6 +355,29 @@ Public Class GestionTests
         Assert.Equal({8.0, 2.5}, {CDbl(Formato(1)), CDbl(Formato(2))})
         Assert.Equal("PVP", Valor("SELECT Nombre FROM DetalleEtiquetas WHERE Codigo=@c AND Indice=1", "@c", Formato(0)))
     End Sub
+
+    ' Trabajo 74: un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, y se puede pulsar en ellos.
+    <Fact>
+    Public Sub UnFormatoDeEtiquetaAbiertoMuestraSusCampos()
+        Ejecutar("INSERT INTO Etiquetas (Codigo, Nombre, Papel, MargenY, MargenX, EtiquetaY, EtiquetaX, Filas, Columnas, SeparacionY, SeparacionX) VALUES ('999999', 'ETIQUETA DE PRUEBA', 'A4', 10, 5, 30, 60, 8, 3, 0, 0)")
+        Ejecutar("INSERT INTO DetalleEtiquetas (Codigo, Indice, Nombre, PosX, PosY, Fuente) VALUES ('999999', 1, 'Razon social', 0, 0, 'Arial;10'), ('999999', 2, 'Direccion', 0, 6, 'Arial;10')")
+        Limpieza.Add("DELETE FROM Etiquetas WHERE Codigo='999999'")
+        Limpieza.Add("DELETE FROM DetalleEtiquetas WHERE Codigo='999999'")
+        Comun.ImpresorasDef.ImpresoraEtiq = "PDF"
+        Abrir(3)
+        Dialogo(Of TPV.dlgConfigEtiqueta)("Archivos", "Tipos de Etiqueta", Sub(v)
+                                                                               Respuestas.Responder(Of TPV.dlgAbrirTipo)(Sub(a)
+                                                                                                                             Textos(a, "txtCodigo", "999999")
+                                                                                                                             Ctl(a, "Tabla").Row = 1 ' la única fila, pulsada
+                                                                                                                             Pulsar(a, "BarraBuscarCli", 3)
+                                                                                                                         End Sub)
+                                                                               Pulsar(v, "Barra", 9)
+                                                                               Dim Tabla As DataGrid = CType(Ctl(v, "Tabla"), DataGrid)
+                                                                               Assert.Equal(2, Tabla.VisibleRowCount)
+                                                                               Tabla.GetCellBounds(1, 0)
+                                                                           End Sub)
+        Assert.Empty(Respuestas)
+    End Sub
 #End Region
 
 #Region "Ventas"
