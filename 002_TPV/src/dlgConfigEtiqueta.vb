@@ -198,8 +198,9 @@ Public Class dlgConfigEtiqueta
         If cmbDisponibles.SelectedIndex >= 0 Then
             ' The new field gets the next index, position 0,0, the current default font and no
             ' prefix text.
+            Tabla.SetDataBinding(Nothing, "")
             Etiqueta.Impresion.AddImpresionRow(Etiqueta.Impresion.Rows.Count + 1, cmbDisponibles.Text, 0, 0, lblFuente.Text, "")
-            CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
+            Tabla.SetDataBinding(Etiqueta, "Impresion")
             If Etiqueta.Impresion.Rows.Count > 0 Then
                 btnQuitar.Enabled = True
             End If
@@ -219,6 +220,7 @@ Public Class dlgConfigEtiqueta
                         Exit For
                     End If
                 Next
+                Tabla.SetDataBinding(Nothing, "")
                 Etiqueta.Impresion.RemoveImpresionRow(CType(Pag, DatosImp.ImpresionRow))
             End If
             If Etiqueta.Impresion.Rows.Count <= 0 Then
@@ -226,7 +228,7 @@ Public Class dlgConfigEtiqueta
             End If
             'renumeramos la tabla
             RenumeraTabla()
-            CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
+            Tabla.SetDataBinding(Etiqueta, "Impresion")
         End If
     End Sub
 
@@ -724,8 +726,9 @@ Public Class dlgConfigEtiqueta
             cmbDisponibles.SelectedIndex = 0
         End If
         lblFuente.Text = ""
+        Tabla.SetDataBinding(Nothing, "")
         Etiqueta.Impresion.Rows.Clear()
-        CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
+        Tabla.SetDataBinding(Etiqueta, "Impresion")
     End Sub
 
 
@@ -827,9 +830,9 @@ Public Class dlgConfigEtiqueta
             btnEliminar.Enabled = True
             btnModificar.Enabled = True
         End If
+        Tabla.SetDataBinding(Nothing, "")
         ConsultaSQL4("SELECT Indice, Nombre, PosX, PosY, Fuente, TextoPrevio FROM DetalleEtiquetas WHERE Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'", Etiqueta, "Impresion")
         Tabla.SetDataBinding(Etiqueta, "Impresion")
-        CType(BindingContext(Etiqueta, "Impresion"), CurrencyManager).Refresh()
     End Sub
 
     Private Sub cmbImpresoras_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
