@@ -356,7 +356,7 @@ Public Class GestionTests
         Assert.Equal("PVP", Valor("SELECT Nombre FROM DetalleEtiquetas WHERE Codigo=@c AND Indice=1", "@c", Formato(0)))
     End Sub
 
-    ' Trabajo 74: un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, y se puede pulsar en ellos.
+    ' Trabajo 74: un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, y se quita el que se pulsa.
     <Fact>
     Public Sub UnFormatoDeEtiquetaAbiertoMuestraSusCampos()
         Ejecutar("INSERT INTO Etiquetas (Codigo, Nombre, Papel, MargenY, MargenX, EtiquetaY, EtiquetaX, Filas, Columnas, SeparacionY, SeparacionX) VALUES ('999999', 'ETIQUETA DE PRUEBA', 'A4', 10, 5, 30, 60, 8, 3, 0, 0)")
@@ -375,6 +375,12 @@ Public Class GestionTests
                                                                                Dim Tabla As DataGrid = CType(Ctl(v, "Tabla"), DataGrid)
                                                                                Assert.Equal(2, Tabla.VisibleRowCount)
                                                                                Tabla.GetCellBounds(1, 0)
+                                                                               ' Modificar, pulsar el segundo campo y quitarlo: queda el primero.
+                                                                               Pulsar(v, "Barra", 4)
+                                                                               Tabla.CurrentCell = New DataGridCell(1, 0)
+                                                                               Pulsar(v, "btnQuitar", , DialogResult.Yes)
+                                                                               Assert.Equal(1, Tabla.VisibleRowCount)
+                                                                               Assert.Equal("Razon social", Tabla(0, 1))
                                                                            End Sub)
         Assert.Empty(Respuestas)
     End Sub
