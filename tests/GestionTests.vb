@@ -356,7 +356,7 @@ Public Class GestionTests
         Assert.Equal("PVP", Valor("SELECT Nombre FROM DetalleEtiquetas WHERE Codigo=@c AND Indice=1", "@c", Formato(0)))
     End Sub
 
-    ' Trabajo 74: un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, y se quita el que se pulsa.
+    ' Trabajo 74: un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, se quita el que se pulsa y Deshacer los devuelve.
     <Fact>
     Public Sub UnFormatoDeEtiquetaAbiertoMuestraSusCampos()
         Ejecutar("INSERT INTO Etiquetas (Codigo, Nombre, Papel, MargenY, MargenX, EtiquetaY, EtiquetaX, Filas, Columnas, SeparacionY, SeparacionX) VALUES ('999999', 'ETIQUETA DE PRUEBA', 'A4', 10, 5, 30, 60, 8, 3, 0, 0)")
@@ -381,6 +381,10 @@ Public Class GestionTests
                                                                                Pulsar(v, "btnQuitar", , DialogResult.Yes)
                                                                                Assert.Equal(1, Tabla.VisibleRowCount)
                                                                                Assert.Equal("Razon social", Tabla(0, 1))
+                                                                               ' Deshacer vuelve a los dos campos guardados.
+                                                                               Pulsar(v, "Barra", 6, DialogResult.Yes)
+                                                                               Assert.Equal(2, Tabla.VisibleRowCount)
+                                                                               Assert.Equal("Direccion", Tabla(1, 1))
                                                                            End Sub)
         Assert.Empty(Respuestas)
     End Sub

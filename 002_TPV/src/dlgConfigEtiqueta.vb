@@ -831,6 +831,7 @@ Public Class dlgConfigEtiqueta
             btnModificar.Enabled = True
         End If
         Tabla.SetDataBinding(Nothing, "")
+        Etiqueta.Impresion.Rows.Clear()
         ConsultaSQL4("SELECT Indice, Nombre, PosX, PosY, Fuente, TextoPrevio FROM DetalleEtiquetas WHERE Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'", Etiqueta, "Impresion")
         Tabla.SetDataBinding(Etiqueta, "Impresion")
     End Sub
