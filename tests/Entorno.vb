@@ -73,6 +73,15 @@ Friend Module Entorno
                End Sub
     End Function
 
+    ' El diálogo de ficheros de Mono (DialogForm) una vez leída su carpeta. La lee un hilo que al acabar avisa a la
+    ' ventana con BeginInvoke; si ya se cerró (ShowDialog destruye la ventana), la excepción, en ese hilo, tumba las pruebas.
+    Function CarpetaLeida(ByVal Dialogo As Form) As Form
+        Dim Vista As Control = Dialogo.Controls.Cast(Of Control).First(Function(c) c.GetType.Name = "MWFFileView")
+        Dim Vfs As Object = Vista.GetType.GetField("vfs", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Vista)
+        CType(Vfs.GetType.GetField("worker", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Vfs), Threading.Thread).Join()
+        Return Dialogo
+    End Function
+
     ' El texto del PDF que la impresora PDF (CUPS) dejó en ~/PDF desde Antes, treinta segundos a lo más; el PDF se borra.
     Function ImpresoEnPdf(ByVal Antes As Date) As String
         Dim Carpeta As String = IO.Path.Combine(IO.File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")

@@ -313,7 +313,7 @@ Public Class Form1Tests
                                           t.btnAceptar.PerformClick()
                                           t.btnCancelar.PerformClick()
                                       End Sub)
-        Responder("DialogForm", Sub(a) a.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick())
+        Responder("DialogForm", Sub(a) CarpetaLeida(a).Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick())
         Responder("MessageBoxForm", Si)
         Responder("MessageBoxForm", Aceptar)
         f.mnuImportarDatos.PerformClick()

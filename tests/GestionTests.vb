@@ -456,7 +456,7 @@ Public Class GestionTests
         Almacen.SelectedIndex = Almacen.FindString("98")
         Contestar(Of TPV.dlgAñadirConceptoAl)(Sub(d) Textos(d, "lblArticulo", "999905", "txtConcepto", "ARTICULO DE PRUEBA", "txtCantidad", "3", "txtPrecio", "2"))
         Pulsar(v, "btnAñadir")
-        Respuestas.Responder("DialogForm", Sub(f) f.DialogResult = DialogResult.Cancel) ' sin fichero del traspaso
+        Respuestas.Responder("DialogForm", Sub(f) CarpetaLeida(f).DialogResult = DialogResult.Cancel) ' sin fichero del traspaso
         Respuestas.Responder(DialogResult.No) ' sin imprimir
         Pulsar(v, "Barra", 5)
         Dim Codigo As String = CStr(Valor("SELECT Codigo FROM AlbaranesS WHERE Cliente='99999' AND Transpaso=1 AND AlmTerm='98'"))
@@ -732,6 +732,7 @@ Public Class GestionTests
         Dim Campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Guardar)
         Guardar.InitialDirectory = IO.Path.GetDirectoryName(Fichero) ' la de Mono parte de ~/Desktop, que puede no existir
         Respuestas.Responder("DialogForm", Sub(f)
+                                               CarpetaLeida(f)
                                                CType(Campo("fileNameComboBox"), ComboBox).Text = Fichero
                                                CType(Campo("openSaveButton"), Button).PerformClick()
                                            End Sub)
