@@ -257,8 +257,9 @@ Public Class dlgConfigEtiqueta
 
         Etiqueta.Impresion.Rows.Clear()
         ConsultaSQL4("SELECT Indice,Nombre,PosX,PosY,Fuente FROM DetalleEtiquetas WHERE Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'", Etiqueta, "Impresion")
-        ' From here on Tabla shows Etiqueta.Impresion. The add and remove buttons change this same
-        ' table.
+        ' From here on Tabla shows Etiqueta.Impresion. The add and remove buttons, Limpiar and
+        ' RellenaTipo change this same table with Tabla unbound, and bind it again after: Mono's
+        ' read-only DataGrid, bound while a first row goes in, can no longer move its current row.
         Tabla.SetDataBinding(Etiqueta, "Impresion")
     End Sub
 
