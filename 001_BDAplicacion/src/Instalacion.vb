@@ -116,11 +116,11 @@ Imports System.Data.SqlClient
             Dim sqlConnection1 As New SqlClient.SqlConnection(strConn)
 
             ' Doubling "]" keeps the name inside the brackets, for example a]b becomes [a]]b].
-            ExecuteSql("master", "CREATE DATABASE [" & Replace(strDBName, "]", "]]") & "]", sqlConnection1)
+            ExecuteSqlChecked("master", "CREATE DATABASE [" & Replace(strDBName, "]", "]]") & "]", sqlConnection1)
             Dim strSQLCrearBD As String = GetSql(ScriptSQL)
             ' Runs the script in the database just created, so it depends on the CREATE above
             ' having succeeded.
-            ExecuteSql(strDBName, strSQLCrearBD, sqlConnection1)
+            ExecuteSqlChecked(strDBName, strSQLCrearBD, sqlConnection1)
 
         Catch ex As Exception
             'normalmente el fallo suele ser una conexión insegura, falta configurar
@@ -242,17 +242,33 @@ Imports System.Data.SqlClient
     Private Sub ExecuteSql(ByVal DatabaseName As String, ByVal Sql As String, ByVal sqlConnection1 As SqlClient.SqlConnection)
         Dim sqlCommand1 As New SqlClient.SqlCommand(Sql, sqlConnection1)
         ' The connection must be closed on entry, because opening one that is already open throws.
-        ' The Finally below closes it again, which is what lets AddDBTable pass the same
+        ' The Finally below closes it again, which is what lets a caller pass the same
         ' connection to two calls in a row.
         sqlCommand1.Connection.Open()
-        sqlCommand1.Connection.ChangeDatabase(DatabaseName)
         Try
-            ' Errors from the statement itself are ignored, so a failed CREATE, script or DROP is
+            sqlCommand1.Connection.ChangeDatabase(DatabaseName)
+        Catch
+            sqlCommand1.Connection.Close()
+            Throw
+        End Try
+        Try
+            ' Errors from the statement itself are ignored, so a failed DROP is
             ' not reported to the caller. Only failures to open the connection or switch database
             ' reach the caller.
             sqlCommand1.ExecuteNonQuery()
         Catch ex As Exception
             'ignorar
+        Finally
+            sqlCommand1.Connection.Close()
+        End Try
+    End Sub
+
+    Private Sub ExecuteSqlChecked(ByVal DatabaseName As String, ByVal Sql As String, ByVal sqlConnection1 As SqlClient.SqlConnection)
+        Dim sqlCommand1 As New SqlClient.SqlCommand(Sql, sqlConnection1)
+        sqlCommand1.Connection.Open()
+        Try
+            sqlCommand1.Connection.ChangeDatabase(DatabaseName)
+            sqlCommand1.ExecuteNonQuery()
         Finally
             sqlCommand1.Connection.Close()
         End Try
@@ -265,8 +281,10 @@ Imports System.Data.SqlClient
             ' The resource name is the assembly name, a dot, then Name. A missing resource gives a
             ' null stream, so the StreamReader throws and the Catch reports it.
             Dim stream As IO.Stream = ThisAssembly.GetManifestResourceStream(ThisAssembly.GetName().Name & "." & Name)
-            Dim sr As New IO.StreamReader(stream)
-            Dim S As String = sr.ReadToEnd
+            Dim S As String
+            Using sr As New IO.StreamReader(stream)
+                S = sr.ReadToEnd
+            End Using
             ' GO is a batch separator for client tools, not T-SQL, so removing it lets the whole
             ' script run as one command. Only "GO" followed by CRLF is removed. This also takes
             ' those two letters from any line that ends in them, and leaves a final GO with no
