@@ -27,7 +27,9 @@ Public Class DataGridCalendario
 		ColumnCalendario.Location = TextBox.Location
 		ColumnCalendario.Size = New Size(TextBox.Size.Width, ColumnCalendario.Size.Height)
 
-		ColumnCalendario.Text = TextBox.Text
+		If TextBox.Text <> Me.NullText Then
+			ColumnCalendario.Text = TextBox.Text
+		End If
 		ColumnCalendario.Format = DateTimePickerFormat.Custom
 		' Two-digit year, day first.
 		ColumnCalendario.CustomFormat = "dd/MM/yy"
