@@ -115,7 +115,7 @@ Public Class dlgBuscador
 
             Case "TRATAMIENTOS"
 
-                query = "SELECT TOP 500 cdTratamiento,Descripcion FROM Tratamientos WHERE Descripcion LIKE '%" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND cdTratamiento LIKE '%" & Replace(Trim(txtNCliente.Text), "'", "''") & "' ORDER BY Descripcion"
+                query = "SELECT TOP 500 cdTratamiento,Descripcion FROM Tratamientos WHERE Descripcion LIKE '%" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND cdTratamiento LIKE '%" & Replace(Trim(txtNCliente.Text), "'", "''") & "%' ORDER BY Descripcion"
                 Call ModuloComun.ConsultaSQL(query, ds)
 
             Case CStr(Buscador.Paises), "7", "12"
