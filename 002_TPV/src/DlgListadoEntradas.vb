@@ -46,7 +46,7 @@ Public Class dlgListadoEntradas
                          "Hasta la fecha: " & Format(dtFinal.Value, "dd/MM/yy")
 
         ' The end date is moved one day forward so that notes timed during the last chosen day
-        ' still fall inside BETWEEN. Serie is joined to CodAlbaran so notes with the same number
+        ' still fall inside the range, which stops before that next day. Serie is joined to CodAlbaran so notes with the same number
         ' in different series stay apart. Hidden prices become a literal 0, so the report still
         ' gets Precio and Importe columns. With SeriesOcultas, a series with no IsVis value counts
         ' as visible.
@@ -61,7 +61,7 @@ Public Class dlgListadoEntradas
                              "AlbaranesLineas LEFT OUTER JOIN " & _
                              "Albaranes ON AlbaranesLineas.CodAlbaran = Albaranes.CodAlbaran AND AlbaranesLineas.Serie = Albaranes.Serie ON Articulos.CodArticulo = AlbaranesLineas.CodArticulo ON " & _
                              "Proveedores.NProveedor = Albaranes.CodProveedor " & IIf(SeriesOcultas, " LEFT OUTER JOIN SeriesAlbEntrada ON AlbaranesLineas.Serie=SeriesAlbEntrada.Serie ", "") & _
-                      "WHERE (Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') " & IIf(SeriesOcultas, "AND isnull(SeriesAlbEntrada.IsVis,1)=1 ", "")
+                      "WHERE (Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') " & IIf(SeriesOcultas, "AND isnull(SeriesAlbEntrada.IsVis,1)=1 ", "")
 
         Dim SqlArt, SqlProv, SqlSerie As String
 
