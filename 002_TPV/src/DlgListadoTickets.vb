@@ -127,17 +127,16 @@ Public Class dlgListadoTickets
             ' On the first row ticket is Nothing, so a new row is always added.
             If ticket = ExtraeCampo(drw1("NTicket")) Then
                 ' Pago 2 goes to Tarjeta and any other value to Efectivo. Operacion "5" negates
-                ' the amount. The value replaces whatever that column held rather than adding to
-                ' it.
+                ' the amount. The value is added to whatever that column already holds.
                 If ExtraeCampo(drw1("Pago"), 1) = 2 Then
-                    listcab.LstTickets(listcab.LstTickets.Count - 1)("Tarjeta") = IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1) * ExtraeCampo(drw1("Cob"), 0)
+                    listcab.LstTickets(listcab.LstTickets.Count - 1)("Tarjeta") = listcab.LstTickets(listcab.LstTickets.Count - 1)("Tarjeta") + IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1) * ExtraeCampo(drw1("Cob"), 0)
                 Else
-                    listcab.LstTickets(listcab.LstTickets.Count - 1)("Efectivo") = IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1) * ExtraeCampo(drw1("Cob"), 0)
+                    listcab.LstTickets(listcab.LstTickets.Count - 1)("Efectivo") = listcab.LstTickets(listcab.LstTickets.Count - 1)("Efectivo") + IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1) * ExtraeCampo(drw1("Cob"), 0)
                 End If
             Else
-                ' In a new row only Pago 1 fills Efectivo and only Pago 2 fills Tarjeta; any other
-                ' Pago leaves both at 0.
-                listcab.LstTickets.AddLstTicketsRow(ExtraeCampo(drw1("NTicket")), CSng(ExtraeCampo(drw1("Total"), 0)), 0, 0, "", ExtraeCampo3(drw1("Fecha_Hora")), CSng(ExtraeCampo(drw1("Dto"), 0)), IIf(ExtraeCampo(drw1("Pago"), 1) = 1, ((IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1)) * ExtraeCampo(drw1("Cob"), 0)), 0), IIf(ExtraeCampo(drw1("Pago"), 1) = 2, ((IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1)) * ExtraeCampo(drw1("Cob"), 0)), 0), ExtraeCampo(drw1("Cliente")))
+                ' In a new row Pago 2 fills Tarjeta and any other value fills Efectivo, as in the
+                ' rows that follow.
+                listcab.LstTickets.AddLstTicketsRow(ExtraeCampo(drw1("NTicket")), CSng(ExtraeCampo(drw1("Total"), 0)), 0, 0, "", ExtraeCampo3(drw1("Fecha_Hora")), CSng(ExtraeCampo(drw1("Dto"), 0)), IIf(ExtraeCampo(drw1("Pago"), 1) <> 2, ((IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1)) * ExtraeCampo(drw1("Cob"), 0)), 0), IIf(ExtraeCampo(drw1("Pago"), 1) = 2, ((IIf(ExtraeCampo(drw1("Operacion")) = "5", -1, 1)) * ExtraeCampo(drw1("Cob"), 0)), 0), ExtraeCampo(drw1("Cliente")))
 
             End If
             ticket = ExtraeCampo(drw1("NTicket"))
