@@ -29,9 +29,9 @@ Public Class dlgSubCuentas
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
-        ' Set before validation, so a failed check leaves it True with the dialog still open;
-        ' Cancel resets it to False.
-        Me.Aceptar = True
+        ' Cleared before validation, so a failed check leaves it False with the dialog still open;
+        ' it is set True only once every check passes. Cancel resets it to False.
+        Me.Aceptar = False
 
         Me.cSubIvaVentas.ColumnTexto.Hide()
 
@@ -77,6 +77,7 @@ Public Class dlgSubCuentas
         Next
         ' Nothing is saved here; the caller reads Aceptar, the text boxes and dsIvaVentas after
         ' the dialog closes.
+        Me.Aceptar = True
         Me.Close()
     End Sub
 
