@@ -51,7 +51,7 @@ Partial Public Class frmEntradas
 			SQL = "SELECT   AlbaranesLineas.Cantidad- isnull(AlbaranesLineas.CantidadsinCargo,0) as CantidadConCargo,AlbaranesLineas.CantidadSinCargo,AlbaranesLineas.CodigoBarras,AlbaranesLineas.Cantidad as Cantidad, AlbaranesLineas.CodArticulo, isnull(AlbaranesLineas.Concepto,ISNULL(Articulos.Nombre,'')) as Concepto, AlbaranesLineas.GrupoTallas as GrupoTallas,AlbaranesLineas.Talla, " _
 				& " Almacenes.Codigo AS CodAlmacen, Almacenes.Nombre AS Almacen,AlbaranesLineas.UsarPeso as UsarPeso, AlbaranesLineas.Peso as Peso,AlbaranesLineas.CostePeso as CostePeso, AlbaranesLineas.Precio as Precio, AlbaranesLineas.Descuento as Descuento,AlbaranesLineas.Importe,AlbaranesLineas.CodEnvase,Articulos.UsarEnvases as UsarEnvases,AlbaranesLineas.UsarPrecios,AlbaranesLineas.IndicePrecios,AlbaranesLineas.CodPrecio,AlbaranesLineas.Beneficio as Beneficio, AlbaranesLineas.PVP as PVP" _
 				& " FROM AlbaranesLineas LEFT OUTER JOIN Articulos ON isnull(AlbaranesLineas.CodArticulo,'') = isnull(Articulos.CodArticulo,'') INNER JOIN Almacenes ON AlbaranesLineas.CodAlmacen = Almacenes.Codigo" _
-				& " where AlbaranesLineas.Serie='" & Replace(cmbSerie.Text, "'", "''") & "' AND albaraneslineas.codalbaran='" & Replace(Albaran, "'", "''") & "' order by cdlinea"
+				& " where AlbaranesLineas.Serie='" & Replace(Serie, "'", "''") & "' AND albaraneslineas.codalbaran='" & Replace(Albaran, "'", "''") & "' order by cdlinea"
 			ConsultaSQL(SQL, RsAux)
 			
 			' R starts at 0 and the list is emptied first, so Items(R) is always the item added in
