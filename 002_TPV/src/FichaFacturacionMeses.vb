@@ -160,9 +160,9 @@ Public Class FichaFacturacionMeses
         End If
 
 
-        ' UNION keeps the two databases' results separate per month, so a month can appear twice,
+        ' UNION ALL keeps the two databases' results separate per month, so a month can appear twice,
         ' once per database; the loop below adds those rows together.
-        Sql = Sql & CondCliente & CondSerie & CondTerm & " GROUP BY MONTH(Fecha) UNION "
+        Sql = Sql & CondCliente & CondSerie & CondTerm & " GROUP BY MONTH(Fecha) UNION ALL "
         Sql = Sql & SqlCliente & CondCliente2 & CondSerie2 & CondTerm2 & " GROUP BY MONTH(Fecha)"
 
         Call ConsultaSQL(Sql, Dt)
@@ -269,11 +269,11 @@ Public Class FichaFacturacionMeses
         ' An empty code leaves the current client selection unchanged.
         If Dialogo.NCliente = "" Then Exit Sub
 
-        lblCliente.Text = Dialogo.NCliente
         ' FindStringExact returns -1 when the name is not in the list, which clears the selection.
         ' Setting SelectedIndex also triggers cbcliente_SelectedIndexChanged, which reloads
-        ' lblCliente by name.
+        ' lblCliente by name, so the chosen code is set afterwards.
         cmbCliente.SelectedIndex = cmbCliente.FindStringExact(Dialogo.Nombre)
+        lblCliente.Text = Dialogo.NCliente
 
         cmbCliente.Focus()
     End Sub
