@@ -20,6 +20,9 @@ Public Class Form1
     ''' so it does not remain once the window is gone.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If e.Cancel Then
+            Exit Sub
+        End If
         If Not IsNothing(HiloEnvio) Then
             While HiloEnvio.IsAlive
                 HiloEnvio.Abort()
@@ -379,10 +382,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Reads the remote server settings stored in Configuracion and waits until that server accepts
-    ''' a connection. It then counts the delivery notes for this terminal still marked transpaso=0.
-    ''' Its callers are the timer tick and the status label click, so the waiting happens on the UI
-    ''' thread.
+    ''' Reads the remote server settings stored in Configuracion and tries to connect to that server,
+    ''' returning if it does not accept the connection. It then counts the delivery notes for this
+    ''' terminal still marked transpaso=0. Its callers are the timer tick and the status label click,
+    ''' so the connection attempt happens on the UI thread.
     ''' </summary>
     Private Sub ComprobarNuevosAlbaranes()
         Dim Servidor As String
@@ -402,9 +405,8 @@ Public Class Form1
             BaseDatos = ExtraeCampo(ds.Tables(0).Rows(0)("BaseDatos"))
             Usuario = ExtraeCampo(ds.Tables(0).Rows(0)("Usuario"))
             Contraseña = ExtraeCampo(ds.Tables(0).Rows(0)("pass"))
-            ' Each attempt has a 5 second connect timeout, and a failed attempt sleeps 10 seconds,
-            ' so an unreachable server costs about 15 seconds per round. The loop ends only on
-            ' success or a thread abort.
+            ' Each attempt has a 5 second connect timeout. A failed attempt returns, and the next
+            ' timer tick or label click tries again.
             Do
                 Cad = "workstation id=" & Servidor & ";data source=" & Servidor & ";" & _
                                          "packet size=4096;user id=" & Usuario & ";pwd=" & Contraseña & _
@@ -419,7 +421,7 @@ Public Class Form1
                 Catch ex As Threading.ThreadAbortException
                     Exit Do
                 Catch ex As Exception
-                    Threading.Thread.Sleep(10000)
+                    Exit Sub
                 End Try
             Loop
             ' Single quotes in the terminal code are doubled so the code stays inside the SQL
