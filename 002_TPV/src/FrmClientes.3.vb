@@ -76,13 +76,14 @@ Partial Public Class frmClientes
             txtNCliente.Text = NClienteIni
             CliActual = txtNCliente.Text
             Leer(txtNCliente.Text)
+            CargarDocumentacion(txtNCliente.Text)
             btnEliminar.Enabled = True
             btnModificar.Enabled = True
         End If
         'Añadido para que no salgan las ventanas en las versiones mini
 
         If TipoVersionTPV = 4 Then
-            tpTickets.Visible = False
+            TabControl1.TabPages.Remove(tpTickets)
         ElseIf TipoVersionTPV = 5 Then
             TabControl1.TabPages.Remove(tpFotografias)
         End If
@@ -293,10 +294,13 @@ Partial Public Class frmClientes
                 ' The connection is opened and closed once per document, so Conexion must be
                 ' closed when the loop starts and after each pass.
                 Conexion.Open()
-                Comando.CommandText = BD
-                Comando.ExecuteNonQuery()
-                Comando.Parameters.Clear()
-                Conexion.Close()
+                Try
+                    Comando.CommandText = BD
+                    Comando.ExecuteNonQuery()
+                    Comando.Parameters.Clear()
+                Finally
+                    Conexion.Close()
+                End Try
             Next
 
 
@@ -548,7 +552,9 @@ Partial Public Class frmClientes
             .cmbFPago.SelectedIndex = 0
             .ckDescuento.Checked = False
 
+            .txtComentarioTrat.Text = ""
             ListaContactos.Items.Clear()
+            TablaDocumentacion.Items.Clear()
             lstFotografias.Items.Clear()
             lstHistorial.Items.Clear()
             Me.cbTarifaDefecto.SelectedIndex = 0
