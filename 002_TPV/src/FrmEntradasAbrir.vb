@@ -67,7 +67,7 @@ Public Class FrmEntradasAbrir
 
         Tabla1.BeginUpdate()
         For Each Item In Tabla1.Items
-            If Item.SubItems(5).Text <> "" Then Item.BackColor = Color.FromArgb(-20304)
+            If Item.SubItems(6).Text <> "" Then Item.BackColor = Color.FromArgb(-20304)
         Next
         Tabla1.ListViewItemSorter = OrdenarFilas
         Tabla1.EndUpdate()
