@@ -48,7 +48,6 @@ Public Class FrmPedidosAbrir
             ' re-sort on every insert.
             .ListViewItemSorter = Nothing
             Call ListaData(DSAux, Tabla1, 0, False)
-            .EndUpdate()
             .ListViewItemSorter = Me.OrdenarFilas
             .EndUpdate()
         End With
