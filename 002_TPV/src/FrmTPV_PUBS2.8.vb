@@ -79,14 +79,15 @@ Partial Public Class frmTPV_PUBS2
             ' Rows are deleted under the number on the label and reinserted under NTicket, which
             ' may be new; both steps share one transaction, so a failure leaves the old rows in
             ' place.
-            strSql = "Delete FROM TicketsActual WHERE NTicket=@NTicket"
+            strSql = "Delete FROM TicketsActual WHERE NTicket=@NTicket AND NTicket NOT IN (SELECT NTicket FROM CabTicketActual WHERE CodMesa<>@CodMesa)"
             Cmdl.CommandText = strSql
             Cmdl.Parameters.Clear()
             Cmdl.Parameters.AddWithValue("@NTicket", Mid(lbNTicket.Text, 11))
+            Cmdl.Parameters.AddWithValue("@CodMesa", Mid(btnMesa.Text, 15, 3))
             Cmdl.ExecuteNonQuery()
             ' No Parameters.Clear here, so the @NTicket value set for the previous delete is
             ' reused.
-            strSql = "Delete FROM CabTicketActual WHERE NTicket=@NTicket"
+            strSql = "Delete FROM CabTicketActual WHERE NTicket=@NTicket AND CodMesa=@CodMesa"
             Cmdl.CommandText = strSql
             Cmdl.ExecuteNonQuery()
             ' With an empty list only the deletes run, so the table is left with no open ticket.
