@@ -100,11 +100,11 @@ Public Class HiloEnvioDatos
                     For Each Tabla In Data.Tables
                         For Each Fila In Tabla.Rows
                             Fila.SetAdded()
-                            If Fila("CodArticulo") <> "" Then
+                            If Fila("CodArticulo").ToString() <> "" Then
                                 ' Stock is pushed per line before the lines are uploaded. Re-sent
                                 ' lines trigger it again, and each call reads the configuration
                                 ' and queries the server again.
-                                ActualizarStock(Fila("CodArticulo"), Fila("Talla"))
+                                ActualizarStock(Fila("CodArticulo").ToString(), Fila("Talla").ToString())
                             End If
                         Next
                         Try
@@ -202,8 +202,8 @@ Public Class HiloEnvioDatos
                     For Each Tabla In Data.Tables
                         For Each Fila In Tabla.Rows
                             Fila.SetAdded()
-                            If Fila("CodArticulo") <> "" Then
-                                ActualizarStock(Fila("CodArticulo"), Fila("Talla"))
+                            If Fila("CodArticulo").ToString() <> "" Then
+                                ActualizarStock(Fila("CodArticulo").ToString(), Fila("Talla").ToString())
                             End If
                         Next
                         Try
