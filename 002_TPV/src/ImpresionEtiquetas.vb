@@ -63,6 +63,7 @@ Module ImpresionEtiquetas
 
         If isready = 0 Then
             MsgBox("La impresora de etiquetas está apagada o no se han configurado correctamente las comunicaciones", MsgBoxStyle.Information)
+            closeport()
             Exit Function
         End If
 
