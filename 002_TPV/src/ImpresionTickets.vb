@@ -26,6 +26,8 @@ Module ImpresionTickets
             'Dibujar la imagen codificada sobre el objeto graphic
             'para cambiar el tamaño mediante la función drawimage
             g.DrawImage(Imagen2, 0, 0, b.Width + 1, b.Height + 1)
+            g.Dispose()
+            Imagen2.Dispose()
 
             Return b
 
@@ -82,7 +84,7 @@ Module ImpresionTickets
         Dim Imagen As Image
         Imagen = CargarImagen()
         ' The logo is stretched to 220 pixels wide by 110 high whatever its proportions.
-        Imagen = TamañoImagenTicket(Imagen, 110, 220)
+        If Not Imagen Is Nothing Then Imagen = TamañoImagenTicket(Imagen, 110, 220)
 
 
         If Not Imagen Is Nothing Then
@@ -384,7 +386,7 @@ Module ImpresionTickets
                             If DataSet.Tables(0).Rows.Count > 0 Then
                                 If ExtraeCampo(DataSet.Tables(0).Rows(0).Item("Regalar"), False) = True Then
                                     ' Lines whose article code equals 0 get no gift progress line.
-                                    If ExtraeCampo(Ticket.Item("CodArticulo")) <> 0 Then
+                                    If Not (IsNumeric(ExtraeCampo(Ticket.Item("CodArticulo"))) AndAlso CDbl(ExtraeCampo(Ticket.Item("CodArticulo"))) = 0) Then
                                         ' The caller prints one less than CalcularRegalo. With
                                         ' CantidadRegalar 3, a total of 6 prints "Faltan 1" and 7
                                         ' prints "Faltan 0". A result of 0 or -1 falls into this
@@ -937,7 +939,7 @@ Module ImpresionTickets
 
                 ' The printed Entrega and Cambio come from ResulVenta, the current payment. The
                 ' stored columns only decide whether that value or 0 is shown.
-                Texto = Texto & " " & vbCrLf & Comun.Ticket.LineaTotal.PadRight(24, " ") & RellenaCar(Format(CDbl(tabla.Tables(0).Rows(0).Item("total")), "0.00"), 14, ".") & vbCrLf & "ENTREGA: " & RellenaCar(Format(CDbl(IIf(IsNumeric(tabla.Tables(0).Rows(0).Item("entrega")), ResulVenta.EntregaEfectivo, "0")), "0.00"), 29, ".") & vbCrLf & "CAMBIO: " & RellenaCar(Format(CDbl(IIf(IsNumeric(tabla.Tables(0).Rows(0).Item("cambio")), ResulVenta.Cambio, "0")), "0.00"), 30, ".") & vbCrLf
+                Texto = Texto & " " & vbCrLf & Comun.Ticket.LineaTotal.PadRight(24, " ") & RellenaCar(Format(CDbl(tabla.Tables(0).Compute("Sum(total)", "")), "0.00"), 14, ".") & vbCrLf & "ENTREGA: " & RellenaCar(Format(CDbl(IIf(IsNumeric(tabla.Tables(0).Rows(0).Item("entrega")), ResulVenta.EntregaEfectivo, "0")), "0.00"), 29, ".") & vbCrLf & "CAMBIO: " & RellenaCar(Format(CDbl(IIf(IsNumeric(tabla.Tables(0).Rows(0).Item("cambio")), ResulVenta.Cambio, "0")), "0.00"), 30, ".") & vbCrLf
             End If
         Else
             ConsultaSQL("select sum(total) as total,cambio,entrega,Pago from (SELECT     CabTicket.NTicket, CabTicket.Total, CabTicket.Cambio, CabTicket.Entrega, CabTicket.Pago " & _
@@ -948,11 +950,11 @@ Module ImpresionTickets
             If tabla.Tables(0).Rows.Count > 0 Then
 
 
-                Texto = Texto & " " & vbCrLf & Comun.Ticket.LineaTotal.PadRight(24, " ") & RellenaCar(Format(CDbl(tabla.Tables(0).Rows(0).Item("total")), "0.00"), 14, ".") & vbCrLf
+                Texto = Texto & " " & vbCrLf & Comun.Ticket.LineaTotal.PadRight(24, " ") & RellenaCar(Format(CDbl(tabla.Tables(0).Compute("Sum(total)", "")), "0.00"), 14, ".") & vbCrLf
             End If
         End If
 
-        If Not soloCuenta Then
+        If Not soloCuenta AndAlso tabla.Tables(0).Rows.Count > 0 Then
             ' Payment code 1 is cash; anything else shows the card from ResulVenta.
             If tabla.Tables(0).Rows(0).Item("pago") = 1 Then
                 Texto = Texto & "PAGO: EFECTIVO" & vbCrLf
