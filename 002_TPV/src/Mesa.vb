@@ -146,6 +146,8 @@ Public Class Mesa
             a.GetManifestResourceStream(a.GetName().Name & ".Ocupada.gif")
 
         imagenOcupada = Image.FromStream(s)
+        imagenOcupada.Dispose()
+        s.Dispose()
 
         MesaFinal.SizeMode = PictureBoxSizeMode.StretchImage
         Me.tamano = tamanyo
