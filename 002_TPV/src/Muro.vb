@@ -15,6 +15,7 @@ Public Class Muro
     Public colorMuro As String
     Public cdMuro As String
     Private ItemCtx As ToolStripMenuItem
+    Private colorAntesSeleccion As Color
 
 
     Protected DX As Integer
@@ -57,6 +58,7 @@ Public Class Muro
         DecoracionFinal.Size = tamanyo
         DecoracionFinal.BackColor = color
         DecoracionFinal.Location = pos
+        posicion = pos
         ' Only these five colours set colorMuro. Any other colour leaves it Nothing, even though
         ' BackColor is still applied.
         Select Case color
@@ -133,10 +135,9 @@ Public Class Muro
                 Dim NuevaDecoracion As New Muro(posicion, PanelDeMesas, listaDecoracion, DecoracionRotada, tamano, Color.Black)
                 NuevaDecoracion.DecoracionFinal.BringToFront()
             Case "Eliminar"
-                listaDecoracion.quitarMesa(Me)
-                PanelDeMesas.Controls.Remove(DecoracionFinal)
-
                 If (MsgBox("Seguro que desea eliminar el muro?", MsgBoxStyle.YesNo)) = MsgBoxResult.Yes Then
+                    listaDecoracion.quitarMesa(Me)
+                    PanelDeMesas.Controls.Remove(DecoracionFinal)
                     ' Single quotes in cdMuro are doubled so the value stays inside the SQL string
                     ' literal.
                     ModuloComun.EjecutaSQL("Delete from muros where cdMuro='" & Replace(cdMuro, "'", "''") & "'", True)
@@ -248,11 +249,12 @@ Public Class Muro
 
         'Si se ha pulsado el botón izquierdo 
         If e.Button = MouseButtons.Left Then
-            ' Deselecting sets Transparent, not the wall's colour. colorMuro is never changed by
-            ' this toggle.
+            ' Deselecting restores the colour the wall had before it was selected. colorMuro is
+            ' never changed by this toggle.
             If DecoracionFinal.BackColor = Color.RoyalBlue Then
-                DecoracionFinal.BackColor = Color.Transparent
+                DecoracionFinal.BackColor = colorAntesSeleccion
             Else
+                colorAntesSeleccion = DecoracionFinal.BackColor
                 DecoracionFinal.BackColor = Color.RoyalBlue
             End If
 
