@@ -138,6 +138,7 @@ Public Class dlgAñadirConcepto
         ' is not written here.
         If ConfigTPV.IvaUnico = False Then
             LeerValorIVA()
+            If ValorIVA < 0 Then lblTotal.Text = "" : Exit Sub
             ' Each tax amount is rounded to DecimVenta on its own before the amounts are added.
             ' With base 17, VAT 21 and surcharge 0, ImporteIva is 3.57 and the total is 20.57.
             Dim ImporteIva As Decimal = Format(BaseImp * ValorIVA / 100, DecimVenta)
@@ -207,14 +208,16 @@ Public Class dlgAñadirConcepto
         If VersionTPV = 2 Then
             GrupoTallas = GrupoTallasMod
             ' Selecting the size fires cmbTalla_SelectedIndexChanged. That refills cmbAlmacen from
-            ' Stock and selects AlmacenDefecto or the first entry, which replaces the AlmacenMod
-            ' choice made above.
+            ' Stock and selects AlmacenDefecto or the first entry, so AlmacenMod is selected again
+            ' afterwards when it is in the refilled list.
             cmbTalla.SelectedIndex = cmbTalla.FindStringExact(TallaMod)
+            If cmbAlmacen.FindStringExact(AlmacenMod) >= 0 Then cmbAlmacen.SelectedIndex = cmbAlmacen.FindStringExact(AlmacenMod)
         ElseIf VersionTPV = 3 Then
             GrupoTallas = ""
             ' In VersionTPV 3 this selection fires cmbEnvase_SelectedIndexChanged. That reloads
-            ' price and VAT type from PreciosEnvases over the PrecioMod value set above.
+            ' price and VAT type from PreciosEnvases, so the saved price is set again afterwards.
             cmbEnvase.SelectedIndex = cmbEnvase.FindStringExact(CodEnvaseMod)
+            txtPrecio.Text = PrecioMod
         Else
             GrupoTallas = ""
             UsarTallas = False
