@@ -160,6 +160,7 @@ Public Class dlgAñadirConceptoAl
             cmbTalla.SelectedIndex = cmbTalla.FindStringExact(TallaMod)
         ElseIf VersionTPV = 3 Then
             cmbEnvase.SelectedIndex = cmbEnvase.FindStringExact(CodEnvaseMod)
+            txtPrecio.Text = PrecioMod
         Else    'Tpv1 o Tpv4
             ' Versions 1 and 4 never use sizes, so any size group the handler loaded is dropped
             ' here.
@@ -209,7 +210,7 @@ Public Class dlgAñadirConceptoAl
                 Else
                     txtPrecio.Text = Format(0, DecimVenta)
                 End If  'Hay un envase seleccionado
-            Else    'TPV 1,2,4
+            ElseIf Not (VersionTPV = 4 And UsarPrecios = True And lblCodPrecio.Text <> "") Then    'TPV 1,2,4
                 ConsultaSQL("SELECT Precio FROM Articulos WHERE  CodArticulo='" & SqlTexto(lblArticulo.Text) & "'", rstPrecio)
                 If rstPrecio.Tables(0).Rows.Count > 0 Then
                     For Each Fila As DataRow In rstPrecio.Tables(0).Rows
