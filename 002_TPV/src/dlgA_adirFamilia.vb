@@ -3,6 +3,7 @@ Public Class dlgAñadirFamilia
     Public Aceptar As Boolean = False
     Public Modificar As Boolean
     Public Imagen1 As Image
+    Private ImagenEscalada As Image
 
     Public Sub New()
         MyBase.New()
@@ -93,7 +94,12 @@ Public Class dlgAñadirFamilia
                 Bmp2 = New Bitmap(CInt(Bmp1.Width * Zoom), CInt(Bmp1.Height * Zoom))
                 Graf = Graphics.FromImage(Bmp2)
                 Graf.DrawImage(Bmp1, 0, 0, Bmp2.Width + 1, Bmp2.Height + 1)
+                Graf.Dispose()
+                Bmp1.Dispose()
+                Dim Anterior As Image = Imagen.Image
                 Imagen.Image = Bmp2
+                If Anterior IsNot Nothing AndAlso Anterior Is ImagenEscalada Then Anterior.Dispose()
+                ImagenEscalada = Bmp2
                 Imagen.Show()
             Catch ex As Exception
                 MsgBox("Error cargando la imagen seleccionada." & vbCrLf & _
