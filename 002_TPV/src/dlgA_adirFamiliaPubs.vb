@@ -6,6 +6,7 @@ Public Class dlgAñadirFamiliaPubs
     Public Aceptar As Boolean = False
     Public Modificar As Boolean
     Public Imagen1 As Image
+    Private ImagenEscalada As Image
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Dim ds As New DataSet
@@ -63,7 +64,10 @@ Public Class dlgAñadirFamiliaPubs
                     g = Graphics.FromImage(Icono)
                     g.DrawImage(Icono2, 0, 0, Icono.Width + 1, Icono.Height + 1)
 
+                    Dim Anterior As Image = Imagen.Image
                     Imagen.Image = Icono
+                    If Anterior IsNot Nothing AndAlso Anterior Is ImagenEscalada Then Anterior.Dispose()
+                    ImagenEscalada = Icono
                     Imagen.Show()
                 Catch ex As Exception
                     MsgBox("Error cargando la imagen seleccionada." & vbCrLf & _
@@ -71,6 +75,9 @@ Public Class dlgAñadirFamiliaPubs
                            MsgBoxStyle.Critical)
                     Imagen.Image = Nothing
                     Imagen1 = Nothing
+                Finally
+                    If g IsNot Nothing Then g.Dispose()
+                    If Icono2 IsNot Nothing Then Icono2.Dispose()
                 End Try
             End If
 
