@@ -51,12 +51,23 @@ Public Class dlgAñadirFichaje
         ' kept as 10:15:00.
         FechaIni = Format(dpInicio.Value, "dd/MM/yy HH:mm")
         FechaFin = Format(dpFin.Value, "dd/MM/yy HH:mm")
+        If FichadaFinalizada AndAlso FechaFin < FechaIni Then
+            MsgBox("La hora de fin no puede ser anterior a la hora de inicio", MsgBoxStyle.Information)
+            dpFin.Focus()
+            Exit Sub
+        End If
         Dim objds As New DataSet
         If Not Modificar Then
             ' Overlap rule: an existing record clashes if it starts inside the new range, ends
             ' inside it, spans all of it, or is still open and began at or before the new start.
             ' The one-second shifts let a record end exactly when another begins.
-            ConsultaSQL("SELECT * FROM Fichajes WHERE ((FechaIni BETWEEN '" & Format(FechaIni, "dd/MM/yy HH:mm:ss") & "' AND '" & Format(FechaFin.AddSeconds(-1), "dd/MM/yy HH:mm:ss") & "') OR (FechaFin BETWEEN '" & Format(FechaIni.AddSeconds(1), "dd/MM/yy HH:mm:ss") & "' AND '" & Format(FechaFin, "dd/MM/yy HH:mm:ss") & "') OR (FechaIni <= '" & Format(FechaIni, "dd/MM/yy HH:mm:ss") & "' AND FechaFin >= '" & Format(FechaFin, "dd/MM/yy HH:mm:ss") & "') OR (FechaIni <= '" & Format(FechaIni, "dd/MM/yy HH:mm:ss") & "' AND ISNULL(FechaFin,'01/01/00') = '01/01/00') ) AND Usuario='" & txtUsuario.Text.Replace("'", "''") & "'", objds)
+            If FichadaFinalizada Then
+                ConsultaSQL("SELECT * FROM Fichajes WHERE ((FechaIni BETWEEN '" & Format(FechaIni, "dd/MM/yy HH:mm:ss") & "' AND '" & Format(FechaFin.AddSeconds(-1), "dd/MM/yy HH:mm:ss") & "') OR (FechaFin BETWEEN '" & Format(FechaIni.AddSeconds(1), "dd/MM/yy HH:mm:ss") & "' AND '" & Format(FechaFin, "dd/MM/yy HH:mm:ss") & "') OR (FechaIni <= '" & Format(FechaIni, "dd/MM/yy HH:mm:ss") & "' AND FechaFin >= '" & Format(FechaFin, "dd/MM/yy HH:mm:ss") & "') OR (FechaIni <= '" & Format(FechaIni, "dd/MM/yy HH:mm:ss") & "' AND ISNULL(FechaFin,'01/01/00') = '01/01/00') ) AND Usuario='" & txtUsuario.Text.Replace("'", "''") & "'", objds)
+            Else
+                ' An open record has no end, so any record starting at or after its start, ending
+                ' after its start, or still open clashes with it.
+                ConsultaSQL("SELECT * FROM Fichajes WHERE ((FechaIni >= @Ini) OR (FechaFin > @Ini) OR (ISNULL(FechaFin,'01/01/00') = '01/01/00') ) AND Usuario=@Usuario", objds, New SqlClient.SqlParameter("@Ini", FechaIni), New SqlClient.SqlParameter("@Usuario", txtUsuario.Text))
+            End If
             If objds.Tables(0).Rows.Count > 0 Then
                 MsgBox("La Fichada que quiere introducir interfiere con otra fichada de este usuario", MsgBoxStyle.Information)
                 Exit Sub
