@@ -6,6 +6,7 @@ Public Class dlgAñadirFotoCliente
     ''' read the full-size image from it, never the scaled preview.
     ''' </summary>
     Public Imagen1 As Image
+    Private ImagenEscalada As Image
 
     Private Sub btnExaminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExaminar.Click
         If AbrirImagen.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -35,7 +36,12 @@ Public Class dlgAñadirFotoCliente
                         ' The target rectangle is one pixel larger than the bitmap on each axis.
                         ' The extra pixel falls outside the bitmap and is clipped.
                         Nuevo.DrawImage(Bitmap, 0, 0, Nva_Bitmap.Width + 1, Nva_Bitmap.Height + 1)
+                        Nuevo.Dispose()
+                        Bitmap.Dispose()
+                        Dim Anterior As Image = Imagen.Image
                         Imagen.Image = Nva_Bitmap
+                        If Anterior IsNot Nothing AndAlso Anterior Is ImagenEscalada Then Anterior.Dispose()
+                        ImagenEscalada = Nva_Bitmap
                     Else
                         Imagen.Image = Imagen1
                     End If
@@ -75,7 +81,12 @@ Public Class dlgAñadirFotoCliente
                     Nva_Bitmap = New Bitmap(CInt(Bitmap.Width * Delta), CInt(Bitmap.Height * Delta))
                     Nuevo = Graphics.FromImage(Nva_Bitmap)
                     Nuevo.DrawImage(Bitmap, 0, 0, Nva_Bitmap.Width + 1, Nva_Bitmap.Height + 1)
+                    Nuevo.Dispose()
+                    Bitmap.Dispose()
+                    Dim Anterior As Image = Imagen.Image
                     Imagen.Image = Nva_Bitmap
+                    If Anterior IsNot Nothing AndAlso Anterior Is ImagenEscalada Then Anterior.Dispose()
+                    ImagenEscalada = Nva_Bitmap
                 Else
                     Imagen.Image = Imagen1
                 End If
@@ -106,7 +117,10 @@ Public Class dlgAñadirFotoCliente
                     Nva_Bitmap = New Bitmap(CInt(Bitmap.Width * Delta), CInt(Bitmap.Height * Delta))
                     Nuevo = Graphics.FromImage(Nva_Bitmap)
                     Nuevo.DrawImage(Bitmap, 0, 0, Nva_Bitmap.Width + 1, Nva_Bitmap.Height + 1)
+                    Nuevo.Dispose()
+                    Bitmap.Dispose()
                     Imagen.Image = Nva_Bitmap
+                    ImagenEscalada = Nva_Bitmap
                 Else
                     Imagen.Image = Imagen1
                 End If
