@@ -26,11 +26,11 @@ Public Class dlgAñadirGastoWeb
         ' empty-bracket check is also skipped.
         If Not Modificar Then
             'Si es un Alta, se comprueba que no existe una gasto envío con el mismo código o nombre
-            ConsultaSQL("SELECT Codigo,Nombre from GastosEnvioWeb WHERE Codigo='" & Replace(lblCodigo.Text, "'", "''") & "' OR Nombre like '" & Replace(Trim(txtNombre.Text), "'", "''") & "'", mrsAux)
+            ConsultaSQL("SELECT Codigo,Nombre from GastosEnvioWeb WHERE Codigo='" & Replace(lblCodigo.Text, "'", "''") & "' OR Nombre = '" & Replace(Trim(txtNombre.Text), "'", "''") & "'", mrsAux)
             If mrsAux.Tables(0).Rows.Count > 0 Then
                 For Each mRow In mrsAux.Tables(0).Rows
-                    ' The Nombre filter uses LIKE, so the returned rows are compared exactly here
-                    ' to choose the message.
+                    ' The database comparison may ignore case, so the returned rows are compared
+                    ' exactly here to choose the message.
                     If ExtraeCampo(mRow.Item("Codigo")) = lblCodigo.Text Then
                         MsgBox("El código de gasto de envío ya existe en la base de datos", vbInformation)
                         SetFocus2(txtNombre)
@@ -42,6 +42,8 @@ Public Class dlgAñadirGastoWeb
                         Exit Sub
                     End If
                 Next
+                MsgBox("El campo Nombre no puede estar repetido", vbInformation)
+                SetFocus2(txtNombre)
                 Exit Sub
             Else
                 'No existia creamos
@@ -111,7 +113,7 @@ Public Class dlgAñadirGastoWeb
         Catch myex As Exception
             Try
                 MyTran.Rollback("Transaccion")
-            Catch sqlex As SqlClient.SqlException
+            Catch sqlex As Exception
 
                 ' The Connection property becomes Nothing once the transaction has completed, so
                 ' the rollback error is only reported while it is still attached.
