@@ -23,9 +23,9 @@ Public Class dlgAñadirGrupoColores
 
         Dim sSQL As String
         If Not Modificar Then
-            ' LIKE may match more rows than the exact name, so each row is compared again in
-            ' memory against the code and the trimmed name.
-            ConsultaSQL("SELECT Codigo,Nombre from GruposColores WHERE Codigo='" & Replace(lblCodigo.Text, "'", "''") & "' OR Nombre like '" & Replace(Trim(txtNombre.Text), "'", "''") & "'", ds, 20)
+            ' The database comparison may ignore case, so each row is compared again in memory
+            ' against the code and the trimmed name to choose the message.
+            ConsultaSQL("SELECT Codigo,Nombre from GruposColores WHERE Codigo='" & Replace(lblCodigo.Text, "'", "''") & "' OR Nombre = '" & Replace(Trim(txtNombre.Text), "'", "''") & "'", ds, 20)
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each dr In ds.Tables(0).Rows
                     If ExtraeCampo(dr.Item("Codigo"), "", "dd/MM/yy") = lblCodigo.Text Then
@@ -38,6 +38,8 @@ Public Class dlgAñadirGrupoColores
                         Return
                     End If
                 Next
+                MsgBox("El campo Nombre no puede estar repetido", MsgBoxStyle.Information)
+                SetFocus2(txtNombre)
                 Exit Sub
             End If
         Else
@@ -137,7 +139,7 @@ Public Class dlgAñadirGrupoColores
             Try
                 ' The rollback uses the transaction name given in BeginTransaction.
                 T.Rollback("Transaccion")
-            Catch exr As SqlClient.SqlException
+            Catch exr As Exception
                 'Si llega aquí es que no haido la conexión con la BBDD
                 If Not T.Connection Is Nothing Then
                     MsgBox("Hubo el siguiente error deshaciendo los cambios: " & exr.Message, MsgBoxStyle.Critical)
