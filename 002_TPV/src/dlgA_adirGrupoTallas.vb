@@ -29,9 +29,8 @@ Public Class dlgAñadirGrupoTallas
         ' The duplicate check and the empty-list check run only for a new group. When editing, the
         ' group can be saved with no sizes at all.
         If Modificar = False Then
-            ' LIKE gets the trimmed name with no wildcards added, so it only widens the match if
-            ' the name itself contains % or _.
-            ConsultaConParametros("SELECT Codigo,Nombre from GruposTallas WHERE Codigo=@Codigo OR Nombre like @Nombre", DS, _
+            ' The name is compared with = on the trimmed text, so % and _ are taken literally.
+            ConsultaConParametros("SELECT Codigo,Nombre from GruposTallas WHERE Codigo=@Codigo OR Nombre=@Nombre", DS, _
                 New SqlParameter("@Codigo", lblCodigo.Text), _
                 New SqlParameter("@Nombre", Trim(txtNombre.Text)))
             If DS.Tables(0).Rows.Count > 0 Then
@@ -47,8 +46,10 @@ Public Class dlgAñadirGrupoTallas
                     End If
                 Next
                 ' Any row that comes back stops the save, even when neither exact comparison above
-                ' matched (for example, a row found only through LIKE). In that case no message is
-                ' shown.
+                ' matched (for example, a name that differs only in letter case). The database
+                ' still treats it as the same name, so the repeated-name message is shown.
+                MsgBox("El campo Nombre no puede estar repetido", MsgBoxStyle.Information)
+                SetFocus2(txtNombre)
                 Exit Sub
             End If
             If Tabla.Items.Count <= 0 Then
@@ -127,7 +128,7 @@ Public Class dlgAñadirGrupoTallas
                 ' If the connection has already been lost, Rollback can fail.
                 ' Transaccion.Connection is then Nothing, and that error is not shown.
                 Transaccion.Rollback("Transaccion")
-            Catch exRoll As SqlException
+            Catch exRoll As Exception
                 If Not Transaccion.Connection Is Nothing Then
                     MsgBox("Hubo el siguiente error deshaciendo los cambios: " & exRoll.Message, MsgBoxStyle.Critical)
                 End If
