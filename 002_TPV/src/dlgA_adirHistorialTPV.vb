@@ -77,10 +77,12 @@ Public Class dlgAñadirHistorialTPV
         dlgTrat.Owner = Me
         dlgTrat.NCliente = NCliente
         dsResultados = New DataSet
-        ConsultaSQL("SELECT cdTratamiento FROM Tratamientos WHERE Nombre='" & Replace(cmbTratamiento.Text, "'", "''") & "'", dsResultados)
+        ConsultaSQL("SELECT cdTratamiento FROM Tratamientos WHERE Descripcion='" & Replace(cmbTratamiento.Text, "'", "''") & "'", dsResultados)
         cmbTratamiento.Items.Add("<Ninguno>")
         If dsResultados.Tables(0).Rows.Count > 0 Then
             NTratamiento = CStr(ExtraeCampo(dsResultados.Tables(0).Rows(0).Item("cdTratamiento"), "", "dd/MM/yy"))
+        Else
+            NTratamiento = ""
         End If
 
         dlgTrat.ShowDialog()
