@@ -4,6 +4,7 @@ Public Class dlgAñadirMarca
     Public Modificar As Boolean
     Public Aceptar As Boolean = False
     Public Imagen1 As Image
+    Private ImagenEscalada As Image
 
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
@@ -77,7 +78,10 @@ Public Class dlgAñadirMarca
                     g.DrawImage(imabenBit2, 0, 0, CType(imagenBit.Width + 1, Integer), CType(imagenBit.Height + 1, Integer))
 
 
+                    Dim Anterior As Image = Imagen.Image
                     Imagen.Image = CType(imagenBit, Image)
+                    If Anterior IsNot Nothing AndAlso Anterior Is ImagenEscalada Then Anterior.Dispose()
+                    ImagenEscalada = imagenBit
 
                     Imagen.Show()
                 Catch ex As Exception
@@ -87,6 +91,9 @@ Public Class dlgAñadirMarca
                                     MsgBoxStyle.Critical)
                     Imagen.Image = Nothing
                     Imagen1 = Nothing
+                Finally
+                    If g IsNot Nothing Then g.Dispose()
+                    If imabenBit2 IsNot Nothing Then imabenBit2.Dispose()
                 End Try
 
                 ' Clearing the file name makes the next browse start empty.
