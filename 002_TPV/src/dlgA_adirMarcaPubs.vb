@@ -6,6 +6,7 @@ Public Class dlgAñadirMarcaPubs
     ''' fails to load.
     ''' </summary>
     Public Imagen1 As Image
+    Private ImagenEscalada As Image
     
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
@@ -73,9 +74,14 @@ Public Class dlgAñadirMarcaPubs
                 Grafico = Graphics.FromImage(Imagen2)
                 Grafico.DrawImage(Img, _
                                   0, 0, Imagen2.Width + 1, Imagen2.Height + 1)
+                Grafico.Dispose()
+                Img.Dispose()
 
                 'Cargamos la miniatura en nuestra caja de imagen
+                Dim Anterior As Image = Imagen.Image
                 Imagen.Image = Imagen2
+                If Anterior IsNot Nothing AndAlso Anterior Is ImagenEscalada Then Anterior.Dispose()
+                ImagenEscalada = Imagen2
                 Imagen.Show()
             Catch ex As Exception
                 MsgBox("Error cargando la imagen seleccionada." & vbCrLf & _
