@@ -41,7 +41,7 @@ Public Class dlgAñadirTipoIVACompra
 
         ' Quotes are doubled so an apostrophe in the text stays inside the SQL literal. The
         ' current Codigo is excluded so a type does not clash with itself.
-        ConsultaSQL("SELECT Codigo FROM TiposIVACompras WHERE Descripcion like '" & Replace(Me.txtDescripcion.Text, "'", "''") & "' AND Codigo <> '" & Replace(Codigo, "'", "''") & "'", dts)
+        ConsultaSQL("SELECT Codigo FROM TiposIVACompras WHERE Descripcion = '" & Replace(Me.txtDescripcion.Text, "'", "''") & "' AND Codigo <> '" & Replace(Codigo, "'", "''") & "'", dts)
 
         If dts.Tables(0).Rows.Count > 0 Then
             MsgBox("La descripción del tipo de iva introducido ya se emplea en otro tipo de iva de compra", MsgBoxStyle.Exclamation)
