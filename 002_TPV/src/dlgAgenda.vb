@@ -50,6 +50,12 @@ Public Class dlgAgenda
         Dim FechaFinal As Date
         lblAño.Text = Format(FechaActual, "yyyy")
         lblMes.Text = Format(FechaActual, "MMMM").ToUpper
+        For n As Integer = flpCalendario.Controls.Count - 1 To 0 Step -1
+            Dim BotonViejo As Control = flpCalendario.Controls(n)
+            Dim FuenteVieja As Font = BotonViejo.Font
+            BotonViejo.Dispose()
+            FuenteVieja.Dispose()
+        Next
         flpCalendario.Controls.Clear()
 
         ' The string is built day first, so CDate must read dates in day/month order under the
