@@ -101,7 +101,7 @@ Public Class dlgAgregarArticuloPedido
         tbTallas.TextMatrix(0, 1) = "Nombre color"
         For ContC = 0 To DatosTC.Tables("TallasColores").Columns.Count - 1
             'Nombres columnas
-            tbTallas.TextMatrix(0, ContC + 1) = DatosTC.Tables("TallasColores").Columns(ContC).ColumnName
+            If ContC > 0 Then tbTallas.TextMatrix(0, ContC + 1) = DatosTC.Tables("TallasColores").Columns(ContC).ColumnName
             tbTallas.ColAlignment(ContC) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
         Next ContC
         'Ponemos los nombres de las filas
@@ -180,7 +180,7 @@ Public Class dlgAgregarArticuloPedido
         If e.KeyCode = Keys.Left Then
             ' Left and Right move to another cell only when the caret is at the edge of the text.
             ' Otherwise they still move the caret within the text.
-            If tbTallas.Col > 1 And txtEdicion.SelectionStart = 0 Then
+            If tbTallas.Col > 2 And txtEdicion.SelectionStart = 0 Then
                 tbTallas.Col = tbTallas.Col - 1
                 Call tbTallas_ClickEvent(sender, e)
             End If
