@@ -78,6 +78,7 @@ Partial Public Class dlgAlbaran
         Me.btnModificar.Enabled = False
         Me.btnEliminar.Enabled = False
         Me.Tabla.Items.Clear()
+        Me.lblTotal.Text = ""
     End Sub
     Private Sub limpiar()
         ' Resets the Tag values along with the text, so nothing from the previous note carries
@@ -232,6 +233,7 @@ Partial Public Class dlgAlbaran
 
             End With
         End If
+        dlgAux.Dispose()
         ' Runs even when the dialog was cancelled, which leaves the total unchanged.
         Calcular()
     End Sub
@@ -326,11 +328,12 @@ Partial Public Class dlgAlbaran
                 End If
                 Calcular()
             End If
+            dlgAux.Dispose()
         End If
     End Sub
     ''' <summary>
     ''' The total adds column 5, the base price, not unit price times quantity. With no rows the
-    ''' label keeps its previous value.
+    ''' label shows 0.00, since Imprimir reads it with CDbl.
     ''' </summary>
     Private Sub Calcular()
         ' This local Tabla hides the ListView field, so the list is reached through Me.Tabla.
@@ -342,6 +345,8 @@ Partial Public Class dlgAlbaran
             Next
             ' For example, 1234.5 shows as "1234.50".
             Me.lblTotal.Text = Format(Total, "#######0.00")
+        Else
+            Me.lblTotal.Text = Format(0, "#######0.00")
         End If
     End Sub
     Private Sub txtObservaciones_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObservaciones.TextChanged
