@@ -79,10 +79,10 @@ Partial Public Class dlgAlbaran
             ConsultaSQL("SELECT * FROM AlbaranesLineasS WHERE CodAlbaran='" & Replace(cmbSerie.Text & lblCodigo.Text, "'", "''") & _
                         "' ORDER BY cdLinea", dt)
 
-            If dt.Tables(0).Rows.Count > 0 Then
-                'Borramos el contenido de la tabla
-                Tabla.Items.Clear()
+            'Borramos el contenido de la tabla
+            Tabla.Items.Clear()
 
+            If dt.Tables(0).Rows.Count > 0 Then
                 For Each row In dt.Tables(0).Rows
 
                     ' The subitem order is positional: Imprimir reads quantity, concept, size,
@@ -206,6 +206,7 @@ Partial Public Class dlgAlbaran
 
         regClave = Microsoft.Win32.Registry.CurrentUser.OpenSubKey _
                     ("SOFTWARE\\Microsoft\\DiscoTPV\\CabFactura", True)
+        If regClave IsNot Nothing Then regClave.Close()
 
         '-Obtenemos los paràmetros de visualización de precios y cantidades del albarán
         Dim esvisible As Boolean = True
