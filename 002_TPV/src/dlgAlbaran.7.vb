@@ -123,6 +123,7 @@ Partial Public Class dlgAlbaran
                     MsgBox("Hubo el siguiente error deshaciendo los cambios: " & SqlExcepcion.Message, MsgBoxStyle.Critical)
                 End If
             End Try
+            MsgBox("Hubo el siguiente error devolviendo el stock: " & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
             Conexion.Close()
