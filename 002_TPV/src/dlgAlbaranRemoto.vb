@@ -109,8 +109,6 @@ Public Class dlgAlbaranRemoto
             ' series "A" and code "0001234".
             cmbSerie.Text = Mid(NAlbaran, 1, 1)
             lblCodigo.Text = Mid(NAlbaran, 2, 7)
-
-            RellenaAlbaran()
         End If
         ' If several configuration rows exist, the last one sets both flags. TranspasoFichero
         ' decides whether a transfer targets a warehouse (file) or a terminal.
@@ -121,6 +119,7 @@ Public Class dlgAlbaranRemoto
                 TranspasoRemoto = ExtraeCampo(row.Item("ActuTermRemoto"), False)
             Next
         End If
+        If Nuevo = False Then RellenaAlbaran()
     End Sub
 
     Private Sub RellenaAlmacenes()
@@ -319,15 +318,16 @@ Public Class dlgAlbaranRemoto
         Dim Conectado As New SqlClient.SqlConnection("workstation id=" & Servidor & ";data source=" & Servidor & ";packet size=4096;user id=" & User & ";pwd=" & Pass & ";initial catalog=" & BaseDatos & ";Connect Timeout=5;")
 
         Try
-            ' Opening and closing is only a reachability probe. On failure the code waits 10
-            ' seconds and then goes on to the queries anyway. ThreadAbortException is swallowed
-            ' without the wait.
+            ' Opening and closing is only a reachability probe. On failure the error is shown and
+            ' the note is not loaded. ThreadAbortException is swallowed
+            ' without the message.
             Try
                 Conectado.Open()
                 Conectado.Close()
             Catch ex1 As System.Threading.ThreadAbortException
             Catch ex2 As Exception
-                System.Threading.Thread.Sleep(10000)
+                MsgBox(ex2.Message)
+                Exit Sub
             End Try
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -340,7 +340,7 @@ Public Class dlgAlbaranRemoto
         ' Unlike the Load handler, which takes 7 characters, this takes everything after the
         ' series letter.
         lblCodigo.Text = Mid(NAlbaran, 2)
-        lblCodigo.Text = lblCodigo.Text
+        lblCodigo.Tag = lblCodigo.Text
 
         ConsultaSQL("SELECT Cliente,Fecha,Facturado,Observaciones,Transpaso,AlmTerm FROM AlbaranesS WHERE Codigo='" & Replace(NAlbaran, "'", "''") & "'", Datos, Conectado, True)
         If Datos.Tables(0).Rows.Count > 0 Then
@@ -437,7 +437,6 @@ Public Class dlgAlbaranRemoto
         Dim CR As New Albaran
         Dim Ds As New Dataset1
         Dim Datos As New DataSet
-        Dim RegEdit As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\ValleDex\\CabFactura", True)
         Dim LineaT As ListViewItem
         Dim Linea As Integer
         Dim Vis As Boolean = True
@@ -541,7 +540,7 @@ Public Class dlgAlbaranRemoto
             ' The composite key is article, warehouse, size group, size and container, in this
             ' order. The five values given to Rows.Find must follow the same order. Setting
             ' PrimaryKey throws if two snapshot rows share all five values.
-            Dim key(5) As DataColumn
+            Dim key(4) As DataColumn
             key(0) = Datos3.Tables(0).Columns(0)
             key(1) = Datos3.Tables(0).Columns(1)
             key(2) = Datos3.Tables(0).Columns(2)
