@@ -71,7 +71,7 @@ Public Class dlgAlbaranar
         ConsultaSQL("SELECT * FROM Configuracion", Registro1, 20)
         If Registro1.Tables(0).Rows.Count > 0 Then
             ' Setting the text fires TextChanged, which looks up and shows the supplier's name.
-            txtProveedor.Text = Registro1.Tables(0).Rows(0).Item("ProveedordefTPV")
+            txtProveedor.Text = ExtraeCampo(Registro1.Tables(0).Rows(0).Item("ProveedordefTPV"), "", "dd/MM/yy")
         End If
         rellenalista()
 
@@ -100,6 +100,7 @@ Public Class dlgAlbaranar
             Dim f As ListViewItem
             For Each f In lstTicket.Items
                 'buscamos precio de coste
+                precioCoste = 0
                 ConsultaSQL("Select CosteR from Articulos where CodArticulo='" & Replace(f.SubItems(4).Text, "'", "''") & "'", Registro2, 20)
                 If Registro2.Tables(0).Rows.Count <> 0 Then precioCoste = CDbl(ExtraeCampo(Registro2.Tables(0).Rows(0).Item(0), "0", "dd/MM/yy"))
                 ' SubItem indexes follow the lstTicket column order: 0 quantity, 4 article, 5
