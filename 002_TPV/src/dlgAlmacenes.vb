@@ -114,6 +114,7 @@ Public Class dlgAlmacenes
                 ' which is refused.
                 If Codigo > 99 Then
                     MsgBox("NO SE PUEDEN CREAR MAS DE 100 ALMACENES", MsgBoxStyle.Exclamation)
+                    Call GeneraTabla()
                     Exit Sub
                 End If
                 ' An empty table yields no maximum. A result of zero or less starts numbering at
