@@ -82,6 +82,7 @@ Public Class dlgAparcados
 
         Else
             lstTicket.Items.Clear()
+            lbVenta1.Text = "TOTAL TICKET: 00,00"
             lblTicket.Text = "TICKET: "
             btnDesaparcar.Enabled = False
         End If
