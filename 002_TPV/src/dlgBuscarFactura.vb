@@ -80,7 +80,7 @@ Public Class dlgBuscarFactura
         ' starting "A12". Single quotes in the typed text are doubled.
         ConsultaSQL("SELECT Facturas.Codigo, Facturas.Fecha,Clientes.Nombre FROM Facturas " & _
                     "LEFT OUTER JOIN Clientes ON Facturas.Cliente COLLATE Modern_Spanish_CI_AS = Clientes.NCliente " & _
-                    "WHERE Clientes.Nombre LIKE '" & Replace(Trim(txtNombre.Text), "'", "''") & "%' " & _
+                    "WHERE ISNULL(Clientes.Nombre,'') LIKE '" & Replace(Trim(txtNombre.Text), "'", "''") & "%' " & _
                     "AND Facturas.Codigo LIKE '" & cmbSerie.Text & Replace(Trim(txtNFactura.Text), "'", "''") & "%' ORDER BY Facturas.Codigo", DS)
         Tabla.BeginUpdate()
         ' The sorter is detached while rows load and then reattached, which sorts the new rows by
