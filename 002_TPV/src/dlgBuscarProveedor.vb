@@ -102,6 +102,7 @@ Public Class dlgBuscarProveedor
                         Dim FRProveedor As New frmProveedores
                         FRProveedor.Owner = Me
                         FRProveedor.ShowDialog()
+                        FRProveedor.Dispose()
                         ' The list is reloaded so a supplier just added shows up if it matches the
                         ' filter.
                         Call RedibujaTabla()
