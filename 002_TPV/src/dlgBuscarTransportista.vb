@@ -137,7 +137,10 @@ Public Class dlgBuscarTransportista
                         OpcionNum.Checked = True
                     Case Keys.Enter
                         If ActiveControl.Name = "Tabla" Then
-                            If Tabla.Row > 0 Then NProveedor_ = Tabla.TextMatrix(Tabla.Row, 1)
+                            If Tabla.Row > 0 Then
+                                NProveedor_ = Tabla.TextMatrix(Tabla.Row, 1)
+                                NombreProveedor = Tabla.TextMatrix(Tabla.Row, 2)
+                            End If
                             Close()
                         Else
                             SendEnter(Me)
