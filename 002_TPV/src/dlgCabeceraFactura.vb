@@ -13,7 +13,9 @@ Public Class dlgCabeceraFactura
         AbrirArchivo.ShowDialog()
         If AbrirArchivo.FileName <> "" Then
             txtRuta.Text = AbrirArchivo.FileName
+            Dim imgAnterior As System.Drawing.Image = Logo.Image
             Logo.Image = System.Drawing.Bitmap.FromFile(txtRuta.Text)
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             Logo.Show()
             ' The dialog result is not checked, so clearing the name keeps a later cancelled
             ' browse from reloading this file.
@@ -42,6 +44,7 @@ Public Class dlgCabeceraFactura
             End Try
         End If
         rkDiscoTPV = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\CabFactura", True)
+        If rkDiscoTPV IsNot Nothing Then rkDiscoTPV.Close()
         ' CreateSubKey opens the key for writing if it exists, or creates it, so saving also works
         ' on a first run.
         rkDiscoTPV = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\CabFactura")
@@ -59,6 +62,7 @@ Public Class dlgCabeceraFactura
         rkDiscoTPV.SetValue("Cabecera7", txtCabLin7.Text)
         rkDiscoTPV.SetValue("PiePagina", txtPiePagina.Text)
         rkDiscoTPV.SetValue("Lugar", txtLugar.Text)
+        rkDiscoTPV.Close()
         Me.Close()
 
     End Sub
@@ -100,6 +104,7 @@ Public Class dlgCabeceraFactura
         txtCabLin7.Text = CStr(rkDiscoTPV.GetValue("Cabecera7", ""))
         txtPiePagina.Text = CStr(rkDiscoTPV.GetValue("PiePagina", ""))
         txtLugar.Text = CStr(rkDiscoTPV.GetValue("Lugar", ""))
+        rkDiscoTPV.Close()
         Try
             ' An empty or missing path throws here. The logo is simply left blank.
             Logo.Image = System.Drawing.Bitmap.FromFile(txtRuta.Text)
