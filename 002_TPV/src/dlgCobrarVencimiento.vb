@@ -72,8 +72,11 @@ Partial Public Class dlgCobrarVencimiento
         ' A partial amount equal to the instalment counts as fully paid.
         If CantidadCobrada = Me.lbImporteVto.Text Then Cobrado = True
         ' With no payment date checked the dialog still returns Aceptar True, but the collected
-        ' amount is forced to 0.
-        If FechaCobro = "" Then CantidadCobrada = 0
+        ' amount is forced to 0 and the instalment is returned as not paid.
+        If FechaCobro = "" Then
+            CantidadCobrada = 0
+            Cobrado = False
+        End If
         Call Me.Close()
 
     End Sub
