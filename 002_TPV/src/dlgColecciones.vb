@@ -65,6 +65,7 @@ Public Class dlgColecciones
             ' to it.
             lstColecciones.Items(lstColecciones.Items.Count - 1).SubItems.Add(dlgAñadirColeccion.txtColeccion.Text)
             'Se ordena alfabeticamente
+            GeneraTabla()
             lstColecciones.Sort()
         End If
     End Sub
