@@ -374,11 +374,11 @@ Partial Public Class dlgComRemoto
                             DA.Dispose()
                         End Try
                     Next
-                    ' This clears Modificado on the remote database (cnn) for all tickets, not
-                    ' only this terminal's, so the next run skips them unless they change again.
+                    ' This clears Modificado on the remote database (cnn) for this terminal's
+                    ' tickets, so the next run skips them unless they change again.
                     ' It runs even when the inserts above raised, because those errors are caught
                     ' and only shown.
-                    EjecutaSQL("UPDATE CabTicket SET Modificado=0 WHERE Modificado=1", cnn, True, True)
+                    EjecutaSQL("UPDATE CabTicket SET Modificado=0 WHERE Modificado=1 AND (LEFT(NTicket,5) LIKE 'T__" & CodTerm & "%' OR LEFT(NTicket,5) LIKE 'R__" & CodTerm & "%' OR LEFT(NTicket,5) LIKE 'D__" & CodTerm & "%')", cnn, True, True)
                     Progreso.Value += 1
                     lblProgreso.Text = "Actualizando Movimientos"
                     Application.DoEvents()
@@ -431,15 +431,15 @@ Partial Public Class dlgComRemoto
 
             Dim dsTerm As DataSet
             dsTerm = New DataSet
-            ' Invoices iterate the local terminal table, not lstTerminales as tickets do, and the
-            ' own terminal is not skipped.
-            ConsultaSQL("Select codigo from terminal", dsTerm)
+            ' Invoices iterate lstTerminales, as tickets do, and the own terminal is skipped.
+            ConsultaSQL("Select NTerminal as codigo from lstTerminales", dsTerm)
 
-            ' This allows two steps (Facturas and DetalleFacturas) per row of the local terminal
-            ' table. This terminal is included. With 3 terminals the maximum is 6.
+            ' This allows two steps (Facturas and DetalleFacturas) per row of lstTerminales. With 3
+            ' terminals the maximum is 6.
             Progreso.Maximum = 2 * dsTerm.Tables(0).Rows.Count
             Progreso.Value = 0
             For Each term As DataRow In dsTerm.Tables(0).Rows
+                If term.Item("Codigo") <> CodigoTerminal Then
                 Dim CodTerm As String = Replace(term.Item("Codigo").ToString, "'", "''")
                 Progreso.Value += 1
                 lblProgreso.Text = "Actualizando Facturas"
@@ -492,6 +492,7 @@ Partial Public Class dlgComRemoto
                         DA.Dispose()
                     End Try
                 Next
+                End If
             Next
 
         End If
