@@ -11,7 +11,7 @@ Partial Public Class dlgComRemoto
     ''' </summary>
     Private Sub Actualizar()
         Dim Txt As String
-        Dim IP As String = ""
+        Dim IP As String = lblIP.Text
         Dim ConeT As SqlClient.SqlConnection
         Dim transaccion As SqlClient.SqlTransaction
         Dim dsTerminal As Data.DataSet
@@ -99,6 +99,7 @@ Partial Public Class dlgComRemoto
         Dim BCorrectoArticulos As Boolean = False
         Dim BCorrectoClientes As Boolean = False
         Dim BCorrectoProveedores As Boolean = False
+        Dim BCorrectoStock As Boolean = False
 
         Try
             Dim daDatosRemoto As Data.DataSet
@@ -114,15 +115,9 @@ Partial Public Class dlgComRemoto
                 If cbFamilias.SelectedIndex <= 0 Then
                     SqlStrFamilia = ""
                 Else
-                    ' If the first six characters of the combo text are numeric, the six-character
-                    ' code is used; otherwise the first two characters are. For example, "012345
-                    ' Bebidas" gives '012345' and "AB Varios" gives 'AB'.
-                    If IsNumeric(Mid(CStr(cbFamilias.SelectedItem), 1, 6)) Then
-                        SqlStrFamilia = " AND Articulos.CodigoFam like '" & Mid(CStr(cbFamilias.SelectedItem), 1, 6) & "'"
-                    Else
-                        SqlStrFamilia = " AND Articulos.CodigoFam like '" & Mid(CStr(cbFamilias.SelectedItem), 1, 2) & "'"
-
-                    End If
+                    ' The family code is the first four characters of the combo text, as in the
+                    ' family and image filters below. For example, "0012 - Bebidas" gives '0012'.
+                    SqlStrFamilia = " AND Articulos.CodigoFam like '" & Mid(CStr(cbFamilias.SelectedItem), 1, 4) & "'"
                 End If
                 If cbMarcas.SelectedIndex <= 0 Then
                     SqlStrMarcas = ""
@@ -226,7 +221,7 @@ Partial Public Class dlgComRemoto
                         CommandRemoto.Parameters.AddWithValue("@UsarPeso", "" & IIf(CBool(ExtraeCampo(oFila.Item("UsarPeso"), False, "dd/MM/yy")), "1", "0"))
                         CommandRemoto.Parameters.AddWithValue("@AlInicioWeb", "" & IIf(CBool(ExtraeCampo(oFila.Item("AlInicioWeb"), False, "dd/MM/yy")), "1", "0"))
                         CommandRemoto.Parameters.AddWithValue("@EstrellaWeb", "" & IIf(CBool(ExtraeCampo(oFila.Item("EstrellaWeb"), False, "dd/MM/yy")), "1", "0"))
-                        CommandRemoto.Parameters.AddWithValue("@PrecioWeb", "" & CStr(ExtraeCampo(oFila.Item("PrecioWeb"), 0, "dd/MM/yy")))
+                        CommandRemoto.Parameters.AddWithValue("@PrecioWeb", Replace(ExtraeCampo(oFila.Item("PrecioWeb"), 0, "dd/MM/yy"), ",", "."))
                         CommandRemoto.Parameters.AddWithValue("@UsarPrecios", "" & IIf(CBool(ExtraeCampo(oFila.Item("UsarPrecios"), False, "dd/MM/yy")), "1", "0"))
                         CommandRemoto.Parameters.AddWithValue("@Servicio", "" & IIf(CBool(ExtraeCampo(oFila.Item("Servicio"), False, "dd/MM/yy")), "1", "0"))
                         CommandRemoto.Parameters.AddWithValue("@RecargoVenta", Replace(ExtraeCampo(oFila.Item("RecargoVenta"), 0, "dd/MM/yy"), ",", "."))
@@ -643,9 +638,9 @@ Partial Public Class dlgComRemoto
             End If
 
         Catch ex As Exception
-            ' This assignment replaces the whole log with the exception text; the line below
-            ' appends the section message after it.
-            txtLog.Text = ex.Message & vbCrLf
+            ' This line appends the exception text to the log; the line below appends the
+            ' section message after it.
+            txtLog.Text &= ex.Message & vbCrLf
             ' The rollback has its own Try because the failure may have happened before
             ' BeginTransaction, or after the transaction was already committed. Errors from the
             ' rollback are ignored so that the log line below is still written. The name matches
@@ -830,7 +825,7 @@ Partial Public Class dlgComRemoto
         End Try
         Progreso.Value = 0
         lblProgreso.Text = "Actualización de proveedores Finalizada"
-        If BCorrectoClientes And ckClientes.Checked Then
+        If BCorrectoProveedores And ckProveedores.Checked Then
             txtLog.Text &= Format(Now, "dd/MM/yy HH:mm:ss") & " - Finalizada actualización de proveedores en terminal " & Txt & vbCrLf
         End If
 
@@ -886,13 +881,13 @@ Partial Public Class dlgComRemoto
                         i += 1
                     Next
                     transaccion.Commit()
-                    BCorrectoProveedores = True
+                    BCorrectoStock = True
 
                 Else
-                    BCorrectoProveedores = True
+                    BCorrectoStock = True
                 End If
             Else
-                BCorrectoProveedores = True
+                BCorrectoStock = True
             End If
         Catch exc As Exception
             Try
@@ -908,7 +903,7 @@ Partial Public Class dlgComRemoto
         End Try
         Progreso.Value = 0
         lblProgreso.Text = "Actualización de stock Finalizada"
-        If BCorrectoProveedores And ckStock.Checked Then
+        If BCorrectoStock And ckStock.Checked Then
             txtLog.Text &= Format(Now, "dd/MM/yy HH:mm:ss") & " - Finalizada actualización de stock en terminal " & Txt & vbCrLf
         End If
 
