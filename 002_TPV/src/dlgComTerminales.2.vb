@@ -412,6 +412,8 @@ Partial Public Class dlgComTerminales
             btnEstado.Enabled = False
             btnLeer.Enabled = True
         ElseIf cmbTerminales.SelectedIndex > 0 Then
+            lblIP.Text = ""
+            Call Bloquear()
             ' The terminal number is taken as the last two characters of the item text, so
             ' NTerminal must be exactly two characters and end the text.
             ConsultaSQL("SELECT DireccionIP FROM lstTerminales WHERE Nterminal='" & Replace(Mid(cmbTerminales.SelectedItem, Len(cmbTerminales.SelectedItem) - 1, 2), "'", "''") & "'", ds)
