@@ -35,6 +35,7 @@ Partial Public Class dlgComTerminales
         If VB.Len(lblIP.Text) < 7 And cmbTerminales.SelectedItem = "<Todos>" Then
             DS = New DataSet
             NomTerminal = Microsoft.VisualBasic.Right(cmbTerminales.Items(n), 2)
+            strTerminal = NomTerminal
             ModuloComun.ConsultaSQL("SELECT DireccionIP FROM lstTerminales WHERE NTerminal='" & NomTerminal & "'", DS)
             If DS.Tables(0).Rows.Count > 0 Then
                 For Each DR In DS.Tables(0).Rows
@@ -51,7 +52,7 @@ Partial Public Class dlgComTerminales
         ElseIf VB.Len(lblIP.Text) >= 7 And cmbTerminales.SelectedIndex > 0 Then
             strIP = lblIP.Text
         Else
-            txtLog.Text = txtLog.Text & Format(Now, "dd/MM/yy HH:mm:ss") & " - Error: IP incorrecta en terminal " & strTerminal & vbCrLf
+            txtLog.Text = txtLog.Text & Format(Now, "dd/MM/yy HH:mm:ss") & " - Error: IP incorrecta en terminal " & cmbTerminales.Text & vbCrLf
             Exit Sub
         End If
         Cn = New SqlClient.SqlConnection("workstation id=" & strIP & ";data source=" & strIP & ";packet size=4096;user id=sa;pwd=PASSWORD_PLACEHOLDER;" & "initial catalog=" & Propiedades.Comun.DataBaseTPV)
@@ -215,13 +216,14 @@ Partial Public Class dlgComTerminales
                             cmd.ExecuteNonQuery()
                             j = j + 1
                         Next
+                        Tran.Commit()
+
                         strSQL = "UPDATE CabTicket SET Modificado=0 WHERE Modificado=1"
                         Cn.Open()
                         cmd = New SqlCommand(strSQL, Cn)
                         cmd.ExecuteNonQuery()
                         Cn.Close()
 
-                        Tran.Commit()
                         TermEnt = True
                     Else
                         TermEnt = True
@@ -300,7 +302,7 @@ Partial Public Class dlgComTerminales
                             " VALUES ('" & ModuloComun.ExtraeCampo(DrFacturas("Codigo")) & "','" & ModuloComun.ExtraeCampo(DrFacturas("Cliente")) & "','" & _
                                 ModuloComun.ExtraeCampo(DrFacturas("Fecha"), "01/01/00", "dd/MM/yy") & "','" & ModuloComun.ExtraeCampo(DrFacturas("FPago"), "0", "dd/MM/yy") & "','" & ModuloComun.ExtraeCampo(DrFacturas("Forma_Pago")) & "','" & _
                             ModuloComun.ExtraeCampo(DrFacturas("Entidad")) & "','" & ModuloComun.ExtraeCampo(DrFacturas("Oficina")) & "','" & ModuloComun.ExtraeCampo(DrFacturas("DC")) & "','" & ModuloComun.ExtraeCampo(DrFacturas("Cuenta")) & "','" & _
-                            ModuloComun.ExtraeCampo(DrFacturas("Cobrada"), "No") & "','" & ModuloComun.ExtraeCampo(DrFacturas("Observaciones")) & "','" & ModuloComun.ExtraeCampo(DrFacturas("FacRectificada")) & "','" & _
+                            ModuloComun.ExtraeCampo(DrFacturas("Cobrada"), "No") & "','" & Replace(ModuloComun.ExtraeCampo(DrFacturas("Observaciones")), "'", "''") & "','" & ModuloComun.ExtraeCampo(DrFacturas("FacRectificada")) & "','" & _
                             ModuloComun.ExtraeCampo(DrFacturas("FacRectificativa")) & "','" & _
                             Str(ModuloComun.ExtraeCampo(DrFacturas("BaseImponible"), 0)) & "','" & _
                             Str(ModuloComun.ExtraeCampo(DrFacturas("IVA"), 0)) & "','" & _
@@ -318,7 +320,7 @@ Partial Public Class dlgComTerminales
                             strSQL = "INSERT INTO DetalleFacturas (Codigo,Indice,Cantidad,Concepto,Precio,Descuento,Importe," & _
                                         "CodArticulo,CodAlmacen,GrupoTallas,Talla,CodEnvase,CodPrecio,TipoIva,Recargo,Total,CodigoRef) " & _
                                         "VALUES ('" & ModuloComun.ExtraeCampo(DrFacturas("CodFactura")) & "','" & ModuloComun.ExtraeCampo(DrFacturas("Indice")) & "','" & _
-                            Str(ModuloComun.ExtraeCampo(DrFacturas("Cantidad"), 0)) & "','" & ModuloComun.ExtraeCampo(DrFacturas("Concepto")) & "','" & _
+                            Str(ModuloComun.ExtraeCampo(DrFacturas("Cantidad"), 0)) & "','" & Replace(ModuloComun.ExtraeCampo(DrFacturas("Concepto")), "'", "''") & "','" & _
                             Str(ModuloComun.ExtraeCampo(DrFacturas("Precio"), 0)) & "','" & _
                             Str(ModuloComun.ExtraeCampo(DrFacturas("DescuentoDet"), 0)) & "','" & _
                             Str(ModuloComun.ExtraeCampo(DrFacturas("Importe"), 0)) & "','" & _
@@ -391,7 +393,7 @@ Partial Public Class dlgComTerminales
                                         "Pago,Tarjeta) " & _
                                         "VALUES('" & ModuloComun.ExtraeCampo(DR("Operacion")) & "','" & _
                                             ModuloComun.ExtraeCampo(DR("Ticket")) & "','" & _
-                                            ModuloComun.ExtraeCampo(DR("Concepto")) & "','" & _
+                                            Replace(ModuloComun.ExtraeCampo(DR("Concepto")), "'", "''") & "','" & _
                                             ModuloComun.ExtraeCampo3(DR("Fecha"), "") & "','" & _
                                             ModuloComun.ExtraeCampo(DR("CodVendedor")) & "','" & _
                                             Str(ModuloComun.ExtraeCampo(DR("Saldo"), 0)) & "','" & _
