@@ -20,6 +20,12 @@ Partial Public Class dlgComTerminales
         Dim TablaTerminal As DataSet
         Dim StrFamilias As String, StrMarcas As String
 
+        If cmbTerminales.SelectedItem = "<Todos>" Then
+            Terminal = Microsoft.VisualBasic.Right(cmbTerminales.Items(n), 2)
+        Else
+            Terminal = Microsoft.VisualBasic.Right(cmbTerminales.SelectedItem, 2)
+        End If
+
         If ckArticulos.Checked Or ckStock.Checked Or ckClientes.Checked Or ckProveedores.Checked Then
             ' The start line is written only when at least one data option is ticked.
             txtLog.Text = txtLog.Text & Format(Now(), "dd/MM/yy HH:mm:ss") & " - Inicio de la actualización de datos en el terminal " & Terminal & vbCrLf
@@ -89,7 +95,7 @@ Partial Public Class dlgComTerminales
             daTerminal.Fill(rsTerminal)
 
             ' An empty Terminal table is not rejected here. The run goes on to the clock check
-            ' with an empty code.
+            ' with the code taken from the list.
             If rsTerminal.Tables(0).Rows.Count > 0 Then
 
                 ' The terminal's code is the first column of the first row of its Terminal table.
@@ -327,7 +333,7 @@ Partial Public Class dlgComTerminales
                                         & "','" & IIf(ModuloComun.ExtraeCampo(Art("UsarPeso"), False, "dd/MM/yy"), "1", "0") _
                                         & "','" & IIf(ModuloComun.ExtraeCampo(Art("AlInicioWeb"), False, "dd/MM/yy"), "1", "0") _
                                         & "','" & IIf(ModuloComun.ExtraeCampo(Art("EstrellaWeb"), False, "dd/MM/yy"), "1", "0") _
-                                        & "','" & CStr(ModuloComun.ExtraeCampo(Art("PrecioWeb"), 0, "dd/MM/yy")) _
+                                        & "','" & Replace(ModuloComun.ExtraeCampo(Art("PrecioWeb"), 0, "dd/MM/yy"), ",", ".") _
                                         & "','" & IIf(ModuloComun.ExtraeCampo(Art("UsarPrecios"), False, "dd/MM/yy"), "1", "0") _
                                         & "','" & IIf(ModuloComun.ExtraeCampo(Art("Servicio"), False, "dd/MM/yy"), "1", "0") _
                                         & "','" & Replace(ModuloComun.ExtraeCampo(Art("RecargoVenta"), 0, "dd/MM/yy"), ",", ".") _
@@ -536,7 +542,7 @@ Partial Public Class dlgComTerminales
                         ' Only images of articles in the current slice are read. Both joined
                         ' tables have a CodArticulo column, and the join makes them equal, so
                         ' Art("CodArticulo") yields the same code whichever one the row returns.
-                        ModuloComun.ConsultaSQL("SELECT * FROM ImagenesArt INNER JOIN Articulos ON Articulos.CodArticulo=ImagenesArt.CodArticulo WHERE 1=1 " & WhereART, Articulos)
+                        ModuloComun.ConsultaSQL("SELECT * FROM ImagenesArt INNER JOIN Articulos ON Articulos.CodArticulo=ImagenesArt.CodArticulo WHERE Left(Articulos.CodArticulo,1)<>' ' and isnull(Articulos.Descatalogado,0)='0' " & WhereART, Articulos)
 
                         ' The subquery joins the terminal's own tables, and its Articulos has just
                         ' been rewritten in this transaction. Images of articles that were removed
