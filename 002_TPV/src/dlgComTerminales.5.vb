@@ -264,7 +264,7 @@ Partial Public Class dlgComTerminales
                 For i = 0 To Matriz.GetLength(0) - 1
                     ' Row i of n maps to i/(n-1)*100, clamped to 100. For example, row 2 of 5
                     ' gives 50.
-                    Progreso.Value = IIf(Math.Round(i / (Matriz.GetLength(0) - 1) * 100, 0) > 100, 100, Math.Round(i / (Matriz.GetLength(0) - 1) * 100, 0))
+                    Progreso.Value = IIf(Math.Round(i / Math.Max(Matriz.GetLength(0) - 1, 1) * 100, 0) > 100, 100, Math.Round(i / Math.Max(Matriz.GetLength(0) - 1, 1) * 100, 0))
                     lblProgreso.Text = "Actualizando stock del Terminal '" & CodigoTerminal & "': Registro " & i & " de " & Matriz.GetLength(0)
                     ' The loop runs on the UI thread, so DoEvents is needed for the label and bar
                     ' to repaint.
@@ -325,6 +325,8 @@ Partial Public Class dlgComTerminales
             txtLog.Text = txtLog.Text & Format(Now, "dd/MM/yy HH:mm:ss") & " - Finalizada actualización de Stock en terminal " & CodigoTerminal & vbCrLf
             ' Matriz is reset to a single empty row only when every terminal was updated.
             ReDim Matriz(0, 99)
+        Else
+            ActualizarStock = False
         End If
 
     End Function
