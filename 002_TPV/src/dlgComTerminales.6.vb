@@ -118,8 +118,9 @@ Partial Public Class dlgComTerminales
             ' Crea los registros del nuevo stock
             For I = 0 To (Matriz.GetLength(0) - 1)
                 ' This is the percent of rows done, capped at 100. The divisor is the row count
-                ' minus one so the last row reaches 100; with 101 rows, row 50 shows 50.
-                Progreso.Value = IIf(Math.Round((I / (Matriz.GetLength(0) - 1) * 100), 0) > 100, 100, Math.Round((I / (Matriz.GetLength(0) - 1) * 100), 0))
+                ' minus one, never below one, so the last of several rows reaches 100; with 101
+                ' rows, row 50 shows 50.
+                Progreso.Value = IIf(Math.Round((I / Math.Max(Matriz.GetLength(0) - 1, 1) * 100), 0) > 100, 100, Math.Round((I / Math.Max(Matriz.GetLength(0) - 1, 1) * 100), 0))
                 lblProgreso.Text = "Actualizando stock del Terminal '" & NumTerminal & "': Registro " & CStr(I) & " de " & CStr(Matriz.GetLength(0))
                 Application.DoEvents()
 
@@ -257,6 +258,7 @@ Partial Public Class dlgComTerminales
                 ElseIf (Matriz(Qy, Comun.CodigoTerminal).CodArticulo <= Stk.CodArticulo And Matriz(Qy, Comun.CodigoTerminal).CodAlmacen <= Stk.CodAlmacen) Or (Matriz(Qy, Comun.CodigoTerminal).CodArticulo < Stk.CodArticulo) Then
                     Encontrado = False
                     Dim C As Integer = Qy
+                    Dim G As Integer = -1
                     For Qy = C To Matriz.GetLength(0) - 1
                         If Matriz(Qy, Comun.CodigoTerminal).CodArticulo = Stk.CodArticulo And Matriz(Qy, Comun.CodigoTerminal).CodAlmacen = Stk.CodAlmacen And _
                     Matriz(Qy, Comun.CodigoTerminal).GrupoTallas = Stk.GrupoTallas And Matriz(Qy, Comun.CodigoTerminal).Talla = Stk.Talla And _
@@ -267,7 +269,10 @@ Partial Public Class dlgComTerminales
                             Exit For
                         ElseIf Matriz(Qy, Comun.CodigoTerminal).CodArticulo > Stk.CodArticulo Or (Matriz(Qy, Comun.CodigoTerminal).CodArticulo = Stk.CodArticulo And Matriz(Qy, Comun.CodigoTerminal).CodAlmacen > Stk.CodAlmacen) Then
                             Encontrado = True
+                            If G >= 0 Then Qy = G
                             Exit For
+                        ElseIf G < 0 And Matriz(Qy, Comun.CodigoTerminal).CodArticulo = Stk.CodArticulo And Matriz(Qy, Comun.CodigoTerminal).CodAlmacen = Stk.CodAlmacen Then
+                            G = Qy
                         End If
                     Next
                     ' The scan ran off the end, so the cursor goes back and later till rows still
