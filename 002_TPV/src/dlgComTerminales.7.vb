@@ -96,6 +96,9 @@ Partial Public Class dlgComTerminales
                 lblProgreso.Text = "Comprobación Satisfactoria en Terminal '" & sTerminal & "'..."
                 Application.DoEvents()
                 datasetTerm.Clear()
+            Else
+                txtLog.Text = txtLog.Text & Format(Now, "dd/MM/yy HH:mm:ss") & " - Codigo no válido en terminal " & sTerminal & vbCrLf
+                Return False
             End If
         Catch ex As Exception
             lblEstado.Text = "ERROR"
