@@ -67,6 +67,7 @@ Public Class dlgConceptoFacTpv
         ' base is blanked instead of computed.
         If Not IsNumeric(CantidadFac) Or Not IsNumeric(txtPrecio.Text) Or TextoNumerico(txtDescuento.Text, "0", -1) > 100 Then
             lblBase.Text = ""
+            lblTotal.Text = ""
             Exit Sub
         End If
 
@@ -84,6 +85,10 @@ Public Class dlgConceptoFacTpv
 
         If Not ConfigTPV.IvaUnico Then
             LeerValorIVA()
+            If ValorIVA = -1 Then
+                lblTotal.Text = ""
+                Exit Sub
+            End If
             ' Adds VAT and surcharge to the discounted base. For example, base 100 with VAT 21 and
             ' surcharge 5.2 gives 126.20.
             Base = Base * (1 + (ValorIVA + ValorRecargo) / 100)
