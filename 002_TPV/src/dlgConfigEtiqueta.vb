@@ -120,8 +120,8 @@ Public Class dlgConfigEtiqueta
             For InColumna = 0 To CInt(TextoNumerico(txtColumnas.Text, "0", -1)) - 1 Step 1
                 For Each Pag In Etiqueta.Impresion.Rows
                     Valor = ExtraeCampo(Pag("Nombre"), "", "dd/MM/yy")
-                    PosX = CInt(ExtraeCampo(Pag("PosX"), 1, "dd/MM/yy") * APulgada)
-                    PosY = CInt(ExtraeCampo(Pag("PosY"), 1, "dd/MM/yy") * APulgada)
+                    PosX = CInt((CDbl(TextoNumerico(txtMargenX.Text, "0", -1)) + InColumna * (CDbl(TextoNumerico(txtEtiquetaX.Text, "0", -1)) + CDbl(TextoNumerico(txtSeparacionX.Text, "0", -1))) + CDbl(ExtraeCampo(Pag("PosX"), 1, "dd/MM/yy"))) * APulgada)
+                    PosY = CInt((CDbl(TextoNumerico(txtMargenY.Text, "0", -1)) + InFila * (CDbl(TextoNumerico(txtEtiquetaY.Text, "0", -1)) + CDbl(TextoNumerico(txtSeparacionY.Text, "0", -1))) + CDbl(ExtraeCampo(Pag("PosY"), 1, "dd/MM/yy"))) * APulgada)
                     ' Each field uses its own font. If that text does not parse, the default font
                     ' from lblFuente is used, and failing that Arial 10.
                     InFuente = LeerFuente(ExtraeCampo(Pag("Fuente"), lblFuente.Text, "dd/MM/yy"))
@@ -130,6 +130,9 @@ Public Class dlgConfigEtiqueta
                     End If
                     Texto = TextoCampo(Valor)
                     e.Graphics.DrawString(Texto, InFuente, System.Drawing.Brushes.Black, PosX, PosY, New StringFormat)
+                    If InFuente IsNot printFont Then
+                        InFuente.Dispose()
+                    End If
                 Next
             Next
         Next
@@ -173,7 +176,7 @@ Public Class dlgConfigEtiqueta
                 ppdImpresion.StartPosition = FormStartPosition.CenterScreen
                 ppdImpresion.ShowDialog()
             Catch ex As Exception
-
+                MsgBox("No se ha podido realizar la previsualización: " & ex.Message, MsgBoxStyle.Critical)
             End Try
             Hoja = 0
         Else
@@ -486,7 +489,7 @@ Public Class dlgConfigEtiqueta
 
     Private Function CampoDatos(ByVal Texto As String) As String
         Dim Resp As String
-        Select Case UCase(Texto)
+        Select Case Texto
             Case "Fecha Vencimiento" : Return "FechaVencim"
             Case "Dia Vencimiento" : Return "DiaVencim"
             Case "Dia Vencimiento (Texto)" : Return "DiaVencimT"
