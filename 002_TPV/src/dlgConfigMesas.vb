@@ -329,8 +329,8 @@ Public Class dlgConfigMesas
                     End If
                 Next
 
-                'Si no hay agrupamiento (MESA INDIVIDUAL) buscamos TIQUETS para esa MESA. En caso de encontrarlos NO DEJAMOS REALIZAR LA ACCION.
-                If j <= 1 Then
+                'Si la mesa pertenece a una agrupación o no hay agrupamiento (MESA INDIVIDUAL) buscamos TIQUETS para esa MESA. En caso de encontrarlos NO DEJAMOS REALIZAR LA ACCION.
+                If j <= 1 OrElse lstMesas.SelectedItems.Item(i).SubItems(2).Text <> "" Then
                     ConsultaSQL("SELECT NTicket FROM CabTicketActual WHERE CodMesa='" & SqlTexto(lstMesas.SelectedItems.Item(i).SubItems(2).Text) & "' UNION SELECT NTicket FROM CabTicketAparc WHERE CodMesa='" & SqlTexto(lstMesas.SelectedItems.Item(i).SubItems(2).Text) & "'", ds)
                     If ds.Tables(0).Rows.Count > 0 Then
                         MsgBox("LA AGRUPACION '" & lstMesas.SelectedItems.Item(i).SubItems(2).Text & " - " & lstMesas.SelectedItems.Item(i).SubItems(3).Text & "' TIENE TIQUETS PENDIENTES DE COBRO." & vbCrLf & "CANCELE LOS TICKETS ACTUALES Y APARCADOS DE ESTA AGRUPACION PARA PODER DESAGRUPAR LAS MESAS" & vbCrLf & "NO SE PUEDE REALIZAR LA DESAGRUPACION", MsgBoxStyle.Information)
@@ -339,7 +339,7 @@ Public Class dlgConfigMesas
                 End If
 
                 'Si hay agrupamiento forzamos a que se seleccionan todas las mesas de la agrupación
-                If j = 1 Then
+                If j = 1 OrElse (j > 1 AndAlso lstMesas.SelectedItems.Item(i).SubItems(2).Text <> "") Then
                     ' Selecting rows here raises SelectedIndexChanged. The flag keeps the handler
                     ' from toggling marks or clearing the selection.
                     BloqueaSeleccion = True
