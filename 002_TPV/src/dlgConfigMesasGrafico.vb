@@ -119,7 +119,7 @@ Public Class dlgConfigMesasGrafico
                     ConsultaSQL("SELECT NTicket FROM CabTicketActual WHERE CodMesa='" & TextoSQL(ExtraeCampo(row("CodMesa"), "", "dd/MM/yy")) & "' UNION SELECT NTicket FROM CabTicketAparc WHERE CodMesa='" & TextoSQL(ExtraeCampo(row("CodMesa"), "", "dd/MM/yy")) & "'", dtsTicketActual)
                     If dtsTicketActual.Tables(0).Rows.Count > 0 Then mesaCuadrada.ocupada = True
                 Case "MesaRedonda4"
-                    Dim mesaRedonda As New MesaRedonda4(PuntoMesa, Panel3, listaMesas, row("rotada"), TamMesa)
+                    Dim mesaRedonda As New MesaRedonda4(PuntoMesa, Panel3, listaMesas, ExtraeCampo(row("rotada"), False, "dd/MM/yy"), TamMesa)
                     mesaRedonda.asignarNoMesa(row("CodMesa"))
                     mesaRedonda.codVendedor = ExtraeCampo(row("CodCamarero"), "", "dd/MM/yy")
                     mesaRedonda.nomVendedor = ExtraeCampo(row("NomCamarero"), "", "dd/MM/yy")
@@ -240,6 +240,7 @@ Public Class dlgConfigMesasGrafico
         If Marcada = False Then
             MsgBox("SELECCIONE ALGUNA MESA PARA AGRUPAR", MsgBoxStyle.Information)
         Else
+            Dim mesaSel As TPV.Mesa = mesa
             For Each mesa In listaMesas.consultarArray()
                 If mesa.MesaFinal.BackColor = Color.RoyalBlue Then
                     ' A single selected table that is already grouped, or that has a current or
@@ -272,7 +273,7 @@ Public Class dlgConfigMesasGrafico
             dlgNuevoGrupoMesas.cmbPrecio.Items.Add(NomPrecios.PVP1)
             dlgNuevoGrupoMesas.cmbPrecio.Items.Add(NomPrecios.PVP2)
             dlgNuevoGrupoMesas.cmbPrecio.Items.Add(NomPrecios.PVP3)
-            dlgNuevoGrupoMesas.cmbPrecio.SelectedIndex = dlgNuevoGrupoMesas.cmbPrecio.FindStringExact(mesa.nomPrecio)
+            dlgNuevoGrupoMesas.cmbPrecio.SelectedIndex = dlgNuevoGrupoMesas.cmbPrecio.FindStringExact(mesaSel.nomPrecio)
             'END PRECIOS
             dlgNuevoGrupoMesas.ShowDialog()
             If dlgNuevoGrupoMesas.Aceptar = True Then
@@ -287,7 +288,7 @@ Public Class dlgConfigMesasGrafico
                 Dim ArrayMes As New ArrayList
                 For Each mesa In listaMesas.consultarArray()
                     ' Only visible selected tables join the on-screen group.
-                    If mesa.MesaFinal.BackColor = Color.RoyalBlue And mesa.visible = True Then ArrayMes.Add(mesa)
+                    If mesa.MesaFinal.BackColor = Color.RoyalBlue And mesa.visible = True And Mid(mesa.cdMesa, 1, 1) <> "G" Then ArrayMes.Add(mesa)
                 Next
                 If ArrayMes.Count > 0 Then
                     Dim grupo As New GrupoMesas(ArrayMes, dlgNuevoGrupoMesas.lblPrefijo.Text & dlgNuevoGrupoMesas.txtCodigo.Text, dlgNuevoGrupoMesas.txtNombre.Text, CStr(dlgNuevoGrupoMesas.cmbPrecio.SelectedIndex), New Point(10, 10), New Size(100, 100))
@@ -378,6 +379,9 @@ Public Class dlgConfigMesasGrafico
                 ' Only the name and price list change. The code is read-only, so the WHERE hits
                 ' the same table.
                 EjecutaSQL("UPDATE Mesas SET Nombre='" & TextoSQL(dlgEditarMesa.txtNombre.Text) & "',PVP='" & Nopvp & "' WHERE CodMesa='" & TextoSQL(dlgEditarMesa.txtCodigo.Text) & "'", True)
+                mesa.nomMesa = dlgEditarMesa.txtNombre.Text
+                mesa.cdPrecio = Nopvp
+                mesa.nomPrecio = dlgEditarMesa.cmbPrecio.Text
             End If
         End If
     End Sub
