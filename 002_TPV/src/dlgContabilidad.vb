@@ -489,22 +489,21 @@ Public Class dlgContabilidad
                     ' Se pasa a dessmarcar todos los elementos para que no vuelvan a ser contabilizados de nuevo al reintentar.
 
 
-                    ' Marcamos para poder cambiar la pestaña seleccionada y poder verificarla
+                    ' Marcamos todo como correcto; sólo se verifica la pestaña seleccionada
                     DesTrasp = True
                     ' All three flags start True, so only the undo routine that actually runs can
                     ' turn one False and select the failure message.
                     DesTrasp2 = True
                     DesTrasp3 = True
 
-                    'Marcamos la pestaña como Gastos, para que siempre verifique solo esa pestaña
-                    TabControl1.SelectedTab.Name = tpGastos.Name
+                    'Verificamos solo la pestaña seleccionada
 
                     Select Case TabControl1.SelectedTab.Name
                         Case tpIngresos.Name
                             DesTrasp = True
                             DesTrasp2 = DescontabilizarIngresos()
                             DesTrasp3 = True
-                        Case tpCierres.Name
+                        Case tpTickets.Name, tpCierres.Name
                             DesTrasp = True
                             DesTrasp2 = True
                             If TipoContabilidad = "T" Then
