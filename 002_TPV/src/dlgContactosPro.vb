@@ -256,6 +256,7 @@ Partial Public Class dlgContactosPro
         ' they are updated even when the load is skipped.
         If Estoy = True Then Exit Sub
         Estoy = True
+        Try
         'En principio, la fila # 1 será la número 01, ya que cg el proveedor no
         'se usa, y no hay NORDR que valga
         DatosDA = New SqlClient.SqlDataAdapter("SELECT NContacto,Contacto,Cargo,Telefono,EMail,ObsContacto " & _
@@ -283,7 +284,14 @@ Partial Public Class dlgContactosPro
             Limpiar()
             btnEliminar.Enabled = False
         End If
-        Estoy = False
+        Catch
+            Limpiar()
+            btnModificar.Enabled = False
+            btnEliminar.Enabled = False
+            Throw
+        Finally
+            Estoy = False
+        End Try
     End Sub
 
     Private Sub SeleccionaFila()
