@@ -70,6 +70,7 @@ Public Class dlgControlCaja
             ' FindStringExact gives -1 when there is no match. That clears the selection, and the
             ' queries then filter on an empty Text.
             cmbSerie.SelectedIndex = cmbSerie.FindStringExact(LetraSerie)
+            RellenarCajones()
             cmbCajones.SelectedIndex = cmbCajones.FindStringExact(CodCajon)
         End If
         Bloqueo = False
@@ -242,7 +243,7 @@ Public Class dlgControlCaja
                     ' only the subitems show.
                     With lstIVA.Items.Add(ExtraeCampo(DtFil("Impuestos"), 0, "dd/MM/yy"))
                         .SubItems.Add(Format(ExtraeCampo(DtFil("BaseImp"), 0), "##,###,##0.00"))
-                        .SubItems.Add(ExtraeCampo(DtFil("Impuestos"), 0, "dd/MM/yy"))
+                        .SubItems.Add(CStr(ImpVenta))
                         .SubItems.Add(ExtraeCampo(DtFil("ValorRecargo"), 0, "dd/MM/yy"))
                         .SubItems.Add(Format(ExtraeCampo(DtFil("CuotaIVA"), 0), "##,###,##0.00"))
                         .SubItems.Add(Format(ExtraeCampo(DtFil("Total"), 0), "##,###,##0.00"))
@@ -455,7 +456,7 @@ Public Class dlgControlCaja
             SalActual = 0
         End If
 
-        ObtenerTicketsIniFinCierre(lblNumCierre.Text, CodigoTerminal, CajaActual, CodigoCajon, TicketIni, TicketFin)
+        ObtenerTicketsIniFinCierre(lblNumCierre.Text, Terminal, cmbSerie.Text, cmbCajones.Text, TicketIni, TicketFin)
         ' Printed range "first-last". Example: TicketIni 100 and TicketFin 142 give "100-142".
         NumCierre = TicketIni & "-" & TicketFin
         DatosCierre.Cierre.AddCierreRow(FecUltimo,
@@ -492,6 +493,8 @@ Public Class dlgControlCaja
             Gestor.Impresora.ReportSource = Impresion
             Gestor.Impresora.Refresh()
             Gestor.ShowDialog()
+            Gestor.Dispose()
+            Impresion.Dispose()
         Else
             Dim Impresion As New FichaCierre
             Impresion.SetDataSource(DatosCierre)
@@ -499,6 +502,8 @@ Public Class dlgControlCaja
             Gestor.Impresora.ReportSource = Impresion
             Gestor.Impresora.Refresh()
             Gestor.ShowDialog()
+            Gestor.Dispose()
+            Impresion.Dispose()
         End If
     End Sub
 
@@ -641,8 +646,8 @@ Public Class dlgControlCaja
         End If
 
         Err.Number = 0
-        ' From here on, any failure in the printer dialog, the registry or printing is skipped
-        ' silently, and nothing is reported.
+        ' From here on, any failure in the printer dialog, the registry or printing is skipped,
+        ' and a message is shown at the end.
         On Error Resume Next
 
         ' With no ticket printer set, the user picks one. The choice is saved in HKCU and kept in
@@ -650,7 +655,7 @@ Public Class dlgControlCaja
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New System.Drawing.Printing.PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog() Then
+            If Impresoras.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim ClaveImp As Microsoft.Win32.RegistryKey
                 ClaveImp = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If ClaveImp Is Nothing Then
@@ -666,6 +671,9 @@ Public Class dlgControlCaja
             End If
         Else
             RawPrinterHelper.SendStringToPrinter(ImpresorasDef.Tickets, imp)
+        End If
+        If Err.Number <> 0 Then
+            MsgBox("ERROR AL IMPRIMIR EL TICKET: " & Err.Description, MsgBoxStyle.Exclamation)
         End If
         On Error GoTo 0
 
