@@ -69,10 +69,10 @@ Public Class dlgCopiasSeguridad
                 Barra.Value = Pos
 
                 Application.DoEvents()
-                Me.lblUltima.Text = " Fecha: " & Format(Now, "dd/MM/yy") & "  Hora: " & Format(Now, "hh:mm:ss") & "  Resultado de la Copia: Correcta"
+                Me.lblUltima.Text = " Fecha: " & Format(Now, "dd/MM/yy") & "  Hora: " & Format(Now, "HH:mm:ss") & "  Resultado de la Copia: Correcta"
                 MsgBox("Copia de Seguridad realizada correctamente", MsgBoxStyle.Information)
             Catch ex As Exception
-                Me.lblUltima.Text = " Fecha: " & Format(Now, "dd/MM/yy") & "  Hora: " & Format(Now, "hh:mm:ss") & "  Resultado de la Copia: Fallada"
+                Me.lblUltima.Text = " Fecha: " & Format(Now, "dd/MM/yy") & "  Hora: " & Format(Now, "HH:mm:ss") & "  Resultado de la Copia: Fallada"
                 MsgBox("La Copia de Seguridad ha Fallado." & Chr(13) & Chr(10) & "Error: " & ex.Message, MsgBoxStyle.Critical)
             Finally
                 Conexion.Close()
@@ -131,6 +131,7 @@ Public Class dlgCopiasSeguridad
         If oReg IsNot Nothing Then
             Me.txtRuta.Text = CStr(oReg.GetValue("Ruta", ""))
             Me.lblUltima.Text = CStr(oReg.GetValue("UltimaCopia", ""))
+            oReg.Close()
         End If
 
     End Sub
