@@ -8,7 +8,7 @@ Public Class dlgCredito
     ''' Orden is pasted straight into ORDER BY, so it must only ever hold the fixed column
     ''' expressions assigned in lstPendientes_ColumnClick.
     ''' </summary>
-    Dim Orden As String = "CabTicket.NTicket"
+    Dim Orden As String = "CabTicket.Nticket"
     Public Vendedor As String
 
     Private Sub txtNCliente_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNCliente.TextChanged
@@ -113,15 +113,18 @@ Public Class dlgCredito
         End If
         If lstPendientes.SelectedItems.Count > 0 Then
             ' For tickets starting with T or R, tickets whose NTicketOriginal points back to this
-            ' one are highlighted. Each result row repaints every item, so only the last row's
-            ' match stays orange.
+            ' one are highlighted. Every item is cleared first, and each result row then marks
+            ' its match orange.
             If Mid(lstPendientes.SelectedItems(0).Text, 1, 1) = "T" Or Mid(lstPendientes.SelectedItems(0).Text, 1, 1) = "R" Then
                 Call ConsultaSQL("SELECT * FROM CabTicket WHERE NTicketOriginal='" & Replace(lstPendientes.SelectedItems(0).Text, "'", "''") & "'", Pedidos)
+                For Ticket = 0 To lstPendientes.Items.Count - 1
+                    lstPendientes.Items(Ticket).BackColor = Color.White
+                Next
                 For Each dRow As DataRow In Pedidos.Tables(0).Rows
                     For Ticket = 0 To lstPendientes.Items.Count - 1
                         If lstPendientes.Items(Ticket).Text = ExtraeCampo(dRow("NTicket"), "", "dd/MM/yy") Then
                             lstPendientes.Items(Ticket).BackColor = Color.Orange
-                        Else
+                        ElseIf lstPendientes.Items(Ticket).BackColor <> Color.Orange Then
                             lstPendientes.Items(Ticket).BackColor = Color.White
                         End If
                     Next
@@ -707,7 +710,7 @@ Public Class dlgCredito
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 ReginkeyCache = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If (ReginkeyCache Is Nothing) Then
                     ReginkeyCache = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
@@ -787,7 +790,7 @@ Public Class dlgCredito
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 ReginkeyCache = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If (ReginkeyCache Is Nothing) Then
                     ReginkeyCache = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
