@@ -44,9 +44,11 @@ Public Class dlgDiseños
                 EjecutaSQL("INSERT INTO Diseños(Codigo,Diseño) VALUES('" & NuevoElemento.lblCodigo.Text & "','" & Trim(NuevoElemento.txtDiseño.Text).Replace("'", "''") & "')")
                 lstDiseños.Items.Add(NuevoElemento.lblCodigo.Text)
                 lstDiseños.Items(lstDiseños.Items.Count - 1).SubItems.Add(NuevoElemento.txtDiseño.Text)
+                GeneraTabla()
                 lstDiseños.Sort()
             End If
         End If
+        NuevoElemento.Dispose()
     End Sub
 
     Private Sub txtFamilia_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -106,6 +108,7 @@ Public Class dlgDiseños
                 lstDiseños.Sort()
             End If
         End If
+        NuevoElemento.Dispose()
     End Sub
 
     Private Sub GeneraTabla()
