@@ -77,8 +77,8 @@ Public Class dlgElegirPorcentaje
             End If
             
         Else
+            lbVenta.Text = Format(Efectivo, "0.00")
             If VerCierre = False Then
-                lbVenta.Text = Format(Efectivo, "0.00")
                 ' Pago = 1 limits this branch to the Efectivo payments.
                 ConsultaSQL("SELECT SUM(Articulos.Coste) AS Coste, SUM(Movimientos.Saldo) AS Saldo FROM CabTicket INNER JOIN Tickets ON CabTicket.NTicket = Tickets.NTicket INNER JOIN Movimientos ON CabTicket.NTicket = Movimientos.Ticket LEFT OUTER JOIN Articulos ON Tickets.CodArticulo = Articulos.CodArticulo WHERE (CabTicket.Fecha_Hora > (SELECT TOP 1 Fecha FROM Movimientos WHERE Operacion = '3' and CodTerminal='" & CodigoTerminal & "' AND isnull(Caja,'T')='" & CajaActual & "' ORDER BY Fila DESC)) AND (Movimientos.Pago = 1)", Da, 20)
             Else
