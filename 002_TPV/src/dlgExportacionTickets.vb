@@ -42,6 +42,8 @@ Public Class dlgExportacionTickets
             Exit Sub
         End If
         writer = System.IO.File.CreateText(SaveFileDialog1.FileName)
+        Try
+        btnAceptar.Enabled = False
         ' With no rows the file holds only the header line.
         Barra.Maximum = Datos.Tables(0).Rows.Count
         Barra.Minimum = 0
@@ -81,7 +83,10 @@ Public Class dlgExportacionTickets
             Application.DoEvents()
         Next
         writer.Flush()
-        writer.Close()
+        Finally
+            writer.Close()
+            btnAceptar.Enabled = True
+        End Try
         Me.Close()
 
     End Sub
