@@ -140,6 +140,8 @@ Public Class dlgExportacionVentas
 
         ' File.CreateText overwrites an existing file and writes UTF-8.
         fichero = System.IO.File.CreateText(SaveFileDialog1.FileName)
+        Try
+        btnAceptar.Enabled = False
 
         ' 24 columns. The WriteLine in the loop must keep this count and order: 16 descriptive
         ' fields, then received, sales, stock, ordered and pending figures.
@@ -152,14 +154,14 @@ Public Class dlgExportacionVentas
 
         For Each reg In dsListado.Tables(0).Rows
             ' Ordered units and amount for this article, size and colour. The season filter
-            ' applies to the order's season, and the INNER JOIN leaves out orders with no matching
-            ' season. The upper date is one day past dtFinal so entries later in the final day
+            ' applies to the order's season; with no filter, orders with no matching season count
+            ' too. The upper date is one day past dtFinal so entries later in the final day
             ' still fall inside BETWEEN. For example, 01/03/2024 to 31/03/2024 queries up to
             ' 01/04/2024. The literals are day first, so the server must read them that way. All
             ' three grouping columns are fixed, so the result has zero or one row.
             ModuloComun.ConsultaSQL("SELECT SUM(Cantidad) AS Cantidad, SUM(Importe) AS Importe FROM PedidosLineas" & _
                                     " INNER JOIN Pedidos ON Pedidos.CodPedido = PedidosLineas.CodPedido" & _
-                                    " INNER JOIN Temporadas ON Pedidos.NTemporada = Temporadas.Codigo" & _
+                                    " LEFT OUTER JOIN Temporadas ON Pedidos.NTemporada = Temporadas.Codigo" & _
                                     " WHERE Pedidos.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yyyy") & "' AND '" & Format(dtFinal.Value.AddDays(+1), "dd/MM/yyyy") & _
                                     "' AND CodArticulo='" & TextoSQL(reg("CodArticulo")) & "' AND Talla='" & TextoSQL(reg("Talla")) & "' AND Color='" & TextoSQL(reg("Color")) & "' " & TemporadasAyuda & _
                                     " GROUP BY CodArticulo, Talla, Color ", dsAlbaranes, 20)
@@ -177,7 +179,7 @@ Public Class dlgExportacionVentas
             ' next call.
             ModuloComun.ConsultaSQL("SELECT SUM(Cantidad) AS Cantidad, SUM(Importe) AS Importe FROM AlbaranesLineas" & _
                                     " INNER JOIN Albaranes ON Albaranes.CodAlbaran = AlbaranesLineas.CodAlbaran" & _
-                                    " INNER JOIN Temporadas ON Albaranes.NTemporada = Temporadas.Codigo" & _
+                                    " LEFT OUTER JOIN Temporadas ON Albaranes.NTemporada = Temporadas.Codigo" & _
                                     " WHERE Albaranes.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yyyy") & "' AND '" & Format(dtFinal.Value.AddDays(+1), "dd/MM/yyyy") & _
                                     "' AND CodArticulo='" & TextoSQL(reg("CodArticulo")) & "' AND Talla='" & TextoSQL(reg("Talla")) & "' AND Color='" & TextoSQL(reg("Color")) & "' " & TemporadasAyuda & _
                                     " GROUP BY CodArticulo, Talla, Color ", dsAlbaranes, 20)
@@ -269,7 +271,10 @@ Public Class dlgExportacionVentas
 
 
         fichero.Flush()
+        Finally
         fichero.Close()
+        btnAceptar.Enabled = True
+        End Try
 
         ' The dialog closes only after a file has been written. Cancelling the save dialog leaves
         ' it open.
