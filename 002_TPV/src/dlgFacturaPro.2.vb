@@ -102,7 +102,7 @@ Partial Public Class dlgFacturaPro
                 Me.Numero = txtCodigo.Text
             Next
         Else
-            Me.cmbSerie.Text = Me.cmbSerie.FindStringExact(Me.cmbSerie.Tag)
+            Me.cmbSerie.SelectedIndex = Me.cmbSerie.FindStringExact(Me.cmbSerie.Tag)
             Me.txtCodigo.Text = Me.txtCodigo.Tag
         End If
     End Sub
