@@ -230,7 +230,7 @@ Partial Public Class dlgFacturaPro
                             If btn.Enabled And btn.Visible Then Nuevo()
                         End If
                     Case Keys.F3
-                        btn = btnCancelar
+                        btn = btnMod
                         If Not btn Is Nothing Then
                             If btn.Enabled And btn.Visible Then Modificar()
                         End If
@@ -261,7 +261,9 @@ Partial Public Class dlgFacturaPro
                         End If
                     Case Keys.F6
                         btn = btnImprimir
-
+                        If Not btn Is Nothing Then
+                            If btn.Enabled And btn.Visible Then Imprimir()
+                        End If
                     Case Keys.Enter
                         ' Enter is left alone in the observations box. Everywhere else it is
                         ' passed to SendEnter.
