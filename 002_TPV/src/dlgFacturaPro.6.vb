@@ -6,6 +6,7 @@ Partial Public Class dlgFacturaPro
         Dim Item As ListViewItem, PrecioFinal As Double
 
         Dim BaseImponible As Double
+        Dim Inicio As Integer
 
 
         ' Without VAT types there is nothing to fall back on for lines that have none.
@@ -28,6 +29,7 @@ Partial Public Class dlgFacturaPro
         If f.Tabla.SelectedItems.Count > 0 And f.Añadido Then
             Dim DS As New DataSet, Fila As DataRow
             For i = 0 To f.Tabla.SelectedItems.Count - 1
+                Inicio = Tabla.Items.Count
                 ' Each delivery note gets a header row, then its lines, then a closing blank row.
                 ' All three carry the key (series followed by code, with no separator) in the same
                 ' column.
@@ -76,9 +78,16 @@ Partial Public Class dlgFacturaPro
                         Item.SubItems.Add("")
                         Item.SubItems.Add(IIf(ExtraeCampo(Fila.Item("TipoIva"), "", "dd/MM/yy") <> "", ExtraeCampo(Fila.Item("TipoIva"), "", "dd/MM/yy"), cmbTipoIVA.Items(0)))
                         LeerValorIVA()
-                        ' A negative ValorIVA leaves the handler here, so NumerarTabla and
-                        ' Calcular are not reached for the rows already added.
-                        If ValorIVA < 0 Then Exit Sub
+                        ' A negative ValorIVA leaves the handler here, after taking out the rows of
+                        ' the current delivery note and recalculating the notes already added.
+                        If ValorIVA < 0 Then
+                            Do While Tabla.Items.Count > Inicio
+                                Tabla.Items.RemoveAt(Inicio)
+                            Loop
+                            NumerarTabla()
+                            Calcular()
+                            Exit Sub
+                        End If
                         Cantidad = ExtraeCampo(Fila.Item("Cantidad"), 0, "dd/MM/yy")
                         Precio = ExtraeCampo(Fila.Item("Precio"), 0, "dd/MM/yy")
                         Descuento = ExtraeCampo(Fila.Item("Descuento"), 0, "dd/MM/yy")
