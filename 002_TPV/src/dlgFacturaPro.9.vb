@@ -144,6 +144,11 @@ Partial Public Class dlgFacturaPro
             ' and container lists. Those lists must be filled before the FindStringExact calls
             ' below can match.
             lblCodArticulo.Text = Tabla.SelectedItems.Item(0).SubItems(12).Text
+            lblCdArticulo.Text = Tabla.SelectedItems.Item(0).SubItems(3).Text
+            cmbTipoIVA.SelectedIndex = cmbTipoIVA.FindStringExact(Tabla.SelectedItems.Item(0).SubItems(9).Text)
+            If cmbTipoIVA.SelectedIndex < 0 And cmbTipoIVA.Items.Count > 0 Then
+                cmbTipoIVA.SelectedIndex = 0
+            End If
             ' Column 4 holds the size group, and a three-character group marks the line as using
             ' sizes.
             GrupoTallas = Tabla.SelectedItems.Item(0).SubItems(4).Text
