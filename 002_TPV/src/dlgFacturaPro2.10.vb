@@ -320,7 +320,6 @@ Partial Public Class dlgFacturaPro2
             If Tabla.SelectedItems.Count > 0 Then
                 txtCodArticulo.Text = Tabla.SelectedItems(0).SubItems(1).Text   'CodArticulo 
                 txtCantidad.Text = Tabla.SelectedItems(0).SubItems(2).Text      ' Cantidad
-                lblCdArticulo.Text = Tabla.SelectedItems(0).SubItems(3).Text    'Descripcion
                 txtPrecio.Text = Tabla.SelectedItems(0).SubItems(6).Text        'Precio
                 txtDto1.Text = Tabla.SelectedItems(0).SubItems(7).Text          'Dto
                 txtDto2.Text = Tabla.SelectedItems(0).SubItems(8).Text          'Dto
@@ -333,6 +332,7 @@ Partial Public Class dlgFacturaPro2
                 ' flags, PVP and margin, so everything from here on restores the line's own values
                 ' after the reload.
                 lblCodArticulo.Text = Tabla.SelectedItems(0).SubItems(11).Text    'CodArticulo oculto
+                lblCdArticulo.Text = Tabla.SelectedItems(0).SubItems(3).Text    'Descripcion
                 GrupoTallas = Tabla.SelectedItems(0).SubItems(4).Text
                 ' A three-character size group marks the line as sized. UsarTallas is not cleared
                 ' otherwise, so it keeps whatever the reload set.
