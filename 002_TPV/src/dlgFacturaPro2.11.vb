@@ -132,8 +132,8 @@ Partial Public Class dlgFacturaPro2
         ConsultaSQL("SELECT Tipo, Dias, DPago FROM FormasPago WHERE CPago = '" & Replace(lblFPago.Text, "'", "''") & "' ", DS)
 
         ' With index 0 the single instalment is built even when no payment term matches.
-        ' Otherwise, with no match, the grid stays empty and lblTotalVencim keeps its previous
-        ' value because TotalVencimientos is not reached.
+        ' Otherwise, with no match, the grid stays empty and lblTotalVencim is recalculated from
+        ' the empty grid.
         If (DS.Tables(0).Rows.Count) > 0 Or (cmbFPago.SelectedIndex = 0) Then
             ' When several rows match, the values of the last one are used.
             For Each fila In DS.Tables(0).Rows
@@ -245,10 +245,9 @@ Partial Public Class dlgFacturaPro2
                             If Mid(dias, X, 1) = "," Or Len(dias) = X Then
                                 If Len(dias) = X Then dividir = dividir & CInt(Mid(dias, X, 1))
                                 rf = fecha.AddDays(dividir)
-                                ' This compares the invoice date's day, not the offset date's day,
-                                ' to decide whether the payment day falls in the offset's month or
-                                ' the next one.
-                                If fecha.Day <= DPago Then
+                                ' This compares the offset date's day to decide whether the payment
+                                ' day falls in the offset's month or the next one.
+                                If rf.Day <= DPago Then
                                     Do While DateTime.DaysInMonth(rf.Year, rf.Month) < DPago
                                         rf = rf.AddMonths(1)
                                     Loop
@@ -279,6 +278,8 @@ Partial Public Class dlgFacturaPro2
                         Next
                 End Select
             End If
+            TotalVencimientos()
+        Else
             TotalVencimientos()
         End If
     End Sub
@@ -392,8 +393,8 @@ Partial Public Class dlgFacturaPro2
         ImpreNeto = TextoNumerico(txtPVP.Text, "0", -1) / (1 + ValorIVA / 100)
         ConDes = TextoNumerico(txtPrecio.Text, "0", -1) * (1 - (CDbl(TextoNumerico(txtDto1.Text, "0", -1)) + CDbl(TextoNumerico(txtDto2.Text, "0", -1))) / 100)
 
-        ' A zero cost price would divide by zero, so the margin is shown as 0.
-        If TextoNumerico(txtPrecio.Text, "0", -1) = 0 Then
+        ' A zero discounted cost would divide by zero, so the margin is shown as 0.
+        If ConDes = 0 Then
             txtBeneficio.Text = "0"
         Else
             ' This is the inverse of the PVP formula: a PVP of 12.342 with 21% IVA and a
