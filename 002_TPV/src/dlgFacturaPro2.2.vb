@@ -267,7 +267,7 @@ Partial Public Class dlgFacturaPro2
                 Numero = txtCodigo.Text
             Next
         Else
-            cmbSerie.Text = cmbSerie.FindStringExact(cmbSerie.Tag)
+            cmbSerie.SelectedIndex = cmbSerie.FindStringExact(cmbSerie.Tag)
             txtCodigo.Text = txtCodigo.Tag
         End If
 
