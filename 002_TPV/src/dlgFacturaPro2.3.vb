@@ -64,7 +64,7 @@ Partial Public Class dlgFacturaPro2
         ' Commits any cell still being edited, so the checks below read the value the user last
         ' typed.
         dgVencimientos2.EndEdit()
-        If dgVencimientos2.Rows.Count < 0 Then
+        If dgVencimientos2.Rows.Count <= 0 Then
             MsgBox("No existen vencimientos, no se puede guardar la factura", MsgBoxStyle.Information)
             SetFocus2(cmbTipoIVA)
             Exit Sub
@@ -349,7 +349,7 @@ Partial Public Class dlgFacturaPro2
                 Try
                     ' The rollback names the transaction that was started with this same name.
                     t.Rollback("Transaccion")
-                Catch myex As SqlClient.SqlException
+                Catch myex As Exception
                     ' Once a transaction has been committed or rolled back, its Connection is
                     ' Nothing. A rollback error is shown only while the connection is still
                     ' attached.
@@ -433,9 +433,16 @@ Partial Public Class dlgFacturaPro2
                                 R = data5.Tables(0).Rows.Find(P)
                             End If
 
-                            ' On update every line is checked against data5, with no skip for
-                            ' repeated article codes.
-                            If R Is Nothing And Len(lblProveedor.Text) > 0 Then
+                            ' On update only the first line carrying a given article code is
+                            ' checked against data5, so the link is not written twice in one save.
+                            Dim esta As Boolean = True
+                            For j = 0 To i - 1
+                                If Tabla.Items.Item(j).SubItems(11).Text = Tabla.Items.Item(i).SubItems(11).Text Then
+                                    esta = False
+                                    Exit For
+                                End If
+                            Next
+                            If esta And R Is Nothing And Len(lblProveedor.Text) > 0 Then
                                 'No esta en la tabla, insertamos el codigo de articulo y el proveedor
                                 'automáticamente un nuevo registro en la tabla de proveedores x articulo
                                 sql = "INSERT INTO ProveedoresArt (CodArticulo, NProveedor) VALUES ('" _
@@ -447,7 +454,7 @@ Partial Public Class dlgFacturaPro2
 
                             End If
 
-                            sql = "INSERT INTO DetalleFacturasPro (Serie,Codigo,Indice,CodigoBarras,Cantidad,Concepto,PrecioUNI,Descuento1,Descuento2,Total,CodArticulo,GrupoTallas,Talla,CodAlmacen,SerieAlbaran,CodAlbaran,CodEnvase,UsarPrecios,IndicePrecios,CodPrecio,Beneficio,PVP) VALUES ('" _
+                            sql = "INSERT INTO DetalleFacturasPro (Serie,Codigo,Indice,CodigoBarras,Cantidad,Concepto,PrecioUNI,Descuento1,Descuento2,TipoIVA,TipoRecargo,Total,CodArticulo,GrupoTallas,Talla,CodAlmacen,SerieAlbaran,CodAlbaran,CodEnvase,UsarPrecios,IndicePrecios,CodPrecio,Beneficio,PVP) VALUES ('" _
                                   & Comillas(cmbSerie.Text) & "','" _
                                   & Comillas(txtCodigo.Text) & "','" _
                                   & i + 1 & "','" _
@@ -457,6 +464,8 @@ Partial Public Class dlgFacturaPro2
                                   & Str(CDbl(TextoNumerico(Tabla.Items.Item(i).SubItems(6).Text, "0", -1))) & "','" _
                                   & Str(CDbl(TextoNumerico(Tabla.Items.Item(i).SubItems(7).Text, "0", -1))) & "','" _
                                   & Str(CDbl(TextoNumerico(Tabla.Items.Item(i).SubItems(8).Text, "0", -1))) & "','" _
+                                  & Str(ValorIVA) & "','" _
+                                  & Str(ValorRecargo) & "','" _
                                   & Str(CDbl(TextoNumerico(Tabla.Items.Item(i).SubItems(9).Text, "0", -1))) & "','" _
                                   & Comillas(Tabla.Items.Item(i).SubItems(11).Text) & "','" _
                                   & Comillas(Tabla.Items.Item(i).SubItems(4).Text) & "','" _
@@ -473,7 +482,7 @@ Partial Public Class dlgFacturaPro2
 
                             cmd.CommandText = sql
                             cmd.ExecuteNonQuery()
-                            If Mid(Tabla.Items.Item(i).SubItems(3).Text, 1, 8) = "ALBARAN:" And Len(Tabla.Items.Item(i).SubItems(13).Text) = 7 Then
+                            If Mid(Tabla.Items.Item(i).SubItems(3).Text, 1, 8) = "ALBARAN:" And Len(Tabla.Items.Item(i).SubItems(13).Text) = 8 Then
                                 sql = "UPDATE Albaranes SET SerieFactura='" & Comillas(cmbSerie.Text) & "', Factura='" & Comillas(txtCodigo.Text) & "' " _
                                       & "WHERE Serie='" & Comillas(Mid(Tabla.Items.Item(i).SubItems(13).Text, 1, 1)) & "' AND " _
                                       & "CodAlbaran='" & Comillas(Mid(Tabla.Items.Item(i).SubItems(13).Text, 2)) & "'"
@@ -559,7 +568,7 @@ Partial Public Class dlgFacturaPro2
                 Catch ex As Exception
                     Try
                         t.Rollback("Transaccion")
-                    Catch myex As SqlClient.SqlException
+                    Catch myex As Exception
                         If Not (t.Connection Is Nothing) Then
                             MsgBox("Hubo el siguiente error deshaciendo los cambios: " & myex.Message, MsgBoxStyle.Critical)
                         End If
