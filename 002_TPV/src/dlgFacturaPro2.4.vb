@@ -115,7 +115,7 @@ Partial Public Class dlgFacturaPro2
 
                                         ' The sale VAT is rounded to the purchase decimals, not
                                         ' the sale decimals.
-                                        iva = Math.Round(ExtraeCampo(drwTmp("TipoIvaVenta"), "", "dd/MM/yy"), decimalescompra)
+                                        iva = Math.Round(ExtraeCampo(drwTmp("TipoIvaVenta"), 0, "dd/MM/yy"), decimalescompra)
                                         precioActual = ExtraeCampo(drwTmp("PrecioActual"), 0, "dd/MM/yy")
                                         PVPEnvase = Math.Round(CDbl(TextoNumerico(item.SubItems(19).Text, "0", -1)), decimalesventa)
                                         ' The sale base takes off both sale VAT and the sale
