@@ -32,8 +32,9 @@ Partial Public Class dlgFacturaPro2
                     cmbFPago.SelectedIndex = IIf(ExtraeCampo(dr_Proveedores.Item("FPago"), "0", "dd/MM/yy") = "0", 0, 1)
                     lblFPago.Text = ExtraeCampo(dr_Proveedores.Item("CPago"), "", "dd/MM/yy")
                 Next
-                ' The payment description is refreshed only when the supplier has a payment code,
-                ' so it can keep a value left by an earlier supplier.
+                ' The payment description is cleared first and filled only when the supplier has a
+                ' payment code.
+                lblDescripcion.Text = ""
                 If lblFPago.Text <> "" Then
                     ds_FPago = New DataSet
                     ConsultaSQL("SELECT Descripcion FROM FormasPago WHERE CPago='" & Replace(lblFPago.Text, "'", "''") & "' ORDER BY Descripcion", ds_FPago)
@@ -56,7 +57,7 @@ Partial Public Class dlgFacturaPro2
 
         FormatoTextBox(sender, 6)
         'Calculamos el texto
-        ImpIVA = TextoNumerico(txtImporte.Text, "0", -1) * (ValorIVA / 100)
+        ImpIVA = TextoNumerico(txtImporte.Text, "0", -1) * (IIf(ValorIVA < 0, 0, ValorIVA) / 100)
         ImpRecargo = TextoNumerico(txtImporte.Text, "0", -1) * (ValorRecargo / 100)
         lblIVA.Text = Format(ImpIVA, "0.00")
         lblRecargo.Text = Format(ImpRecargo, "0.00")
@@ -200,7 +201,7 @@ Partial Public Class dlgFacturaPro2
         ' This must run before the taxes are computed so they use the combo's current VAT type.
         LeerValorIVA()
 
-        Impuesto1 = Total * (ValorIVA / 100) 'Calculo del IVA
+        Impuesto1 = Total * (IIf(ValorIVA < 0, 0, ValorIVA) / 100) 'Calculo del IVA
         Impuesto2 = Total * (ValorRecargo / 100)       'Calculo el recargo
 
         aux = Total + Impuesto1 + Impuesto2
