@@ -153,8 +153,8 @@ Partial Public Class dlgFacturaPro2
             ' The two discounts are added, not compounded. Example: price 80 with 10 and 10 gives
             ' 80 * 0.80 = 64, so the margin is (100 / 64 - 1) * 100 = 56.25.
             PrecioCoste = TextoNumerico(txtPrecio.Text, "0", -1) * (1 - (TextoNumerico(txtDto1.Text, "0", -1) + TextoNumerico(txtDto2.Text, "0", -1)) / 100)
-            ' A zero or empty price shows a margin of "0" instead of dividing by zero.
-            If TextoNumerico(txtPrecio.Text, "0", -1) <> 0 Then txtBeneficio.Text = Math.Round((((PrecioTotal / PrecioCoste) - 1) * 100), 3) Else txtBeneficio.Text = "0"
+            ' A zero cost shows a margin of "0" instead of dividing by zero.
+            If PrecioCoste <> 0 Then txtBeneficio.Text = Math.Round((((PrecioTotal / PrecioCoste) - 1) * 100), 3) Else txtBeneficio.Text = "0"
             BloqCalc = False
             CalcularConcepto()
         End If
@@ -172,7 +172,7 @@ Partial Public Class dlgFacturaPro2
             BloqCalc = True
             PrecioTotal = TextoNumerico(txtPVP.Text, "0", -1) / (1 + ValorIVA / 100)
             PrecioCoste = TextoNumerico(txtPrecio.Text, "0", -1) * (1 - (TextoNumerico(txtDto1.Text, "0", -1) + TextoNumerico(txtDto2.Text, "0", -1)) / 100)
-            If TextoNumerico(txtPrecio.Text, "0", -1) <> 0 Then txtBeneficio.Text = Math.Round((((PrecioTotal / PrecioCoste) - 1) * 100), 3) Else txtBeneficio.Text = "0"
+            If PrecioCoste <> 0 Then txtBeneficio.Text = Math.Round((((PrecioTotal / PrecioCoste) - 1) * 100), 3) Else txtBeneficio.Text = "0"
             BloqCalc = False
             CalcularConcepto()
         End If
@@ -186,7 +186,7 @@ Partial Public Class dlgFacturaPro2
             BloqCalc = True
             PrecioTotal = TextoNumerico(txtPVP.Text, "0", -1) / (1 + ValorIVA / 100)
             PrecioCoste = TextoNumerico(txtPrecio.Text, "0", -1) * (1 - (TextoNumerico(txtDto1.Text, "0", -1) + TextoNumerico(txtDto2.Text, "0", -1)) / 100)
-            If TextoNumerico(txtPrecio.Text, "0", -1) <> 0 Then txtBeneficio.Text = Math.Round((((PrecioTotal / PrecioCoste) - 1) * 100), 3) Else txtBeneficio.Text = "0"
+            If PrecioCoste <> 0 Then txtBeneficio.Text = Math.Round((((PrecioTotal / PrecioCoste) - 1) * 100), 3) Else txtBeneficio.Text = "0"
             BloqCalc = False
             CalcularConcepto()
         End If
