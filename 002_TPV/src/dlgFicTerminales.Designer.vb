@@ -127,7 +127,7 @@ Partial Class dlgFicTerminales
         'txtRuta
         '
         Me.txtRuta.Location = New System.Drawing.Point(117, 18)
-        Me.txtRuta.MaxLength = 20
+        Me.txtRuta.MaxLength = 32767
         Me.txtRuta.Name = "txtRuta"
         Me.txtRuta.Size = New System.Drawing.Size(504, 20)
         Me.txtRuta.TabIndex = 109
