@@ -17,9 +17,12 @@ Public Class dlgFicTerminales
 
         If AbrirArchivo.ShowDialog = DialogResult.OK Then
             If AbrirArchivo.FileName <> "" Then
-                Dim fs As System.IO.FileStream = New System.IO.FileStream(AbrirArchivo.FileName, System.IO.FileMode.Open)
-                Dim reader As System.IO.StreamReader = New System.IO.StreamReader(fs)
+                Dim fs As System.IO.FileStream = Nothing
+                Dim reader As System.IO.StreamReader = Nothing
                 Try
+                    fs = New System.IO.FileStream(AbrirArchivo.FileName, System.IO.FileMode.Open)
+                    reader = New System.IO.StreamReader(fs)
+                    ArchivoCorrecto = False
 
                     While reader.Peek > -1
 
@@ -35,6 +38,7 @@ Public Class dlgFicTerminales
                                 lblDetalle.Text += "Almacen de Destino: " & Replace(textoArchivo, "*#", "")
                                 PanelAlmacen.Visible = False
                                 PanelSeries.Visible = True
+                                ArchivoCorrecto = True
                                 Exit While
                             Case "*#VENTAS EN TERMINAL*#"
                                 lblDetalle.Text = "Tipo de Archivo: Ventas En Terminal" & vbCrLf
@@ -51,16 +55,16 @@ Public Class dlgFicTerminales
                                     cmbAlmacen.SelectedIndex = 0
                                 End If
 
+                                ArchivoCorrecto = True
                                 Exit While
                         End Select
                     End While
 
                     txtRuta.Text = AbrirArchivo.FileName
-                    ArchivoCorrecto = True
                 Catch ex As Exception
                     MsgBox("Sucedió un error abriendo el archivo de datos: " & ex.Message)
                 Finally
-                    reader.Close()
+                    If Not reader Is Nothing Then reader.Close()
                 End Try
             End If
 
@@ -80,8 +84,8 @@ Public Class dlgFicTerminales
             If MsgBox("Se va a actualizar el terminal con el archivo de datos indicado" & vbCrLf & _
                   "¿Desea continuar?", MsgBoxStyle.Information + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
 
-            Dim fs As New System.IO.FileStream(txtRuta.Text, System.IO.FileMode.Open)
-            Dim reader As New System.IO.StreamReader(fs)
+            Dim fs As System.IO.FileStream = Nothing
+            Dim reader As System.IO.StreamReader = Nothing
             Dim strDato As String
             Dim Linea As Integer
             Dim CodAlmacenOrigen As String
@@ -142,6 +146,8 @@ Public Class dlgFicTerminales
                 btnCancelar.Enabled = False
                 btnExaminar.Enabled = False
 
+                fs = New System.IO.FileStream(txtRuta.Text, System.IO.FileMode.Open)
+                reader = New System.IO.StreamReader(fs)
                 Dim ContLinea As Int64 = 0
                 While reader.Peek > -1
                     strDato = reader.ReadLine
@@ -373,6 +379,7 @@ Public Class dlgFicTerminales
 
                                     Next
                                     'actualizar el articulo si existe, y si no se inserta
+                                    If CodArt <> "" Then
                                     strSql = "delete from articulos where CodArticulo='" & CodArt & "'"
                                     CMD.CommandText = strSql
                                     CMD.ExecuteNonQuery()
@@ -428,6 +435,7 @@ Public Class dlgFicTerminales
                                                 FechaAlta & "')"
                                     CMD.CommandText = strSql
                                     CMD.ExecuteNonQuery()
+                                    End If
 
                                 Case "*#FAMILIAS*#"
                                     astr = strDato.Split(ChrW(172))
@@ -797,7 +805,7 @@ Public Class dlgFicTerminales
                                             If drStock Is Nothing And Not EncontradoArt Then
                                                 strSql = "INSERT INTO stock (CodArticulo,CodAlmacen,Cantidad,CantidadAnt,CantidadMin,GrupoTallas,Talla,CodEnvase) VALUES ('" _
                                                    & CodArticuloAlb & "','" _
-                                                   & CodAlmacenAlb & "','" _
+                                                   & AlmacenDefecto & "','" _
                                                    & Str(vreal) & "','" _
                                                    & Str(0) & "','" _
                                                    & Str(1) & "','" _
@@ -813,7 +821,7 @@ Public Class dlgFicTerminales
                                                 strSql = "UPDATE Stock SET " & _
                                                             "Cantidad=(Cantidad + " & Str(vreal) & ")" & _
                                                             " WHERE CodArticulo='" & CodArticuloAlb & _
-                                                            "' AND CodAlmacen='" & CodAlmacenAlb & _
+                                                            "' AND CodAlmacen='" & AlmacenDefecto & _
                                                             "' AND isnull(GrupoTallas,'')='" & GrupoTallasAlb & _
                                                             "' AND isnull(Talla,'')='" & TallaAlb & _
                                                             "' AND isnull(CodEnvase,'')='" & CodEnvaseAlb & "'"
@@ -1162,8 +1170,8 @@ Public Class dlgFicTerminales
                 MsgBox("Error en la lectura del archivo" & vbCrLf & "No se ha realizado ningun cambio" & vbCrLf & "Detalle del error: " & ex.Message)
             Finally
                 Conexion.Close()
-                reader.Close()
-                fs.Close()
+                If Not reader Is Nothing Then reader.Close()
+                If Not fs Is Nothing Then fs.Close()
                 btnExaminar.Enabled = True
                 btnCancelar.Enabled = True
                 btnAceptar.Enabled = True
