@@ -11,6 +11,11 @@ Public Class dlgFichador
 
         FormatoTextBox(sender, 55)
 
+        lblNUsuario.Text = ""
+        lblUsuario.Text = ""
+        lblAccion.Text = ""
+        lblAccion.Visible = False
+
         If txtTarjeta.Text = "" Then Return
 
         If Len(txtTarjeta.Text) >= 4 Then
