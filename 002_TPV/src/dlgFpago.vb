@@ -651,6 +651,7 @@ Public Class dlgFpago
     End Sub
 
     Private Sub Tabla_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tabla.DblClick
+        If Tabla.Rows <= 1 Then Exit Sub
         Validar = True
         Me.Close()
     End Sub
@@ -659,6 +660,7 @@ Public Class dlgFpago
         ' Enter on the grid accepts the row already loaded by the last selection, the same as
         ' Aceptar.
         If e.keyCode = Keys.Enter Then
+            If Tabla.Rows <= 1 Then Exit Sub
             Validar = True
             Me.Close()
         End If
