@@ -552,11 +552,14 @@ Public Class dlgGenerarWEB
                     ImagenBytes = CType(FilaDatos("Imagen"), Byte())
                     Dim Tamaño As Integer = Nothing
                     Tamaño = ImagenBytes.GetUpperBound(0)
-                    Dim ImagenStream As New MemoryStream(ImagenBytes)
-                    Dim ImagenFoto As Image = Image.FromStream(ImagenStream)
-                    Dim FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Articulos\" & ExtraeCampo(FilaDatos("CodArticulo"), "", "dd/MM/yy") & ".jpg", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-                    ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
-                    FS.Close()
+                    Using ImagenStream As New MemoryStream(ImagenBytes)
+                        Using ImagenFoto As Image = Image.FromStream(ImagenStream)
+                            Using FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Articulos\" & ExtraeCampo(FilaDatos("CodArticulo"), "", "dd/MM/yy") & ".jpg", IO.FileMode.Create, IO.FileAccess.Write)
+                                ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
+                                FS.Close()
+                            End Using
+                        End Using
+                    End Using
                     Lect = Lect + 1
                     Barra.Value = Lect
                     Application.DoEvents()
@@ -575,11 +578,14 @@ Public Class dlgGenerarWEB
                     ImagenBytes = CType(FilaDatos("Imagen"), Byte())
                     Dim Tamaño As Integer = Nothing
                     Tamaño = ImagenBytes.GetUpperBound(0)
-                    Dim ImagenStream As New MemoryStream(ImagenBytes)
-                    Dim ImagenFoto As Image = Image.FromStream(ImagenStream)
-                    Dim FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Familias\" & ExtraeCampo(FilaDatos("CodFamilia"), "", "dd/MM/yy") & ".jpg", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-                    ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
-                    FS.Close()
+                    Using ImagenStream As New MemoryStream(ImagenBytes)
+                        Using ImagenFoto As Image = Image.FromStream(ImagenStream)
+                            Using FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Familias\" & ExtraeCampo(FilaDatos("CodFamilia"), "", "dd/MM/yy") & ".jpg", IO.FileMode.Create, IO.FileAccess.Write)
+                                ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
+                                FS.Close()
+                            End Using
+                        End Using
+                    End Using
                     Lect = Lect + 1
                     Barra.Value = Lect
                     Application.DoEvents()
@@ -599,11 +605,14 @@ Public Class dlgGenerarWEB
                     ImagenBytes = CType(FilaDatos("Imagen"), Byte())
                     Dim Tamaño As Integer = Nothing
                     Tamaño = ImagenBytes.GetUpperBound(0)
-                    Dim ImagenStream As New MemoryStream(ImagenBytes)
-                    Dim ImagenFoto As Image = Image.FromStream(ImagenStream)
-                    Dim FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Marcas\" & ExtraeCampo(FilaDatos("CodMarca"), "", "dd/MM/yy") & ".jpg", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-                    ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
-                    FS.Close()
+                    Using ImagenStream As New MemoryStream(ImagenBytes)
+                        Using ImagenFoto As Image = Image.FromStream(ImagenStream)
+                            Using FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Marcas\" & ExtraeCampo(FilaDatos("CodMarca"), "", "dd/MM/yy") & ".jpg", IO.FileMode.Create, IO.FileAccess.Write)
+                                ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
+                                FS.Close()
+                            End Using
+                        End Using
+                    End Using
                     Lect = Lect + 1
                     Barra.Value = Lect
                     Application.DoEvents()
@@ -652,13 +661,14 @@ Public Class dlgGenerarWEB
     End Sub
 
     ''' <summary>
-    ''' The dialog result is not checked. After Cancel, the box receives whatever SelectedPath
-    ''' already held.
+    ''' The box only receives SelectedPath when the dialog is accepted. After Cancel, the typed
+    ''' path is kept.
     ''' </summary>
     Private Sub btnExaminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExaminar.Click
         If IO.Directory.Exists(txtRutaWeb.Text) Then fdRuta.SelectedPath = txtRutaWeb.Text
-        fdRuta.ShowDialog()
-        txtRutaWeb.Text = fdRuta.SelectedPath
+        If fdRuta.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtRutaWeb.Text = fdRuta.SelectedPath
+        End If
     End Sub
 
     Private Sub lstFPago_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstFPago.SelectedIndexChanged
