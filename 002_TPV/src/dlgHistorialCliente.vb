@@ -148,6 +148,7 @@ Public Class dlgHistorialCliente
             sWHERE2 = IIf(ckFechas.Checked = True, " AND (HistorialClientes.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value, "dd/MM/yy") & "') ", " ")
             '--- Filtra por Cliente
             sWHERE = " AND HistorialClientes.NCliente='" & EscapaSQL(txtNCliente.Text) & "' "
+            sWHERE3 = IIf(cmbTratamiento.SelectedIndex <= 0, " ", " AND Tratamientos.Descripcion='" & EscapaSQL(cmbTratamiento.Text) & "' ")
             '--- Historial
             Tabla.BeginUpdate()
             Tabla.Items.Clear()
@@ -465,11 +466,14 @@ Public Class dlgHistorialCliente
                     Dim pIDFoto As SqlClient.SqlParameter
                     Dim pFoto As SqlClient.SqlParameter
                     Dim oMemoryStream As IO.MemoryStream
+                    Dim tr As SqlClient.SqlTransaction = Nothing
 
                     Try
                         sConsulta = "DELETE FROM FotografiasClientes WHERE NCliente='" & EscapaSQL(txtNCliente.Text) & "' AND NFotografia='" & EscapaSQL(lstFotografias.SelectedItems(0).Text) & "'"
                         cmAddFoto = New SqlClient.SqlCommand(sConsulta, Comun.Conexion)
                         Comun.Conexion.Open()
+                        tr = Comun.Conexion.BeginTransaction()
+                        cmAddFoto.Transaction = tr
                         cmAddFoto.ExecuteNonQuery()
 
                         oMemoryStream = New IO.MemoryStream
@@ -488,11 +492,13 @@ Public Class dlgHistorialCliente
                         cmAddFoto.Parameters.Add(pIDFoto)
                         cmAddFoto.CommandText = sConsulta
                         cmAddFoto.ExecuteNonQuery()
+                        tr.Commit()
 
                         lstFotografias.SelectedItems(0).SubItems(1).Text = dlgAñadirFotoCliente.txtDescripcion.Text
                         lstFotografias.SelectedItems(0).SubItems(2).Text = Format(dlgAñadirFotoCliente.dpFecha.Value, "dd/MM/yyyy")
                         lstFotografias.SelectedItems(0).Tag = dlgAñadirFotoCliente.Imagen1
                     Catch ex As Exception
+                        If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
                         MsgBox("Error Guardando fotografias del cliente." & vbCrLf & ex.Message, MsgBoxStyle.Critical)
 
                     Finally
