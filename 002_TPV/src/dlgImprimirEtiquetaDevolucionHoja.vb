@@ -72,7 +72,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
 
         ' The start position must lie between 1 and Filas * Columnas, the sheet size loaded with
         ' the layout.
-        If txtEtiquetaInicio.Text = "" Or txtEtiquetaInicio.Text = 0 Or txtEtiquetaInicio.Text > Filas * Columnas Then
+        If txtEtiquetaInicio.Text = "" OrElse txtEtiquetaInicio.Text = 0 OrElse txtEtiquetaInicio.Text > Filas * Columnas Then
             MsgBox("Debe introducir el número de etiqueta válido a partir del cual se imprimirá", MsgBoxStyle.Exclamation)
             txtEtiquetaInicio.Focus()
             Exit Sub
@@ -105,6 +105,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         Documento.PrinterSettings.PrinterName = Impresora
 
         ' Buscamos la papelera
+        Papel = Nothing
         For Fila As Integer = 0 To Documento.PrinterSettings.PaperSizes.Count - 1
             ' The tray is matched by its paper name. When no name matches, the printer's default
             ' paper size is kept.
@@ -113,7 +114,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
                 Exit For
             End If
         Next
-        If Not Papel Is Nothing Then Documento.DefaultPageSettings.PaperSize = Papel
+        If Not Papel Is Nothing Then Documento.DefaultPageSettings.PaperSize = Papel Else Documento.DefaultPageSettings.PaperSize = Documento.PrinterSettings.DefaultPageSettings.PaperSize
 
         Documento.Print()
 
@@ -149,6 +150,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         If dlgConfigEtiq.Ok = True Then
             lbNEtiqueta.Text = dlgConfigEtiq.NEtiqueta
         End If
+        dlgConfigEtiq.Dispose()
     End Sub
 
     ''' <summary>
@@ -178,6 +180,10 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         End If
 
 
+    End Sub
+
+    Private Sub Documento_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Documento.BeginPrint
+        NHoja = 0
     End Sub
 
     Private Sub Documento_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles Documento.PrintPage
@@ -220,6 +226,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
                 End Try
 
                 Fuente = LeerFuente(ExtraeCampo(drwRegistro.Item("Fuente"), TextoFuente, "dd/MM/yy"))
+                If Fuente Is Nothing Then Fuente = Me.Font
 
 
                 ' The index into BufferEtiq2 counts every cell of the earlier sheets plus this
@@ -229,6 +236,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
                 ' default to hundredths of an inch when printing. Example: margin 5, field 2,
                 ' column 1, gap 3, label 60 give 70 * 3.94 = 275.8.
                 e.Graphics.DrawString(TextoCadena, Fuente, Brushes.Black, CSng((MargenX + PosX + PuntoX * SeparacionX + PuntoX * EtiquetaX) * APulgada), CSng((MargenY + PosY + PuntoY * EtiquetaY + PuntoY * SeparacionY) * APulgada), New StringFormat)
+                If Fuente IsNot Me.Font Then Fuente.Dispose()
             Next
             ' A new page is asked for only after the last cell of a full sheet, and never on the
             ' last sheet.
@@ -263,7 +271,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
             Exit Sub
         End If
 
-        If txtEtiquetaInicio.Text = "" Or txtEtiquetaInicio.Text = 0 Or txtEtiquetaInicio.Text > Filas * Columnas Then
+        If txtEtiquetaInicio.Text = "" OrElse txtEtiquetaInicio.Text = 0 OrElse txtEtiquetaInicio.Text > Filas * Columnas Then
             MsgBox("Debe introducir el número de etiqueta válido a partir del cual se imprimirá", MsgBoxStyle.Exclamation)
             txtEtiquetaInicio.Focus()
             Exit Sub
@@ -300,6 +308,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
             ' Mostramos la ventana de previsualización
             ppdImpresion.ShowDialog()
         Catch ex As System.Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
