@@ -150,7 +150,7 @@ Public Class dlgImprimirEtiquetasHoja
             Exit Sub
         ElseIf Not (Len(lbNEtiqueta.Text) = 6 And f.cmbFormatoEtiq.Items.Count = 1) Then
             If f.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-            lbNEtiqueta.Text = f.cmbFormatoEtiq.Text
+            lbNEtiqueta.Text = Split(f.cmbFormatoEtiq.Text, " - ")(0)
             ' This reloads the geometry that the start-position check below depends on.
             ActuDatosEtiq()
         End If
@@ -170,7 +170,7 @@ Public Class dlgImprimirEtiquetasHoja
         ' The start position must be between 1 and Filas * Columnas. These come from
         ' ActuDatosEtiq, so with no format loaded the product is 0 and every start value is
         ' rejected.
-        If txtEtiquetaInicio.Text = "" OrElse txtEtiquetaInicio.Text = 0 Or txtEtiquetaInicio.Text > (Filas * Columnas) Then
+        If txtEtiquetaInicio.Text = "" OrElse txtEtiquetaInicio.Text = 0 OrElse txtEtiquetaInicio.Text > (Filas * Columnas) Then
             MsgBox("Debe introducir el número de etiqueta válido a partir del cual se imprimirá", MsgBoxStyle.Exclamation)
             txtEtiquetaInicio.Focus()
             Exit Sub
@@ -207,15 +207,16 @@ Public Class dlgImprimirEtiquetasHoja
         Documento.PrinterSettings.PrinterName = Impresora
 
         ' Seleccionamos el tamaño de papel
+        Papel = Nothing
         For intCuenta = 0 To Documento.PrinterSettings.PaperSizes.Count - 1
             If Documento.PrinterSettings.PaperSizes(intCuenta).PaperName = TextoPapel Then
                 Papel = Documento.PrinterSettings.PaperSizes(intCuenta)
                 Exit For
             End If
         Next
-        ' Papel is not reset here. A size found on an earlier print stays in use when TextoPapel
+        ' Papel is reset before the search. The printer's default size is used when TextoPapel
         ' matches none of this printer's sizes.
-        If Not Papel Is Nothing Then Documento.DefaultPageSettings.PaperSize = Papel
+        If Not Papel Is Nothing Then Documento.DefaultPageSettings.PaperSize = Papel Else Documento.DefaultPageSettings.PaperSize = Documento.PrinterSettings.DefaultPageSettings.PaperSize
 
 
         Documento.Print()
@@ -397,6 +398,10 @@ Public Class dlgImprimirEtiquetasHoja
         End If
     End Sub
 
+    Private Sub Documento_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Documento.BeginPrint
+        NHoja = 0
+    End Sub
+
     Private Sub Documento_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles Documento.PrintPage
         Dim dsCampos As New DataSet      ' Aqui almacenaremos las filas que leamos de la consulta
         Dim drCampo As DataRow           ' Aqui almacenaremos los datos obtenidos de la consulta
@@ -459,6 +464,7 @@ Public Class dlgImprimirEtiquetasHoja
                 ' Imprime la etiqueta
                 '---------------------
                 e.Graphics.DrawString(Texto, Fuente, Brushes.Black, (MargenX + PosX + intColumna * SeparacionX + intColumna * EtiquetaX) * APulgada, (MargenY + PosY + intFila * EtiquetaY + intFila * SeparacionY) * APulgada, New StringFormat())
+                Fuente.Dispose()
             Next
 
             ' HasMorePages is rewritten on every position, so only the value from the last
@@ -481,10 +487,10 @@ Public Class dlgImprimirEtiquetasHoja
             Dim intPos As Integer
             intPos = InStr(Texto, ";")
             ' Font text has the form "name;size", and a non-numeric size falls back to 10. Text
-            ' without a semicolon makes this return Nothing.
+            ' without a semicolon makes this return a copy of the form's font.
             Fuente = New Font(Mid(Texto, 1, intPos - 1), IIf(IsNumeric(Mid(Texto, intPos + 1)), Mid(Texto, intPos + 1), "10"))
         Catch ex As Exception
-            Fuente = Nothing
+            Fuente = CType(Me.Font.Clone(), Font)
         End Try
         Return Fuente
     End Function
@@ -502,7 +508,7 @@ Public Class dlgImprimirEtiquetasHoja
 
         ' Filas and Columnas come from the last loaded format. If none has been loaded yet, every
         ' start value fails this check.
-        If txtEtiquetaInicio.Text = "" OrElse txtEtiquetaInicio.Text = 0 Or txtEtiquetaInicio.Text > (Filas * Columnas) Then
+        If txtEtiquetaInicio.Text = "" OrElse txtEtiquetaInicio.Text = 0 OrElse txtEtiquetaInicio.Text > (Filas * Columnas) Then
             MsgBox("Debe introducir el número de etiqueta válido a partir del cual se imprimirá", MsgBoxStyle.Exclamation)
             txtEtiquetaInicio.Focus()
             Exit Sub
@@ -534,7 +540,7 @@ Public Class dlgImprimirEtiquetasHoja
 
         Try
             ' Preview takes the printer from ImpresorasDef.ImpresoraEtiq, not from the Impresora
-            ' value read in Load. Any error during preview is swallowed without a message.
+            ' value read in Load. Any error during preview is shown in a message.
             Documento.PrinterSettings.PrinterName = ImpresorasDef.ImpresoraEtiq
 
             ppdImpresion.Document = Documento
@@ -544,7 +550,7 @@ Public Class dlgImprimirEtiquetasHoja
             ppdImpresion.StartPosition = FormStartPosition.CenterScreen
             ppdImpresion.ShowDialog()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
