@@ -32,7 +32,7 @@ Public Class dlgListaBaseDatos
         Comun.CambiarEstilo(Me)
 
         Dim s As New SQLDMO.SQLServerClass
-        If Servidor = "" Then Me.Close()
+        If Servidor = "" Then Me.Close() : Exit Sub
 
         Try
             s.Connect(Servidor, "sa", "<password>")
@@ -49,6 +49,7 @@ Public Class dlgListaBaseDatos
             If Not db.SystemObject Then lstBases.Items.Add(db.Name)
             db = Nothing
         Next
+        s.DisConnect()
 
     End Sub
 End Class

@@ -20,6 +20,10 @@ Namespace SQLDMO
                 End Using
             End Using
         End Sub
+
+        ''' <summary>Connect has already closed its connection once the databases were read; nothing is left open.</summary>
+        Public Sub DisConnect()
+        End Sub
     End Class
 
     Public Class Databases
