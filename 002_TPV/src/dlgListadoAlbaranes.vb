@@ -58,7 +58,7 @@ Public Class dlgListadoAlbaranes
                  "AlbaranesLineasS ON " & _
                  "AlbaranesS.Codigo = AlbaranesLineasS.CodAlbaran " & _
                  "LEFT OUTER JOIN SeriesAlbaranes ON LEFT(AlbaranesS.Codigo, 1) = SeriesAlbaranes.Serie " & _
-                 "WHERE " & IIf(SeriesOcultas, "ISNULL(SeriesAlbaranes.IsVis, 1) = '1' AND ", "") & " (Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & _
+                 "WHERE " & IIf(SeriesOcultas, "ISNULL(SeriesAlbaranes.IsVis, 1) = '1' AND ", "") & " (Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND Fecha < '" & _
                                                        Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
         ' <<Tabla de resumen>>
 
@@ -72,7 +72,7 @@ Public Class dlgListadoAlbaranes
                      DataBaseTPV2 & "..AlbaranesLineasS ON " & _
                     "" & DataBaseTPV2 & "..AlbaranesS.Codigo = " & DataBaseTPV2 & "..AlbaranesLineasS.CodAlbaran " & _
                     "LEFT OUTER JOIN SeriesAlbaranes ON LEFT(" & DataBaseTPV2 & "..AlbaranesS.Codigo, 1) = SeriesAlbaranes.Serie " & _
-                    "WHERE " & IIf(SeriesOcultas, "ISNULL(SeriesAlbaranes.IsVis, 1) = '1' AND ", "") & " (" & DataBaseTPV2 & "..AlbaranesS.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & _
+                    "WHERE " & IIf(SeriesOcultas, "ISNULL(SeriesAlbaranes.IsVis, 1) = '1' AND ", "") & " (" & DataBaseTPV2 & "..AlbaranesS.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND " & DataBaseTPV2 & "..AlbaranesS.Fecha < '" & _
                                                            Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
         'set condiciones
@@ -133,12 +133,12 @@ Public Class dlgListadoAlbaranes
             Exit Sub
         Else
 
-            ' Setting SelectedIndex below raises SelectedIndexChanged, which looks the code up
-            ' again by name. If the name is not in the list, the index becomes -1 and no customer
-            ' filter is used.
-            lblCliente.Text = f2.NCliente
+            ' Setting SelectedIndex raises SelectedIndexChanged, which looks the code up by name;
+            ' lblCliente is set afterwards so the chosen code is kept. If the name is not in the
+            ' list, the index becomes -1 and no customer filter is used.
             ' El combo hay que posicionarlo
             cmbCliente.SelectedIndex = cmbCliente.FindStringExact(f2.Nombre)
+            lblCliente.Text = f2.NCliente
             cmbCliente.Focus()
 
         End If
