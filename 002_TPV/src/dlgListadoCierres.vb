@@ -134,14 +134,14 @@ Public Class dlgListadoCierres
         'El informe se hace ordenado por fechas
         cmpTerm = cmpTerm & Terminaliv & " ORDER BY Fecha"
         'Seleccionar los cierres en el último arqueo
-        ConsultaSQL("SELECT top 1  Fila,Fecha,Saldo,CodVendedor,CodTerminal,isnull(CodCajon,'01') as CodCajon,Caja FROM Movimientos WHERE Operacion='3' " & Terminaliv & SerieIV & " and Fecha<'" & Format(fechaHora, "dd/MM/yy") & "' ORDER BY Fila DESC", dattsql)
+        ConsultaSQL("SELECT top 1  Fila,Fecha,Saldo,CodVendedor,CodTerminal,isnull(CodCajon,'01') as CodCajon,Caja FROM Movimientos WHERE Operacion='3' " & Terminaliv & CajonIV & SerieIV & " and Fecha<'" & Format(fechaHora, "dd/MM/yy") & "' ORDER BY Fila DESC", dattsql)
         ' If there is no earlier closing, FilaMinima 0 makes the first interval start at the first
         ' movement.
         FechaMinima = "01/01/2000"
         SaldoMinimo = 0
         FilaMinima = 0
 
-        ConsultaSQL("SELECT Fila,Fecha,Saldo,CodVendedor,isnull(CodCajon,'01') as CodCajon,Caja,Ticket FROM Movimientos WHERE Operacion='3' " & Terminaliv & SerieIV & " AND (Fecha BETWEEN '" & fechaHora & _
+        ConsultaSQL("SELECT Fila,Fecha,Saldo,CodVendedor,isnull(CodCajon,'01') as CodCajon,Caja,Ticket FROM Movimientos WHERE Operacion='3' " & Terminaliv & CajonIV & SerieIV & " AND (Fecha BETWEEN '" & fechaHora & _
         "' AND '" & fechaHoraF & "') ORDER BY Fila", Dim_daTTSQL)
         'Daba un error ya que CodCajon puede ser nulo y no permite nulos en la función ExtraeCampo. No se porque no daba el error antes, imagino que es por hacer un select antes, pero que ya habia 
         'seleccionado el campo en otro select anterior. Para solucionarlo, es mejor hacer que la consulta directamente seleccione isnull... y ponga el valor por defecto, pues si esta nulo en la linea
