@@ -78,8 +78,8 @@ Public Class dlgListadoFactCompra
         " (DetalleFacturasPro.PrecioUni * DetalleFacturasPro.Cantidad)*(1 - ((DetalleFacturasPro.Descuento1+DetalleFacturasPro.Descuento2) / 100)) AS Importe," & _
         "Proveedores.Nombre AS Proveedor, DetalleFacturasPro.Concepto AS Articulo" & _
         " FROM Proveedores RIGHT OUTER JOIN DetalleFacturasPro LEFT OUTER JOIN FacturasPro ON" & _
-        " DetalleFacturasPro.Codigo = FacturasPro.Codigo AND DetalleFacturasPro.Serie = FacturasPro.Serie ON Proveedores.NProveedor = FacturasPro.Proveedor " & IIf(SeriesOcultas, " LEFT OUTER JOIN SeriesFacProveedor ON DetalleFacturasPro.Serie=SeriesFacProveedor.Serie ", "") & "WHERE (FacturasPro.Fecha BETWEEN '" & _
-        Format(dtInicio.Value, "dd/MM/yy") & "' AND '"
+        " DetalleFacturasPro.Codigo = FacturasPro.Codigo AND DetalleFacturasPro.Serie = FacturasPro.Serie ON Proveedores.NProveedor = FacturasPro.Proveedor " & IIf(SeriesOcultas, " LEFT OUTER JOIN SeriesFacProveedor ON DetalleFacturasPro.Serie=SeriesFacProveedor.Serie ", "") & "WHERE (FacturasPro.Fecha >= '" & _
+        Format(dtInicio.Value, "dd/MM/yy") & "' AND FacturasPro.Fecha < '"
         Dim strInforme2 As String
         Dim strInforme3 As String
         Dim Codigo As String
@@ -87,8 +87,8 @@ Public Class dlgListadoFactCompra
         Dim ReportDoc2 As ListadoFacturasPro2
         Dim ReportDoc3 As ListadoFacturasPro3
 
-        ' The upper bound is the day after the chosen end date, so lines stamped later than
-        ' midnight on the final day still fall inside BETWEEN. Example: an end date of 05/03/24 is
+        ' The upper bound is the day after the chosen end date and is exclusive, so lines stamped later than
+        ' midnight on the final day still fall inside the range. Example: an end date of 05/03/24 is
         ' sent as '06/03/24'.
         Cod = strInforme & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') " & IIf(SeriesOcultas, "AND isnull(SeriesFacProveedor.IsVis,1)=1 ", "")
 
@@ -166,7 +166,16 @@ Public Class dlgListadoFactCompra
     Private Sub cmbCodArticulos_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCodArticulos.TextChanged
         ' A typed code that differs from the selected item clears the name, so the two combos
         ' never show a mismatched pair.
-        If Me.cmbCodArticulos.Text <> Me.cmbCodArticulos.SelectedItem Then Me.CmbArticulo.SelectedIndex = -1
+        If Me.cmbCodArticulos.Text <> Me.cmbCodArticulos.SelectedItem Then
+            Dim Texto As String = Me.cmbCodArticulos.Text
+            Dim Pos As Integer = Me.cmbCodArticulos.SelectionStart
+            Dim Previo As Boolean = Combo
+            Combo = False
+            Me.CmbArticulo.SelectedIndex = -1
+            Me.cmbCodArticulos.Text = Texto
+            Me.cmbCodArticulos.SelectionStart = Pos
+            Combo = Previo
+        End If
         If Not Combo Then Exit Sub
         BuscaCombo(Me.cmbCodArticulos)
         If Me.cmbCodArticulos.Text <> Me.cmbCodArticulos.SelectedItem Then Me.CmbArticulo.SelectedIndex = -1
