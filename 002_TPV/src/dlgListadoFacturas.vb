@@ -141,7 +141,7 @@ Public Class dlgListadoFacturas
                     "Clientes ON Facturas.Cliente = Clientes.NCliente " & _
                     "LEFT OUTER JOIN SeriesFacturacion ON LEFT(Facturas.Codigo, 1) = SeriesFacturacion.Serie " & _
                     "WHERE " & IIf(SeriesOcultas, "(ISNULL(SeriesFacturacion.IsVis, 1) = '1' or LEFT(Facturas.Codigo, 1)='R') AND ", "") & _
-                    " (Fecha BETWEEN '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND '" & _
+                    " (Fecha >= '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND Fecha < '" & _
                    CStr(Format(dtFinal.Value.AddDays(1), "dd/MM/yy")) & "') " & Clientes & Nserie & sCodTerminal
 
             sequel2 = "SELECT " & _
@@ -182,7 +182,7 @@ Public Class dlgListadoFacturas
                 IIf(SeriesOcultas, "(ISNULL(SeriesFacturacion.IsVis, 1) = '1' or LEFT(" & DataBaseTPV2 & "..Facturas.Codigo, 1)='R') AND ", "") & _
                 " (" & _
                         DataBaseTPV2 & _
-                "..Facturas.Fecha BETWEEN '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND '" & _
+                "..Facturas.Fecha >= '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND " & DataBaseTPV2 & "..Facturas.Fecha < '" & _
                CStr(Format(dtFinal.Value.AddDays(1), "dd/MM/yy")) & "') " & ClientesSeleccion & nSerieSeleccion & NTerminal
         Else
             ' Every non-aggregated column must also appear in the GROUP BY, or the query fails.
@@ -206,7 +206,7 @@ Public Class dlgListadoFacturas
                     "LEFT OUTER JOIN SeriesFacturacion ON LEFT(Facturas.Codigo, 1) = SeriesFacturacion.Serie " & _
                     "LEFT OUTER JOIN DetalleFacturas ON Facturas.Codigo = DetalleFacturas.Codigo " & _
                     "WHERE " & IIf(SeriesOcultas, "(ISNULL(SeriesFacturacion.IsVis, 1) = '1' or LEFT(Facturas.Codigo, 1)='R') AND ", "") & _
-                    " (Fecha BETWEEN '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND '" & _
+                    " (Fecha >= '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND Fecha < '" & _
                    CStr(Format(dtFinal.Value.AddDays(1), "dd/MM/yy")) & "') " & Clientes & Nserie & sCodTerminal & _
                    " GROUP BY Facturas.Codigo,Facturas.CuotaIVA , Facturas.Cliente, Clientes.Nombre, Facturas.Fecha, Facturas.Cobrada," & _
                    "Facturas.FacRectificada, Facturas.FacRectificativa,DetalleFacturas.TipoIva,isnull(Facturas.Recargo,0),Facturas.TipoRetension,Facturas.CuotaRetension "
@@ -250,7 +250,7 @@ Public Class dlgListadoFacturas
                 "WHERE " & IIf(SeriesOcultas, "(ISNULL(SeriesFacturacion.IsVis, 1) = '1' or LEFT(" & DataBaseTPV2 & "..Facturas.Codigo, 1)='R') AND ", "") & _
                 " (" & _
                         DataBaseTPV2 & _
-                "..Facturas.Fecha BETWEEN '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND '" & _
+                "..Facturas.Fecha >= '" & CStr(Format(dtInicio.Value, "dd/MM/yy")) & "' AND " & DataBaseTPV2 & "..Facturas.Fecha < '" & _
                CStr(Format(dtFinal.Value.AddDays(1), "dd/MM/yy")) & "') " & ClientesSeleccion & nSerieSeleccion & NTerminal & _
                " GROUP BY " & DataBaseTPV2 & "..Facturas.CuotaIVA," & DataBaseTPV2 & "..Facturas.Codigo, " & DataBaseTPV2 & "..Facturas.Cliente, Clientes.Nombre, " & DataBaseTPV2 & "..Facturas.Fecha, " & DataBaseTPV2 & _
                 "..Facturas.Cobrada," & DataBaseTPV2 & _
@@ -282,20 +282,21 @@ Public Class dlgListadoFacturas
     End Sub
 
     Private Sub btnBuscaCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscaCliente.Click
-        Dim dialogoBuscar As New dlgBuscarCliente
+        Using dialogoBuscar As New dlgBuscarCliente
         With dialogoBuscar
             .Owner = Me
             .ShowDialog()
             ' An empty NCliente means the search closed without a choice, so the current selection
             ' is kept.
             If .NCliente = "" Then Exit Sub
-            Me.lblCliente.Text = .NCliente
             ' FindStringExact returns -1 if the name is not listed, which clears the selection.
             ' Setting SelectedIndex raises SelectedIndexChanged, which looks the code up again by
-            ' name and may replace the one just set.
+            ' name, so the chosen code is set afterwards.
             Me.cmbCliente.SelectedIndex = Me.cmbCliente.FindStringExact(.Nombre)
+            Me.lblCliente.Text = .NCliente
             Me.cmbCliente.Focus()
         End With
+        End Using
     End Sub
 
     ''' <summary>
