@@ -30,14 +30,14 @@ Public Class dlgListadoFacturasCompra
         Dim Dta1 As New Dataset1
         Dim InfListado As ListadoFacturasCompra
 
-        Condi = "Proveedor: " & IIf(ckProveedor.Checked, lblProveedor.Text, "<Todos>") & vbCrLf
+        Condi = "Proveedor: " & IIf(ckProveedor.Checked And lblProveedor.Text <> "" And Len(txtProveedor.Text) = 5, lblProveedor.Text, "<Todos>") & vbCrLf
         Condi = Condi & "Desde la fecha: " & Format(dtInicio.Value, "dd/MM/yy") & vbCrLf
         Condi = Condi & "Hasta la fecha: " & Format(dtFinal.Value, "dd/MM/yy")
 
         ' Dates go into the SQL as dd/MM/yy text, so the server must read them day first. The end
-        ' is moved one day on, e.g. 31/01/24 becomes '01/02/24', so rows timed later on the last
-        ' day still match.
-        Select_ = "SELECT FacturasPro.Serie + FacturasPro.Codigo AS Codigo, FacturasPro.Factura AS Factura, FacturasPro.Proveedor AS NProveedor,Proveedores.Nombre,FacturasPro.Fecha AS Fecha,FacturasPro.Importe as BaseImponible, FacturasPro.Total, FacturasPro.ValorIVA as TipoIVA,FacturasPro.ValorRecargo,FacturasPro.CuotaIva,FacturasPro.CuotaRecargo FROM FacturasPro LEFT OUTER JOIN Proveedores ON FacturasPro.Proveedor=Proveedores.NProveedor " & IIf(Comun.SeriesOcultas, " LEFT OUTER JOIN SeriesFacProveedor ON FacturasPro.Serie=SeriesFacProveedor.Serie ", "") & "WHERE (FacturasPro.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') " & IIf(Comun.SeriesOcultas, "AND isnull(SeriesFacProveedor.IsVis,1)=1 ", "")
+        ' is moved one day on, e.g. 31/01/24 becomes '01/02/24', and is exclusive, so rows timed
+        ' later on the last day still match while rows of the next day do not.
+        Select_ = "SELECT FacturasPro.Serie + FacturasPro.Codigo AS Codigo, FacturasPro.Factura AS Factura, FacturasPro.Proveedor AS NProveedor,Proveedores.Nombre,FacturasPro.Fecha AS Fecha,FacturasPro.Importe as BaseImponible, FacturasPro.Total, FacturasPro.ValorIVA as TipoIVA,FacturasPro.ValorRecargo,FacturasPro.CuotaIva,FacturasPro.CuotaRecargo FROM FacturasPro LEFT OUTER JOIN Proveedores ON FacturasPro.Proveedor=Proveedores.NProveedor " & IIf(Comun.SeriesOcultas, " LEFT OUTER JOIN SeriesFacProveedor ON FacturasPro.Serie=SeriesFacProveedor.Serie ", "") & "WHERE (FacturasPro.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND FacturasPro.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') " & IIf(Comun.SeriesOcultas, "AND isnull(SeriesFacProveedor.IsVis,1)=1 ", "")
         Dim Condiproveedor As String
         If PanelProveedor.Visible = False Then
             Condiproveedor = ""
