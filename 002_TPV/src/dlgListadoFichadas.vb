@@ -19,6 +19,8 @@ Public Class dlgListadoFichadas
             dlg.Impresora.ReportSource = ds
             dlg.Impresora.Refresh()
             dlg.ShowDialog()
+            dlg.Dispose()
+            ds.Dispose()
         Else
             ' Usuarios...
             If ckDetalleOper.Checked Then
@@ -27,12 +29,16 @@ Public Class dlgListadoFichadas
                 dlg.Impresora.ReportSource = ds
                 dlg.Impresora.Refresh()
                 dlg.ShowDialog()
+                dlg.Dispose()
+                ds.Dispose()
             Else
                 Dim ds As New ListadoFichajes2
                 ds.SetDataSource(ms)
                 dlg.Impresora.ReportSource = ds
                 dlg.Impresora.Refresh()
                 dlg.ShowDialog()
+                dlg.Dispose()
+                ds.Dispose()
             End If
         End If
     End Sub
