@@ -61,7 +61,7 @@ Public Class dlgListadoIVASopRep
 
         ' The union can give two rows for the same month, one from each database, so the loop
         ' below adds to the quarter instead of assigning it.
-        strSQL = strSQL & " GROUP BY MONTH(Fecha) UNION " & strSQL2 & " GROUP BY MONTH(Fecha)"
+        strSQL = strSQL & " GROUP BY MONTH(Fecha) UNION ALL " & strSQL2 & " GROUP BY MONTH(Fecha)"
 
         ConsultaSQL(strSQL, dataSet)
 
@@ -152,9 +152,11 @@ Public Class dlgListadoIVASopRep
                              CStr(Me.dpAño.Value.Year))
 
         ' Each click builds a new report bound to this one-row dataset for the chosen year.
+        Dim rptAnterior As ListadoIVA = TryCast(Informe1.ReportSource, ListadoIVA)
         rpt = New ListadoIVA
         rpt.SetDataSource(Cursor)
         Informe1.ReportSource = rpt
+        If rptAnterior IsNot Nothing Then rptAnterior.Dispose()
 
         'Actualizamos la vista con el report
         Informe1.Refresh()
