@@ -97,6 +97,12 @@ Public Class dlgListadoMovimientos
 
         ' This single row carries the filter text that the report shows with the results.
         Ds1.Condiciones.AddCondicionesRow(Condiciones)
+        If TypeOf Informe1.ReportSource Is ListadoMovimientos Then
+            Rpt = CType(Informe1.ReportSource, ListadoMovimientos)
+            Informe1.ReportSource = Nothing
+            Rpt.Close()
+            Rpt.Dispose()
+        End If
         Rpt = New ListadoMovimientos
         Rpt.SetDataSource(Ds1)
         Informe1.ReportSource = Rpt

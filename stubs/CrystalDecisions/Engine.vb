@@ -21,6 +21,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Datos = dataSet
         End Sub
 
+        ''' <summary>Lets go of the report's data.</summary>
+        Public Sub Close()
+            Datos = Nothing
+        End Sub
+
         ''' <summary>The data are the ones given to SetDataSource; no database stands behind the report to read again.</summary>
         Public Sub Refresh()
         End Sub
