@@ -121,13 +121,13 @@ Public Class dlgListadoResumenCierres
         ConsultaCierre2 = ConsultaCierre2 & CodigoTienda & " ORDER BY Fecha"
         ' Top 1 by Fila DESC gives the latest closing before the start date. Its Fila and Saldo
         ' are the starting point for the first closing in range.
-        ConsultaSQL("SELECT top 1  Fila,Fecha,Saldo,CodVendedor,CodTerminal,isnull(CodCajon,'01') as CodCajon,Caja FROM Movimientos WHERE Operacion='3' " & CodigoTienda & SerieUltimoCierre & " and Fecha<'" & Format(dFechaIncial, "dd/MM/yy") & "' ORDER BY Fila DESC", dataNC)
+        ConsultaSQL("SELECT top 1  Fila,Fecha,Saldo,CodVendedor,CodTerminal,isnull(CodCajon,'01') as CodCajon,Caja FROM Movimientos WHERE Operacion='3' " & CodigoTienda & cajonUltimoCierre & SerieUltimoCierre & " and Fecha<'" & Format(dFechaIncial, "dd/MM/yy") & "' ORDER BY Fila DESC", dataNC)
         ' These defaults apply when no closing precedes the start date. Fila 0 makes the first
         ' interval start at the beginning of Movimientos, with an opening balance of 0.
         FechaMovUltimoCierre = CDate("01/01/2000")
         SaldoInicio = 0
         FilaMovUltimoCierre = 0
-        ConsultaSQL("SELECT Fila,Fecha,Saldo,CodVendedor,isnull(CodCajon,'01') as CodCajon,Caja,Ticket FROM Movimientos WHERE Operacion='3' " & CodigoTienda & SerieUltimoCierre & " AND (Fecha BETWEEN '" & dFechaIncial & "' AND '" & dFechaFinal & "') ORDER BY Fila", dataMovUltimoCierre)
+        ConsultaSQL("SELECT Fila,Fecha,Saldo,CodVendedor,isnull(CodCajon,'01') as CodCajon,Caja,Ticket FROM Movimientos WHERE Operacion='3' " & CodigoTienda & cajonUltimoCierre & SerieUltimoCierre & " AND (Fecha BETWEEN '" & dFechaIncial & "' AND '" & dFechaFinal & "') ORDER BY Fila", dataMovUltimoCierre)
         ' With no earlier closing the report can still run from the defaults, but only if closings
         ' exist inside the range.
         If dataNC.Tables(0).Rows.Count > 0 Then
