@@ -167,7 +167,7 @@ Public Class dlgListadoStock
  "Marcas.Codigo = Articulos.CodigoMarca LEFT OUTER JOIN " & _
  "Temporadas ON Articulos.CodigoTemporada = Temporadas.Codigo LEFT OUTER JOIN " & _
  "Familias ON Articulos.CodigoFam = Familias.Codigo where 1=1 " & txFiltro & _
- "  ORDER BY Articulos.CodArticulo, Stock.Color, Stock.Talla "
+ "  ORDER BY Articulos.CodArticulo, Colores.Codigo, Tallas.Codigo "
 
         ConsultaSQL(txSQL, dtsStock, 20)
         ' Consecutive rows with the same barcode and colour merge into one report row. Their sizes
@@ -205,8 +205,10 @@ Public Class dlgListadoStock
 
         Next
 
-        ' Flushes the last pending row. It runs even when the query returned no rows.
-        DsStock.Stock.AddStockRow(txNombre, txColor, txTalla, txCantidad, "", "", "", "", "", "", txCodigobarras)
+        ' Flushes the last pending row, only when the query returned rows.
+        If dtsStock.Tables(0).Rows.Count > 0 Then
+            DsStock.Stock.AddStockRow(txNombre, txColor, txTalla, txCantidad, "", "", "", "", "", "", txCodigobarras)
+        End If
         DsStock.Condiciones.AddCondicionesRow(txCondiciones)
 
         informe = New ListadoStock
