@@ -162,6 +162,13 @@ Execute:
         ' A single row carries the filter summary for the report header.
         opciones.Condiciones.AddCondicionesRow(Condiciones)
 
+        If TypeOf Informe1.ReportSource Is ReportDocument Then
+            Dim InformeAnterior As ReportDocument = CType(Informe1.ReportSource, ReportDocument)
+            Informe1.ReportSource = Nothing
+            InformeAnterior.Close()
+            InformeAnterior.Dispose()
+        End If
+
         ' Indices follow the cmbAgrupar items: 1 families, 2 brands, 3 providers. Each grouping
         ' has its own report class.
         Select Case cmbAgrupar.SelectedIndex
