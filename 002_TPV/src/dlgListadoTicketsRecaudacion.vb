@@ -177,7 +177,7 @@ Partial Public Class dlgListadoTicketsRecaudacion
             Else
                 ' The first row of a ticket seeds its cash or card amount from that row's payment
                 ' alone.
-                DataSetMio.LstTicketsRecaudacion.AddLstTicketsRecaudacionRow(ExtraeCampo(objRs.Item("NTicket"), "", "dd/MM/yy"), ExtraeCampo(objRs.Item("Total"), 0, "dd/MM/yy"), 0, 0, "", ExtraeCampo3(objRs.Item("Fecha"), ""), ExtraeCampo(objRs.Item("Dto"), 0, "dd/MM/yy"), IIf(ExtraeCampo(objRs.Item("Pago"), 1, "dd/MM/yy") = 1, (IIf(ExtraeCampo(objRs.Item("Operacion"), "", "dd/MM/yy") = "5", -1, 1) * ExtraeCampo(objRs.Item("Cob"), 0, "dd/MM/yy")), 0), IIf(ExtraeCampo(objRs.Item("Pago"), 1, "dd/MM/yy") = 2, (IIf(ExtraeCampo(objRs.Item("Operacion"), "", "dd/MM/yy") = "5", -1, 1) * ExtraeCampo(objRs.Item("Cob"), 0, "dd/MM/yy")), 0), ExtraeCampo(objRs.Item("Cliente"), "", "dd/MM/yy"))
+                DataSetMio.LstTicketsRecaudacion.AddLstTicketsRecaudacionRow(ExtraeCampo(objRs.Item("NTicket"), "", "dd/MM/yy"), ExtraeCampo(objRs.Item("Total"), 0, "dd/MM/yy"), 0, 0, "", ExtraeCampo3(objRs.Item("Fecha"), ""), ExtraeCampo(objRs.Item("Dto"), 0, "dd/MM/yy"), IIf(ExtraeCampo(objRs.Item("Pago"), 1, "dd/MM/yy") <> 2, (IIf(ExtraeCampo(objRs.Item("Operacion"), "", "dd/MM/yy") = "5", -1, 1) * ExtraeCampo(objRs.Item("Cob"), 0, "dd/MM/yy")), 0), IIf(ExtraeCampo(objRs.Item("Pago"), 1, "dd/MM/yy") = 2, (IIf(ExtraeCampo(objRs.Item("Operacion"), "", "dd/MM/yy") = "5", -1, 1) * ExtraeCampo(objRs.Item("Cob"), 0, "dd/MM/yy")), 0), ExtraeCampo(objRs.Item("Cliente"), "", "dd/MM/yy"))
 
             End If
 
