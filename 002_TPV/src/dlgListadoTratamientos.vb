@@ -59,6 +59,7 @@ Public Class dlgListadoTratamientos
         btnEliminar.Enabled = False
         txtNombre.Focus()
         Limpiar()
+        Tabla1.Items.Clear()
         txtCodigo.Text = AsignarCodigo()
     End Sub
 
@@ -133,6 +134,15 @@ Public Class dlgListadoTratamientos
     End Sub
 
     Private Sub Cancelar(ByVal sender As Object, ByVal e As Object)
+        Dim R As DataSet
+        R = New DataSet
+        ConsultaSQL("SELECT Descripcion FROM Tratamientos WHERE cdTratamiento=@Codigo", R, New SqlClient.SqlParameter("@Codigo", txtCodigo.Text))
+        If R.Tables(0).Rows.Count > 0 Then
+            txtNombre.Text = R.Tables(0).Rows(0)(0).ToString()
+        Else
+            Limpiar()
+        End If
+        GeneraTabla()
         Bloquear()
     End Sub
 
@@ -351,9 +361,11 @@ Public Class dlgListadoTratamientos
 
     Private Sub txtCodigo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.TextChanged
         FormatoTextBox(sender, 1)
-        btnModificar.Enabled = True
-        btnEliminar.Enabled = True
-        btnValidar.Enabled = True
+        If btnNuevo.Enabled Then
+            btnModificar.Enabled = True
+            btnEliminar.Enabled = True
+            btnValidar.Enabled = True
+        End If
     End Sub
 
     Private Sub txtPrecio_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
