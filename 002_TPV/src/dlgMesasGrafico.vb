@@ -208,6 +208,7 @@ Friend Class dlgMesasGrafico
         End If
 
         generaTabla()
+        generaMuros()
     End Sub
 
     Private Sub btnDesasignar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDesasignar.Click
@@ -244,6 +245,7 @@ Friend Class dlgMesasGrafico
         End If
 
         generaTabla()
+        generaMuros()
 
     End Sub
 
@@ -291,7 +293,9 @@ Friend Class dlgMesasGrafico
         ' This removes every control in Panel3, walls included, so any caller that wants the walls
         ' shown has to run generaMuros afterwards.
         While Me.Panel3.Controls.Count > 0
+            Dim ctlQuitado As System.Windows.Forms.Control = Me.Panel3.Controls(0)
             Me.Panel3.Controls.RemoveAt(0)
+            ctlQuitado.Dispose()
         End While
 
         Dim ds As New DataSet
@@ -331,7 +335,7 @@ Friend Class dlgMesasGrafico
                     MesaP.MesaFinal.ContextMenuStrip = Nothing
 
                 Case "MesaRedonda4"
-                    Dim MesaP As New MesaRedonda4(Ubicacion, Me.Panel3, listaMesas, MesaSel.Item("rotada"), Tamano)
+                    Dim MesaP As New MesaRedonda4(Ubicacion, Me.Panel3, listaMesas, ExtraeCampo(MesaSel.Item("rotada"), False, "dd/MM/yy"), Tamano)
                     MesaP.codVendedor = ExtraeCampo(MesaSel.Item("CodCamarero"), "", "dd/MM/yy")
                     MesaP.nomVendedor = ExtraeCampo(MesaSel.Item("NomCamarero"), "", "dd/MM/yy")
                     MesaP.cdMesa = ExtraeCampo(MesaSel.Item("CodMesa"), "", "dd/MM/yy")
