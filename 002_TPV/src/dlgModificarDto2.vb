@@ -90,8 +90,8 @@ Public Class dlgModificarDto2
         ' The change in amount owed is applied to the ticket: Total 50, Pendiente 80, owed 70
         ' gives a ticket of 40 and a discount of 20.
         TotalTicketTemp = PendienteTxt - Pendiente + Total
-        ' A Total of zero divides by zero here.
-        Dto = 100 - ((TotalTicketTemp / Total) * 100)
+        ' A Total of zero leaves the discount at zero.
+        If Total <> 0 Then Dto = 100 - ((TotalTicketTemp / Total) * 100)
         txtDescuento.Text = Format(Dto, "0.000")
         lbTotal.Text = Format(TotalTicketTemp, "0.00")
         Bloq = True
