@@ -47,6 +47,8 @@ Public Class dlgNuevaEntrega
         Total = TextoNumerico(Me.lblTotal.Text, "0", -1)
         Entrega = TextoNumerico(Me.txtEntrega.Text, "0", -1)
 
+        Descuento = 0
+
         ' With COBRAR ticked, any shortfall becomes a discount and nothing stays pending.
         ' Overpayment still shows as a negative pending amount.
         If ckCobrado.Checked = True Then
