@@ -36,7 +36,7 @@ Partial Public Class dlgNuevaFactura
         ' Looks up the original invoice only when the number is exactly nine characters and a
         ' series is selected. The key is the series text followed by the number. Any other state
         ' clears the corrective-invoice fields.
-        If Len(txtFacturaRec.Text) = 9 And cmbSerie.SelectedIndex >= 0 Then
+        If Len(txtFacturaRec.Text) = 9 And cmbSerieRec.SelectedIndex >= 0 Then
             RellenaFacturaRec(cmbSerieRec.Text & txtFacturaRec.Text)
         Else
             LimpiarRec()
