@@ -119,8 +119,8 @@ Partial Public Class dlgNuevaFactura
         RellenaSeries()
         txtNumero.Tag = ""
         If Len(FacturaINI) = 10 Then
-            ' This selection fires NumeroFactura while Tag is still empty; the next two lines
-            ' overwrite the number it sets.
+            ' cmbSerie_SelectedIndexChanged skips NumeroFactura while FacturaINI holds the code, so
+            ' neither this selection nor the one in RellenaSeries renumbers or asks about gaps.
             cmbSerie.SelectedIndex = cmbSerie.FindStringExact(Mid(FacturaINI, 1, 1))
             txtNumero.Text = Mid(FacturaINI, 2)
             txtNumero.Tag = FacturaINI
@@ -137,7 +137,7 @@ Partial Public Class dlgNuevaFactura
     End Sub
 
     Private Sub cmbSerie_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSerie.SelectedIndexChanged
-        NumeroFactura()
+        If Len(FacturaINI) <> 10 Then NumeroFactura()
     End Sub
 
     Private Sub btnBuscarFac_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarFac.Click
