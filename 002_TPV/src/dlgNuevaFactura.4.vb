@@ -40,7 +40,7 @@ Partial Public Class dlgNuevaFactura
         'comprobamos que el numerador no esté duplicado
         ds = New DataSet
         ConsultaSQL("SELECT Codigo FROM Facturas  WHERE Codigo='" & EscaparSQL(NFactura) & "' UNION SELECT " & DataBaseTPV2 & "..Facturas.Codigo FROM " & DataBaseTPV2 & "..Facturas  WHERE " & DataBaseTPV2 & "..Facturas.Codigo='" & EscaparSQL(NFactura) & "'", ds)
-        If ds.Tables(0).Rows.Count > 0 Then
+        If ds.Tables(0).Rows.Count > 0 And Not (ModFactura And NFactura = CStr(txtNumero.Tag)) Then
             ' The number is replaced before the format check below, so the new value is validated
             ' too.
             NumeroFactura()
@@ -97,10 +97,10 @@ Partial Public Class dlgNuevaFactura
                 End If
 
                 ' 01/01/00 stands for "no neighbouring invoice". The second database's earliest
-                ' date replaces the first only when it is a real date. Otherwise that marker would
-                ' win every MIN comparison. The MAX merge below needs no such guard, because any
-                ' real date after 01/01/00 beats the marker.
-                If PominoFechamin < NominoFechaMin And PominoFechamin <> "01/01/00" Then NominoFechaMin = PominoFechamin
+                ' date replaces the first when it is a real date and earlier, or when the first
+                ' database had none. The MAX merge below needs no such guard, because any real
+                ' date after 01/01/00 beats the marker.
+                If PominoFechamin <> "01/01/00" And (PominoFechamin < NominoFechaMin Or NominoFechaMin = "01/01/00") Then NominoFechaMin = PominoFechamin
                 If PominofechaMax > NominoFechaMax Then NominoFechaMax = PominofechaMax
                 ' NominoFechaMin is the earliest date among higher-numbered invoices of the prefix
                 ' and NominoFechaMax the latest among lower-numbered ones, both merged across the
@@ -121,13 +121,13 @@ Partial Public Class dlgNuevaFactura
                         End If
                     End If
                 ElseIf NominoFechaMax = "01/01/00" Then
-                    If NominoFechaMin < dpFecha.Value Then
+                    If NominoFechaMin < dpFecha.Value.Date Then
                         MsgBox("La fecha de la factura debe ser menor o igual a la factura posterior con fecha " & Format(NominoFechaMin, "dd/MM/yy") & vbCrLf & _
                         "No se ha podido guardar la factura", MsgBoxStyle.Information)
                         Exit Sub
                     End If
                 Else
-                    If NominoFechaMin < dpFecha.Value Or NominoFechaMax > dpFecha.Value Then
+                    If NominoFechaMin < dpFecha.Value.Date Or NominoFechaMax > dpFecha.Value Then
                         MsgBox("La fecha de la factura debe estar entre la fecha " & Format(NominoFechaMax, "dd/MM/yy") & " y la fecha " & Format(NominoFechaMin, "dd/MM/yy") & vbCrLf & _
                         "No se ha podido guardar la factura", MsgBoxStyle.Information)
                         Exit Sub
@@ -152,7 +152,7 @@ Partial Public Class dlgNuevaFactura
                 ' A new invoice must not be dated before the latest invoice of its prefix in
                 ' either database.
                 If NominoFechaMin > dpFecha.Value Or NominoFechaMax > dpFecha.Value Then
-                    MsgBox("La fecha de la factura debe ser mayor o igual a la de la última factura con fecha " & Format(NominoFechaMin, "dd/MM/yy") & vbCrLf & _
+                    MsgBox("La fecha de la factura debe ser mayor o igual a la de la última factura con fecha " & Format(IIf(NominoFechaMax > NominoFechaMin, NominoFechaMax, NominoFechaMin), "dd/MM/yy") & vbCrLf & _
                     "No se ha podido guardar la factura", MsgBoxStyle.Information)
                     SetFocus2(dpFecha)
                     Exit Sub
@@ -163,7 +163,7 @@ Partial Public Class dlgNuevaFactura
 
         '#######################################################################3#
         'ahora comprobamos que exista el Nº de cliente
-        If Not (Len(txtNCliente.Text) = 5) Or CLng(txtNCliente.Text & "0") <= 0 Then
+        If Not (Len(txtNCliente.Text) = 5) OrElse Not IsNumeric(txtNCliente.Text) OrElse CLng(txtNCliente.Text & "0") <= 0 Then
             MsgBox("El campo Nº Cliente no está cumplimentado correctamente, el formato es de 5 cifras", MsgBoxStyle.Information)
             SetFocus2(txtNCliente)
             Exit Sub
@@ -199,7 +199,7 @@ Partial Public Class dlgNuevaFactura
         ' Commits the cell being edited, so its value and ErrorText are seen by the checks below.
         dgVencimientos2.EndEdit()
         'comprobamos si existen errores en los vencimientos
-        If dgVencimientos2.Rows.Count < 0 Then
+        If dgVencimientos2.Rows.Count <= 0 Then
             MsgBox("No existen vencimientos, no se puede guardar la factura", MsgBoxStyle.Information)
             SetFocus2(dgVencimientos2)
             Exit Sub
@@ -248,6 +248,7 @@ Partial Public Class dlgNuevaFactura
             If ModFactura And ModificarStock Then AñadirStock(txtNumero.Tag)
             Dim cmd As SqlCommand = Conexion.CreateCommand
             Dim Trans As SqlTransaction
+            Dim Confirmada As Boolean = False
             Dim Cadena As String
             Conexion.Open()
             ' The name passed here must match the one given to Rollback below.
@@ -381,6 +382,7 @@ Partial Public Class dlgNuevaFactura
                 ' EjecutaSQL. The invoice, lines, delivery notes and due dates are already saved
                 ' when they run.
                 Trans.Commit()
+                Confirmada = True
 
                 Conexion.Close()
                 Dim ds2 As New DataSet
@@ -399,6 +401,7 @@ Partial Public Class dlgNuevaFactura
 
                         'primero comprobamos si el artículo es compuesto
                         If Len(Trim(Fila.SubItems(7).Text)) = 6 Then
+                            Compuesto = False
                             ConsultaSQL("Select * from articulos where codarticulo='" & EscaparSQL(Fila.SubItems(7).Text) & "'", ds2)
                             If ds2.Tables(0).Rows.Count > 0 Then
                                 Compuesto = ExtraeCampo(ds2.Tables(0).Rows(0).Item("Compuesto"), False, "dd/MM/yy")
@@ -469,12 +472,16 @@ Partial Public Class dlgNuevaFactura
                 End If
 
             Catch ex As Exception
+                If Confirmada Then
+                    MsgBox("La factura se ha guardado, pero ha ocurrido el siguiente error: " & ex.Message, MsgBoxStyle.Critical)
+                    Exit Try
+                End If
                 ' Once a transaction has been committed or rolled back, SqlTransaction.Connection
                 ' is Nothing. A rollback failure on a finished transaction is therefore not shown,
                 ' only the original error.
                 Try
                     Trans.Rollback("Transaccion")
-                Catch ex2 As SqlException
+                Catch ex2 As Exception
                     If Not Trans.Connection Is Nothing Then
                         MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
                     End If
