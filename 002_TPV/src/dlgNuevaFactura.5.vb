@@ -22,6 +22,7 @@ Partial Public Class dlgNuevaFactura
 
             ConsultaSQL("Select * from articulos where codarticulo='" & EscaparSQL(ExtraeCampo(d.Item("CodArticulo"), "", "dd/MM/yy")) & "'", DsAñadirStock)
 
+            Comp = False
             If DsAñadirStock.Tables(0).Rows.Count > 0 Then
                 ' Only a composite article returns stock through its components. The article
                 ' itself is updated only when it is not composite.
@@ -141,28 +142,30 @@ Partial Public Class dlgNuevaFactura
         ' A checked ckDescuento selects the FacturaDescuento report, which has a discount column;
         ' otherwise the plain Factura report is used.
         If Previsualizar = True Then
-            Dim FormPreImp As dlgImprimir
-            FormPreImp = New dlgImprimir
+            Using FormPreImp As New dlgImprimir
             FormPreImp.Owner = Me
             If ckDescuento.Checked = True Then
-                Dim PrintReportDesc As New FacturaDescuento
+                Using PrintReportDesc As New FacturaDescuento
                 PrintReportDesc.SetDataSource(datosImprimir)
                 FormPreImp.Impresora.ReportSource = PrintReportDesc
                 FormPreImp.Impresora.Refresh()
                 FormPreImp.ShowDialog()
+                End Using
             Else
-                Dim PrintReport As New Factura
+                Using PrintReport As New Factura
                 PrintReport.SetDataSource(datosImprimir)
                 FormPreImp.Impresora.ReportSource = PrintReport
                 FormPreImp.Impresora.Refresh()
                 FormPreImp.ShowDialog()
+                End Using
             End If
+            End Using
 
             Imprimir = True
         Else
 
             If ckDescuento.Checked = True Then
-                Dim PrintReportDesc As New FacturaDescuento
+                Using PrintReportDesc As New FacturaDescuento
                 PrintReportDesc.SetDataSource(datosImprimir)
                 ' The settings are replaced before each dialog, so the dialog opens on the default
                 ' printer rather than the one chosen last time.
@@ -174,8 +177,9 @@ Partial Public Class dlgNuevaFactura
                 Else
                     Imprimir = False
                 End If
+                End Using
             Else
-                Dim PrintReport As New Factura
+                Using PrintReport As New Factura
                 PrintReport.SetDataSource(datosImprimir)
                 Impresora.PrinterSettings = New Printing.PrinterSettings
                 If Impresora.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -185,6 +189,7 @@ Partial Public Class dlgNuevaFactura
                 Else
                     Imprimir = False
                 End If
+                End Using
             End If
 
         End If
@@ -227,6 +232,7 @@ Partial Public Class dlgNuevaFactura
         End If
 
         Dim Lugar As String = key.GetValue("Lugar", "")
+        key.Close()
 
 
         numerofactura = cmbSerie.Text & txtNumero.Text
@@ -264,13 +270,14 @@ Partial Public Class dlgNuevaFactura
 
 
             If Impres = True Then
-                Dim PrintReport As New Recibo
+                Using PrintReport As New Recibo
                 PrintReport.SetDataSource(datosImprimir)
                 PrintReport.PrintOptions.PrinterName = Impresora.PrinterSettings.PrinterName
                 PrintReport.PrintToPrinter(Impresora.PrinterSettings.Copies, Impresora.PrinterSettings.Collate, Impresora.PrinterSettings.FromPage, Impresora.PrinterSettings.ToPage)
+                End Using
             Else
 
-                Dim PrintReport As New Recibo
+                Using PrintReport As New Recibo
                 PrintReport.SetDataSource(datosImprimir)
                 Impresora.PrinterSettings = New Printing.PrinterSettings
                 If Impresora.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -278,6 +285,7 @@ Partial Public Class dlgNuevaFactura
                     PrintReport.PrintToPrinter(Impresora.PrinterSettings.Copies, Impresora.PrinterSettings.Collate, Impresora.PrinterSettings.FromPage, Impresora.PrinterSettings.ToPage)
                     Impres = True
                 End If
+                End Using
             End If
         Next
     End Sub
