@@ -203,7 +203,7 @@ Partial Public Class dlgNuevaFactura
                                 dtVencet = dtVence.AddDays(Cont1t)
 
                                 'Mes
-                                If dtVence.Day <= DPago Then
+                                If dtVencet.Day <= DPago Then
                                     While DateTime.DaysInMonth(dtVencet.Year, dtVencet.Month) < DPago
                                         dtVencet = dtVencet.AddMonths(1)
                                     End While
