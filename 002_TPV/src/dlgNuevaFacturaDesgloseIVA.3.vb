@@ -96,7 +96,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
             End If
             ' Keep the earlier of the two databases' upper bounds, ignoring the second database
             ' when it had no later invoice.
-            If FechaMinTPV < FechaInf And FechaMinTPV <> "01/01/00" Then
+            If FechaMinTPV <> "01/01/00" And (FechaMinTPV < FechaInf Or FechaInf = "01/01/00") Then
                 FechaInf = FechaMinTPV
             End If
             ' Keep the later of the two databases' lower bounds.
@@ -121,12 +121,12 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                     End If
                 End If
             ElseIf FechaSup = "01/01/00" Then
-                If FechaInf < Me.dpFecha.Value Then
+                If FechaInf < Me.dpFecha.Value.Date Then
                     MsgBox("La fecha de la factura debe ser menor o igual a la factura posterior con fecha " + Format(FechaInf, "dd/MM/yy") + _
                            vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Information)
                     Exit Sub
                 End If
-            ElseIf FechaInf < Me.dpFecha.Value Or FechaSup > Me.dpFecha.Value Then
+            ElseIf FechaInf < Me.dpFecha.Value.Date Or FechaSup > Me.dpFecha.Value Then
                 MsgBox("La fecha de la factura debe estar entre la fecha " + Format(FechaSup, "dd/MM/yy") + " y la fecha " + Format(FechaInf, "dd/MM/yy") + _
                            vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Information)
                 Exit Sub
@@ -151,14 +151,14 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                 Next
             End If
             If FechaInf > Me.dpFecha.Value Or FechaSup > Me.dpFecha.Value Then
-                MsgBox("La fecha de la factura debe ser mayor o igual a la de la última factura con fecha " + Format(FechaInf, "dd/MM/yy") + _
+                MsgBox("La fecha de la factura debe ser mayor o igual a la de la última factura con fecha " + Format(IIf(FechaSup > FechaInf, FechaSup, FechaInf), "dd/MM/yy") + _
                        vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Information)
                 SetFocus2(Me.dpFecha)
                 Exit Sub
             End If
         End If
         'Fin Verificaciones
-        If Len(txtNCliente.Text) <> 5 Or CLng(txtNCliente.Text + "0") <= 0 Then
+        If Len(txtNCliente.Text) <> 5 OrElse Not IsNumeric(txtNCliente.Text) OrElse CLng(txtNCliente.Text + "0") <= 0 Then
             MsgBox("El campo Nº Cliente no está cumplimentado correctamente, el formato es de 5 cifras", MsgBoxStyle.Information)
             SetFocus2(Me.txtNCliente)
             Exit Sub
@@ -193,7 +193,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
         End If
         'Verificacion de Vencimientos
         dgVencimientos2.EndEdit()
-        If dgVencimientos2.Rows.Count < 0 Then
+        If dgVencimientos2.Rows.Count <= 0 Then
             MsgBox("No existen vencimientos, no se puede guardar la factura", MsgBoxStyle.Information)
             SetFocus2(Me.dgVencimientos2)
             Exit Sub
@@ -258,6 +258,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
             comand = Conexion.CreateCommand
             Conexion.Open()
             Dim myTrans As SqlTransaction
+            Dim Confirmada As Boolean = False
             ' The transaction is given a name because the rollback below refers to it by that same
             ' name.
             myTrans = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
@@ -434,6 +435,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                 ' The stock updates below run outside the transaction, through their own open and
                 ' close per statement. They are not undone if anything later fails.
                 myTrans.Commit()
+                Confirmada = True
                 Conexion.Close()
                 'Variables de stock usadas para descontar las unidades facturadas
                 For Each Fila_Produc In Tabla.Items
@@ -481,17 +483,21 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                     ImprimirRecibo(imp)
                 End If
             Catch ex As Exception
-                Try
-                    myTrans.Rollback("Transaccion")
-                Catch ex2 As SqlException
-                    ' Connection becomes Nothing once a transaction has been committed or rolled
-                    ' back, so the rollback error is shown only while the transaction was still
-                    ' attached.
-                    If Not myTrans.Connection Is Nothing Then
-                        MsgBox("Hubo el siguiente error deshaciendo los cambios: " + ex2.Message, MsgBoxStyle.Critical)
-                    End If
-                End Try
-                MsgBox("Ha ocurrido el siguiente error guardando en la base de datos: " + ex.Message + vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Critical)
+                If Confirmada Then
+                    MsgBox("La factura se ha guardado, pero ha ocurrido el siguiente error: " + ex.Message, MsgBoxStyle.Critical)
+                Else
+                    Try
+                        myTrans.Rollback("Transaccion")
+                    Catch ex2 As Exception
+                        ' Connection becomes Nothing once a transaction has been committed or rolled
+                        ' back, so the rollback error is shown only while the transaction was still
+                        ' attached.
+                        If Not myTrans.Connection Is Nothing Then
+                            MsgBox("Hubo el siguiente error deshaciendo los cambios: " + ex2.Message, MsgBoxStyle.Critical)
+                        End If
+                    End Try
+                    MsgBox("Ha ocurrido el siguiente error guardando en la base de datos: " + ex.Message + vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Critical)
+                End If
             Finally
                 ' Close may be called again after the earlier Close without error.
                 Conexion.Close()
