@@ -87,26 +87,29 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
 
         If Previsualizar = True Then
 
-            Dim dRecibos As New dlgImprimir
+            Using dRecibos As New dlgImprimir
             dRecibos.Owner = Me
             If Me.ckDescuento.Checked = True Then
-                Dim rptDoc As New FacturaDescuentoM
+                Using rptDoc As New FacturaDescuentoM
                 rptDoc.SetDataSource(Dat)
                 dRecibos.Impresora.ReportSource = rptDoc
                 dRecibos.Impresora.Refresh()
                 dRecibos.ShowDialog()
+                End Using
             Else
-                Dim rptDoc As New FacturaM
+                Using rptDoc As New FacturaM
                 rptDoc.SetDataSource(Dat)
                 dRecibos.Impresora.ReportSource = rptDoc
                 dRecibos.Impresora.Refresh()
                 dRecibos.ShowDialog()
+                End Using
             End If
+            End Using
 
         Else
 
             If Me.ckDescuento.Checked = True Then
-                Dim rptDoc As New FacturaDescuentoM
+                Using rptDoc As New FacturaDescuentoM
                 rptDoc.SetDataSource(Dat)
                 ' A fresh PrinterSettings makes the dialog start from the default printer each
                 ' time.
@@ -122,8 +125,9 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                 Else
                     Return False
                 End If
+                End Using
             Else
-                Dim rptDoc As New FacturaM
+                Using rptDoc As New FacturaM
                 rptDoc.SetDataSource(Dat)
                 Impresora.PrinterSettings = New PrinterSettings
                 If Impresora.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -137,6 +141,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                 Else
                     Return False
                 End If
+                End Using
             End If
 
         End If
@@ -185,6 +190,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
             Reg.SetValue("Lugar", "")
         End If
         Lugar = Reg.GetValue("Lugar", "")
+        Reg.Close()
 
         Dim vtcodigo As String = Me.cmbSerie.Text & Me.txtNumero.Text
         CodCliente = Me.txtNCliente.Text
@@ -230,7 +236,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
 
             CargarDatosCabecera(Dat, Vis)
             If Impres = True Then
-                Dim rptDoc As New Recibo
+                Using rptDoc As New Recibo
                 rptDoc.SetDataSource(Dat)
                 rptDoc.PrintOptions.PrinterName = Impresora.PrinterSettings.PrinterName
                 rptDoc.PrintToPrinter(Impresora.PrinterSettings.Copies, _
@@ -238,9 +244,10 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                                       Impresora.PrinterSettings.FromPage, _
                                       Impresora.PrinterSettings.ToPage _
                                      )
+                End Using
             Else
 
-                Dim rptDoc As New Recibo
+                Using rptDoc As New Recibo
                 rptDoc.SetDataSource(Dat)
                 Impresora.PrinterSettings = New PrinterSettings
                 If Impresora.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -252,6 +259,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                                          )
                     Impres = True
                 End If
+                End Using
             End If
         Next
 
