@@ -74,8 +74,10 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                 End If
 
                 ' A text-only line naming the corrected invoice is added. It is added only when
-                ' that invoice's customer is also found.
+                ' that invoice's customer is also found, and it replaces any earlier such line.
+                Tabla.Items.RemoveByKey("Rectificar")
                 With Tabla.Items.Add(1)
+                    .Name = "Rectificar"
                     .SubItems.Add("")
                     .SubItems.Add("Rectificar Factura " & cmbSerieRec.Text & txtFacturaRec.Text)
                     .SubItems.Add("")
@@ -118,7 +120,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
         FormatoTextBox(sender, 56)
         ' A lookup runs only once the number is 9 characters long. Shorter or longer input clears
         ' the corrected-invoice data.
-        If Len(txtFacturaRec.Text) = 9 And cmbSerie.SelectedIndex >= 0 Then
+        If Len(txtFacturaRec.Text) = 9 And cmbSerieRec.SelectedIndex >= 0 Then
             RellenaFacturaRec(cmbSerieRec.Text & txtFacturaRec.Text)
         Else
             LimpiarRec()
@@ -126,6 +128,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
     End Sub
 
     Private Sub LimpiarRec()
+        Tabla.Items.RemoveByKey("Rectificar")
         lblBaseRec.Text = ""
         lblCuotaRec.Text = ""
         lblTotalRec.Text = ""
@@ -411,6 +414,8 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
         Else
             lblBaseImponible.Text = ""
             lblCuota.Text = ""
+            lbCuotaRecargo.Text = ""
+            lblDescuentoEur.Text = ""
             lblTotalFactura.Text = ""
         End If
 
