@@ -30,7 +30,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
             If rsIva.Tables(0).Rows.Count > 0 Then
                 ' The key is rate plus surcharge. The lookup below asks for surcharge 0, so only
                 ' the plain rate's description is shown.
-                Dim ColumnasIva(2) As DataColumn
+                Dim ColumnasIva(1) As DataColumn
                 ColumnasIva(0) = rsIva.Tables(0).Columns.Item("Valor")
                 ColumnasIva(1) = rsIva.Tables(0).Columns.Item("Recargo")
                 rsIva.Tables(0).PrimaryKey = ColumnasIva
@@ -248,9 +248,9 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
                                 End If
                                 Dim fechaUnica As Date
                                 fechaUnica = Fecha.AddDays(contDias)
-                                ' Whether this month or the next is used depends on the invoice
-                                ' date's day, not on the instalment date.
-                                If Fecha.Day <= CDbl(fPagoDia) Then
+                                ' Whether this month or the next is used depends on the instalment
+                                ' date's day, not on the invoice date.
+                                If fechaUnica.Day <= CDbl(fPagoDia) Then
                                     Do Until Date.DaysInMonth(fechaUnica.Year, fechaUnica.Month) >= fPagoDia
                                         fechaUnica = fechaUnica.AddMonths(1)
                                     Loop
