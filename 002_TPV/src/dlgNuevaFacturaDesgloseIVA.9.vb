@@ -94,7 +94,7 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
 
         ' The corrected invoice is looked up by series text plus a 9-character number; anything
         ' else clears the fields.
-        If Len(txtFacturaRec.Text) = 9 And cmbSerie.SelectedIndex >= 0 Then
+        If Len(txtFacturaRec.Text) = 9 And cmbSerieRec.SelectedIndex >= 0 Then
             RellenaFacturaRec(cmbSerieRec.Text + txtFacturaRec.Text)
         Else
             LimpiarRec()
