@@ -339,7 +339,7 @@ Partial Public Class dlgNuevoArticulo
                 txtPrecio.Text = Beneficio
                 Beneficio = Beneficio * (Iva + RecargoV) / 100 + Beneficio
             Else
-                txtBeneficio1.Text = Format(Beneficio2 * 100 / CosteCompras, "0.00")
+                txtBeneficio1.Text = If(CosteCompras <> 0, Format(Beneficio2 * 100 / CosteCompras, "0.00"), "0")
                 Beneficio = Beneficio2 + CosteCompras
                 txtPrecio.Text = Format(CosteCompras + Beneficio2, DecimVenta)
                 Beneficio = Beneficio * (Iva + RecargoV) / 100 + Beneficio
