@@ -170,7 +170,8 @@ Partial Public Class dlgNuevoArticulo
             ' Row 0 is the header and column 1 holds the barcode. Each barcode is checked against
             ' other articles' extra barcodes, this article's own code and, in version 4, price
             ' codes.
-            ConsultaSQL("SELECT * FROM CodigosBarras where UPPER(CodigoBarras)= UPPER('" & Replace(tbCodBarras.TextMatrix(cont, 1), "'", "''") & "') " & _
+            ConsultaSQL("SELECT CodigoBarras FROM CodigosBarras where UPPER(CodigoBarras)= UPPER('" & Replace(tbCodBarras.TextMatrix(cont, 1), "'", "''") & "') " & _
+                        "AND CodArticulo <> '" & lbCodigo.Text & "' UNION SELECT CodigoBarras FROM ARTICULOS WHERE UPPER(CodigoBarras)=UPPER('" & Replace(tbCodBarras.TextMatrix(cont, 1), "'", "''") & "') " & _
                         "AND CodArticulo <> '" & lbCodigo.Text & "'", g)
             If g.Tables(0).Rows.Count > 0 Then
                 MsgBox("El codigo de barras'" & tbCodBarras.TextMatrix(cont, 1) & "' ya existe como codigo de barras o codigo propio en otro Articulo", MsgBoxStyle.Exclamation)
@@ -401,7 +402,7 @@ Partial Public Class dlgNuevoArticulo
                 ' A rollback error is shown only while the transaction still has a connection.
                 ' Salir makes the method return after Finally has closed the connection.
                 Transaccion.Rollback("Transaccion")
-            Catch ExRollback As SqlException
+            Catch ExRollback As Exception
                 If Transaccion.Connection Is Nothing = False Then
                     MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ExRollback.Message, MsgBoxStyle.Critical)
                 End If
