@@ -73,8 +73,12 @@ Partial Public Class dlgNuevoArticulo
             ' Drawing one pixel beyond the bitmap makes sure the right and bottom edges are
             ' painted.
             g.DrawImage(ImgOrig, 0, 0, nuevoBMP.Width + 1, nuevoBMP.Height + 1)
+            g.Dispose()
+            ImgOrig.Dispose()
 
+            Dim ImgAnterior As Image = Imagen.Image
             Imagen.Image = nuevoBMP
+            If ImgAnterior IsNot Nothing Then ImgAnterior.Dispose()
             Imagen.Show()
         End If
     End Sub
@@ -84,6 +88,7 @@ Partial Public Class dlgNuevoArticulo
             If AbrirImagen.FileName <> "" Then
                 Try
                     ' Image.FromFile keeps the file open for as long as Imagen1 holds the image.
+                    If Imagen1 IsNot Nothing Then Imagen1.Dispose()
                     Imagen1 = Image.FromFile(AbrirImagen.FileName)
 
                     Dim Ratio As Single
@@ -116,6 +121,7 @@ Partial Public Class dlgNuevoArticulo
     End Sub
 
     Private Sub btnBorrarImagen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBorrarImagen.Click
+        If Imagen1 IsNot Nothing Then Imagen1.Dispose()
         Imagen1 = Nothing
         Imagen.Image = Nothing
     End Sub
@@ -129,6 +135,7 @@ Partial Public Class dlgNuevoArticulo
         ' A Nothing result leaves the current picture as it is.
         If dlg.Imagen IsNot Nothing Then
             Try
+                If Imagen1 IsNot Nothing Then Imagen1.Dispose()
                 Imagen1 = dlg.Imagen
 
                 Dim Ratio As Single
@@ -327,8 +334,8 @@ Partial Public Class dlgNuevoArticulo
                 .SubItems(6).Text = Format(CDbl(TextoNumerico(dlg.txtCosteCompras.Text, "0", -1)), DecimCompra)  'txtCosteCompras
                 .SubItems(7).Text = dlg.cmbTipoIVACompras.Text
                 .SubItems(8).Text = Format(CDbl(TextoNumerico(dlg.txtCompra.Text, "0", -1)), DecimCompra)      'txtCompra
-                .SubItems(9).Text = Format(CDbl(TextoNumerico(dlg.txtBeneficio1.Text, "0", -1)), DecimVenta)  'txtBeneficio1
-                .SubItems(10).Text = dlg.txtBeneficio.Text
+                .SubItems(9).Text = dlg.txtBeneficio1.Text  'txtBeneficio1
+                .SubItems(10).Text = Format(CDbl(TextoNumerico(dlg.txtBeneficio.Text, "0", -1)), DecimVenta)
                 .SubItems(11).Text = Format(CDbl(TextoNumerico(dlg.txtPrecio.Text, "0", -1)), DecimVenta)      'txtPrecio
                 .SubItems(12).Text = dlg.cmbTipoIVA.Text
                 .SubItems(13).Text = Format(CDbl(TextoNumerico(dlg.txtPVP.Text, "0", -1)), DecimVenta)      'txtPVP
