@@ -95,6 +95,7 @@ Partial Public Class dlgNuevoArticulo
             RellenaTipoEtiqueta()
 
         End If
+        dlgBuscar.Dispose()
     End Sub
 
     Private Sub RellenaTipoEtiqueta()
