@@ -101,6 +101,8 @@ Public Class dlgNumFactura
             Dim N2 As String
             Dim F1 As Date
             Dim F2 As Date
+            Dim N0 As String
+            Dim F0 As Date
 
             'Mete los 2 números de factura, uno posterior y otro anterior, que se encuentran justo después y antes de un hueco en la numeración de la facturación.
             ConsultaSQL("SELECT Facturas.Codigo,Facturas.Fecha FROM Facturas WHERE LEFT(Codigo,5)='" & SQLTexto(Mid(Num, 1, 5)) & "'" & _
@@ -138,10 +140,14 @@ Public Class dlgNumFactura
                                 Exit Function
                             End If
                         End If
+                        N1 = N2
+                        F1 = F2
                     End If
                 Else
                     N1 = CStr(ExtraeCampo(dRowFacturas(0), "", "dd/MM/yy"))
                     F1 = CDate(ExtraeCampo(dRowFacturas(1), "", "dd/MM/yy"))
+                    N0 = N1
+                    F0 = F1
                 End If
             Next
 
@@ -169,16 +175,16 @@ Public Class dlgNumFactura
                 If ExtraeCampo(dRowFacturas(1), "", "dd/MM/yy") <> "" Then F4 = CDate(ExtraeCampo(dRowFacturas(1), "", "dd/MM/yy"))
             Next
 
-            ' If neither database has an invoice with this prefix, the function returns False
-            ' without a message.
+            ' If neither database has an invoice with this prefix, there is no date to compare
+            ' with, so the function returns True.
             If N3 = "" Then
                 'Cuando no existen facturas tras el numero que se quiere dejar, puede ser porque se dejo como ultimo numero de factura desde el maestro, y no existe en el otro TPV
                 If N4 <> "" Then
                     N3 = N4
                     F3 = F4
                 Else
-                    Resultado = False
-                    Exit Function
+                    Resultado = True
+                    Return Resultado
                 End If
             Else
                 If N4 <> "" Then
@@ -202,15 +208,15 @@ Public Class dlgNumFactura
 
 
             Else
-                ' N1 holds the code the loop ended on. If it is above Num, Num's date may not be
-                ' later than F1.
-                If N1 <> "" Then
-                    If CLng(Mid(N1, 2, 9)) > CLng(Mid(Num, 2, 9)) Then
-                        If F1.Date >= dpFecha.Value.Date Then
+                ' N0 holds the first code of the prefix. If it is above Num, Num's date may not be
+                ' later than F0.
+                If N0 <> "" Then
+                    If CLng(Mid(N0, 2, 9)) > CLng(Mid(Num, 2, 9)) Then
+                        If F0.Date >= dpFecha.Value.Date Then
                             Resultado = True
                         Else
                             Resultado = False
-                            MsgBox("Fecha incorrecta: la fecha para este Nº de factura debe ser menor o igual a " & Format(F1, "dd/MM/yy") & vbCrLf & _
+                            MsgBox("Fecha incorrecta: la fecha para este Nº de factura debe ser menor o igual a " & Format(F0, "dd/MM/yy") & vbCrLf & _
                                    "No se ha podido cambiar el Nº de Factura ni la fecha", MsgBoxStyle.Critical)
                         End If
 
