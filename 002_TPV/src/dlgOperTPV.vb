@@ -175,7 +175,7 @@ Public Class dlgOperTPV
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New System.Drawing.Printing.PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.OKOnly Or MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = DialogResult.OK Then
                 ' The chosen printer is saved under this key and in ImpresorasDef.Tickets, so
                 ' later closings print without asking.
                 Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras", True)
