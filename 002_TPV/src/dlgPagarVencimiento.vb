@@ -61,8 +61,11 @@ Public Class dlgPagarVencimiento
 
         ' Paying exactly the due amount counts as settled, even with Pago Parcial chosen.
         If CantidadCobrada = lbImporteVto.Text Then Cobrado = True
-        ' Without a payment date, the amount paid is recorded as zero.
-        If FechaCobro = "" Then CantidadCobrada = 0
+        ' Without a payment date, the amount paid is recorded as zero and the instalment is not settled.
+        If FechaCobro = "" Then
+            CantidadCobrada = 0
+            Cobrado = False
+        End If
 
         Me.Close()
 
