@@ -62,6 +62,7 @@ Public Class dlgPaises
                 End If
             Next
         End If
+        fBuscar.Dispose()
 
     End Sub
 
