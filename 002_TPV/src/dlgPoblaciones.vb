@@ -153,7 +153,7 @@ Public Class dlgPoblaciones
 
         ' Modificado, set by Nuevo and Modificar, decides between INSERT and UPDATE.
         If Not Modificado Then
-            ConsultaSQL("SELECT Codigo FROM Poblaciones WHERE NPais='" & Comillas(NPais) & "' AND NProvincia='" & Comillas(NProvincia) & "' AND Codigo='" & Comillas(lbCodigo.Text) & "'", DsComprueba, 20)
+            ConsultaSQL("SELECT Codigo FROM Poblaciones WHERE Codigo='" & Comillas(lbCodigo.Text) & "'", DsComprueba, 20)
             If DsComprueba.Tables(0).Rows.Count <= 0 Then
                 EjecutaSQL("INSERT INTO Poblaciones (Codigo,CPostal,NPais,NProvincia,Nombre) VALUES ('" & Comillas(lbCodigo.Text) & "','" & Comillas(txtCodigo.Text) & "','" & Comillas(NPais) & "','" & Comillas(NProvincia) & "','" & Comillas(txtNombre.Text) & "')")
             Else 'si existe es ke hemos hecho una importacion de datos
@@ -214,6 +214,7 @@ Public Class dlgPoblaciones
                         Exit For
                     End If
                 Next
+                Call Bloquear()
             End If
         Else
             ' Answering No resets to browse mode and reloads the list.
