@@ -158,6 +158,8 @@ Public Class dlgPropiedadesArtPub
                 Btemp = New Bitmap(CInt(B1.Width * aspecto), CInt((B1.Height * aspecto)))
                 g = Graphics.FromImage(Btemp)
                 g.DrawImage(B1, 0, 0, Btemp.Width + 1, Btemp.Height + 1)
+                g.Dispose()
+                B1.Dispose()
 
                 ' The designer sets StretchImage; Normal stops the pre-scaled bitmap from being
                 ' stretched again and losing its proportions.
@@ -199,9 +201,13 @@ Public Class dlgPropiedadesArtPub
             Btemp = New Bitmap(CInt(B1.Width * aspecto), CInt((B1.Height * aspecto)))
             gg = Graphics.FromImage(Btemp)
             gg.DrawImage(B1, 0, 0, Btemp.Width + 1, Btemp.Height + 1)
+            gg.Dispose()
+            B1.Dispose()
 
 
+            Dim Anterior As Image = Me.Imagen.Image
             Me.Imagen.Image = Btemp
+            If Anterior IsNot Nothing Then Anterior.Dispose()
             Me.Imagen.Show()
 
         Catch ex As Exception
