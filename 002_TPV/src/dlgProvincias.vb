@@ -55,6 +55,7 @@ Partial Public Class dlgProvincias
                 End If
             Next
         End If
+        Buscador.Dispose()
     End Sub
 
 
@@ -140,7 +141,7 @@ Partial Public Class dlgProvincias
                 Exit Sub
             End If
         Else
-            ConsultaSQL("SELECT Codigo FROM Provincias WHERE Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'", DS, 20)
+            ConsultaSQL("SELECT Codigo FROM Provincias WHERE NPais='" & Replace(Me.NPais, "'", "''") & "' AND Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'", DS, 20)
             If DS.Tables(0).Rows.Count > 0 Then
                 EjecutaSQL("UPDATE Provincias SET Nombre='" & Replace(txtNombre.Text, "'", "''") & "'WHERE NPais='" & Replace(Me.NPais, "'", "''") & "' AND Codigo='" & Replace(txtCodigo.Text, "'", "''") & "'")
             Else
@@ -178,7 +179,7 @@ Partial Public Class dlgProvincias
                 Exit Sub
             End If
             EjecutaSQL("DELETE Provincias WHERE Codigo='" & Replace(txtCodigo.Text, "'", "''") & "' AND NPais='" & Replace(Me.NPais, "'", "''") & "'")
-            EjecutaSQL("DELETE Poblaciones WHERE NProvincia='" & Replace(txtCodigo.Text, "'", "''") & "'")
+            EjecutaSQL("DELETE Poblaciones WHERE NProvincia='" & Replace(txtCodigo.Text, "'", "''") & "' AND NPais='" & Replace(Me.NPais, "'", "''") & "'")
             Bloquear()
             Limpiar()
             GeneraTabla()
