@@ -1,4 +1,4 @@
 -- Update of the main database (TPVStandar), run by dlgSplash (Operacion 2) at start-up while
--- ActualizacionDB does not hold the program version. dlgSplash turns every capital G-O pair into a
--- semicolon, splits the file at semicolons and runs each piece on its own.
+-- ActualizacionDB does not hold the program version. dlgSplash turns every line holding only a capital GO
+-- into a semicolon, splits the file at semicolons and runs each piece on its own.
 -- Databases made by the installer (BDAplicacion.sql) already have the current tables: no statements.

@@ -3,6 +3,7 @@ Imports System.Data.SqlClient
 Imports System.Management
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
+Imports System.Text.RegularExpressions
 Public Class dlgSplash
     Public Operacion As Integer
     Private Activado As Boolean = False
@@ -20,10 +21,10 @@ Public Class dlgSplash
 
         Script = strScript
 
-        ' GO only separates batches in the client tools and is not valid T-SQL, so it becomes
-        ' another split mark and each piece runs as its own command. The match is case-sensitive,
-        ' so lowercase go is left alone.
-        Script = Script.Replace("GO", ";")
+        ' GO only separates batches in the client tools and is not valid T-SQL, so a line holding
+        ' only GO becomes another split mark and each piece runs as its own command. The match is
+        ' case-sensitive, so lowercase go is left alone.
+        Script = Regex.Replace(Script, "^\s*GO\s*$", ";", RegexOptions.Multiline)
 
         matScript = Script.Split(";")
 
@@ -277,7 +278,7 @@ Public Class dlgSplash
                             Application.DoEvents()
                         Next
                     Catch Ex As SqlException
-                        MsgBox("Hubo un error actualizando la base de datos, sucedió el siguiente error:" & vbCrLf & StrSqlInit & vbCrLf & "Revise que el fichero de actualización y la base de datos sean correctos", MsgBoxStyle.Critical)
+                        MsgBox("Hubo un error actualizando la base de datos, sucedió el siguiente error:" & vbCrLf & Ex.Message & vbCrLf & "Revise que el fichero de actualización y la base de datos sean correctos", MsgBoxStyle.Critical)
                         valor = False
                     Finally
                         Comun.Conexion.Close()
@@ -309,7 +310,7 @@ Public Class dlgSplash
                             Application.DoEvents()
                         Next
                     Catch Ex As SqlException
-                        MsgBox("Hubo un error actualizando la base de datos, sucedió el siguiente error:" & vbCrLf & StrSqlInit & vbCrLf & "Revise que el fichero de actualización y la base de datos sean correctos", MsgBoxStyle.Critical)
+                        MsgBox("Hubo un error actualizando la base de datos, sucedió el siguiente error:" & vbCrLf & Ex.Message & vbCrLf & "Revise que el fichero de actualización y la base de datos sean correctos", MsgBoxStyle.Critical)
                         valor = False
                     Finally
                         ConexionTPV2.Close()
