@@ -331,7 +331,7 @@ Public Class dlgTickets
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New Printing.PrinterSettings()
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Impresora = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If Impresora Is Nothing Then
                     Impresora = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
@@ -464,6 +464,8 @@ Public Class dlgTickets
         ' same rate or opens the first empty one. A line with an eleventh distinct rate fits no
         ' slot and is left out of the summary.
         For Pos = 0 To lstTicket.Items.Count - 1
+            ' Uncharged lines print as 0 and are left out of the summary.
+            If lstTicket.Items(Pos).BackColor.Name = Color.FromArgb(-16192).Name Then Continue For
             Pos2 = 0
             Do
 
@@ -536,7 +538,7 @@ Public Class dlgTickets
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New Printing.PrinterSettings()
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Impresora = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If Impresora Is Nothing Then
                     Impresora = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
