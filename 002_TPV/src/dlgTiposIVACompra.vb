@@ -109,6 +109,7 @@ Public Class dlgTiposIVACompra
         If dlg.Aceptar = True Then
             ' An empty description drops the new rate without any message.
             If dlg.txtDescripcion.Text = "" Then
+                dlg.Dispose()
                 Exit Sub
             End If
             Tabla = New DataSet
@@ -135,6 +136,7 @@ Public Class dlgTiposIVACompra
                 GeneraTabla()
             End If
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub Modificar()
@@ -164,6 +166,7 @@ Public Class dlgTiposIVACompra
 
             GeneraTabla()
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub dlgTiposRecargo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
