@@ -105,6 +105,7 @@ Public Class dlgTiposRetencionesIngresos
             ' An empty description closes the dialog without saving anything and without any
             ' message.
             If dlg.txtDescripcion.Text = "" Then
+                dlg.Dispose()
                 Exit Sub
             Else
                 datos = New DataSet
@@ -135,6 +136,7 @@ Public Class dlgTiposRetencionesIngresos
                 End If
             End If
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub Modificar()
@@ -163,6 +165,7 @@ Public Class dlgTiposRetencionesIngresos
             dlg.ShowDialog()
             If dlg.Aceptar Then
                 If dlg.txtDescripcion.Text = "" Then
+                    dlg.Dispose()
                     Exit Sub
                 Else
                     Tabla.Items.Clear()
@@ -174,6 +177,7 @@ Public Class dlgTiposRetencionesIngresos
                     Call GeneraTabla()
                 End If
             End If
+            dlg.Dispose()
         End If
     End Sub
 
