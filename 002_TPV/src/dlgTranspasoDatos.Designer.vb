@@ -203,7 +203,7 @@ Partial Class dlgTranspasoDatos
         'txtRuta
         '
         Me.txtRuta.Location = New System.Drawing.Point(168, 18)
-        Me.txtRuta.MaxLength = 20
+        Me.txtRuta.MaxLength = 32767
         Me.txtRuta.Name = "txtRuta"
         Me.txtRuta.Size = New System.Drawing.Size(453, 20)
         Me.txtRuta.TabIndex = 109
