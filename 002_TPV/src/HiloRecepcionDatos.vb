@@ -155,7 +155,7 @@ Public Class HiloRecepcionDatos
                                 adap.Dispose()
                             End Try
                         Next
-                        HiloEnvioDatos.ActualizarStock(dtrWorkRowDTE.Item("CodArticulo"), dtrWorkRowDTE.Item("Talla"))
+                        HiloEnvioDatos.ActualizarStock(dtrWorkRowDTE.Item("CodArticulo").ToString(), dtrWorkRowDTE.Item("Talla").ToString())
 
                     Next
 
@@ -351,7 +351,7 @@ salto:
                             adap.Dispose()
                         End Try
                     Next
-                    HiloEnvioDatos.ActualizarStock(dtrWorkRowDTE.Item("CodArticulo"), dtrWorkRowDTE.Item("Talla"))
+                    HiloEnvioDatos.ActualizarStock(dtrWorkRowDTE.Item("CodArticulo").ToString(), dtrWorkRowDTE.Item("Talla").ToString())
 
                 Next
             Catch ex2 As Threading.ThreadAbortException      'Proceso abortado, se eliminará
