@@ -89,7 +89,7 @@ Partial Public Class dlgFacturaPro2
                             If ToolBarButton.Enabled And ToolBarButton.Visible Then Nuevo()
                         End If
                     Case Keys.F3
-                        ToolBarButton = btnCancelar
+                        ToolBarButton = btnMod
                         If Not ToolBarButton Is Nothing Then
                             If ToolBarButton.Enabled And ToolBarButton.Visible Then Modificar()
                         End If
@@ -120,6 +120,9 @@ Partial Public Class dlgFacturaPro2
                         End If
                     Case Keys.F6
                         ToolBarButton = btnImprimir
+                        If Not ToolBarButton Is Nothing Then
+                            If ToolBarButton.Enabled And ToolBarButton.Visible Then Imprimir()
+                        End If
                     Case Keys.Enter
                         ' Enter is left alone in txtObservaciones so it can insert a line break.
                         If ActiveControl.Name = "txtObservaciones" Then Exit Sub 'Salto de linea en listviews o memos
