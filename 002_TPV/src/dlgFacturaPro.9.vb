@@ -302,7 +302,7 @@ Partial Public Class dlgFacturaPro
         Dim fechaOriginal As Date = dpFecha.Value
         ConsultaSQL("SELECT Tipo, Dias, DPago FROM FormasPago WHERE CPago = '" & Replace(lblFPago.Text, "'", "''") & "' ", rs)
         ' Index 0 needs no payment term row. For any other index with no matching term, the grid
-        ' stays empty and the total label keeps its previous value.
+        ' stays empty and the total label is recalculated from the empty grid.
         If rs.Tables(0).Rows.Count > 0 Or cmbFPago.SelectedIndex = 0 Then
 
             ' If several rows match, the last one's values are used.
@@ -443,6 +443,8 @@ Partial Public Class dlgFacturaPro
 
                 End Select
             End If
+            TotalVencimientos()
+        Else
             TotalVencimientos()
         End If
     End Sub
