@@ -28,8 +28,8 @@ Partial Public Class frmEntradas
         ' Net purchase price after the line discount, for example price 50 with discount 10 gives
         ' 45.
         PrecioSin = (TextoNumerico(txtPrecio.Text, "0", -1)) * (1 - (TextoNumerico(txtDescuento.Text, "0", -1)) / 100)
-        ' A purchase price of zero shows a margin of 0.
-        If (TextoNumerico(txtPrecio.Text, "0", -1)) <> 0 Then
+        ' A net purchase price of zero shows a margin of 0.
+        If PrecioSin <> 0 Then
             ' Margin as a percent over net cost, for example (100 / 45 - 1) * 100 = 122.222.
             txtBeneficio.Text = Math.Round(((PVP / PrecioSin) - 1) * 100, 3)
         Else
