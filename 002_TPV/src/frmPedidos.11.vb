@@ -291,8 +291,8 @@ Partial Public Class frmPedidos
         PVP = TextoNumerico(txtPVP.Text, "0", -1) / (1 + ValorIVA / 100)
         Precio = TextoNumerico(txtPrecio.Text, "0", -1) * (1 - TextoNumerico(txtDescuento.Text, "0", -1) / 100)
 
-        ' The zero check uses the cost before the discount.
-        If TextoNumerico(txtPrecio.Text, "0", -1) <> 0 Then
+        ' The zero check uses the discounted cost.
+        If Precio <> 0 Then
             txtBeneficio.Text = Math.Round((PVP / Precio - 1) * 100, 3)
         Else
             txtBeneficio.Text = "0"
