@@ -333,7 +333,7 @@ Partial Public Class dlgFacturaPro
                                         CosteAn = ExtraeCampo(FilaCabFacturas.Item("CosteR"), 0, "dd/MM/yy")
                                         ImpuestosAn = ExtraeCampo(FilaCabFacturas.Item("ImpuestosR"), 0, "dd/MM/yy")
                                         RecargoAn = ExtraeCampo(FilaCabFacturas.Item("Recargo"), 0, "dd/MM/yy")
-                                        PrecioAn = Round(ExtraeCampo(FilaCabFacturas.Item("Precio"), "", "dd/MM/yy"), DecimCompra)
+                                        PrecioAn = Round(ExtraeCampo(FilaCabFacturas.Item("Precio"), 0, "dd/MM/yy"), DecimCompra)
                                         ' Here the new cost is the unit price from column 6,
                                         ' rounded, without the discounts in columns 7 and 8.
                                         CosteAn = Round(CDbl(TextoNumerico(item.SubItems(6).Text, "0", -1)), DecimCompra)
@@ -375,7 +375,7 @@ Partial Public Class dlgFacturaPro
                                         BaseImpCompraAn = ExtraeCampo(FilaCabFacturas.Item("BaseImpCompra"), 0, "dd/MM/yy")
                                         TipoIvaCompraAn = ExtraeCampo(FilaCabFacturas.Item("TipoIvaCompra"), 0, "dd/MM/yy")
                                         RecargoCompraAn = ExtraeCampo(FilaCabFacturas.Item("RecargoCompra"), 0, "dd/MM/yy")
-                                        BaseImpVentaAn = Round(ExtraeCampo(FilaCabFacturas.Item("BaseImpVenta"), "", "dd/MM/yy"), DecimCompra)
+                                        BaseImpVentaAn = Round(ExtraeCampo(FilaCabFacturas.Item("BaseImpVenta"), 0, "dd/MM/yy"), DecimCompra)
                                         ' The purchase base is the unit price less both discounts
                                         ' added, not compounded. For example, 20 with 10 % and 5 %
                                         ' gives 17, rounded to DecimCompra.
@@ -672,7 +672,7 @@ Partial Public Class dlgFacturaPro
                                             CosteAn = ExtraeCampo(FilaCabFacturas.Item("CosteR"), 0, "dd/MM/yy")
                                             ImpuestosAn = ExtraeCampo(FilaCabFacturas.Item("ImpuestosR"), 0, "dd/MM/yy")
                                             RecargoAn = ExtraeCampo(FilaCabFacturas.Item("Recargo"), 0, "dd/MM/yy")
-                                            PrecioAn = Round(ExtraeCampo(FilaCabFacturas.Item("Precio"), "", "dd/MM/yy"), DecimCompra)
+                                            PrecioAn = Round(ExtraeCampo(FilaCabFacturas.Item("Precio"), 0, "dd/MM/yy"), DecimCompra)
                                             ' Here the new cost is the unit price less both
                                             ' discounts added together. For example, 20 with 10 %
                                             ' and 5 % gives 20 - 20 × 0.15 = 17.
@@ -709,7 +709,7 @@ Partial Public Class dlgFacturaPro
                                             BaseImpCompraAn = ExtraeCampo(FilaCabFacturas.Item("BaseImpCompra"), 0, "dd/MM/yy")
                                             TipoIvaCompraAn = ExtraeCampo(FilaCabFacturas.Item("TipoIvaCompra"), 0, "dd/MM/yy")
                                             RecargoCompraAn = ExtraeCampo(FilaCabFacturas.Item("RecargoCompra"), 0, "dd/MM/yy")
-                                            BaseImpVentaAn = Round(ExtraeCampo(FilaCabFacturas.Item("BaseImpVenta"), "", "dd/MM/yy"), DecimCompra)
+                                            BaseImpVentaAn = Round(ExtraeCampo(FilaCabFacturas.Item("BaseImpVenta"), 0, "dd/MM/yy"), DecimCompra)
                                             ' Here the purchase base is column 6 rounded, with no
                                             ' discount taken off.
                                             BaseImpCompraAn = Round(CDbl(TextoNumerico(item.SubItems(6).Text, "0", -1)), DecimCompra)
