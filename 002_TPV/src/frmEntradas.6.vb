@@ -291,7 +291,7 @@ Partial Public Class frmEntradas
                                         RecargoVenta = ExtraeCampo(FilaPrecios.Item("RecargoCompra"), 0, "dd/MM/yy")
                                         CosteConRecargo = ExtraeCampo(FilaPrecios.Item("RecargoVenta"), 0, "dd/MM/yy")
 
-                                        Iva1 = Math.Round(ExtraeCampo(FilaPrecios.Item("TipoIvaVenta"), "", "dd/MM/yy"), Decimcompra)
+                                        Iva1 = Math.Round(ExtraeCampo(FilaPrecios.Item("TipoIvaVenta"), 0, "dd/MM/yy"), Decimcompra)
                                         Indice = ExtraeCampo(FilaPrecios.Item("PrecioActual"), 0, "dd/MM/yy")
                                         'BaseImponible
                                         PrecioVenta = Math.Round(CDbl(TextoNumerico(item.SubItems(19).Text, "0", -1)), Decimventa)
