@@ -150,7 +150,7 @@ Partial Public Class frmPedidos
                                     ImporteIva = ExtraeCampo(RsEnvases("TipoIvaCompra"), 0, "dd/MM/yy")
                                     ImporteRecargoC = ExtraeCampo(RsEnvases("RecargoCompra"), 0, "dd/MM/yy")
                                     ImporteRecargoV = ExtraeCampo(RsEnvases("RecargoVenta"), 0, "dd/MM/yy")
-                                    ImporteIvaV = Math.Round(ExtraeCampo(RsEnvases("TipoIvaVenta"), "", "dd/MM/yy"), Dec1)
+                                    ImporteIvaV = Math.Round(ExtraeCampo(RsEnvases("TipoIvaVenta"), 0, "dd/MM/yy"), Dec1)
                                     PrecioActivo = ExtraeCampo(RsEnvases("PrecioActual"), 0, "dd/MM/yy")
 
                                     PVPActual = Math.Round(TextoNumerico(lvwcheck.SubItems(19).Text, "0", -1), Dec2)
