@@ -460,7 +460,7 @@ Partial Public Class dlgFacturaPro
                 Try
                     ' Rollback uses the name given at BeginTransaction.
                     sqlTran.Rollback("Transaccion")
-                Catch ex2 As SqlException
+                Catch ex2 As Exception
                     ' A rollback error is only reported while sqlTran.Connection is still set. The
                     ' original error is reported below in every case.
                     If Not sqlTran.Connection Is Nothing Then
@@ -777,7 +777,7 @@ Partial Public Class dlgFacturaPro
                 Catch ex As Exception
                     Try
                         sqlTran.Rollback("Transaccion")
-                    Catch ex2 As SqlException
+                    Catch ex2 As Exception
                         If Not sqlTran.Connection Is Nothing Then
                             MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
                         End If
