@@ -63,7 +63,7 @@ Partial Public Class dlgFacturaPro
         ' EndEdit commits a cell still being edited, so ErrorText and the cell values below
         ' reflect what was last typed.
         dgVencimientos2.EndEdit()
-        If dgVencimientos2.Rows.Count < 0 Then
+        If dgVencimientos2.Rows.Count <= 0 Then
             MsgBox("No existen vencimientos, no se puede guardar la factura", MsgBoxStyle.Information)
             SetFocus2(dgVencimientos2)
             Exit Sub
@@ -546,7 +546,15 @@ Partial Public Class dlgFacturaPro
                             If DSProveedores.Tables(0).Rows.Count > 0 Then
                                 row3 = DSProveedores.Tables(0).Rows.Find(Clave3)
                             End If
-                            If row3 Is Nothing And Len(lblProveedor.Text) > 0 Then
+                            ' As on insert, only the first line with a given article code is linked.
+                            Dim Nuevo As Boolean = True
+                            For j As Integer = 0 To i - 1
+                                If Tabla.Items(j).SubItems(12).Text = Tabla.Items(i).SubItems(12).Text Then
+                                    Nuevo = False
+                                    Exit For
+                                End If
+                            Next
+                            If Nuevo And row3 Is Nothing And Len(lblProveedor.Text) > 0 Then
                                 CadenaUpdate = "INSERT INTO ProveedoresArt" & " (CodArticulo, NProveedor)" & " VALUES ('" _
                                               & TextoSQL(Tabla.Items(i).SubItems(12).Text) & "','" _
                                               & TextoSQL(txtProveedor.Text) _
@@ -603,9 +611,9 @@ Partial Public Class dlgFacturaPro
                                 Comanda.CommandText = CadenaUpdate
                                 Comanda.ExecuteNonQuery()
                             End If
-                            ' In the modify branch, the delivery-note link is written only when
-                            ' column 14 is exactly 7 characters long.
-                            If Mid(Tabla.Items(i).SubItems(3).Text, 1, 8) = "ALBARAN:" And Len(Tabla.Items(i).SubItems(14).Text) = 7 Then
+                            ' As on insert, the delivery-note link is written only when column 14
+                            ' is exactly 8 characters long.
+                            If Mid(Tabla.Items(i).SubItems(3).Text, 1, 8) = "ALBARAN:" And Len(Tabla.Items(i).SubItems(14).Text) = 8 Then
                                 CadenaUpdate = "UPDATE " & "Albaranes " & " SET " _
                                     & "SerieFactura='" & TextoSQL(cmbSerie.Text) & "', " _
                                     & "Factura='" & TextoSQL(txtCodigo.Text) & "'" & " WHERE " _
