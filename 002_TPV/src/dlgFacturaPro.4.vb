@@ -178,8 +178,9 @@ Partial Public Class dlgFacturaPro
                     lblFPago.Text = ExtraeCampo(fila("CPago"), "", "dd/MM/yy")
 
                 Next
-                ' The payment terms description is looked up only when the supplier has a CPago
-                ' code.
+                ' The payment terms description is cleared first and looked up only when the
+                ' supplier has a CPago code.
+                lblDescripcion.Text = ""
                 If lblFPago.Text <> "" Then
                     tbl2 = New DataSet
                     ConsultaSQL("SELECT Descripcion FROM FormasPago WHERE CPago='" & Replace(lblFPago.Text, "'", "''") & "' ORDER BY Descripcion", tbl2)
