@@ -39,15 +39,15 @@ Partial Public Class frmPedidos
 
             tbEntradas.Clear()
 
-            ' The lines are filtered by cmbSerie.Text, not by the Serie argument, so cmbSerie must
-            ' be selected first.
+            ' The lines are filtered by the Serie argument, like the header, so a series missing
+            ' from cmbSerie still finds them.
             ConsultaSQL("SELECT PedidosLineas.CodigoBarras,PedidosLineas.Cantidad, PedidosLineas.CodArticulo, isnull(PedidosLineas.Concepto,ISNULL(Articulos.Nombre,'')) as Concepto, PedidosLineas.GrupoTallas as GrupoTallas," & _
                         "PedidosLineas.Talla, Almacenes.Codigo AS CodAlmacen, Almacenes.Nombre AS Almacen,PedidosLineas.UsarPeso as UsarPeso, " & _
                         "PedidosLineas.Peso as Peso,PedidosLineas.CostePeso as CostePeso, PedidosLineas.Precio as Precio, PedidosLineas.Descuento as Descuento,PedidosLineas.Importe,PedidosLineas.CodEnvase," & _
                         "Articulos.UsarEnvases as UsarEnvases,PedidosLineas.UsarPrecios,PedidosLineas.IndicePrecios,PedidosLineas.CodPrecio," & _
                         "PedidosLineas.Beneficio as Beneficio, PedidosLineas.PVP as PVP " & _
                         "FROM PedidosLineas LEFT OUTER JOIN Articulos ON isnull(PedidosLineas.CodArticulo,'') = isnull(Articulos.CodArticulo,'') " & _
-                        "INNER JOIN Almacenes ON PedidosLineas.CodAlmacen = Almacenes.Codigo where PedidosLineas.Serie='" & Replace(cmbSerie.Text, "'", "''") & "' " & _
+                        "INNER JOIN Almacenes ON PedidosLineas.CodAlmacen = Almacenes.Codigo where PedidosLineas.Serie='" & Replace(Serie, "'", "''") & "' " & _
                         "AND PedidosLineas.CodPedido='" & Replace(Pedido, "'", "''") & "' order by cdlinea", tbEntradas)
 
 
