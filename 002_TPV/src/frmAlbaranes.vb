@@ -251,6 +251,7 @@ Public Class frmAlbaranes
                     MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
                 End If
             End Try
+            MsgBox("Hubo el siguiente error devolviendo el stock: " & ex.Message, MsgBoxStyle.Critical)
             DevolverStock2 = False
             Exit Function
         Finally
@@ -331,6 +332,7 @@ Public Class frmAlbaranes
                     MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
                 End If
             End Try
+            MsgBox("Hubo el siguiente error devolviendo el stock: " & ex.Message, MsgBoxStyle.Critical)
             DevolverStock = False
             Exit Function
         Finally
