@@ -211,7 +211,7 @@ Public Class dlgListadoVentas
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
                 "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN Facturas ON DetalleFacturas.Codigo = Facturas.Codigo " & _
                 IIf(VersionTPV = 3, "LEFT OUTER JOIN Envases ON DetalleFacturas.CodArticulo=Envases.CodArticulo AND DetalleFacturas.CodEnvase=Envases.CodEnvase ", "") & _
-                "WHERE (Facturas.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
+                "WHERE (Facturas.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND Facturas.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
         ' This is the same invoice query run against the DataBaseTPV2 database. Articulos,
         ' Familias, Marcas and Envases still come from the current database.
@@ -224,7 +224,7 @@ Public Class dlgListadoVentas
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN " & _
                 "" & DataBaseTPV2 & "..Facturas ON " & DataBaseTPV2 & "..DetalleFacturas.Codigo = " & DataBaseTPV2 & "..Facturas.Codigo " & _
                 IIf(VersionTPV = 3, "LEFT OUTER JOIN Envases ON " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo=Envases.CodArticulo AND " & DataBaseTPV2 & "..DetalleFacturas.CodEnvase=Envases.CodEnvase ", "") & _
-                "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
+                "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND " & DataBaseTPV2 & "..Facturas.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
         ' Filtramos por terminales
         If cmbTerminales.SelectedIndex > 0 Then
