@@ -217,12 +217,12 @@ Public Class dlgListadoBeneficios
                 "Articulos ON DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
                 "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN Facturas ON DetalleFacturas.Codigo = Facturas.Codigo " & CodNProv & _
-                "WHERE (Facturas.Fecha Between '" & Format(Now, "dd/MM/yy") & "' AND '" & Format(Now.AddDays(1), "dd/MM/yy") & "') "
+                "WHERE (Facturas.Fecha >= '" & Format(Now, "dd/MM/yy") & "' AND Facturas.Fecha < '" & Format(Now.AddDays(1), "dd/MM/yy") & "') "
 
       ' This is the same invoice query as SqlTPV2, but its DetalleFacturas and Facturas are read
       ' from the DataBaseTPV2 database while the article tables stay local. The date upper bound
-      ' is the day after, so the whole last day is included. BETWEEN is inclusive, so a sale
-      ' stamped at midnight of that next day also matches.
+      ' is the day after and is exclusive, so the whole last day is included and nothing of the
+      ' next day.
       SqlTicket = "SELECT " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Cantidad) AS Cantidad,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe) AS Importe,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe * (1+(" & DataBaseTPV2 & "..Facturas.IVA/100))) AS ImporteConIVA, " & _
                   " isnull(Articulos.CodigoFam,'') as CodFamilia, isnull(Familias.Familia,'<Sin Familia>') as NomFamilia, isnull(Articulos.CodigoMarca,'') as CodMarca, isnull(Marcas.Marca,'<Sin Marca>') as NomMarca," & DataBaseTPV2 & "..DetalleFacturas.Talla," & DataBaseTPV2 & "..DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab " & _
                   IIf(CodNProv <> " ", ",isnull(ProveedoresArt.NProveedor,'- - -') as NProveedor,isnull(Proveedores.Nombre,'<Sin Proveedor>') as NomProveedor ", ",'' as NProveedor,'' as NomProveedor ") & ",sum(Articulos.Coster*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as coste ,sum(Articulos.Coste*" & DataBaseTPV2 & "..DetalleFacturas.cantidad) as costeConIVA " & _
@@ -231,7 +231,7 @@ Public Class dlgListadoBeneficios
                   "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
                   "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN " & _
                   "" & DataBaseTPV2 & "..Facturas ON " & DataBaseTPV2 & "..DetalleFacturas.Codigo = " & DataBaseTPV2 & "..Facturas.Codigo " & CodNProv & _
-                  "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha Between '" & Format(Now, "dd/MM/yy") & "' AND '" & Format(Now.AddDays(1), "dd/MM/yy") & "') "
+                  "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha >= '" & Format(Now, "dd/MM/yy") & "' AND " & DataBaseTPV2 & "..Facturas.Fecha < '" & Format(Now.AddDays(1), "dd/MM/yy") & "') "
 
     Else
 
@@ -252,7 +252,7 @@ Public Class dlgListadoBeneficios
                 "FROM DetalleFacturas LEFT OUTER JOIN Articulos ON DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                 "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " & _
                 "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN Facturas ON DetalleFacturas.Codigo = Facturas.Codigo " & CodNProv & _
-                "WHERE (Facturas.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
+                "WHERE (Facturas.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND Facturas.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
       'TPV2
       SqlTicket = "SELECT " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo AS CodArticulo,Articulos.Nombre,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Cantidad) AS Cantidad,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe) AS Importe,SUM(" & DataBaseTPV2 & "..DetalleFacturas.Importe * (1+(" & DataBaseTPV2 & "..Facturas.IVA/100))) AS ImporteConIVA, " & _
@@ -262,7 +262,7 @@ Public Class dlgListadoBeneficios
                   "Articulos ON " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN " & _
                   "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN " & _
                   "" & DataBaseTPV2 & "..Facturas ON " & DataBaseTPV2 & "..DetalleFacturas.Codigo = " & DataBaseTPV2 & "..Facturas.Codigo " & CodNProv & _
-                  "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
+                  "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") & "' AND " & DataBaseTPV2 & "..Facturas.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
 
     End If
