@@ -274,8 +274,8 @@ Public Class dlgEstadistVenta
                    & "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " _
                    & "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN " _
                    & "Facturas ON DetalleFacturas.Codigo = Facturas.Codigo " _
-                   & "WHERE (Facturas.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") _
-                   & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
+                   & "WHERE (Facturas.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") _
+                   & "' AND Facturas.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
         ' This is the invoice query run against the Facturas and DetalleFacturas tables of the
         ' database named in DataBaseTPV2. Articulos, Familias, Marcas and the pack tables are
@@ -296,8 +296,8 @@ Public Class dlgEstadistVenta
                    & "Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN " _
                    & "Marcas ON Articulos.CodigoMarca = Marcas.Codigo LEFT OUTER JOIN " _
                    & DataBaseTPV2 & "..Facturas ON " & DataBaseTPV2 & "..DetalleFacturas.Codigo = " & DataBaseTPV2 & "..Facturas.Codigo " _
-                   & "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha BETWEEN '" & Format(dtInicio.Value, "dd/MM/yy") _
-                   & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
+                   & "WHERE (" & DataBaseTPV2 & "..Facturas.Fecha >= '" & Format(dtInicio.Value, "dd/MM/yy") _
+                   & "' AND " & DataBaseTPV2 & "..Facturas.Fecha < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yy") & "') "
 
         ' Index 0 joins tickets and both invoice sources, index 1 is tickets only, and any other
         ' index is invoices from both databases. These indexes follow the order of the items in
