@@ -312,14 +312,14 @@ Public Class dlgListadoVentas
         ' Cargamos los datos de la consulta
         If cmbOrigen.SelectedIndex <= 0 Then
             ' All origins: the tickets, the local invoices and the DataBaseTPV2 invoices are
-            ' joined with UNION, so a product gets one row per source rather than one merged row.
-            ' UNION also folds rows that are identical in every column into one. The ticket part
+            ' joined with UNION ALL, so a product gets one row per source rather than one merged row,
+            ' even when two rows are identical in every column. The ticket part
             ' groups by Cobrar as well, so one product can give a charged row and an uncharged
             ' row.
             SQL = "((" & SQL & FiltroTerminales & FiltroAlmacen & FiltroFamilia & FiltroMarca & FiltroCodArti & FiltroNomArti & FiltroNomCliente2 & " GROUP BY Tickets.CodArticulo,Articulos.Nombre" & _
-                    IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Cobrar ) UNION " & _
+                    IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Cobrar ) UNION ALL " & _
                   "(" & SQL2 & FiltroTerminales2 & FiltroAlmacen2 & FiltroFamilia & FiltroMarca & FiltroCodArti & FiltroNomArti & FiltroCliente & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre" & _
-                    IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca ) UNION " & _
+                    IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca ) UNION ALL " & _
                   "(" & SQL3 & FiltroTerminales3 & FiltroAlmacen3 & FiltroFamilia & FiltroMarca & FiltroCodArti & FiltroNomArti & FiltroNomCliente & " GROUP BY " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo,Articulos.Nombre" & _
                     IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca ))" & _
                     " ORDER BY " & TablaDet
@@ -331,7 +331,7 @@ Public Class dlgListadoVentas
         Else
             ' Invoices only, from both the current database and DataBaseTPV2.
             SQL = "((" & SQL2 & FiltroTerminales2 & FiltroAlmacen2 & FiltroFamilia & FiltroMarca & FiltroCodArti & FiltroNomArti & FiltroCliente & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre" & _
-                    IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca ) UNION " & _
+                    IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca ) UNION ALL " & _
                   "(" & SQL3 & FiltroTerminales3 & FiltroAlmacen3 & FiltroFamilia & FiltroMarca & FiltroCodArti & FiltroNomArti & FiltroNomCliente & " GROUP BY " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo,Articulos.Nombre" & _
                     IIf(VersionTPV = 3, ",Envases.CodEnvase", "") & ",Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca ))" & _
                     " ORDER BY " & TablaDet
