@@ -346,15 +346,15 @@ Public Class dlgListadoBeneficios
     End Select
 
     ' Index 0 joins tickets, local invoices and the invoices in DataBaseTPV2. Index 1 uses tickets
-    ' only, and any other index uses both invoice sources. UNION drops rows that are identical in
-    ' every column. The ORDER BY applies to the whole combined result.
+    ' only, and any other index uses both invoice sources. UNION ALL keeps rows that are identical
+    ' in every column. The ORDER BY applies to the whole combined result.
     If cmbOrigen.SelectedIndex <= 0 Then
       'Condicion para las ventas actuales y las de Taquilla
       Sql = "((" & Sql & CondiTerminal & CondiTemporada & CondiSexo & CondiAlmacen & condiFamilia & condiMarca & CondiArticulo & CondiNombre & CondiProv & _
             " GROUP BY Tickets.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Tickets.Talla,Tickets.Color,Articulos.CodigoBarras,Articulos.RefFab" & IIf(CodNProv <> " ", ",ProveedoresArt.NProveedor,Proveedores.Nombre", "") & ")" & _
-            " UNION " & _
+            " UNION ALL " & _
             "(" & SqlTPV2 & CondiTerminalTPV2 & CondiTemporada & CondiSexo & CondiAlmacenDF & condiFamilia & condiMarca & CondiArticulo & CondiNombre & CondiProv & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,DetalleFacturas.Talla,DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab" & IIf(CodNProv <> " ", ",ProveedoresArt.NProveedor,Proveedores.Nombre", "") & ")" & _
-              " UNION " & _
+              " UNION ALL " & _
             "(" & SqlTicket & CondiTerminalTicket & CondiTemporada & CondiSexo & CondiAlmacenTicket & condiFamilia & condiMarca & CondiArticulo & CondiNombre & CondiProv & " GROUP BY " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca," & DataBaseTPV2 & "..DetalleFacturas.Talla," & DataBaseTPV2 & "..DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab" & IIf(CodNProv <> " ", ",ProveedoresArt.NProveedor,Proveedores.Nombre", "") & "))" & " ORDER BY " & CondiOrden
 
 
@@ -363,7 +363,7 @@ Public Class dlgListadoBeneficios
             " GROUP BY Tickets.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Tickets.Talla,Tickets.Color,Articulos.CodigoBarras,Articulos.RefFab" & IIf(CodNProv <> " ", ",ProveedoresArt.NProveedor,Proveedores.Nombre", "") & ")" & " ORDER BY " & CondiOrden
     Else
       Sql = "((" & SqlTPV2 & CondiTerminalTPV2 & CondiTemporada & CondiSexo & CondiAlmacenDF & condiFamilia & condiMarca & CondiArticulo & CondiNombre & CondiProv & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,DetalleFacturas.Talla,DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab" & IIf(CodNProv <> " ", ",ProveedoresArt.NProveedor,Proveedores.Nombre", "") & ")" & _
-            " UNION " & _
+            " UNION ALL " & _
             "(" & SqlTicket & CondiTerminalTicket & CondiTemporada & CondiSexo & CondiAlmacenTicket & condiFamilia & condiMarca & CondiArticulo & CondiNombre & CondiProv & " GROUP BY " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca," & DataBaseTPV2 & "..DetalleFacturas.Talla," & DataBaseTPV2 & "..DetalleFacturas.Color,Articulos.CodigoBarras,Articulos.RefFab" & IIf(CodNProv <> " ", ",ProveedoresArt.NProveedor,Proveedores.Nombre", "") & "))" & " ORDER BY " & CondiOrden
 
     End If
