@@ -232,7 +232,7 @@ Public Class dlgEstadistVenta
                  & "FROM "
         ' This closes the derived table T1. Its GROUP BY must list every non-aggregated column of
         ' gSQL, and every inner SELECT must return the same columns in the same order, because
-        ' UNION matches columns by position.
+        ' UNION ALL matches columns by position.
         Dim gSQL2 As String = " T1 GROUP BY CodArticulo, Nombre, CodFamilia, NomFamilia, CodMarca, " _
          & "NomMarca, Coste, ImporteIva, codEnvase, descripcion,baseimpcompra "
 
@@ -306,15 +306,15 @@ Public Class dlgEstadistVenta
             ' The ticket query also groups by Cobrar, so one article can come out as two inner
             ' rows that the outer GROUP BY merges back into one.
             Sql = gSQL _
-                & "((" & SqlTicket & "" & WhereTerminal1 & "" & WhereAlmacen1 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY Tickets.CodArticulo,Tickets.Cobrar,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ) UNION (" _
-                & SqlFactura & "" & WhereTerminal2 & "" & WhereAlmacen2 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ) UNION (" _
+                & "((" & SqlTicket & "" & WhereTerminal1 & "" & WhereAlmacen1 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY Tickets.CodArticulo,Tickets.Cobrar,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ) UNION ALL (" _
+                & SqlFactura & "" & WhereTerminal2 & "" & WhereAlmacen2 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ) UNION ALL (" _
                 & SqlFactura2 & "" & WhereTerminal3 & "" & WhereAlmacen3 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ))" & gSQL2 & " ORDER BY " & Orden
         ElseIf cmbOrigen.SelectedIndex = 1 Then
             Sql = gSQL _
                 & "(" & SqlTicket & "" & WhereTerminal1 & "" & WhereAlmacen1 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY Tickets.CodArticulo,Tickets.Cobrar,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra )" & gSQL2 & " ORDER BY " & Orden
         Else
             Sql = gSQL _
-                & "((" & SqlFactura & "" & WhereTerminal2 & "" & WhereAlmacen2 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ) UNION (" _
+                & "((" & SqlFactura & "" & WhereTerminal2 & "" & WhereAlmacen2 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ) UNION ALL (" _
                 & SqlFactura2 & "" & WhereTerminal3 & "" & WhereAlmacen3 & "" & Familia & "" & Marca & "" & Articulo1 & "" & Articulo2 & " GROUP BY " & DataBaseTPV2 & "..DetalleFacturas.CodArticulo,Articulos.Nombre,Articulos.CodigoFam,Familias.Familia,Articulos.CodigoMarca,Marcas.Marca,Articulos.CosteR,PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra ))" & gSQL2 & " ORDER BY " & Orden
         End If
         ConsultaSQL(Sql, Rs)
