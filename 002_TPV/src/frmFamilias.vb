@@ -86,6 +86,7 @@ Public Class frmFamilias
                 ' the third one.
                 Me.lstFamilias.Items.Add(f.lblCodigo.Text)
                 Me.lstFamilias.Items(Me.lstFamilias.Items.Count - 1).SubItems.Add(f.txtFamilia.Text)
+                GeneraTabla()
                 Me.lstFamilias.Sort()
             End If
         Else
@@ -135,6 +136,7 @@ Public Class frmFamilias
                 Dim lvi As ListViewItem = Me.lstFamilias.Items.Add(frm.txtNFamilia.Text)
                 lvi.SubItems.Add(frm.txtFamilia.Text)
                 lvi.SubItems.Add(IIf(frm.ckMostrarEnWEB.Checked = True, "Si", "No"))
+                GeneraTabla()
                 Me.lstFamilias.Sort()
             End If
         End If
