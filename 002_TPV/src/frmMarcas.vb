@@ -74,6 +74,7 @@ Public Class frmMarcas
                 ' reads SubItems(2).
                 Me.lstMarcas.Items.Add(DAñadirMarca.lblCodigo.Text)
                 Me.lstMarcas.Items(Me.lstMarcas.Items.Count - 1).SubItems.Add(DAñadirMarca.txtMarca.Text)
+                GeneraTabla()
                 Me.lstMarcas.Sort()
             End If
         Else
