@@ -45,6 +45,8 @@ Public Class frmSecciones
 
             Me.lstSecciones.Items(Me.lstSecciones.Items.Count - 1).SubItems.Add(Seccion.txtSeccion.Text)
 
+            GeneraTabla()
+
             Me.lstSecciones.Sort()
 
         End If
