@@ -52,6 +52,7 @@ Partial Public Class frmDepartamentos
                 Me.lstDepartamentos.Items.Add(dlgDepartamento.lblCodigo.Text)
                 ' The sub-item is added to the last item before Sort, because Sort moves that row.
                 Me.lstDepartamentos.Items(Me.lstDepartamentos.Items.Count - 1).SubItems.Add(dlgDepartamento.txtDepartamento.Text)
+                Me.GeneraTabla()
                 Me.lstDepartamentos.Sort()
             End If
 
