@@ -15,11 +15,11 @@ Public Class dlgCopiasSeguridad
             Examinar.SelectedPath = txtRuta.Text
         End If
 
-        ' The dialog result is not checked. On cancel, SelectedPath keeps its previous value, and
-        ' that value is written back and saved.
-        Examinar.ShowDialog()
-        txtRuta.Text = Examinar.SelectedPath
-        Call GuardarRuta()
+        ' The box only receives SelectedPath, and it is only saved, when the dialog is accepted.
+        If Examinar.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtRuta.Text = Examinar.SelectedPath
+            Call GuardarRuta()
+        End If
 
     End Sub
 
