@@ -54,7 +54,7 @@ Public Class dlgFiltroMailingClientes
         ' midnight, so without it sales late on the last chosen day would be left out. The
         ' database must read these strings day first.
         strWhereFecha = " AND Fecha_Hora BETWEEN '" & Format(dtInicio.Value, "dd/MM/yyyy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yyyy") & "'"
-        strWhereNacim = " AND FechaNacimiento BETWEEN '" & Format(dtInicioNacim.Value, "dd/MM/yyyy") & "' AND '" & Format(dtFinNacim.Value.AddDays(1), "dd/MM/yyyy") & "'"
+        strWhereNacim = " AND FechaNacimiento >= '" & Format(dtInicioNacim.Value, "dd/MM/yyyy") & "' AND FechaNacimiento < '" & Format(dtFinNacim.Value.AddDays(1), "dd/MM/yyyy") & "'"
 
         ' This range is tested outside the grouped query, so it applies to each customer's summed
         ' total rather than to single ticket lines.
