@@ -157,8 +157,10 @@ Partial Public Class dlgNuevaFactura
                     Dim Elemento As ListViewItem
 
                     ' Adds one text-only line naming the invoice being corrected, with its
-                    ' remaining columns left empty.
+                    ' remaining columns left empty. It replaces any earlier such line.
+                    .Items.RemoveByKey("Rectificar")
                     Elemento = .Items.Add(1)
+                    Elemento.Name = "Rectificar"
                     Elemento.SubItems.Add("")
                     ' Uses the same series plus number that was looked up.
                     Elemento.SubItems.Add("Rectificar Factura " & cmbSerieRec.Text & txtFacturaRec.Text)
@@ -204,7 +206,7 @@ Partial Public Class dlgNuevaFactura
         FormatoTextBox(sender, 56)
         ' The lookup waits for nine characters. The code searched is the correcting series text
         ' followed by those characters.
-        If Len(txtFacturaRec.Text) = 9 And cmbSerie.SelectedIndex >= 0 Then
+        If Len(txtFacturaRec.Text) = 9 And cmbSerieRec.SelectedIndex >= 0 Then
             RellenaFacturaRec(cmbSerieRec.Text & txtFacturaRec.Text)
         Else
             LimpiarRec()
@@ -217,6 +219,7 @@ Partial Public Class dlgNuevaFactura
     ''' fields are left as they are.
     ''' </summary>
     Private Sub LimpiarRec()
+        Tabla.Items.RemoveByKey("Rectificar")
         lblBaseRec.Text = ""
         lblTipoIVARec.Text = ""
         lblCuotaRec.Text = ""
