@@ -101,11 +101,11 @@ Public Class dlgBuscarFactura2
         ' archive ('Archivada'). Typed quotes are doubled and the trailing % makes both a prefix
         ' match; for example, series "A" and number "12" match codes starting "A12".
         ConsultaSQL("SELECT Facturas.Codigo, Facturas.Fecha,Clientes.Nombre,'Activa' as Estado FROM Facturas LEFT OUTER JOIN Clientes ON Facturas.Cliente COLLATE Modern_Spanish_CI_AS = Clientes.NCliente " & _
-                    "WHERE Clientes.Nombre LIKE '" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND Facturas.Codigo LIKE '" & cmbSerie.Text & Replace(Trim(txtNFactura.Text), "'", "''") & "%'" & _
+                    "WHERE ISNULL(Clientes.Nombre,'') LIKE '" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND Facturas.Codigo LIKE '" & cmbSerie.Text & Replace(Trim(txtNFactura.Text), "'", "''") & "%'" & _
                     " UNION SELECT " & DataBaseTPV2 & "..Facturas.Codigo, " & DataBaseTPV2 & "..Facturas.Fecha, Clientes.Nombre,'Archivada' as Estado " & _
                     "FROM " & DataBaseTPV2 & "..Facturas LEFT OUTER JOIN Clientes ON " & _
                     DataBaseTPV2 & "..Facturas.Cliente COLLATE Modern_Spanish_CI_AS = Clientes.NCliente " & _
-                    "WHERE Clientes.Nombre LIKE '" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND " & DataBaseTPV2 & "..Facturas.Codigo LIKE '" & cmbSerie.Text & Replace(Trim(txtNFactura.Text), "'", "''") & "%' ORDER BY Facturas.Codigo", mData)
+                    "WHERE ISNULL(Clientes.Nombre,'') LIKE '" & Replace(Trim(txtNombre.Text), "'", "''") & "%' AND " & DataBaseTPV2 & "..Facturas.Codigo LIKE '" & cmbSerie.Text & Replace(Trim(txtNFactura.Text), "'", "''") & "%' ORDER BY Facturas.Codigo", mData)
 
         Tabla.BeginUpdate()
         ' Detaching the sorter keeps it from sorting rows while they are filled. Setting it again
