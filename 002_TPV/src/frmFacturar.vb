@@ -161,6 +161,7 @@ Public Class frmFacturar
 
         For Each FilaDtsDetalleFac In DtsDetalleFacturas.Tables(0).Rows
             ConsultaSQL("Select * from articulos where codarticulo='" & Literal(ExtraeCampo(FilaDtsDetalleFac("CodArticulo"), "", "dd/MM/yy")) & "'", DtsArticulos)
+            ArticuloComp = False
             If DtsArticulos.Tables(0).Rows.Count > 0 Then
                 ArticuloComp = ExtraeCampo(DtsArticulos.Tables(0).Rows(0).Item("Compuesto"), False, "dd/MM/yy")
                 ' LstCompuesto holds components as "code$quantity" entries separated by "|". Empty
