@@ -103,19 +103,22 @@ Partial Public Class frmTPV_PUBS
             cmd.ExecuteNonQuery()       'Borra los tickets que no corresponden
 
             ' These two deletes use the number still shown on the label, while the inserts use
-            ' Fecha, which may hold a newly drawn number.
-            sSQL = "Delete FROM TicketsActual WHERE NTicket=@NTicket"
+            ' Fecha, which may hold a newly drawn number; another table's open ticket under that
+            ' number is left alone.
+            sSQL = "Delete FROM TicketsActual WHERE NTicket=@NTicket AND NTicket NOT IN (SELECT NTicket FROM CabTicketActual WHERE CodMesa<>@CodMesa)"
 
             cmd.CommandText = sSQL      'Modifica el comando
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@NTicket", Mid(lbNTicket.Text, 11))
+            cmd.Parameters.AddWithValue("@CodMesa", Mid(btnMesa.Text, 15, 3))
             cmd.ExecuteNonQuery()       'Borra los elementos del ticket
 
-            sSQL = "Delete FROM CabTicketActual WHERE NTicket=@NTicket"
+            sSQL = "Delete FROM CabTicketActual WHERE NTicket=@NTicket AND CodMesa=@CodMesa"
 
             cmd.CommandText = sSQL      'Modifica el comando
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@NTicket", Mid(lbNTicket.Text, 11))
+            cmd.Parameters.AddWithValue("@CodMesa", Mid(btnMesa.Text, 15, 3))
             cmd.ExecuteNonQuery()       'Borra la cabecera del ticket 
 
             ' With an empty list nothing is inserted, so saving an empty ticket clears the table's
