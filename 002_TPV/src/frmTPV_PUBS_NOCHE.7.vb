@@ -147,7 +147,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
         ' If the label's number already belongs to a closed ticket, a parked one or another
         ' table's open ticket, a fresh number from SacarTicket is used for the inserts. The
-        ' deletes below still use the label's number.
+        ' deletes below still use the label's number, but only for this table's ticket.
         ConsultaSQL("SELECT NTicket FROM CabTicket WHERE NTicket='" & Replace(Mid(lbNTicket.Text, 11), "'", "''") & "' UNION SELECT NTicket FROM CabTicketAparc WHERE NTicket='" & Replace(Mid(lbNTicket.Text, 11), "'", "''") & "' UNION (SELECT NTicket FROM CabTicketActual WHERE NTicket='" & Replace(Mid(lbNTicket.Text, 11), "'", "''") & "' AND CodMesa<>'" & Replace(Mid(btnMesa.Text, 15, 3), "'", "''") & "')", ds)
 
         If ds.Tables(0).Rows.Count > 0 Then
@@ -169,14 +169,15 @@ Partial Public Class frmTPV_PUBS_NOCHE
         Try
             Dim sql As String
             'Eliminamos las líneas y la cabecera del Ticket Actual
-            sql = "Delete FROM TicketsActual WHERE NTicket=@NTicket"
+            sql = "Delete FROM TicketsActual WHERE NTicket=@NTicket AND NTicket NOT IN (SELECT NTicket FROM CabTicketActual WHERE CodMesa<>@CodMesa)"
             cm.CommandText = sql
             cm.Parameters.Clear()
             cm.Parameters.AddWithValue("@NTicket", Mid(lbNTicket.Text, 11))
+            cm.Parameters.AddWithValue("@CodMesa", Mid(btnMesa.Text, 15, 3))
             cm.ExecuteNonQuery()
-            ' Parameters are not cleared here, so this delete reuses @NTicket from the delete
-            ' above.
-            sql = "Delete FROM CabTicketActual WHERE NTicket=@NTicket"
+            ' Parameters are not cleared here, so this delete reuses @NTicket and @CodMesa from the
+            ' delete above.
+            sql = "Delete FROM CabTicketActual WHERE NTicket=@NTicket AND CodMesa=@CodMesa"
             cm.CommandText = sql
             cm.ExecuteNonQuery()
 
