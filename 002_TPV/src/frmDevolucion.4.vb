@@ -165,7 +165,7 @@ Partial Public Class frmDevolucion
         If IsNothing(Comun.ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New System.Drawing.Printing.PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 'Grabamos la impresora en el registro
                 Registro = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If Registro Is Nothing Then Registro = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
