@@ -303,7 +303,7 @@ Partial Public Class frmTPV
             ' instead of an earlier choice.
             Impresoras.PrinterSettings = New System.Drawing.Printing.PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 ' The key is opened for writing and created if it does not exist yet.
                 Reg = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If Reg Is Nothing Then
