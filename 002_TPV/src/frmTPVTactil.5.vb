@@ -128,7 +128,7 @@ Partial Public Class frmTPVTactil
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New System.Drawing.Printing.PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Dim key As Microsoft.Win32.RegistryKey
                 key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If key Is Nothing Then
