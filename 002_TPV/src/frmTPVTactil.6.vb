@@ -194,7 +194,7 @@ Partial Public Class frmTPVTactil
             'PREGUNTA CUÁL ES LA IMPRESORA DE TICKETS EN CASO DEL SISTEMA NO TENER UNA
             Impresoras.PrinterSettings = New Printing.PrinterSettings()
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", vbInformation)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 'ESCRIBE EN EL REGISTRO, PARA QUE LAS PRÓXIMAS VECES NO LE PREGUNTE
                 Dim reg As RegistryKey
                 ' The chosen printer is stored under the current Windows user. The prompt then
@@ -240,7 +240,7 @@ Partial Public Class frmTPVTactil
             'PREGUNTA CUÁL ES LA IMPRESORA DE TICKETS EN CASO DEL SISTEMA NO TENER UNA
             Impresoras.PrinterSettings = New Printing.PrinterSettings()
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", vbInformation)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 'ESCRIBE EN EL REGISTRO, PARA QUE LAS PRÓXIMAS VECES NO LE PREGUNTE
                 Dim reg As RegistryKey
                 reg = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
