@@ -286,7 +286,7 @@ Partial Public Class frmTPV_PUBS
                 If IsNothing(ImpresorasDef.Cocina) Then
                     Impresoras.PrinterSettings = New System.Drawing.Printing.PrinterSettings
                     MsgBox("NO HAY UNA IMPRESORA DE COCINA PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-                    If Impresoras.ShowDialog(Me) Then
+                    If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         Dim RegWin As RegistryKey
 
                         'Vemos si existe la clave entera en el registro
