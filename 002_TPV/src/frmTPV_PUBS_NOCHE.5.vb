@@ -159,7 +159,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             ' Elegir impresora de tickets
             Impresoras.PrinterSettings = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 ' The chosen printer is stored in the registry so later tickets go straight to it.
                 ' The ticket is sent to the chosen printer even if the key cannot be opened or
                 ' created.
@@ -195,7 +195,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             ' Elegir impresora de tickets
             Impresoras.PrinterSettings = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 K = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 If K Is Nothing Then
                     K = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras")
