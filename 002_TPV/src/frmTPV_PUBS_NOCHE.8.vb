@@ -137,7 +137,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
                 MsgBox("NO HAY UNA IMPRESORA DE COCINA PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
                 ' If the dialog is cancelled nothing is printed, although the items are already
                 ' marked and saved.
-                If Impresoras.ShowDialog(Me) Then
+                If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     Dim regKey As RegistryKey
                     regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
 
