@@ -90,6 +90,8 @@ Partial Public Class frmTPV_PUBS_NOCHE
             ' Ciclo para calcular los distintos impuestos.
             ReDim Impues(10)
             For i = 0 To TablaVenta.Items.Count - 1
+                ' Uncharged lines print as 0 and are left out of the summary.
+                If TablaVenta.Items(i).BackColor.Name = (Color.FromArgb(-16192)).Name Then Continue For
                 'Obtener Estado de Impuesto
                 For indice = 0 To 9
                     ' Despite its name, baseImp holds the rate. It is used as a percentage below
