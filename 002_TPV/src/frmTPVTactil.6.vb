@@ -85,6 +85,8 @@ Partial Public Class frmTPVTactil
         ' slots are used is left out of the breakdown. Rates are matched by their text, not their
         ' numeric value.
         For r = 0 To lstTicket.Items.Count - 1
+            ' Uncharged lines print as 0 and are left out of the summary.
+            If lstTicket.Items(r).BackColor.Name = Drawing.Color.FromArgb(-16192).Name Then Continue For
             i = 0
             Do
                 NumImp = TextoNumerico(lstTicket.Items(r).SubItems(9).Text, "0", -1)
