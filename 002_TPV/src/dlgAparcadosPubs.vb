@@ -59,6 +59,7 @@ Public Class dlgAparcadosPubs
             End If
         Else
             lstTicket.Items.Clear()
+            lbVenta1.Text = "TOTAL TICKET: 00,00"
             lblTicket.Text = "TICKET: "
             btnDesaparcar.Enabled = False
         End If
