@@ -20,6 +20,7 @@ Public Class ClientesTests
             f.Dispose()
         Next
         Ejecutar("DELETE FROM ContactosClientes WHERE NCliente IN (SELECT NCliente FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%')")
+        Ejecutar("DELETE FROM Documentacion WHERE NCliente IN (SELECT NCliente FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%')")
         Ejecutar("DELETE FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%'")
         TPV.Comun.VersionTPV = VersionTPV
         TPV.Comun.VersionDemostrativa = Demo
@@ -76,6 +77,17 @@ Public Class ClientesTests
         Assert.Equal(1, filas.Rows.Count)
         Assert.Equal({"CLIENTE DE PRUEBA MODIFICADO", "961000000"}, {filas.Rows(0)(0), filas.Rows(0)(1)})
         Assert.Equal("PEDRO", Leer("SELECT Contacto FROM ContactosClientes WHERE NCliente='99981'").Rows(0)(0))
+    End Sub
+
+    ' Una ficha abierta por su número (NClienteIni, como desde la agenda) guarda sin perder los documentos del cliente.
+    <Fact>
+    Public Sub UnClienteAbiertoPorSuNumeroConservaSusDocumentos()
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, FPago, TarifaDefecto) VALUES ('99982', 'CLIENTE DE PRUEBA DOCUMENTOS', 0, 0)")
+        Ejecutar("INSERT INTO Documentacion (NCliente, NDocumento, NombreDocumento, Descripcion, Documento, Extension) VALUES ('99982', 1, 'contrato.txt', 'CONTRATO', @d, '.txt')", "@d", New Byte() {65, 66})
+        Dim f = Abrir("99982")
+        Pulsar(f, 4)
+        Pulsar(f, 5, DialogResult.Yes)
+        Assert.Equal("contrato.txt", Valor("SELECT NombreDocumento FROM Documentacion WHERE NCliente='99982'"))
     End Sub
 
     ' En la versión de demostración se puede crear el décimo cliente, no el undécimo (FrmClientes.3.vb).

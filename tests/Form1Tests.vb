@@ -48,6 +48,8 @@ Public Class Form1Tests
         Ejecutar("DELETE FROM CabTicket WHERE NTicket = 'T0101990001'")
         Ejecutar("DELETE FROM Almacenes WHERE Codigo = '96'")
         Ejecutar("DELETE FROM AlbaranesS WHERE Codigo = 'A0199001'")
+        Ejecutar("DELETE FROM Stock WHERE CodArticulo = 'F99001'")
+        Ejecutar("DELETE FROM AlbaranesLineas WHERE CodArticulo = 'F99001'")
         For Each t In Tablas
             Ejecutar("DELETE FROM " & t.Key)
             For Each r As DataRow In t.Value.Rows
@@ -323,6 +325,29 @@ Public Class Form1Tests
         Assert.Equal("CAFE CON LECHE", Valor("SELECT Concepto FROM Tickets WHERE NTicket = 'T0101990001'"))
     End Sub
 
+    ' Un albarán de traspaso entra en el almacén por defecto, aunque su línea traiga el almacén de origen.
+    <Fact>
+    Public Sub ElTraspasoImportadoSumaAlStockDelAlmacenPorDefecto()
+        Dim Fichero = IO.Path.Combine(Carpeta, "Albaran.tpv")
+        IO.File.WriteAllLines(Fichero, {"*#ALBARAN DE TRANSPASO*#", "*#01/01/01*#", "*#02 - ORIGEN*#", "*#ALBARANLINEAS*#", "¬F99001¬3¬02¬1¬3¬¬¬¬¬0¬0¬0¬PRUEBA¬0¬0¬0¬¬0¬1"})
+        Dim f = Arrancar()
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, GrupoTallas, Talla, CodEnvase) VALUES ('F99001', @a, 5, '', '', '')", "@a", TPV.Comun.AlmacenDefecto)
+        Responder("dlgFicTerminales", Sub(d)
+                                          Dim t = CType(d, TPV.dlgFicTerminales)
+                                          t.AbrirArchivo.FileName = Fichero
+                                          t.btnExaminar.PerformClick()
+                                          t.btnAceptar.PerformClick()
+                                          t.btnCancelar.PerformClick()
+                                      End Sub)
+        Responder("DialogForm", Sub(a) CarpetaLeida(a).Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick())
+        Responder("MessageBoxForm", Si)
+        Responder("MessageBoxForm", Aceptar)
+        f.mnuImportarDatos.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal("La Importación de los datos ha finalizado correctamente", Mensajes.Last)
+        Assert.Equal(8.0, CDbl(Valor("SELECT SUM(Cantidad) FROM Stock WHERE CodArticulo = 'F99001' AND CodAlmacen = @a", "@a", TPV.Comun.AlmacenDefecto)))
+    End Sub
+
     ' Trabajo 15: el rótulo de albaranes pendientes cuenta los del servidor central para este terminal
     ' y, con alguno, abre la lista. El rótulo empieza como lo deja Form1_Load con ActuTermRemoto y
     ' DescargaManual; la configuración (que aquí nombra como central la propia TPVStandar) se pone
@@ -339,6 +364,18 @@ Public Class Form1Tests
         Responder("frmAlbaranesRemoto", Sub(a) a.Close())
         f.lbEstadoAlbaranes.PerformClick()
         Assert.Empty(Respuestas)
+    End Sub
+
+    ' Con el servidor central apagado la comprobación vuelve tras un intento; el temporizador la repite.
+    <Fact>
+    Public Sub ConElCentralApagadoLaComprobacionDeAlbaranesVuelve()
+        Dim f = Arrancar()
+        Ejecutar("DELETE FROM Configuracion")
+        Ejecutar("INSERT INTO Configuracion (ActuTermRemoto, Servidor, Usuario, Pass, BaseDatos, DescargaManual) VALUES (1, '127.0.0.1,1', 'sa', 'x', 'TPVStandar', 1)")
+        Dim Comprobar As New Threading.Thread(Sub() GetType(TPV.Form1).GetMethod("ComprobarNuevosAlbaranes", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing))
+        Comprobar.IsBackground = True
+        Comprobar.Start()
+        Assert.True(Comprobar.Join(30000), "ComprobarNuevosAlbaranes sigue reintentando la conexión")
     End Sub
 
     ' Trabajo 8: "Acerca de" muestra el sector y el tipo elegidos.
@@ -391,6 +428,20 @@ Public Class Form1Tests
         f.btnSalir.PerformClick()
         Assert.False(f.Visible)
         Assert.Equal("¿Desea salir de la aplicación TPV-Commerce?", Mensajes.Distinct.Single)
+    End Sub
+
+    ' "No" al salir deja en marcha los hilos de la sincronización remota.
+    <Fact>
+    Public Sub SalirConNoNoParaLaSincronizacion()
+        Dim f = Arrancar()
+        Dim Hilo As New Threading.Thread(Sub() Threading.Thread.Sleep(Threading.Timeout.Infinite))
+        Hilo.IsBackground = True
+        Hilo.Start()
+        GetType(TPV.Form1).GetField("HiloEnvio", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, Hilo)
+        Responder("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.No)
+        f.btnSalir.PerformClick()
+        Assert.True(Hilo.IsAlive)
+        Hilo.Abort()
     End Sub
 
     ' GESTIÓN pide la contraseña y abre frmGestion como Comun.MDIGestion.

@@ -440,6 +440,30 @@ Public Class GestionTests
         Assert.Equal({3, 0}, {Cuenta(""), Cuenta("TPVStandar2..")})
     End Sub
 
+    ' Cambiar el Nº de la factura 5 al hueco 4 (entre la 3, de hace 10 días, y la 5, de hoy) no admite una fecha de hace 15
+    ' días: el límite es la 3, no la 1 (de hace 20 días) que queda antes del primer hueco.
+    <Fact>
+    Public Sub ElNumeroDeUnHuecoNoAdmiteUnaFechaAnteriorASuVecina()
+        Dim Prefijo As String = "A" & Format(Now, "yy") & "96"
+        Limpieza.Add("DELETE FROM Facturas WHERE Codigo='" & Prefijo & "00004'")
+        For Each n As Integer In {1, 3, 5}
+            Ejecutar("INSERT INTO Facturas (Codigo, Cliente, Fecha, BaseImponible, Total, Cobrada, FacRectificativa, Contabilizado) VALUES (@c, '99999', @f, 20, 24.2, 'No', '', 0)", "@c", Prefijo & Format(n, "00000"), "@f", Today.AddDays(-20 + 10 * ((n - 1) \ 2)))
+            Limpieza.Add("DELETE FROM Facturas WHERE Codigo='" & Prefijo & Format(n, "00000") & "'")
+        Next
+        Abrir(3)
+        Dim v As TPV.frmFacturar = Hija(Of TPV.frmFacturar)("Ventas", "Facturación")
+        Elegir(v, "Tabla", Prefijo & "00005", 1)
+        Respuestas.Responder(Of TPV.dlgNumFactura)(Sub(d)
+                                                      d.txtNumero.Text = "00004"
+                                                      d.dpFecha.Value = Today.AddDays(-15)
+                                                      d.btnAceptar.PerformClick()
+                                                      If d.Visible Then d.Close()
+                                                  End Sub)
+        Pulsar(v, "BarraFacturar", 6)
+        Assert.Empty(Respuestas)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Facturas WHERE Codigo=@c", "@c", Prefijo & "00005")))
+    End Sub
+
     ' Trabajo 78: un albarán nuevo de traspaso a otro almacén se guarda con sus líneas y pasa el stock de un almacén al otro.
     <Fact>
     Public Sub UnAlbaranDeTraspasoGuardaSusLineasYPasaElStock()
@@ -576,6 +600,19 @@ Public Class GestionTests
                                                                                End Sub)
         Assert.Equal(Impreso, String.Join(" ", ImpresoEnPdf(Antes).Split((" " & vbCrLf).ToCharArray, StringSplitOptions.RemoveEmptyEntries)))
     End Sub
+
+    ' Con la etiqueta de comienzo vacía, la hoja del mailing avisa en vez de fallar.
+    <Fact>
+    Public Sub ElMailingSinEtiquetaDeComienzoAvisa()
+        Claves.Add(ClaveComoEsta("DiscoTPV\Impresoras"))
+        Claves.Add(ClaveComoEsta("DiscoTPVTC\EtiquetaDevolucionHoja"))
+        Using d As New TPV.dlgImprimirEtiquetaDevolucionHoja
+            d.Show()
+            Textos(d, "lbNEtiqueta", "99", "txtEtiquetaInicio", "")
+            Pulsar(d, "btnPrevisualizar", , DialogResult.OK)
+            Assert.Empty(Respuestas)
+        End Using
+    End Sub
 #End Region
 
 #Region "Compras"
@@ -633,6 +670,46 @@ Public Class GestionTests
         End Try
     End Sub
 
+    ' Modificar una factura de proveedor y volver a guardarla deja en su línea los tipos de IVA y recargo que tenía.
+    <Fact>
+    Public Sub ModificarUnaFacturaDeProveedorGuardaElIvaDeSusLineas()
+        Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
+        Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre, FPago) VALUES ('99901', 'PROVEEDOR DE PRUEBA', 0)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, CosteR) VALUES ('999908', 'ARTICULO DE PRUEBA', '8499999999908', 2)")
+        For Each t As String In {"Proveedores WHERE NProveedor='99901'", "Articulos WHERE CodArticulo='999908'", "Stock WHERE CodArticulo='999908'", "ProveedoresArt WHERE NProveedor='99901'",
+                                 "VencimCompra WHERE NFactura IN (SELECT Codigo FROM FacturasPro WHERE Proveedor='99901')", "DetalleFacturasPro WHERE CodArticulo='999908'", "FacturasPro WHERE Proveedor='99901'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Try
+            Comun.ConfigTPV.IvaUnico = True
+            Abrir(3)
+            Dim Lista As TPV.frmFacturacionPro = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
+            Pulsar(Lista, "BarraFacturar", 3)
+            Dim v As TPV.dlgFacturaPro2 = CType(Gestion.ActiveMdiChild, TPV.dlgFacturaPro2)
+            Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
+            Intro(v, "txtCodArticulo")
+            Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
+            Pulsar(v, "btnAñadir")
+            CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
+            Textos(v, "txtImporte", "10")
+            Pulsar(v, "Barra", 5)
+            Dim Tipos As String = "SELECT TipoIVA, TipoRecargo FROM DetalleFacturasPro WHERE CodArticulo='999908'"
+            Dim Antes As Object() = Leer(Tipos).Rows(0).ItemArray
+            Assert.DoesNotContain(DBNull.Value, Antes)
+            v.Close()
+            Lista.Close() ' se vuelve a abrir para verla, como en la prueba anterior
+            Lista = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
+            Elegir(Lista, "Tabla", CStr(Valor("SELECT Serie + Codigo FROM FacturasPro WHERE Proveedor='99901'")), 1)
+            Pulsar(Lista, "BarraFacturar", 3)
+            v = CType(Gestion.ActiveMdiChild, TPV.dlgFacturaPro2)
+            Pulsar(v, "Barra", 4)
+            Pulsar(v, "Barra", 5)
+            Assert.Equal(Antes, Leer(Tipos).Rows(0).ItemArray)
+        Finally
+            Comun.ConfigTPV.IvaUnico = IvaUnico
+        End Try
+    End Sub
+
     ' Trabajo 84: pagar en parte un vencimiento de compra deja pagado lo pagado y un vencimiento nuevo con el resto.
     <Fact>
     Public Sub PagarEnParteUnVencimientoDeCompraDejaOtroConElResto()
@@ -682,6 +759,25 @@ Public Class GestionTests
         Assert.Equal({"24,20;0,00", "0,00;4,20", "0,00;20,00"}, Array.ConvertAll(Lineas, Function(l) String.Join(";", l.Split(";"c), 4, 2)))
         Assert.StartsWith("7000000;", Lineas(2).Split(New Char() {";"c}, 3)(2))
         Assert.True(CBool(Valor("SELECT Contabilizado FROM Facturas WHERE Codigo=@c", "@c", Codigo)))
+    End Sub
+
+    ' Una subcuenta de longitud errónea no deja dlgSubCuentas aceptado: cerrado luego con la X, no se traspasa nada.
+    <Fact>
+    Public Sub UnaSubcuentaRechazadaNoTraspasaAlCerrarElDialogo()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900005", Ruta As String = Carpeta()
+        Factura(Codigo)
+        Abrir(3)
+        Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
+        CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
+        Textos(v, "lblRuta", IO.Path.Combine(Ruta, "Contab.txt"), "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
+        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
+        AlAbrirse(Function(f) TypeOf f Is TPV.dlgSubCuentas AndAlso Mostrada(f), Sub(d)
+                                                                                     Textos(d, "txtSubEmitidas", "700")
+                                                                                     CType(Ctl(d, "btnAceptar"), Button).PerformClick()
+                                                                                     d.Close()
+                                                                                 End Sub)
+        Pulsar(v, "btnAceptar")
+        Assert.False(CBool(Valor("SELECT Contabilizado FROM Facturas WHERE Codigo=@c", "@c", Codigo)))
     End Sub
 
     ' Trabajo 107: una fichada nueva del usuario 01 queda con su entrada y salida, y la lista suma sus horas.

@@ -182,6 +182,15 @@ Public Class InformesTests
                      "NDevoluciones", "TotalDevoluciones", "TotalDevolucionesTarjeta", "TotalEntradas", "SaldoActual"))
     End Sub
 
+    ' El cajón 02 del mismo terminal cierra después: el listado del cajón 01 no lo toma por cierre suyo.
+    <Fact>
+    Public Sub ElListadoDeCierresDeUnCajonNoTomaLosDeOtro()
+        Comun.CodigoCajon = "02"
+        Comun.Movimientos(Dia.AddMinutes(4), "3", "", "CIERRE DE CAJA", "01", 0, "C", 0, 0, 1)
+        Dim visor = Listar(Of TPV.dlgListadoCierres)("cmbCajones", "01")
+        Assert.Equal({"1;36,3;74,2"}, Filas(visor, "Cierre", "NTickets", "TotalTickets", "SaldoActual"))
+    End Sub
+
     <Fact>
     Public Sub ElResumenDeCierresDaLosTicketsDeCadaCierre()
         Dim visor = Listar(Of TPV.dlgListadoResumenCierres)()
@@ -201,11 +210,27 @@ Public Class InformesTests
         Assert.Equal({"D0196000001;-1;-12,1"}, Filas(visor, "Tickets", "NTicket", "Cantidad", "Total"))
     End Sub
 
+    ' Una devolución en efectivo apuntada sobre el ticket vendido en efectivo: el efectivo del ticket es la suma de las dos.
+    <Fact>
+    Public Sub ElListadoDeTicketsSumaLosCobrosDeUnTicket()
+        Comun.Movimientos(Dia.AddMinutes(5), "5", "T0196000001", "DEVOLUCION TICKET", "01", 0.3, "C", 0.3, 0, 1)
+        Dim visor = Listar(Of TPV.dlgListadoTickets)("cmbTerminales", 1, "cmbTipoTicket", 1)
+        Assert.Equal({"T0196000001;36;0"}, Filas(visor, "LstTickets", "NTicket", "Efectivo", "Tarjeta"))
+    End Sub
+
     ' Facturas emitidas, por tipo de IVA de sus líneas.
     <Fact>
     Public Sub ElListadoDeFacturasDaBaseYTotalPorTipo()
         Dim visor = Listar(Of TPV.dlgListadoFacturas)("cmbTerminales", 1)
         Assert.Equal({"A019600001;CLIENTE INFORMES;40;48,4;21"}, Filas(visor, "Facturas", "Codigo", "Nombre", "BaseImponible", "Total", "TipoIva"))
+    End Sub
+
+    ' Una factura del día siguiente (el programa guarda la fecha sin hora) no entra en el listado hasta el día de las pruebas.
+    <Fact>
+    Public Sub ElListadoDeFacturasNoTomaLasDelDiaSiguiente()
+        Ejecutar("INSERT INTO Facturas (Codigo, Cliente, Fecha, BaseImponible, IVA, CuotaIVA, Total, Cobrada) VALUES ('A019600002', '97001', @f, 10, 21, 2.1, 12.1, 'No')", "@f", Dia.Date.AddDays(1))
+        Dim visor = Listar(Of TPV.dlgListadoFacturas)("cmbTerminales", 1)
+        Assert.Equal({"A019600001"}, Filas(visor, "Facturas", "Codigo"))
     End Sub
 
     <Fact>
@@ -231,6 +256,16 @@ Public Class InformesTests
     Public Sub ElListadoDeAlbaranesDeCompraDaSusLineas()
         Dim visor = Listar(Of TPV.dlgListadoEntradas)()
         Assert.Contains("A970001;P-97;PROVEEDOR INFORMES;970001;5;25", Filas(visor, "Entradas", "CodAlbaran", "AlbaranProveedor", "Proveedor", "CodArticulo", "Cantidad", "Importe"))
+    End Sub
+
+    ' Un albarán de compra del día siguiente al último del listado (a las 0:00) no sale en él.
+    <Fact>
+    Public Sub ElListadoDeAlbaranesDeCompraAcabaEnSuUltimoDia()
+        Ejecutar("INSERT INTO Albaranes (Serie, CodAlbaran, AlbaranProveedor, CodProveedor, Fecha) VALUES ('B', '970001', 'P-98', '97001', @f)", "@f", Dia.Date.AddDays(1))
+        Ejecutar("INSERT INTO AlbaranesLineas (Serie, CodAlbaran, CdLinea, CodArticulo, Cantidad, Precio, Importe) VALUES ('B', '970001', 1, '970001', 1, 5, 5)")
+        Dim Codigos = Filas(Listar(Of TPV.dlgListadoEntradas)(), "Entradas", "CodAlbaran")
+        Assert.Contains("A970001", Codigos)
+        Assert.DoesNotContain("B970001", Codigos)
     End Sub
 
     <Fact>

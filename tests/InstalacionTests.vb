@@ -92,8 +92,6 @@ Public Class InstalacionTests
     <Fact>
     Public Sub DesinstalarBorraLasDosBases()
         Using Instalacion As New Instalador
-            Instalacion.Instalar()
-            SqlConnection.ClearAllPools()
             Instalacion.Desinstalar()
             Try
                 Assert.Throws(Of SqlException)(Sub() Consulta("TPVStandar", "SELECT * FROM Terminal"))

@@ -41,6 +41,9 @@ Public Class NuevaFacturaTests
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99997'")
         Ejecutar("DELETE FROM TiposIVA WHERE Codigo IN ('Z1', 'Z2')")
         Ejecutar("DELETE FROM TiposRetensionIngresos WHERE Codigo = 'Z1'")
+        Ejecutar("DELETE FROM FormasPago WHERE CPago = 'Z4'")
+        Ejecutar("DELETE FROM Articulos WHERE CodArticulo = '999981'")
+        Ejecutar("DELETE FROM Stock WHERE CodArticulo = '999982'")
     End Sub
 
     ' Como frmTPV.7 (HACER FACTURA): FacturaTPV, Nueva y las líneas del ticket; después se muestra la ventana.
@@ -100,6 +103,21 @@ Public Class NuevaFacturaTests
         Assert.True(CBool(venc.Rows(0)("Cobrado")))
     End Sub
 
+    ' Al modificar una factura, AñadirStock devuelve su stock: la línea del compuesto (1 × componente$2) devuelve 2 al
+    ' componente; la línea siguiente, un concepto libre sin artículo, no le devuelve nada.
+    <Fact>
+    Public Sub DevolverElStockDeUnCompuestoNoAlcanzaALaLineaSiguiente()
+        Dim codigo As String = "Z" & Format(Now, "yy") & "9800009"
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Compuesto, LstCompuesto) VALUES ('999981', 'COMPUESTO DE FACTURA', 1, '999982$2|')")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999982', 'Z', 10)")
+        Ejecutar("INSERT INTO DetalleFacturas (Codigo, Indice, Cantidad, Concepto, CodArticulo, CodAlmacen) VALUES (@c, 1, 1, 'COMPUESTO DE FACTURA', '999981', 'Z')", "@c", codigo)
+        Ejecutar("INSERT INTO DetalleFacturas (Codigo, Indice, Cantidad, Concepto, CodArticulo, CodAlmacen) VALUES (@c, 2, 3, 'PORTES', '', 'Z')", "@c", codigo)
+        Dim f As New TPV.dlgNuevaFactura
+        Abiertas.Add(f)
+        f.AñadirStock(codigo)
+        Assert.Equal(12.0, CDbl(Leer("SELECT Cantidad FROM Stock WHERE CodArticulo = '999982'").Rows(0)("Cantidad")))
+    End Sub
+
     ' Desglose: dos tipos de IVA dan dos filas en lstTotal; cada línea guarda su tipo y la factura la suma de cuotas.
     <Fact>
     Public Sub LaFacturaConDesgloseGuardaElTipoDeCadaLineaYLaSumaDeCuotas()
@@ -120,5 +138,20 @@ Public Class NuevaFacturaTests
         Assert.Equal(10.0, CDbl(det.Rows(1)("TipoIva")))
         Assert.Equal(11.0, CDbl(det.Rows(1)("Total")))
         Assert.Equal(35.2, CDbl(Leer("SELECT Total FROM Vencimientos WHERE NFactura = @c", "@c", codigo).Rows(0)("Total")), 2)
+    End Sub
+
+    ' Pago a 45 días el día 10: la factura del 1 de enero vence el 10 de marzo (el 15 de febrero ya pasó el día 10),
+    ' no el 10 de febrero, en las dos ventanas.
+    <Fact>
+    Public Sub ElVencimientoADiaFijoNoCaeAntesDeLosDias()
+        Ejecutar("INSERT INTO FormasPago (CPago, Descripcion, Tipo, Dias, DPago) VALUES ('Z4', 'A 45 DIAS EL 10', 4, '45', '10')")
+        Ejecutar("UPDATE Clientes SET FPago = 1, CPago = 'Z4' WHERE NCliente = '99997'")
+        Dim ventanas As Form() = {
+            Abrir(Of TPV.dlgNuevaFactura)({New String() {"", "1", "CAMISA FACTURADA", "", "10,00", "", "10,00", "", "", "", ""}}),
+            Abrir(Of TPV.dlgNuevaFacturaDesgloseIVA)({New String() {"", "1", "CAMISA FACTURADA", "", "10,00", "", "10,00", "IVA PRUEBA 21", "12,10", "", "", "", ""}})}
+        For Each f As Form In ventanas
+            CType(Ctl(f, "dpFecha"), DateTimePicker).Value = New Date(Now.Year, 1, 1)
+            Assert.Equal("10/03/" & Now.Year, CStr(CType(Ctl(f, "dgVencimientos2"), DataGridView).Rows(0).Cells(1).Value))
+        Next
     End Sub
 End Class

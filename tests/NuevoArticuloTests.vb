@@ -68,4 +68,32 @@ Public Class NuevoArticuloTests
         Dim precio As DataRow = Leer("SELECT CodPropio, BaseImpVenta, PVP1 FROM PreciosArticulos WHERE CodArticulo='" & Codigo & "'").Rows(0)
         Assert.Equal({Mid(Codigo, 3, 4) & "AA", "15", "16"}, {precio(0), CStr(precio(1)), CStr(precio(2))})
     End Sub
+
+    ' Un código de barras que ya es el código propio de otro artículo no se guarda.
+    <Fact>
+    Public Sub UnCodigoDeBarrasQueEsElCodigoPropioDeOtroNoSeGuarda()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras) VALUES ('999909', 'OTRO ARTICULO', '8400000000017')")
+        Dim f As New TPV.dlgNuevoArticulo
+        Try
+            f.NuevoCodBarras = "8400000000017"
+            Respuestas.Responder(DialogResult.Yes) ' ¿puede tener varios precios?
+            f.Show()
+            Application.DoEvents()
+            Codigo = f.lbCodigo.Text
+            f.cbFamilia.SelectedIndex = f.cbFamilia.FindStringExact("FAMILIA DE PRUEBA")
+            f.cmbTipoIVA.SelectedIndex = f.cmbTipoIVA.FindStringExact("IVA PRUEBA 21")
+            f.cmbTipoIVACompras.SelectedIndex = f.cmbTipoIVACompras.FindStringExact("IVA COMPRA PRUEBA 21")
+            f.txtNombre.Text = "ARTICULO DE PRUEBA"
+            f.txtDescripcion.Text = "ARTICULO DE PRUEBA NUEVO"
+            f.txtCosteCompras.Text = "10"
+            f.txtBeneficio1.Text = "50"
+            Respuestas.Responder(DialogResult.OK) ' el código de barras ya existe
+            PulsarBoton(f.Barra, 4)
+            Assert.Empty(Respuestas)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Articulos WHERE CodArticulo=@c", "@c", Codigo)))
+        Finally
+            f.Dispose() ' sigue abierta: otra prueba la tomaría por su ventana
+            Ejecutar("DELETE FROM Articulos WHERE CodArticulo='999909'")
+        End Try
+    End Sub
 End Class

@@ -84,10 +84,13 @@ Public Class RemotoTests
 
     Private Sub Borrar()
         Ejecutar("DELETE FROM Configuracion")
-        Ejecutar("DELETE FROM lstTerminales WHERE NTerminal='02'")
+        Ejecutar("DELETE FROM lstTerminales WHERE NTerminal IN ('02', '03')")
         Ejecutar("DELETE FROM CabTicket WHERE NTicket LIKE 'T__0_9939%'")
         Ejecutar("DELETE FROM Tickets WHERE NTicket LIKE 'T__0_9939%'")
         Ejecutar("DELETE FROM Albaranes WHERE CodProveedor='99390'")
+        Ejecutar("DELETE FROM Facturas WHERE Codigo LIKE 'A__0_99390'")
+        Ejecutar("DELETE FROM DetalleFacturas WHERE Codigo LIKE 'A__0_99390'")
+        Ejecutar("DELETE FROM Familias WHERE Codigo='9939'")
         For Each t As String In {"AlbaranesLineas", "Stock", "Articulos", "CodigosBarrasT"}
             Ejecutar("DELETE FROM " & t & " WHERE CodArticulo LIKE 'R9939_'")
         Next
@@ -174,5 +177,62 @@ Public Class RemotoTests
         Assert.Equal(8.0, CDbl(Leer("SELECT Total FROM CabTicket WHERE NTicket='" & NTicket & "'").Rows(0)(0)))
         Assert.Equal("GORRA", Leer("SELECT Concepto FROM Tickets WHERE NTicket='" & NTicket & "'").Rows(0)(0))
         Assert.Equal("CAMISA LOCAL", ServidorRemoto.Ejecutar("SELECT Nombre FROM Articulos WHERE CodArticulo='R99392'").Rows(0)(0))
+    End Sub
+
+    ' Una factura del terminal '02' con apóstrofos en las observaciones y en el concepto llega entera.
+    <Fact>
+    Public Sub ComunicacionConTerminalesLeeSusFacturasConApostrofos()
+        Dim Factura As String = "A" & Format(Now, "yy") & "02" & "99390"
+        ServidorRemoto.Ejecutar("INSERT INTO Facturas (Codigo, Cliente, Fecha, Observaciones, Total) VALUES ('" & Factura & "', '99390', GETDATE(), 'ENTREGA EN L''ESCALA', 15)")
+        ServidorRemoto.Ejecutar("INSERT INTO DetalleFacturas (Codigo, Indice, Cantidad, Concepto, Precio, Total) VALUES ('" & Factura & "', 1, 1, 'GORRA D''OR', 15, 15)")
+        Dim Dialogo As New TPV.dlgComTerminales
+        Abiertas.Add(Dialogo)
+        Dialogo.Show()
+        Dialogo.cmbTerminales.SelectedItem = "TERMINAL 2 - 02"
+        Dialogo.ckFacturas.Checked = True
+        PulsarBoton(Dialogo.BarraTipo, 4)
+
+        Assert.Equal("ENTREGA EN L'ESCALA", Leer("SELECT Observaciones FROM Facturas WHERE Codigo='" & Factura & "'").Rows(0)(0))
+        Assert.Equal("GORRA D'OR", Leer("SELECT Concepto FROM DetalleFacturas WHERE Codigo='" & Factura & "'").Rows(0)(0))
+    End Sub
+
+    ' Leer del servidor remoto los tickets y las facturas de los terminales '02' y '03' trae el ticket que
+    ' cada uno modificó en el servidor, aunque el otro se leyera antes, y las facturas de los dos; las de
+    ' este terminal, que el servidor no tiene, se quedan.
+    <Fact>
+    Public Sub ComunicacionConElServidorTraeLoModificadoDeCadaTerminalYDejaLasFacturasPropias()
+        Ejecutar("INSERT INTO lstTerminales (NTerminal, DireccionIP, Descripcion, ProvTerm) VALUES ('03', '" & ServidorRemoto.Direccion & "', 'TERMINAL 3', '99391')")
+        For Each t As String In {"02", "03"}
+            Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado, Modificado) VALUES ('T" & Format(Now, "yy") & t & "99390005', DATEADD(day, -1, GETDATE()), 5, 1, 'C', 0), ('T" & Format(Now, "yy") & t & "99390006', GETDATE(), 6, 1, 'C', 0)")
+            ServidorRemoto.Ejecutar("INSERT INTO CabTicket (NTicket, Fecha_Hora, Total, Pago, Estado, Modificado) VALUES ('T" & Format(Now, "yy") & t & "99390005', DATEADD(day, -1, GETDATE()), 9, 1, 'C', 1)")
+        Next
+        ServidorRemoto.Ejecutar("INSERT INTO Facturas (Codigo, Fecha, Total) VALUES ('A" & Format(Now, "yy") & "0399390', GETDATE(), 30)")
+        Ejecutar("INSERT INTO Facturas (Codigo, Fecha, Total) VALUES ('A" & Format(Now, "yy") & "0199390', GETDATE(), 20)")
+        Dim Dialogo As New TPV.dlgComRemoto
+        Abiertas.Add(Dialogo)
+        Dialogo.Show()
+        Dialogo.ckTickets.Checked = True
+        Dialogo.ckFacturas.Checked = True
+        PulsarBoton(Dialogo.BarraTipo, 4)
+
+        Assert.Equal({9.0, 9.0}, Leer("SELECT Total FROM CabTicket WHERE NTicket LIKE 'T__0_99390005' ORDER BY NTicket").Rows.Cast(Of DataRow).Select(Function(f) CDbl(f(0))))
+        Assert.Equal(30.0, CDbl(Leer("SELECT Total FROM Facturas WHERE Codigo LIKE 'A__0399390'").Rows(0)(0)))
+        Assert.Equal(20.0, CDbl(Leer("SELECT Total FROM Facturas WHERE Codigo LIKE 'A__0199390'").Rows(0)(0)))
+    End Sub
+
+    ' Actualizar el servidor remoto con una familia elegida le manda la familia y sus artículos.
+    <Fact>
+    Public Sub ComunicacionConElServidorLeEnviaLaFamiliaElegida()
+        Ejecutar("INSERT INTO Familias (Codigo, Familia) VALUES ('9939', 'FAMILIA REMOTA')")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam) VALUES ('R99394', 'CAMISA DE FAMILIA', '9939')")
+        Dim Dialogo As New TPV.dlgComRemoto
+        Abiertas.Add(Dialogo)
+        Dialogo.Show()
+        Dialogo.ckArticulos.Checked = True
+        Dialogo.cbFamilias.SelectedItem = "9939 - FAMILIA REMOTA"
+        PulsarBoton(Dialogo.BarraTipo, 4)
+
+        Assert.Equal("CAMISA DE FAMILIA", ServidorRemoto.Ejecutar("SELECT Nombre FROM Articulos WHERE CodArticulo='R99394'").Rows(0)(0))
+        Assert.Equal("FAMILIA REMOTA", ServidorRemoto.Ejecutar("SELECT Familia FROM Familias WHERE Codigo='9939'").Rows(0)(0))
     End Sub
 End Class

@@ -51,7 +51,7 @@ Public Class TPVPubsTests
             Ejecutar("DELETE FROM " & tabla & " LIKE 'A__09%'")
         Next
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99996'")
-        Ejecutar("DELETE FROM Mesas WHERE CodMesa IN ('901', '902') OR CodMesa IN (SELECT CodAgrupacion FROM Mesas WHERE CodMesa = '901')")
+        Ejecutar("DELETE FROM Mesas WHERE CodMesa IN ('901', '902', '903', 'G99') OR CodMesa IN (SELECT CodAgrupacion FROM Mesas WHERE CodMesa = '901')")
         Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99991_'")
         Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_' OR CodArticulo LIKE '9998__'")
         Ejecutar("DELETE FROM Familias WHERE Codigo = '99'")
@@ -101,6 +101,21 @@ Public Class TPVPubsTests
         Assert.Equal("01", Valor("SELECT Vendedor FROM CabTicketActual WHERE CodMesa = '901'"))
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'")))
         Assert.Equal(4.5, CDbl(Valor("SELECT t.PVP FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901' AND t.Concepto = 'BOCADILLO'")))
+    End Sub
+
+    ' Trabajo 51: si el número del rótulo ya es el del ticket abierto de otra mesa (lo sacó antes otro terminal), el
+    ' pedido va con otro número y el ticket de esa mesa sigue entero.
+    <Fact>
+    Public Sub ElPedidoNoBorraElTicketDeOtraMesaConSuNumero()
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
+        Dim n As String = Mid(tpv.lbNTicket.Text, 11)
+        Ejecutar("INSERT INTO CabTicketActual (NTicket, CodMesa) VALUES (@n, '902')", "@n", n)
+        Ejecutar("INSERT INTO TicketsActual (NTicket, Indice, Cantidad, Concepto) VALUES (@n, '00', 1, 'BOCADILLO')", "@n", n)
+        Tocar(tpv.TablaFamilias, "99")
+        Tocar(tpv.TablaArticulos, "999911")
+        Assert.Equal("902", Valor("SELECT CodMesa FROM CabTicketActual WHERE NTicket = @n", "@n", n))
+        Assert.Equal("BOCADILLO", Valor("SELECT Concepto FROM TicketsActual WHERE NTicket = @n", "@n", n))
+        Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
     End Sub
 
     ' Trabajo 55: PASAR A COCINA marca enviadas solo las líneas de artículos de cocina.
@@ -225,6 +240,20 @@ Public Class TPVPubsTests
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM Mesas WHERE CodAgrupacion = '" & grupo & "' AND NomAgrupacion = 'TERRAZA'")))
         Assert.Equal("GrupoMesas", Valor("SELECT Tipo FROM Mesas WHERE CodMesa = '" & grupo & "'"))
         Ejecutar("DELETE FROM Mesas WHERE CodMesa = '" & grupo & "'")
+    End Sub
+
+    ' Trabajo 54: DESAGRUPAR con una sola mesa marcada de un grupo de tres suelta el grupo entero; ninguna mesa
+    ' queda apuntando al grupo borrado.
+    <Fact>
+    Public Sub DesagruparUnaMesaSueltaTodoSuGrupo()
+        Ejecutar("INSERT INTO Mesas (CodMesa, Nombre, CodAgrupacion, NomAgrupacion, CodCamarero, NomCamarero, Predeterminada, PVP) VALUES ('903', 'MESA 903', 'G99', 'TERRAZA', '', '', 0, 0), ('G99', 'TERRAZA', '', '', '', '', 0, 0)")
+        Ejecutar("UPDATE Mesas SET CodAgrupacion = 'G99', NomAgrupacion = 'TERRAZA' WHERE CodMesa IN ('901', '902')")
+        Dim config = Abrir(Of TPV.dlgConfigMesas)()
+        For Each i As ListViewItem In config.lstMesas.Items
+            If i.Text = "901" Then i.Selected = True
+        Next
+        config.btnDesagrupar.PerformClick()
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Mesas WHERE CodAgrupacion = 'G99' OR CodMesa = 'G99'")))
     End Sub
 
     ' Trabajo 61: el TPV de noche vende en efectivo y DESHACER devuelve la venta y el stock.

@@ -147,6 +147,16 @@ Public Class TPVTests
         Assert.Empty(Lineas(tpv))
     End Sub
 
+    ' El ticket de un cliente con un artículo de regalo de código no numérico se imprime, con lo que falta para el regalo.
+    <Fact>
+    Public Sub ElTicketConUnArticuloDeRegaloSeImprime()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Regalar, CantidadRegalar) VALUES ('99990A', 'GORRA', 1, 3)")
+        Ejecutar("UPDATE Tickets SET CodArticulo = '99990A' WHERE NTicket = @t")
+        Comun.Ticket.LineaTotal = "TOTAL"
+        ImpresionTickets.ImprimirTicketGeneral(NTicket, False)
+        Assert.Contains("para regalo", File.ReadAllText(Assert.Single(Directory.GetFiles(Path.Combine(Carpeta, "TICKETS")))))
+    End Sub
+
     ' BUSCAR (F9): el artículo elegido en frmBusArt1 entra en el ticket.
     <Fact>
     Public Sub ElArticuloBuscadoEntraEnElTicket()
