@@ -552,14 +552,7 @@ Public Class dlgGenerarWEB
                     ImagenBytes = CType(FilaDatos("Imagen"), Byte())
                     Dim Tamaño As Integer = Nothing
                     Tamaño = ImagenBytes.GetUpperBound(0)
-                    Using ImagenStream As New MemoryStream(ImagenBytes)
-                        Using ImagenFoto As Image = Image.FromStream(ImagenStream)
-                            Using FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Articulos\" & ExtraeCampo(FilaDatos("CodArticulo"), "", "dd/MM/yy") & ".jpg", IO.FileMode.Create, IO.FileAccess.Write)
-                                ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
-                                FS.Close()
-                            End Using
-                        End Using
-                    End Using
+                    GuardarJpeg(ImagenBytes, txtRutaWeb.Text & "\Imagenes\Articulos\" & ExtraeCampo(FilaDatos("CodArticulo"), "", "dd/MM/yy") & ".jpg")
                     Lect = Lect + 1
                     Barra.Value = Lect
                     Application.DoEvents()
@@ -578,14 +571,7 @@ Public Class dlgGenerarWEB
                     ImagenBytes = CType(FilaDatos("Imagen"), Byte())
                     Dim Tamaño As Integer = Nothing
                     Tamaño = ImagenBytes.GetUpperBound(0)
-                    Using ImagenStream As New MemoryStream(ImagenBytes)
-                        Using ImagenFoto As Image = Image.FromStream(ImagenStream)
-                            Using FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Familias\" & ExtraeCampo(FilaDatos("CodFamilia"), "", "dd/MM/yy") & ".jpg", IO.FileMode.Create, IO.FileAccess.Write)
-                                ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
-                                FS.Close()
-                            End Using
-                        End Using
-                    End Using
+                    GuardarJpeg(ImagenBytes, txtRutaWeb.Text & "\Imagenes\Familias\" & ExtraeCampo(FilaDatos("CodFamilia"), "", "dd/MM/yy") & ".jpg")
                     Lect = Lect + 1
                     Barra.Value = Lect
                     Application.DoEvents()
@@ -605,14 +591,7 @@ Public Class dlgGenerarWEB
                     ImagenBytes = CType(FilaDatos("Imagen"), Byte())
                     Dim Tamaño As Integer = Nothing
                     Tamaño = ImagenBytes.GetUpperBound(0)
-                    Using ImagenStream As New MemoryStream(ImagenBytes)
-                        Using ImagenFoto As Image = Image.FromStream(ImagenStream)
-                            Using FS As New FileStream(txtRutaWeb.Text & "\Imagenes\Marcas\" & ExtraeCampo(FilaDatos("CodMarca"), "", "dd/MM/yy") & ".jpg", IO.FileMode.Create, IO.FileAccess.Write)
-                                ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
-                                FS.Close()
-                            End Using
-                        End Using
-                    End Using
+                    GuardarJpeg(ImagenBytes, txtRutaWeb.Text & "\Imagenes\Marcas\" & ExtraeCampo(FilaDatos("CodMarca"), "", "dd/MM/yy") & ".jpg")
                     Lect = Lect + 1
                     Barra.Value = Lect
                     Application.DoEvents()
@@ -658,6 +637,17 @@ Public Class dlgGenerarWEB
 
     Private Sub txtPVP3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPVP3.TextChanged
         FormatoTextBox(sender, 55)
+    End Sub
+
+    ''' <summary>Decodes a stored image and writes it as a JPEG file, replacing any earlier file of that name.</summary>
+    Private Sub GuardarJpeg(ByVal ImagenBytes() As Byte, ByVal Ruta As String)
+        Using ImagenStream As New MemoryStream(ImagenBytes)
+            Using ImagenFoto As Image = Image.FromStream(ImagenStream)
+                Using FS As New FileStream(Ruta, IO.FileMode.Create, IO.FileAccess.Write)
+                    ImagenFoto.Save(FS, Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
+            End Using
+        End Using
     End Sub
 
     ''' <summary>
