@@ -164,18 +164,11 @@ Partial Public Class dlgFacturaPro
                         Dim Nuevo As Boolean
                         Dim row1 As DataRow = Nothing
                         Dim row3 As DataRow = Nothing
-                        Nuevo = True
-                        Dim j As Integer
                         ' Nuevo turns False when an earlier row in the list has the same article
                         ' code. DSProveedores is not refreshed after an insert, so this scan is
                         ' what keeps one article from being linked twice to the supplier in one
                         ' save.
-                        For j = 0 To i - 1
-                            If Tabla.Items(j).SubItems(12).Text = Tabla.Items(i).SubItems(12).Text Then
-                                Nuevo = False
-                                Exit For
-                            End If
-                        Next
+                        Nuevo = PrimeraLineaDelArticulo(i)
                         Clave1(0) = Tabla.Items(i).SubItems(9).Text
                         If DSTiposIVA.Tables(0).Rows.Count > 0 Then
                             ' Column 9 holds the VAT description, which is the primary key set on
@@ -547,14 +540,7 @@ Partial Public Class dlgFacturaPro
                                 row3 = DSProveedores.Tables(0).Rows.Find(Clave3)
                             End If
                             ' As on insert, only the first line with a given article code is linked.
-                            Dim Nuevo As Boolean = True
-                            For j As Integer = 0 To i - 1
-                                If Tabla.Items(j).SubItems(12).Text = Tabla.Items(i).SubItems(12).Text Then
-                                    Nuevo = False
-                                    Exit For
-                                End If
-                            Next
-                            If Nuevo And row3 Is Nothing And Len(lblProveedor.Text) > 0 Then
+                            If PrimeraLineaDelArticulo(i) And row3 Is Nothing And Len(lblProveedor.Text) > 0 Then
                                 CadenaUpdate = "INSERT INTO ProveedoresArt" & " (CodArticulo, NProveedor)" & " VALUES ('" _
                                               & TextoSQL(Tabla.Items(i).SubItems(12).Text) & "','" _
                                               & TextoSQL(txtProveedor.Text) _
@@ -810,6 +796,14 @@ Partial Public Class dlgFacturaPro
     ''' </summary>
     Private Shared Function TextoSQL(ByVal valor As Object) As String
         Return Convert.ToString(valor).Replace("'", "''")
+    End Function
+
+    ''' <summary>True when no earlier line of the table carries the article code of line i.</summary>
+    Private Function PrimeraLineaDelArticulo(ByVal i As Integer) As Boolean
+        For j As Integer = 0 To i - 1
+            If Tabla.Items(j).SubItems(12).Text = Tabla.Items(i).SubItems(12).Text Then Return False
+        Next
+        Return True
     End Function
 
 End Class

@@ -75,7 +75,6 @@ Partial Public Class dlgFacturaPro2
         Dim cmd As SqlClient.SqlCommand
         Dim i As Integer
         Dim t As SqlClient.SqlTransaction
-        Dim j As Integer
         Dim sql As String
         Dim Cantidad As Double
         Dim P(0) As Object
@@ -178,13 +177,7 @@ Partial Public Class dlgFacturaPro2
                         ' esta stays True only for the first line carrying a given article code.
                         ' Later lines with the same code skip the ProveedoresArt insert, so the
                         ' link is not written twice in one save.
-                        Dim esta As Boolean = True
-                        For j = 0 To i - 1
-                            If Tabla.Items.Item(j).SubItems(11).Text = Tabla.Items.Item(i).SubItems(11).Text Then
-                                esta = False
-                                Exit For
-                            End If
-                        Next
+                        Dim esta As Boolean = PrimeraLineaDelArticulo(i)
 
                         If esta = True Then
                             'Insertamos el proveedor en la tabla ProveedoresArt, para que la próxima vez
@@ -435,14 +428,7 @@ Partial Public Class dlgFacturaPro2
 
                             ' On update only the first line carrying a given article code is
                             ' checked against data5, so the link is not written twice in one save.
-                            Dim esta As Boolean = True
-                            For j = 0 To i - 1
-                                If Tabla.Items.Item(j).SubItems(11).Text = Tabla.Items.Item(i).SubItems(11).Text Then
-                                    esta = False
-                                    Exit For
-                                End If
-                            Next
-                            If esta And R Is Nothing And Len(lblProveedor.Text) > 0 Then
+                            If PrimeraLineaDelArticulo(i) And R Is Nothing And Len(lblProveedor.Text) > 0 Then
                                 'No esta en la tabla, insertamos el codigo de articulo y el proveedor
                                 'automáticamente un nuevo registro en la tabla de proveedores x articulo
                                 sql = "INSERT INTO ProveedoresArt (CodArticulo, NProveedor) VALUES ('" _
@@ -587,5 +573,13 @@ Partial Public Class dlgFacturaPro2
         End If
 
     End Sub
+
+    ''' <summary>True when no earlier line of the table carries the article code of line i.</summary>
+    Private Function PrimeraLineaDelArticulo(ByVal i As Integer) As Boolean
+        For j As Integer = 0 To i - 1
+            If Tabla.Items.Item(j).SubItems(11).Text = Tabla.Items.Item(i).SubItems(11).Text Then Return False
+        Next
+        Return True
+    End Function
 
 End Class
