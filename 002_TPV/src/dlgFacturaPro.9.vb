@@ -443,10 +443,8 @@ Partial Public Class dlgFacturaPro
 
                 End Select
             End If
-            TotalVencimientos()
-        Else
-            TotalVencimientos()
         End If
+        TotalVencimientos()
     End Sub
 
     Private Sub TotalVencimientos()

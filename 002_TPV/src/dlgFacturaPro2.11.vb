@@ -278,10 +278,8 @@ Partial Public Class dlgFacturaPro2
                         Next
                 End Select
             End If
-            TotalVencimientos()
-        Else
-            TotalVencimientos()
         End If
+        TotalVencimientos()
     End Sub
 
     Private Sub TotalVencimientos()
