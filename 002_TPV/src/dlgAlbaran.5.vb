@@ -201,12 +201,7 @@ Partial Public Class dlgAlbaran
         Dim INF_ As Albaran, item As ListViewItem
         Dim dset As Dataset1
         Dim dtVisible As New DataSet
-        Dim regClave As Microsoft.Win32.RegistryKey
         Dim I As Integer
-
-        regClave = Microsoft.Win32.Registry.CurrentUser.OpenSubKey _
-                    ("SOFTWARE\\Microsoft\\DiscoTPV\\CabFactura", True)
-        If regClave IsNot Nothing Then regClave.Close()
 
         '-Obtenemos los paràmetros de visualización de precios y cantidades del albarán
         Dim esvisible As Boolean = True

@@ -43,8 +43,6 @@ Public Class dlgCabeceraFactura
                 Exit Sub
             End Try
         End If
-        rkDiscoTPV = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\CabFactura", True)
-        If rkDiscoTPV IsNot Nothing Then rkDiscoTPV.Close()
         ' CreateSubKey opens the key for writing if it exists, or creates it, so saving also works
         ' on a first run.
         rkDiscoTPV = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\CabFactura")
