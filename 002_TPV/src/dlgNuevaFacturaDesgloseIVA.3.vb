@@ -485,19 +485,19 @@ Partial Public Class dlgNuevaFacturaDesgloseIVA
             Catch ex As Exception
                 If Confirmada Then
                     MsgBox("La factura se ha guardado, pero ha ocurrido el siguiente error: " + ex.Message, MsgBoxStyle.Critical)
-                Else
-                    Try
-                        myTrans.Rollback("Transaccion")
-                    Catch ex2 As Exception
-                        ' Connection becomes Nothing once a transaction has been committed or rolled
-                        ' back, so the rollback error is shown only while the transaction was still
-                        ' attached.
-                        If Not myTrans.Connection Is Nothing Then
-                            MsgBox("Hubo el siguiente error deshaciendo los cambios: " + ex2.Message, MsgBoxStyle.Critical)
-                        End If
-                    End Try
-                    MsgBox("Ha ocurrido el siguiente error guardando en la base de datos: " + ex.Message + vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Critical)
+                    Exit Try
                 End If
+                Try
+                    myTrans.Rollback("Transaccion")
+                Catch ex2 As Exception
+                    ' Connection becomes Nothing once a transaction has been committed or rolled
+                    ' back, so the rollback error is shown only while the transaction was still
+                    ' attached.
+                    If Not myTrans.Connection Is Nothing Then
+                        MsgBox("Hubo el siguiente error deshaciendo los cambios: " + ex2.Message, MsgBoxStyle.Critical)
+                    End If
+                End Try
+                MsgBox("Ha ocurrido el siguiente error guardando en la base de datos: " + ex.Message + vbCrLf + "No se ha podido guardar la factura", MsgBoxStyle.Critical)
             Finally
                 ' Close may be called again after the earlier Close without error.
                 Conexion.Close()
