@@ -54,9 +54,10 @@ Public Class dlgTranspasoDatos
         Try
             Datos = System.IO.File.CreateText(txtRuta.Text)
         Catch ex As Exception
+            MsgBox("Error generando archivo de datos: " + ex.Message, MsgBoxStyle.Critical)
         End Try
 
-        ' Datos stays Nothing when CreateText throws, and then nothing is exported and no message
+        ' Datos stays Nothing when CreateText throws, and then nothing is exported and the error
         ' is shown.
         If Not Datos Is Nothing AndAlso System.IO.File.Exists(txtRuta.Text) Then
 
@@ -80,9 +81,9 @@ Public Class dlgTranspasoDatos
             Datos.WriteLine("*#" + Comun.CodigoTerminal + " - " + cadena + "*#")
 
             ' The upper bound is Hasta plus one day, so tickets timed during the Hasta day are
-            ' included. A ticket stamped exactly at midnight after Hasta also matches, because
-            ' BETWEEN includes both ends.
-            ConsultaSQL("SELECT * FROM CabTicket WHERE Fecha_Hora BETWEEN '" + Format(dpDesde.Value, "dd/MM/yy") + "' AND '" + Format(dpHasta.Value.AddDays(1), "dd/MM/yy") + "'", ds)
+            ' included. The upper bound is exclusive, so a ticket stamped exactly at midnight after
+            ' Hasta belongs to the next export.
+            ConsultaSQL("SELECT * FROM CabTicket WHERE Fecha_Hora >= '" + Format(dpDesde.Value, "dd/MM/yy") + "' AND Fecha_Hora < '" + Format(dpHasta.Value.AddDays(1), "dd/MM/yy") + "'", ds)
 
             Me.PanelActualizacion.Visible = True
             ' Both buttons stay disabled while DoEvents pumps messages, so a second click cannot
@@ -129,7 +130,7 @@ Public Class dlgTranspasoDatos
 
                 ' The lines are selected through the same CabTicket date range, so they belong to
                 ' the headers written above.
-                ConsultaSQL("SELECT Tickets.NTicket as Nticket,Tickets.Indice as Indice,Tickets.Cantidad as Cantidad,Tickets.Concepto as Concepto,Tickets.PVP as PVP, Tickets.CodArticulo as CodArticulo,Tickets.CodAlmacen as CodAlmacen,Tickets.Cobrar as Cobrar,Tickets.GrupoTallas as GrupoTallas,Tickets.Talla as Talla,Tickets.CodEnvase as CodEnvase,Tickets.EnCocina as EnCocina,Tickets.PVPDescuento as PVPDescuento,Tickets.CodPrecio as CodPrecio FROM Tickets INNER JOIN CabTicket ON Tickets.Nticket=CabTicket.NTicket WHERE CabTicket.Fecha_Hora BETWEEN '" + Format(dpDesde.Value, "dd/MM/yy") + "' AND '" + Format(dpHasta.Value.AddDays(1), "dd/MM/yy") + "'", ds)
+                ConsultaSQL("SELECT Tickets.NTicket as Nticket,Tickets.Indice as Indice,Tickets.Cantidad as Cantidad,Tickets.Concepto as Concepto,Tickets.PVP as PVP, Tickets.CodArticulo as CodArticulo,Tickets.CodAlmacen as CodAlmacen,Tickets.Cobrar as Cobrar,Tickets.GrupoTallas as GrupoTallas,Tickets.Talla as Talla,Tickets.CodEnvase as CodEnvase,Tickets.EnCocina as EnCocina,Tickets.PVPDescuento as PVPDescuento,Tickets.CodPrecio as CodPrecio FROM Tickets INNER JOIN CabTicket ON Tickets.Nticket=CabTicket.NTicket WHERE CabTicket.Fecha_Hora >= '" + Format(dpDesde.Value, "dd/MM/yy") + "' AND CabTicket.Fecha_Hora < '" + Format(dpHasta.Value.AddDays(1), "dd/MM/yy") + "'", ds)
 
                 If ds.Tables(0).Rows.Count > 0 Then
 
@@ -158,7 +159,7 @@ Public Class dlgTranspasoDatos
                 Datos.WriteLine("*#MOVIMIENTOS*#")
 
                 ' Rows are written in Fila order.
-                ConsultaSQL("SELECT * FROM Movimientos WHERE Fecha BETWEEN '" + Format(dpDesde.Value, "dd/MM/yy") + "' AND '" + Format(dpHasta.Value.AddDays(1), "dd/MM/yy") + "' Order BY Fila", ds)
+                ConsultaSQL("SELECT * FROM Movimientos WHERE Fecha >= '" + Format(dpDesde.Value, "dd/MM/yy") + "' AND Fecha < '" + Format(dpHasta.Value.AddDays(1), "dd/MM/yy") + "' Order BY Fila", ds)
 
                 If ds.Tables(0).Rows.Count > 0 Then
 
