@@ -11,6 +11,7 @@ Public Class dlgTratamientos
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.lstTratamientos.SelectedItems(0).SubItems(1).Text = frm.txtNombre.Text
             End If
+            frm.Dispose()
         End If
     End Sub
 
@@ -40,6 +41,7 @@ Public Class dlgTratamientos
                 .SubItems.Add(frm.txtNombre.Text)
             End With
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
