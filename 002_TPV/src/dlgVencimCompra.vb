@@ -76,8 +76,8 @@ Public Class dlgVencimCompra
             If CambiosRealizados() Then
                 Select Case MsgBox("Se ha modificado la tabla de vencimientos. ¿Desea guardar los cambios efectuados antes de regenerar la tabla? (Si pulsa 'No' perdera todos los cambios)", MsgBoxStyle.YesNoCancel)
                     Case MsgBoxResult.Yes
-                        Guardar()
                         Bloq = False
+                        Guardar()
                         Exit Sub
                     Case MsgBoxResult.Cancel
                         Bloq = False
@@ -530,7 +530,7 @@ Public Class dlgVencimCompra
             Case Keys.Escape      'Cerrar
                 Me.Close()
             Case Keys.Enter       'Eliminado Entrada '\n's en los comentarios
-                If Me.ActiveControl.Name = "txtObservaciones" Or Me.ActiveControl.Name = "Tabla" Then Exit Sub
+                If Me.ActiveControl.Name = "txtObservaciones" Or Me.ActiveControl.Name = dgVencimientos.Name Then Exit Sub
                 SendEnter(Me)
         End Select
     End Sub
