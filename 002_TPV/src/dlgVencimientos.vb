@@ -132,7 +132,7 @@ Public Class dlgVencimientos
         Bloq = True
 
         ' If the user answers Yes, the edits are saved. Guardar's own call to GeneraTabla returns
-        ' at once because Bloq is still set, so the grid is not rebuilt with the new filter here.
+        ' at once because Bloq is still set, so the grid is rebuilt with the new filter below.
         ' Answering No falls through and discards the edits.
         If Not Guardado Then
             If CambiosRealizados() Then
@@ -141,8 +141,10 @@ Public Class dlgVencimientos
                 Select Case Respuesta
                     Case MsgBoxResult.Yes
                         Call Guardar()
-                        Bloq = False
-                        Exit Sub
+                        If Not Guardado Then
+                            Bloq = False
+                            Exit Sub
+                        End If
                     Case MsgBoxResult.Cancel
                         Bloq = False
                         Exit Sub
@@ -396,6 +398,7 @@ Public Class dlgVencimientos
                                 "' AND Indice='" & TextoSQL(ExtraeCampo(dgVencimientos.SelectedRows(0).Cells(cVencimNumero.Name).Value, "", "dd/MM/yy")) & "'", True)
                     dgVencimientos.Rows.Remove(dgVencimientos.SelectedRows(0))
                 End While
+                CalcularTotales()
 
             End If
         End If
@@ -523,6 +526,7 @@ Public Class dlgVencimientos
         End If
 
         Lugar = CStr(KeyRegistro.GetValue("Lugar", ""))
+        KeyRegistro.Close()
 
         NFactura = ExtraeCampo(Me.dgVencimientos.Rows(i).Cells(cFactura.Name).Value, "", "dd/MM/yy")
 
