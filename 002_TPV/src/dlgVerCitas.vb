@@ -103,11 +103,21 @@ Public Class dlgVerCitas
         Else
             If MsgBox("¿Esta seguro de mover la cita seleccionada anteriormente a este dia?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim Ds As New DataSet
-                ConsultaSQL("SELECT Fecha FROM CitasAgenda WHERE ID='" & CambiarCita & "'", Ds)
+                ConsultaSQL("SELECT Fecha,FechaFin FROM CitasAgenda WHERE ID='" & CambiarCita & "'", Ds)
                 If Ds.Tables(0).Rows.Count > 0 Then
                     Dim F As DateTime = Ds.Tables(0).Rows(0)("Fecha")
                     ' Only the date changes. An appointment at 14:30 keeps 14:30 on DiaCitas.
                     EjecutaSQL("UPDATE CitasAgenda SET Fecha='" & Format(DiaCitas, "dd/MM/yy") & " " & Format(F, "HH:mm") & "' WHERE ID='" & CambiarCita & "'", True)
+                    ' The end moves by as many days as the start, keeping its time.
+                    If Not IsDBNull(Ds.Tables(0).Rows(0)("FechaFin")) Then
+                        Dim Cmd As SqlClient.SqlCommand = Conexion.CreateCommand
+                        Cmd.CommandText = "UPDATE CitasAgenda SET FechaFin=@FechaFin WHERE ID=@ID"
+                        Cmd.Parameters.AddWithValue("@FechaFin", DiaCitas.Date.Add(CDate(Ds.Tables(0).Rows(0)("FechaFin")) - F.Date))
+                        Cmd.Parameters.AddWithValue("@ID", CambiarCita)
+                        Conexion.Open()
+                        Cmd.ExecuteNonQuery()
+                        Conexion.Close()
+                    End If
                     GeneraTabla(CambiarCita)
                 End If
                 ' The pending move is cleared even if the appointment no longer exists.
