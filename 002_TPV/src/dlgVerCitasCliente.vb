@@ -81,9 +81,8 @@ Public Class dlgVerCitasCliente
         Dim dlg As New dlgAñadirCita
 
         dlg.Owner = Me
-        ' The new appointment uses the NCliente set by the caller, not the number typed in
-        ' txtNCliente.
-        dlg.NCliente = NCliente
+        ' The new appointment uses the customer number shown in txtNCliente.
+        dlg.NCliente = txtNCliente.Text
         dlg.dtFecha.Value = Now
         dlg.dtHora.Value = Now
         dlg.dtFin.Value = Now
