@@ -29,8 +29,8 @@ Public Class dlgVerEntregas
             Next
         End If
 
-        ' The inner join returns nothing for a ticket without movements, leaving the totals blank.
-        Call ConsultaSQL("SELECT cabticket.entrega,cabticket.cambio,cabticket.cliente, movimientos.tarjeta,movimientos.pago, CabTicket.Total, CabTicket.Cobrado AS TotalCobrado, Movimientos.Cobrado, CabTicket.Pendiente  FROM Movimientos INNER JOIN  CabTicket ON Movimientos.Ticket = CabTicket.NTicket   where cabticket.nticket = '" & Replace(NumTicket, "'", "''") & "' ORDER BY FECHA DESC", rs)
+        ' The left join still returns the ticket header when the ticket has no movements.
+        Call ConsultaSQL("SELECT cabticket.entrega,cabticket.cambio,cabticket.cliente, movimientos.tarjeta,movimientos.pago, CabTicket.Total, CabTicket.Cobrado AS TotalCobrado, Movimientos.Cobrado, CabTicket.Pendiente  FROM CabTicket LEFT JOIN  Movimientos ON Movimientos.Ticket = CabTicket.NTicket   where cabticket.nticket = '" & Replace(NumTicket, "'", "''") & "' ORDER BY FECHA DESC", rs)
         If rs.Tables(0).Rows.Count > 0 Then
             ' CabTicket columns repeat on every joined row, so row 0 is enough.
             lbTotalCobrado.Text = "TOTAL COBRADO: " & Format(ExtraeCampo(rs.Tables(0).Rows(0).Item("totalCoBRADO"), "", "dd/MM/yy"), "0.00")
