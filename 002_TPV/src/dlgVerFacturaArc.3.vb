@@ -111,12 +111,16 @@ Partial Public Class dlgVerFacturaArc
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
+                Dialogo.Dispose()
+                report.Dispose()
             Else
                 Dim report As New FacturaT
                 report.SetDataSource(dset)
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
+                Dialogo.Dispose()
+                report.Dispose()
             End If
         Else
             If ckDescuento.Checked = True Then
@@ -125,12 +129,16 @@ Partial Public Class dlgVerFacturaArc
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
+                Dialogo.Dispose()
+                report.Dispose()
             Else
                 Dim report As New Factura
                 report.SetDataSource(dset)
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
+                Dialogo.Dispose()
+                report.Dispose()
             End If
         End If
     End Sub
