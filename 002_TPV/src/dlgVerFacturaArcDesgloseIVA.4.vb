@@ -141,6 +141,8 @@ Partial Public Class dlgVerFacturaArcDesgloseIVA
                 dlgImprimir.ShowDialog()
             End If
         End If
+        CType(dlgImprimir.Impresora.ReportSource, ReportDocument).Dispose()
+        dlgImprimir.Dispose()
 
 
     End Sub
