@@ -35,6 +35,8 @@ Public Class dlgVerFotoCliente
                     gr_dest = Graphics.FromImage(DImagen)
                     gr_dest.DrawImage(DImagenOriginal, 0, 0, DImagen.Width + 1, _
                       DImagen.Height + 1)
+                    gr_dest.Dispose()
+                    DImagenOriginal.Dispose()
                     Me.Imagen.Image = DImagen
                 Else
                     Me.Imagen.Image = Me.Imagen1
