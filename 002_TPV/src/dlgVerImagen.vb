@@ -80,6 +80,8 @@ Public Class dlgVerImagen
             Dim g As Graphics = Graphics.FromImage(bmpout)
 
             g.DrawImage(bmp, 0, 0, bmpout.Width + 1, bmpout.Height + 1)
+            g.Dispose()
+            bmp.Dispose()
             Imagen.Image = bmpout
             Imagen.Show()
         Catch ex As Exception
