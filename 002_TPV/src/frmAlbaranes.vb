@@ -129,7 +129,10 @@ Public Class frmAlbaranes
                         Dim CodAccion As String
                         Dim conexionRemota As SqlClient.SqlConnection
 
-                        DevolverStock2(AlmTerm, Tabla.SelectedItems(cont).SubItems(1).Text)
+                        If DevolverStock2(AlmTerm, Tabla.SelectedItems(cont).SubItems(1).Text) = False Then
+                            MsgBox("No se ha podido eliminar el albarán " & Tabla.SelectedItems(cont).SubItems(1).Text & "." & vbCrLf & "Sucedió un error al devolver el stock", MsgBoxStyle.Exclamation)
+                            Exit For
+                        End If
 
 
                         ' AlbaranTerm is the note's code on the remote terminal. It has to be
@@ -458,7 +461,7 @@ Public Class frmAlbaranes
         If Tabla.SelectedItems.Count <> 1 Then
             Exit Sub
         End If
-        If Tabla.SelectedItems(0).SubItems(5).Text.Length <> 0 Then
+        If Tabla.SelectedItems(0).SubItems(6).Text.Length <> 0 Then
             If MsgBox("¿Desea Marcar el Albarán como No Facturado?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 EjecutaSQL("UPDATE AlbaranesS SET Facturado='No', Factura='' WHERE Codigo='" & Replace(Tabla.SelectedItems(0).SubItems(1).Text, "'", "''") & "'", True)
                 Tabla.SelectedItems(0).SubItems(5).Text = "No"
