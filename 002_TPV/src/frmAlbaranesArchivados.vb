@@ -46,11 +46,12 @@ Public Class frmAlbaranesArchivados
         Resp = MsgBox("Se van a desarchivar los albaranes seleccionados." & vbCrLf & "¿Desea continuar? ", MsgBoxStyle.YesNo)
         If Resp = MsgBoxResult.Yes Then
             Dim Comando As SqlClient.SqlCommand = Conexion.CreateCommand
-            Conexion.Open()
-            Dim Transaccion As SqlClient.SqlTransaction = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
-            Comando.Connection = Conexion
-            Comando.Transaction = Transaccion
+            Dim Transaccion As SqlClient.SqlTransaction = Nothing
             Try
+                Conexion.Open()
+                Transaccion = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                Comando.Connection = Conexion
+                Comando.Transaction = Transaccion
                 Dim SQL$
                 For I = 0 To Tabla.SelectedItems.Count - 1
                     Comando.Parameters.Clear()
@@ -80,7 +81,7 @@ Public Class frmAlbaranesArchivados
             Catch Excepcion As Exception
                 'SI HA OCURRIDO ALGUN ERROR
                 Try
-                    Transaccion.Rollback("Transaccion")
+                    If Not Transaccion Is Nothing Then Transaccion.Rollback("Transaccion")
                 Catch ex2 As SqlClient.SqlException
                     ' A rollback error is shown only while the transaction still holds its
                     ' connection.
@@ -267,7 +268,7 @@ Public Class frmAlbaranesArchivados
         If Tabla.SelectedItems.Count <= 0 Then
             NAlbaran = ""
             Me.btnVer.Enabled = False
-            Me.btnDevolver.Enabled = True
+            Me.btnDevolver.Enabled = False
 
         ElseIf Tabla.SelectedItems.Count = 1 Then
             NAlbaran = Tabla.SelectedItems(0).SubItems(1).Text
