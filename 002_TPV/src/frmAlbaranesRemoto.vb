@@ -142,7 +142,11 @@ Partial Public Class frmAlbaranesRemoto
                     Dim DS1 As New DataSet, AlbaranServ As String
                     ' Stock is moved back before the remote flag is set. The remote update uses
                     ' the terminal's own code, AlbaranTerm, not the local Codigo.
-                    DevolverStock2(NAlm, Tabla.SelectedItems(i).SubItems(1).Text)
+                    If DevolverStock2(NAlm, Tabla.SelectedItems(i).SubItems(1).Text) = False Then
+                        MsgBox("No se ha podido eliminar el albarán " & Tabla.SelectedItems(i).SubItems(1).Text & "." & vbCrLf & _
+                        "Sucedió un error al devolver el stock", vbExclamation)
+                        Exit For
+                    End If
                     ConsultaSQL("Select AlbaranTerm from albaraness where codigo='" & Replace(Tabla.SelectedItems(i).SubItems(1).Text, "'", "''") & "'", DS1)
                     If DS1.Tables(0).Rows.Count > 0 Then
                         AlbaranServ = ExtraeCampo(DS1.Tables(0).Rows(0)("AlbaranTerm"), "", "dd/MM/yy")
@@ -248,8 +252,8 @@ Partial Public Class frmAlbaranesRemoto
                     Cmd.Parameters.AddWithValue("@Color", Color)
                     Cmd.ExecuteNonQuery()
                     I += 1
-                    ' DoEvents keeps the window painting while each line is updated.
-                    Application.DoEvents()
+                    ' Update keeps the window painting while each line is updated.
+                    Me.Update()
                 Next
             End If
             ' The commit happens only after both updates for every line have run. Any exception
@@ -338,7 +342,7 @@ Partial Public Class frmAlbaranesRemoto
                     Cmd.Parameters.AddWithValue("@Envase", Envase)
                     Cmd.ExecuteNonQuery()
                     I += 1
-                    Application.DoEvents()
+                    Me.Update()
                 Next
             End If
             Transaccion.Commit()
@@ -400,8 +404,8 @@ Partial Public Class frmAlbaranesRemoto
 
 
             Dim Conexi As SqlConnection
-            ' This loop only ends once the remote server accepts a connection, or on
-            ' ThreadAbortException. It retries every 10 seconds and blocks the form while waiting.
+            ' This loop ends once the remote server accepts a connection, or on
+            ' ThreadAbortException. If the connection fails, the list is left as it is.
             Do
                 Conexi = New SqlConnection("workstation id=" & Servidor & ";" & _
                                         "data source=" & Servidor & ";" & _
@@ -412,8 +416,7 @@ Partial Public Class frmAlbaranesRemoto
                     Conexi.Close()
                 Catch ex0 As Threading.ThreadAbortException
                 Catch ex As Exception
-                    Threading.Thread.Sleep(10000)
-                    Continue Do
+                    Exit Sub
                 End Try
                 Exit Do
             Loop
