@@ -147,7 +147,7 @@ Public Class frmBusArt
         ' BuscaCompuesto.
         If Coma(txtCantidad.Text) = 0 Then
             MsgBox("Por favor, introduce el número de artículos.", MsgBoxStyle.Exclamation)
-            SetFocus2(txtArticulo)
+            SetFocus2(txtCantidad)
             Exit Sub
         End If
 
