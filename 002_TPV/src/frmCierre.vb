@@ -147,9 +147,9 @@ Public Class frmCierre
                 Next
                 If Not Enc Then
                     ' The first column has width 0, so the repeated rate there is never visible.
-                    itmX = lstIVA.Items.Add(CStr(ExtraeCampo(FilaCierre("Impuestos"), 0, "dd/MM/yy")))
+                    itmX = lstIVA.Items.Add(CStr(ExtraeCampo(FilaCierre("Impuestos"), CDbl(VDefecto), "dd/MM/yy")))
                     itmX.SubItems.Add(Format(ExtraeCampo(FilaCierre("BaseImp"), 0, "dd/MM/yy"), "##,###,##0.00"))
-                    itmX.SubItems.Add(CStr(ExtraeCampo(FilaCierre("Impuestos"), 0, "dd/MM/yy")))
+                    itmX.SubItems.Add(CStr(ExtraeCampo(FilaCierre("Impuestos"), CDbl(VDefecto), "dd/MM/yy")))
                     itmX.SubItems.Add(CStr(ExtraeCampo(FilaCierre("ValorRecargo"), 0, "dd/MM/yy")))
                     itmX.SubItems.Add(Format(ExtraeCampo(FilaCierre("CuotaIVA"), 0, "dd/MM/yy"), "##,###,##0.00"))
                     itmX.SubItems.Add(Format(ExtraeCampo(FilaCierre("Total"), 0, "dd/MM/yy"), "##,###,##0.00"))
@@ -240,7 +240,7 @@ Public Class frmCierre
         'INDICAMOS EL SALDO TOTAL EN CAJA
         If Ticket.CajaACeroCierre Then
             If Ticket.PantallaCambioCierre Then
-                Dim diag As New dlgCambioEnCaja
+                Using diag As New dlgCambioEnCaja
                 diag.Owner = Me
                 ' Leaving the change dialog without OK aborts the close, and nothing is set.
                 If diag.ShowDialog() <> Windows.Forms.DialogResult.OK Then
@@ -249,6 +249,7 @@ Public Class frmCierre
                 SaldoCierre = Me.lbSalActual.Text
                 ' CDbl raises an exception if the entered text is not numeric.
                 CambioEnCaja = CDbl(diag.txtCantidad.Text)
+                End Using
             Else
                 SaldoCierre = Me.lbSalActual.Text
                 CambioEnCaja = Ticket.CambioCierre
