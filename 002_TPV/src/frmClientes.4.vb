@@ -198,6 +198,8 @@ Partial Public Class frmClientes
         dlg.Impresora.ReportSource = report
         dlg.Impresora.Refresh()
         dlg.ShowDialog()
+        dlg.Dispose()
+        report.Dispose()
     End Sub
 
     Private Sub ImprimirLista()
@@ -213,6 +215,8 @@ Partial Public Class frmClientes
         dlg.Impresora.ReportSource = report
         dlg.Impresora.Refresh()
         dlg.ShowDialog()
+        dlg.Dispose()
+        report.Dispose()
     End Sub
 
     Private Sub frmClientes_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -278,9 +282,19 @@ Partial Public Class frmClientes
 
                 Case Keys.F6
                     objButton = Me.btnLista
+                    If (Not (objButton) Is Nothing) Then
+                        If objButton.Enabled = True And objButton.Visible = True Then
+                            Call Me.ImprimirLista()
+                        End If
+                    End If
 
                 Case Keys.F7
                     objButton = Me.btnFicha
+                    If (Not (objButton) Is Nothing) Then
+                        If objButton.Enabled = True And objButton.Visible = True Then
+                            Call Me.ImprimirFicha()
+                        End If
+                    End If
 
                 Case Keys.F8
                     objButton = Me.btnBuscar
