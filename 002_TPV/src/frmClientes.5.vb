@@ -3,7 +3,7 @@ Partial Public Class frmClientes
     Inherits System.Windows.Forms.Form
 
 #Region "Variables"
-
+    Private CargandoComentario As Boolean
 #End Region
 
     ''' <summary>
@@ -195,19 +195,22 @@ Partial Public Class frmClientes
         ConsultaSQL("Select top 1 comentario from HistorialClientes left outer join tratamientos on HistorialClientes.ntratamiento=tratamientos.cdtratamiento " & _
                     " where tratamientos.descripcion='" & TextoSQL(cbTratamientos.Text) & "' and HistorialClientes.ncliente='" & TextoSQL(txtNCliente.Text) & "' order by fecha desc", data)
 
+        CargandoComentario = True
         If data.Tables(0).Rows.Count > 0 Then
             txtComentarioTrat.Text = ExtraeCampo(data.Tables(0).Rows(0).Item("comentario"), "", "dd/MM/yy")
         Else
             txtComentarioTrat.Text = ""
         End If
+        CargandoComentario = False
 
     End Sub
 
     ''' <summary>
     ''' Writes the text to every history line of this customer whose treatment has this name.
-    ''' Setting Text from cbTratamientos_SelectedIndexChanged also triggers this update.
+    ''' Setting Text from cbTratamientos_SelectedIndexChanged does not trigger this update.
     ''' </summary>
     Private Sub txtComentarioTrat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtComentarioTrat.TextChanged
+        If CargandoComentario Then Exit Sub
         EjecutaSQL("update historialclientes set  historialclientes.comentario = '" & TextoSQL(txtComentarioTrat.Text) & "'" & _
                    " from historialclientes inner join tratamientos on HistorialClientes.ntratamiento=tratamientos.cdtratamiento " & _
                    " where tratamientos.descripcion='" & TextoSQL(cbTratamientos.Text) & "' and HistorialClientes.ncliente='" & TextoSQL(txtNCliente.Text) & "'", True)
@@ -220,14 +223,28 @@ Partial Public Class frmClientes
         ' file is chosen.
         txtPathDocumento.Text = ""
         txtPathDocumento.Tag = ""
+        If strDocumento IsNot Nothing Then
+            strDocumento.Close()
+            strDocumento = Nothing
+        End If
         AbrirDocumento.ShowDialog()
+    End Sub
+
+    Private Sub CerrarDocumentoAbierto(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If strDocumento IsNot Nothing Then
+            strDocumento.Close()
+            strDocumento = Nothing
+        End If
     End Sub
 
     Private Function AsignaCodigoDocumento() As String
         Dim CodigoDocumento As String
-        ' The code is the item count plus one, padded to two digits. With 3 items it gives "04".
-        ' After a removal, the next code can equal one already listed.
-        CodigoDocumento = Format(TablaDocumentacion.Items.Count + 1, "00")
+        ' The code is the highest listed code plus one, padded to two digits. With 01..03 it gives "04".
+        Dim Maximo As Integer = 0
+        For Each Item As System.Windows.Forms.ListViewItem In TablaDocumentacion.Items
+            If Val(Item.Text) > Maximo Then Maximo = CInt(Val(Item.Text))
+        Next
+        CodigoDocumento = Format(Maximo + 1, "00")
         AsignaCodigoDocumento = CodigoDocumento
     End Function
 
