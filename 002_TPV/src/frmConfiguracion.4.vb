@@ -351,6 +351,8 @@ Partial Public Class frmConfiguracion
                 ' The destination rectangle is one pixel wider and taller than the bitmap. The
                 ' extra pixel falls outside the bitmap and is clipped.
                 g.DrawImage(bit1, 0, 0, bit.Width + 1, bit.Height + 1)
+                g.Dispose()
+                bit1.Dispose()
 
 
                 Imagen.Image = bit
