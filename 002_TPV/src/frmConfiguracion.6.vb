@@ -15,6 +15,7 @@ Partial Public Class frmConfiguracion
         Dim Comand As SqlClient.SqlCommand = Conexion.CreateCommand()
 
         Conexion.Open()
+        Try
 
         ' Clears the stored image first, so when Imagen1 is Nothing the logo ends up removed
         ' rather than left as it was.
@@ -50,7 +51,9 @@ Partial Public Class frmConfiguracion
             Comand.ExecuteNonQuery()
 
         End If
-        Conexion.Close()
+        Finally
+            Conexion.Close()
+        End Try
     End Sub
 #End Region
 
@@ -135,6 +138,7 @@ Partial Public Class frmConfiguracion
 
         myGraphics = e.Graphics
         myGraphics.DrawLine(pluma, 270, 10, 270, 180)
+        pluma.Dispose()
     End Sub
 
     ''' <summary>
@@ -496,7 +500,11 @@ Partial Public Class frmConfiguracion
                 objetoGrafico.DrawImage(imagenOriginal, 0, 0, _
                                         nuevaImagen.Width + 1, _
                                         nuevaImagen.Height + 1)
+                objetoGrafico.Dispose()
+                imagenOriginal.Dispose()
+                Dim imagenAnterior As Image = Me.Imagen.Image
                 Me.Imagen.Image = nuevaImagen
+                If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
                 Me.Imagen.Show()
             Catch ex As Exception
                 MsgBox("Error cargando la imagen seleccionada." & ControlChars.NewLine & "Verifique que el archivo sea una imagen válida", MsgBoxStyle.Critical)
