@@ -270,7 +270,7 @@ Partial Public Class frmDevolucion
 
                     'NTicket,Puntos,TotalSinDescuento,Cambio,Entrega,Pago,Tarjeta,Fecha_Hora,Vendedor,CodCajon,Descuento,Total,Cliente,Pendiente,Cobrado,Estado,NTicketOriginal
                     EjecutaSQL("INSERT INTO CabTicket(NTicket,Puntos,TotalSinDescuento,Cambio,Entrega,Pago,Tarjeta,Fecha_Hora,Vendedor,CodCajon,Descuento,Total,Cliente,Pendiente,Cobrado,Estado,NTicketOriginal)" & _
-                       " VALUES('" & lbNDevolucion.Text & "','" & -PuntosDevolucion & "'," & Str(-Val2(Mid(lbVenta1.Text, 15)) + ((-Val2(Mid(lbVenta1.Text, 15))) * PorcenDescuento / 100)) & ",0,0,'1','0','" & Format(Now, "dd/MM/yy HH:mm") & _
+                       " VALUES('" & lbNDevolucion.Text & "','" & -PuntosDevolucion & "'," & Str(-Val2(Mid(lbVenta1.Text, 15)) / (1 - (PorcenDescuento / 100))) & ",0,0,'1','0','" & Format(Now, "dd/MM/yy HH:mm") & _
                        "','" & CodVendedor & "','" & CodigoCajon & "','" & Str(Val2(CStr(PorcenDescuento))) & "','" & Str(-Val2(Mid(lbVenta1.Text, 15))) & "','" & Replace(Cliente, "'", "''") & "','" & Str(-Val2(CStr(Pendiente))) & "','" & Str(-Val2(CStr(Cobrado))) & "','" & Estado & "','" & Replace(cmbSerie.Text & cmbAño.Text & _
                         cmbTerminal.Text & txtNTicket.Text, "'", "''") & "')", True)
 
