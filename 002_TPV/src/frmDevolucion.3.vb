@@ -217,7 +217,7 @@ Partial Public Class frmDevolucion
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings() = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information + MsgBoxStyle.OKOnly)
-            If Impresoras.ShowDialog(Me) <> Windows.Forms.DialogResult.None Then
+            If Impresoras.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Dim regkey As Microsoft.Win32.RegistryKey
                 ' The chosen printer is saved under the current user and in
                 ' ImpresorasDef.Tickets, so later prints skip the prompt.
