@@ -239,8 +239,8 @@ Partial Public Class frmDevolucion
                             Else
                                 FrmAlmacen.Tabla.Rows = 2
                                 FrmAlmacen.Tabla.Cols = 3
-                                FrmAlmacen.Tabla.TextMatrix(j, 1) = ""
-                                FrmAlmacen.Tabla.TextMatrix(j, 2) = "<SIN ALMACEN>"
+                                FrmAlmacen.Tabla.TextMatrix(1, 1) = ""
+                                FrmAlmacen.Tabla.TextMatrix(1, 2) = "<SIN ALMACEN>"
                             End If
 
                             'Seleciona el almacen por defecto
@@ -304,12 +304,12 @@ Partial Public Class frmDevolucion
                     ' Without the size panel, a grid holding only its header row (or no rows) has
                     ' no warehouse to take the item from, so nothing is added.
                     If PanelTallas.Visible = False AndAlso (Tabla.Rows = 1 Or Tabla.Rows = 0) Then
-                        Exit Sub
+                        Exit For
                     End If
 
                     If lbArticulo.Text = "" Then
                         MsgBox("Seleciona el artículo y el almacén del que va a ser descontado.", MsgBoxStyle.Exclamation)
-                        Exit Sub
+                        Exit For
                     Else
                         '(VersionTPV.Text=2 PRIMER CASO) TPV's con tallas Y SIN PRECIOS
                         If VersionTPV = 2 Then
