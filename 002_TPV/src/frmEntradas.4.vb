@@ -88,7 +88,7 @@ Partial Public Class frmEntradas
 
         ' The line quantity is paid plus free units, and blank fields count as 0.
         Cantidad = CDbl(TextoNumerico(txtCantidad.Text, "0", -1)) + CDbl(TextoNumerico(txtCantidadSinCargo.Text, "0", -1))
-        If Cantidad = 0 Then MsgBox("Introduza la cantidad de artículos")
+        If Cantidad = 0 Then MsgBox("Introduza la cantidad de artículos") : Exit Sub
         ' Comprobar contenidos
         If EnBlanco(lblCdArticulo, "el nombre del artículo") Then Exit Sub
         If EnBlancoNum(txtPrecio, "el precio del artículo") Then Exit Sub
@@ -420,8 +420,8 @@ Partial Public Class frmEntradas
 
                 lstEntradas.SelectedItems(0).SubItems(18).Text = Format(CDbl(txtBeneficio.Text), "0.00")   ' Beneficio
                 lstEntradas.SelectedItems(0).SubItems(19).Text = Format(CDbl(txtPVP.Text), DecimVenta)     ' PVP
-                lstEntradas.SelectedItems(0).SubItems(20).Text = CStr(CDbl(txtCantidadSinCargo.Text))      ' Cantidad Sin Cargo
-                lstEntradas.SelectedItems(0).SubItems(21).Text = CStr(CDbl(txtCantidad.Text))      ' Cantidad
+                lstEntradas.SelectedItems(0).SubItems(20).Text = CStr(CDbl(TextoNumerico(txtCantidadSinCargo.Text, "0", -1)))      ' Cantidad Sin Cargo
+                lstEntradas.SelectedItems(0).SubItems(21).Text = CStr(CDbl(TextoNumerico(txtCantidad.Text, "0", -1)))      ' Cantidad
                 lstEntradas.SelectedItems(0).SubItems(22).Text = Format(txtPrecio.Text * (1 - (TextoNumerico(txtDescuento.Text, "0", -1) / 100)), DecimCompra)
             End If
             ' Edit mode ends even when no line was selected, so the next click adds a line.
