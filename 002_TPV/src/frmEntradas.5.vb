@@ -49,6 +49,7 @@ Partial Public Class frmEntradas
         Dim Dlg As New dlgBuscarProveedor
         Dlg.Owner = Me
         Dlg.ShowDialog()
+        Dlg.Dispose()
         ' If NProveedor_ is empty after the dialog, the supplier box keeps its text.
         If NProveedor_ = "" Then Exit Sub
         Me.txtProveedor.Text = NProveedor_
