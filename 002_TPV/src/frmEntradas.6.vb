@@ -187,8 +187,9 @@ Partial Public Class frmEntradas
             Next
         Catch Err As SqlException
             MsgBox("Error guardando los datos: " & Err.Message)
+        Finally
+            ConSQL.Close()
         End Try
-        ConSQL.Close()
 
         If VersionTPV = 4 Then
             'Como puede ser dificil hacer esto en el gestor (por los controles de stockenvases)
