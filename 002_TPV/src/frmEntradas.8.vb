@@ -14,6 +14,10 @@ Partial Public Class frmEntradas
         For Each Row As DataRow In RsProductos.Tables(0).Rows
             If ExtraeCampo(Row("CodArticulo")) <> "" Then
                 ConsultaSQL("Select * from articulos where codArticulo='" & TextoSQL(Row("Codarticulo")) & "'", RsArticulo)
+                If RsArticulo.Tables(0).Rows.Count = 0 Then
+                    MsgBox("No se encuentra el artículo: " + ExtraeCampo(Row("CodArticulo")), MsgBoxStyle.Critical)
+                    Continue For
+                End If
                 If ExtraeCampo(RsArticulo.Tables(0).Rows(0)("Compuesto"), False) = False Then
                     ' IsNull(...,'') lets a NULL column in stock match an empty value on the line.
                     ConsultaSQL("select * from stock where  codarticulo='" + TextoSQL(ExtraeCampo(Row("CodArticulo"))) + _
@@ -72,7 +76,7 @@ Partial Public Class frmEntradas
                     Next
 
                 End If
-                RsAux.Clear()
+                If RsAux IsNot Nothing Then RsAux.Clear()
             End If
 
         Next
