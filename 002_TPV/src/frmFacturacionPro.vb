@@ -106,7 +106,7 @@ Partial Public Class frmFacturacionPro
                 ' calculamos la cantidad actualizada
                 a = ExtraeCampo(dsStock.Tables(0).Rows(0).Item("Cantidad"), 0, "dd/MM/yy") - ExtraeCampo(row!Cantidad, 0, "dd/MM/yy")
                 'actualizamos el stock del producto
-                EjecutaSQL("update stock set cantidad='" & a & "' where " _
+                EjecutaSQL("update stock set cantidad='" & a.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where " _
                 & " codarticulo='" & ExtraeCampo(row!CodArticulo, "", "dd/MM/yy") _
                 & "' and isnull(GrupoTallas,'')='" & ExtraeCampo(row!GrupoTallas, "", "dd/MM/yy") _
                 & "' and isnull(Talla,'')='" & ExtraeCampo(row!Talla, "", "dd/MM/yy") _
