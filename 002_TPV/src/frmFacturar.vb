@@ -743,9 +743,9 @@ Public Class frmFacturar
 
         ComboSQL3(SQLSilo, cmbSerie, "<Todas>")
         cmbSerie.Items.Add("R")
-        ' "R" is always present, so the combo has at least one entry. Nueva is enabled only when
-        ' there is more than that one.
-        If cmbSerie.Items.Count <= 1 Then
+        ' "<Todas>" and "R" are always present, so the combo has at least two entries. Nueva is
+        ' enabled only when there are more than those two.
+        If cmbSerie.Items.Count <= 2 Then
             btnNueva.Enabled = False
         Else
             btnNueva.Enabled = True
