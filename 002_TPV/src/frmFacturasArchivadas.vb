@@ -264,7 +264,7 @@ Public Class frmFacturasArchivadas
         If Tabla.SelectedItems.Count <= 0 Then
             NFactura = ""
             btnVer.Enabled = False
-            btnDevolver.Enabled = True
+            btnDevolver.Enabled = False
         Else
             ' Viewing needs exactly one invoice. Returning works on any selection.
             If Tabla.SelectedItems.Count = 1 Then
