@@ -68,7 +68,11 @@ Public Class frmImpresiones
 
     Private Sub btnCargar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCargar.Click
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.pictureBox1.Image = New Bitmap(OpenFileDialog1.FileName)
+            Try
+                Me.pictureBox1.Image = New Bitmap(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MsgBox("No se ha podido cargar la imagen seleccionada", MsgBoxStyle.Information)
+            End Try
         End If
 
     End Sub
@@ -106,10 +110,15 @@ Public Class frmImpresiones
     Private Sub btnGuardarArchivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardarArchivo.Click
         If Me.pictureBox1.Image Is Nothing Then Exit Sub
 
-        Dim f1 As New FileStream("c:\imagenX.jpg", FileMode.Create, FileAccess.Write)
-        Me.pictureBox1.Image.Save(f1, ImageFormat.Jpeg)
-
-        f1.Close()
+        Dim f1 As FileStream = Nothing
+        Try
+            f1 = New FileStream("c:\imagenX.jpg", FileMode.Create, FileAccess.Write)
+            Me.pictureBox1.Image.Save(f1, ImageFormat.Jpeg)
+        Catch ex As Exception
+            MsgBox("Error guardando imagen en el archivo", MsgBoxStyle.Critical)
+        Finally
+            If f1 IsNot Nothing Then f1.Close()
+        End Try
 
     End Sub
 End Class
