@@ -302,8 +302,8 @@ Public Class frmMarcas
 
     ''' <summary>
     ''' Deletes any stored image and then inserts Imagen1 if it is set, so saving with no image
-    ''' removes the stored one. The image is re-encoded as JPEG on every save. Errors are swallowed,
-    ''' and the connection is closed in Finally whatever happens.
+    ''' removes the stored one. The image is re-encoded as JPEG on every save. On an error the user is
+    ''' told and the delete is not committed, and the connection is closed in Finally whatever happens.
     ''' </summary>
     Private Sub GuardarImagen(ByVal CodMarca As String)
         Dim mySQL As String
@@ -313,8 +313,12 @@ Public Class frmMarcas
         Dim paramCodMarca As New SqlClient.SqlParameter("@CodMarca", SqlDbType.Char, 6)
         paramCodMarca.Value = CodMarca
         CommandBorrar.Parameters.Add(paramCodMarca)
+        Dim Transaccion As SqlClient.SqlTransaction = Nothing
         Try
             Conexion.Open()
+            ' Delete and insert share one transaction; closing the connection uncommitted rolls it back.
+            Transaccion = Conexion.BeginTransaction()
+            CommandBorrar.Transaction = Transaccion
             CommandBorrar.ExecuteNonQuery()
             If Not Imagen1 Is Nothing Then
 
@@ -346,7 +350,9 @@ Public Class frmMarcas
                 CommandBorrar.ExecuteNonQuery()
 
             End If
+            Transaccion.Commit()
         Catch ex As Exception
+            MsgBox("No se pudo guardar la imagen de la Marca: " & ex.Message, MsgBoxStyle.Exclamation)
 
         Finally
             Conexion.Close()
