@@ -111,6 +111,7 @@ Partial Public Class frmPedidos
                 End Try
 
                 IFuente = LeerFuente(ExtraeCampo(Registro.Item("Fuente"), TextoFuente, "dd/MM/yy"))
+                If IFuente Is Nothing Then IFuente = New Font(Me.Font.FontFamily, 10)
 
                 ' Labels are numbered across sheets, so the field is read from BufferEtiq2 at
                 ' sheet start plus Ind.
@@ -118,13 +119,16 @@ Partial Public Class frmPedidos
 
                 ' APulgada scales template coordinates into drawing units. MargenX 10 plus Eje_X 5
                 ' in column 0 gives 15 * 3.94 = 59.1.
-                e.Graphics.DrawString( _
-                    Texto, _
-                    IFuente, _
-                    Brushes.Black, _
-                    (MargenX + Eje_X + PosEtX * SeparacionX + PosEtX * EtiquetaX) * APulgada, _
-                    (MargenY + Eje_Y + PosEtY * EtiquetaY + PosEtY * SeparacionY) * APulgada, _
-                    New StringFormat)
+                Using Formato As New StringFormat
+                    e.Graphics.DrawString( _
+                        Texto, _
+                        IFuente, _
+                        Brushes.Black, _
+                        (MargenX + Eje_X + PosEtX * SeparacionX + PosEtX * EtiquetaX) * APulgada, _
+                        (MargenY + Eje_Y + PosEtY * EtiquetaY + PosEtY * SeparacionY) * APulgada, _
+                        Formato)
+                End Using
+                IFuente.Dispose()
 
             Next
 
