@@ -454,6 +454,7 @@ SalirBucle:
 
         NProveedor.Owner = Me
         NProveedor.ShowDialog()
+        NProveedor.Dispose()
         ' An empty NProveedor_ after the dialog leaves the supplier field unchanged.
         If NProveedor_ = "" Then Exit Sub
         txtProveedor.Text = NProveedor_
