@@ -71,6 +71,11 @@ Partial Public Class frmPedidos
             Next
         Catch excep As System.Data.SqlClient.SqlException
             MsgBox("Error guardando los datos: " & excep.Message)
+            conSQL.Close()
+            ' The header is already stored under this number, so saving again replaces it.
+            cmbSerie.Tag = cmbSerie.Text
+            lbNEntrada.Tag = lbNEntrada.Text
+            Exit Sub
         End Try
         conSQL.Close()
         If VersionTPV = 4 Then GuardarPreciosNuevos()
