@@ -35,7 +35,7 @@ Partial Public Class frmPedidos
                         ' this one a repeat. The table was read once before the loop, so rows
                         ' inserted in this run are not found by Find, and this check is what keeps
                         ' each pair to one insert.
-                        If lstEntradas.Items.Item(k).SubItems(2).Text = lstEntradas.Items.Item(i).SubItems(2).Text And lstEntradas.Items.Item(k).SubItems(17).Text = lstEntradas.Items.Item(i).SubItems(17).Text Then
+                        If lstEntradas.Items.Item(k).SubItems(15).Text = "1" And lstEntradas.Items.Item(k).SubItems(2).Text = lstEntradas.Items.Item(i).SubItems(2).Text And lstEntradas.Items.Item(k).SubItems(17).Text = lstEntradas.Items.Item(i).SubItems(17).Text Then
                             Unico = False
                             Exit For
                         End If
@@ -173,6 +173,7 @@ Partial Public Class frmPedidos
         Cabecera.Cabecera6 = CStr(regImprimir.GetValue("Cabecera6", ""))
         Cabecera.Cabecera7 = CStr(regImprimir.GetValue("Cabecera7", ""))
         Cabecera.PiePagina = CStr(regImprimir.GetValue("PiePagina", ""))
+        regImprimir.Close()
 
         Dim ds As Dataset1 = New Dataset1
         ds.Entrada.AddEntradaRow(cmbSerie.Text, lbNEntrada.Text, "", dtFecha.Value, txtProveedor.Text, lblProveedor.Text, lbTotal.Text, txtObservaciones.Text)
@@ -184,10 +185,11 @@ Partial Public Class frmPedidos
             ' If the logo file cannot be read, the header is still added with a one-byte image, so
             ' the report prints without a logo.
             Try
-                Dim fs As New System.IO.FileStream(Cabecera.RutaImagen, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-                Dim picture(fs.Length) As Byte
-                fs.Read(picture, 0, System.Convert.ToInt32(fs.Length))
-                ds.CabeceraFactura.AddCabeceraFacturaRow(picture, Cabecera.Cabecera1, Cabecera.Cabecera2, Cabecera.Cabecera3, Cabecera.Cabecera4, Cabecera.Cabecera5, Cabecera.Cabecera6, Cabecera.Cabecera7, Cabecera.PiePagina)
+                Using fs As New System.IO.FileStream(Cabecera.RutaImagen, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
+                    Dim picture(fs.Length) As Byte
+                    fs.Read(picture, 0, System.Convert.ToInt32(fs.Length))
+                    ds.CabeceraFactura.AddCabeceraFacturaRow(picture, Cabecera.Cabecera1, Cabecera.Cabecera2, Cabecera.Cabecera3, Cabecera.Cabecera4, Cabecera.Cabecera5, Cabecera.Cabecera6, Cabecera.Cabecera7, Cabecera.PiePagina)
+                End Using
             Catch ex As Exception
                 Dim picture(0) As Byte
                 ds.CabeceraFactura.AddCabeceraFacturaRow(picture, Cabecera.Cabecera1, Cabecera.Cabecera2, Cabecera.Cabecera3, Cabecera.Cabecera4, Cabecera.Cabecera5, Cabecera.Cabecera6, Cabecera.Cabecera7, Cabecera.PiePagina)
