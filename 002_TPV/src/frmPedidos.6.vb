@@ -230,12 +230,14 @@ Partial Public Class frmPedidos
 
             frmImprimirEtiquetas.Owner = Me
             frmImprimirEtiquetas.ShowDialog()
+            frmImprimirEtiquetas.Dispose()
         Else
             'Imprime por Windows
             Dim frmImprimirEtiquetasHoja As New dlgImprimirEtiquetasHoja
 
             frmImprimirEtiquetasHoja.Owner = Me
             frmImprimirEtiquetasHoja.ShowDialog()
+            frmImprimirEtiquetasHoja.Dispose()
 
         End If
         Imprimiendo = False
