@@ -123,10 +123,10 @@ Partial Public Class frmPedidos
             CodigoEtiqueta = ""
         End If
 
-        ' These overwrite the rows and columns read from the format, so each page takes one label
-        ' and NHojas ends up equal to NEtiquetas.
-        Columnas = 1
-        Filas = 1
+        ' Rows and columns keep the values read from the format; only a missing value falls back to
+        ' one, so the divisions below stay valid.
+        If Columnas <= 0 Then Columnas = 1
+        If Filas <= 0 Then Filas = 1
         ' Ceiling division: with 7 labels and 3 columns this gives 2 + 1 = 3 lines, and with 3
         ' columns and 2 rows 1 + 1 = 2 sheets.
         NLineas = Fix(NEtiquetas / Columnas) + IIf(NEtiquetas Mod Columnas = 0, 0, 1)
