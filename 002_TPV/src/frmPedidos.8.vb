@@ -164,6 +164,7 @@ Partial Public Class frmPedidos
                 FormBus.Owner = Me
                 FormBus.Descatalogados = True
                 FormBus.ShowDialog()
+                FormBus.Dispose()
             End If
 
             If BuscaArticulo.CodArticulo <> "" Then
