@@ -223,7 +223,7 @@ Partial Public Class frmPedidos
                     GrupoTallas = ExtraeCampo(irow3("GrupoTallas"), "", "dd/MM/yy")
                     lblCdArticulo.Text = ExtraeCampo(irow3("Nombre"), "", "dd/MM/yy") & IIf(ConfigTPV.IntroRefFabEntradas, " - " & ExtraeCampo(irow3("RefFab"), "", "dd/MM/yy"), "")
                     lblCodArtPrecios.Text = lblCodArticulo.Text
-                    lblNomArtPrecios.Text = lblCdArticulo.Text & IIf(ConfigTPV.IntroRefFabEntradas, " - " & ExtraeCampo(irow3("RefFab"), "", "dd/MM/yy"), "")
+                    lblNomArtPrecios.Text = lblCdArticulo.Text
                     lblCosteSinIva.Text = Format(ExtraeCampo(irow3("CosteR"), 0, "dd/MM/yy"), DecimCompra)
                     lblIvaCompra.Text = SeleccionaIVACompras(ExtraeCampo(irow3("ImpuestosR"), 16, "dd/MM/yy"), ExtraeCampo(irow3("Recargo"), 0, "dd/MM/yy"))
                     lblCosteIvaInc.Text = Format(ExtraeCampo(irow3("Coste"), 0, "dd/MM/yy"), DecimCompra)
