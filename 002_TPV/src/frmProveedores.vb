@@ -532,8 +532,14 @@ Partial Public Class frmProveedores
                         End If
                     Case Keys.F6
                         Boton = btnLista
+                        If Not Boton Is Nothing Then
+                            If Boton.Enabled = True And Boton.Visible = True Then ImprimirLista()
+                        End If
                     Case Keys.F7
                         Boton = btnFicha
+                        If Not Boton Is Nothing Then
+                            If Boton.Enabled = True And Boton.Visible = True Then ImprimirFicha()
+                        End If
                     Case Keys.F8
                         Boton = btnBuscar
                         If Not Boton Is Nothing Then
