@@ -32,7 +32,10 @@ Public Class frmSecciones
         End If
         ' Only one-character codes go ahead. Once the next code reaches 10, the method exits
         ' before showing the dialog and nothing is added.
-        If Len(Seccion.txtCodigo.Text) <> 1 Then Exit Sub
+        If Len(Seccion.txtCodigo.Text) <> 1 Then
+            Seccion.Dispose()
+            Exit Sub
+        End If
         Seccion.Modificar = False
 
         Seccion.ShowDialog()
@@ -50,6 +53,8 @@ Public Class frmSecciones
             Me.lstSecciones.Sort()
 
         End If
+
+        Seccion.Dispose()
 
     End Sub
 
