@@ -16,6 +16,10 @@ Partial Public Class frmTPV
                     lblMinimo.Text = ExtraeCampo(DR.Item("CantidadMin"), "0", "dd/MM/yy")
                     lblDiferencia.Text = ExtraeCampo(DR.Item("Diferencia"), "0", "dd/MM/yy")
                 Next
+            Else
+                lblCantidad.Text = ""
+                lblMinimo.Text = ""
+                lblDiferencia.Text = ""
             End If
         Else
             lblCantidad.Text = ""
@@ -262,31 +266,33 @@ Partial Public Class frmTPV
     End Sub
 
     ''' <summary>
-    ''' PDA data arrives in pieces. Ent2 keeps collecting until "OK" is seen, and Timer2 resets it
-    ''' only after a well-formed order has been loaded.
+    ''' PDA data arrives in pieces. Ent2 keeps collecting until "OK" is seen. Timer2 resets it
+    ''' after a well-formed order has been loaded, and a rejected transmission is discarded.
     ''' </summary>
     Private Sub ComPDA_OnComm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComPDA.OnComm
         Dim Ent As String
         Select Case ComPDA.CommEvent
             Case MSCommLib.OnCommConstants.comEvReceive
                 Ent = CStr(ComPDA.Input)
+                ' Data is collected across events until "OK" arrives. Later chunks are uppercased
+                ' and filtered to letters, digits and spaces, but the first chunk is kept as received.
+                If Ent2 <> "" Then
+                    Ent = PermitirCaracteres(Ent.ToUpper, "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZ ", 1, -1)
+                End If
                 Ent2 = Ent2 & Ent
-                ' This loop blocks until "OK" arrives. Later chunks are uppercased and filtered to
-                ' letters, digits and spaces, but the first chunk is kept as received.
-                While InStr(Ent2, "OK") <= 0
-                    Ent = PermitirCaracteres(CStr(ComPDA.Input).ToUpper, "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZ ", 1, -1)
-                    Ent2 = Ent2 & Ent
-                End While
+                If InStr(Ent2, "OK") <= 0 Then Exit Sub
                 Ent2 = Replace(Ent2, "OK", "")
                 ' An order is a whole number of 30-character records, so 90 characters give 3
                 ' lines. Empty input and partial records are rejected before anything is added to
                 ' the ticket.
                 If Len(Ent2) >= 30 Then
                     If Len(Ent2) Mod 30 <> 0 Then
+                        Ent2 = ""
                         MsgBox("Error leyendo datos del terminal." & vbCrLf & "Vuelva a transmitir los datos si es la primera vez que aparece el fallo. Si ya ha vuelto a transmitir y ha vuelto a ver este mensaje deberá rehacer el pedido", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
                 Else
+                    Ent2 = ""
                     MsgBox("Error leyendo datos del terminal." & vbCrLf & "Vuelva a transmitir los datos si es la primera vez que aparece el fallo. Si ya ha vuelto a transmitir y ha vuelto a ver este mensaje deberá rehacer el pedido", MsgBoxStyle.Critical)
                     Exit Sub
                 End If
