@@ -143,6 +143,7 @@ Partial Public Class frmTPV
         ' Dto is the percentage by which the charged Precio falls below the tariff price Precio2.
         ' A tariff of 10.00 and a price of 8.50 give 15. A charged price above the tariff gives a
         ' negative value. A zero or negative tariff gives 0, so there is never a division by zero.
+        If Not IsNumeric(Precio) Then Precio = "0"
         If Precio2 > 0 Then
             Dto = (100 * (Precio2 - CDec(Precio))) / Precio2
         Else
@@ -267,7 +268,7 @@ Partial Public Class frmTPV
         'ahora recorremos todas las filas buscando la que esta seleccionada
         '---------------------------------------------------------------------
         If lstTicket1.SelectedCells.Count <= 0 Then
-            lstTicket1.Rows.Remove(lstTicket1.Rows(lstTicket1.SelectedCells(0).RowIndex))
+            Exit Sub
         Else
             Dim Linea As Integer
             For o As Integer = 0 To lstTicket1.Rows.Count - 2
