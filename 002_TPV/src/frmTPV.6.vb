@@ -34,13 +34,16 @@ Partial Public Class frmTPV
 
         Data = New DataSet
         'Si estamos con la versión multialmacen con sistema de precios
-        If VersionTPV = 4 And UsarPrecios Then
+        If VersionTPV = 4 Then
             ConsultaSQL("SELECT UsarPrecios FROM Articulos WHERE CodArticulo='" & LiteralSQL(lblCdArticulo.Text) & "'", Data)
 
             If Data.Tables(0).Rows.Count > 0 Then
                 UsarPrecios = ExtraeCampo(Data.Tables(0).Rows(0).Item(0), False, "dd/MM/yy")
             End If
+        End If
+        If VersionTPV = 4 And UsarPrecios Then
             If UsarPrecios Then
+                Precio = lbPrecio.Text
                 ConsultaSQL("SELECT TOP 1 PVP,CodPropio,TipoIvaVenta FROM PreciosArticulos WHERE CodArticulo='" & LiteralSQL(lblCdArticulo.Text) & "'", Data)
 
                 If Data.Tables(0).Rows.Count > 0 Then
@@ -133,8 +136,8 @@ Partial Public Class frmTPV
                 Else
                     Alm.Tabla.Rows = 2
                     Alm.Tabla.Cols = 3
-                    Alm.Tabla.TextMatrix(i, 1) = ""
-                    Alm.Tabla.TextMatrix(i, 2) = "<SIN ALMACEN>"
+                    Alm.Tabla.TextMatrix(1, 1) = ""
+                    Alm.Tabla.TextMatrix(1, 2) = "<SIN ALMACEN>"
                 End If
 
                 Alm.Tabla.Col = 1
