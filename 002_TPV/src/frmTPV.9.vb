@@ -284,7 +284,7 @@ Partial Public Class frmTPV
                         AñadirArticuloTicket()
                         ' If no row exists at that index, the Try leaves the grid unchanged.
                         Try
-                            lstTicket1.Rows.Remove(lstTicket1.Rows(lstTicket1.Rows.Count - 3))
+                            lstTicket1.Rows.Remove(lstTicket1.Rows(Fila))
                         Catch
                         End Try
 
