@@ -43,6 +43,7 @@ Partial Public Class frmTPVTactil
                 ComVisor.PortOpen = False
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
         If VersionDemostrativa = True Then
@@ -256,8 +257,7 @@ Partial Public Class frmTPVTactil
         End If
 
 
-        ' Err still holds any exception caught while closing the display port at the start, so
-        ' such a failure is reported here, after the sale.
+        ' Any error still recorded in Err is reported here, after the sale.
         If Err.Number <> 0 Then
             MsgBox(Err.Description, MsgBoxStyle.Critical)
         End If
