@@ -384,8 +384,8 @@ Partial Public Class frmTPVTactil
 
                     PanelFamMarc.Controls(Contador - MinFamMarc).Visible = True
                     ' Stops once the last panel control is filled, so extra rows get no button.
-                    If Contador - MinFamMarc >= PanelFamMarc.Controls.Count - 1 Then Exit For
                     Contador = Contador + 1
+                    If Contador - MinFamMarc >= PanelFamMarc.Controls.Count Then Exit For
                 Next
                 MaxFamMarc = Contador - 1
             ElseIf btnMarcFam.Text = "FAMILIAS (F2)" Then
@@ -411,8 +411,8 @@ Partial Public Class frmTPVTactil
                     End If
                     PanelFamMarc.Controls(Contador - MinFamMarc).Visible = True
 
-                    If Contador - MinFamMarc >= PanelFamMarc.Controls.Count - 1 Then Exit For
                     Contador = Contador + 1
+                    If Contador - MinFamMarc >= PanelFamMarc.Controls.Count Then Exit For
                 Next
                 MaxFamMarc = Contador - 1
             End If
