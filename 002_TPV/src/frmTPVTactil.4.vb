@@ -88,8 +88,6 @@ Partial Public Class frmTPVTactil
             ' Two characters from position 18 of the button text. RecuperarTicket matches them
             ' against the seller number formatted as "00".
             conn.Parameters.AddWithValue("@Vendedor", Mid(btnVendedor.Text, 18, 2))
-            NClienteTratamientoTicket = ""
-            NTratamientoTicket = ""
 
             conn.CommandText = cadena
             conn.ExecuteNonQuery()
@@ -117,6 +115,8 @@ Partial Public Class frmTPVTactil
                 conn.ExecuteNonQuery()
             Next
             trans.Commit()
+            NClienteTratamientoTicket = ""
+            NTratamientoTicket = ""
             ' The screen is cleared only after the commit, so a failed park keeps the ticket on
             ' screen.
             lstTicket.Items.Clear()
