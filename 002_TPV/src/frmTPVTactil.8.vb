@@ -471,7 +471,7 @@ Partial Public Class frmTPVTactil
             End If
         End If
 
-        If Ticket.Visor Then
+        If Ticket.Visor AndAlso Not e.Cancel Then
             If ComVisor.PortOpen = True Then
                 'Cerramos el puerto del visor
                 ComVisor.PortOpen = False
