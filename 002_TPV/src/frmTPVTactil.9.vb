@@ -361,18 +361,19 @@ Partial Public Class frmTPVTactil
                         " Articulos ON Articulos.CodArticulo = historialclientes.codArticulo " & _
                         " WHERE (historialclientes.nTratamiento = '" & Replace(objformulario.codTratamiento, "'", "''") & "') and fecha =" & _
                         " (select max(fecha) from historialclientes where ncliente='" & Replace(objformulario.codCliente, "'", "''") & "')" & _
+                        "   and historialclientes.ncliente=@NCliente" & _
                         "   and isnull(historialclientes.codarticulo,'-') not in" & _
                         " (SELECT isnull(ArticulosTratamientos.cdArticulo,'0000') AS codArticulo " & _
                         " FROM ArticulosTratamientos LEFT OUTER JOIN  Articulos ON Articulos.CodArticulo = ArticulosTratamientos.cdArticulo " & _
                         " WHERE (ArticulosTratamientos.cdTratamiento = '" & Replace(objformulario.codTratamiento, "'", "''") & "')) " & _
-                        " order by orden2 asc,orden desc", dsPrueba)
+                        " order by orden2 asc,orden desc", dsPrueba, New SqlParameter("@NCliente", objformulario.codCliente))
 
             Dim i As Integer
             i = 0
             For Each rwPrueba In dsPrueba.Tables(0).Rows
-                ' A history line with no article code ends the whole load, so no rows after it are
+                ' A history line with no article code is skipped, and the rows after it are still
                 ' added.
-                If rwPrueba("codarticulo").ToString.Trim = "-" Then Exit Sub
+                If rwPrueba("codarticulo").ToString.Trim = "-" Then Continue For
                 cantidadPrueba = ExtraeCampo(rwPrueba("cantidad"), 1, "dd/MM/yy")
                 nombrePrueba = ExtraeCampo(rwPrueba("nombre"), , "dd/MM/yy")
                 codiArticulo = ExtraeCampo(rwPrueba("codArticulo"), , "dd/MM/yy")
@@ -433,9 +434,10 @@ Partial Public Class frmTPVTactil
             ' ticket.
             RecalcularRegalos()
 
-        Else
+        ElseIf btnCliente.Tag <> "" Then
             btnCliente.Text = "CLIENTE:"
             btnCliente.Tag = ""
+            RecalcularRegalos()
 
         End If
 
@@ -462,11 +464,10 @@ Partial Public Class frmTPVTactil
         Next
 
         For Each ListT As ListViewItem In lstTicket.Items
-            Dim Cantidad As Integer
+            Dim Cantidad As Double
             Dim Regalar As Integer
-            ' CInt turns the shown quantity into whole units, so a fractional quantity is rounded
-            ' here.
-            Cantidad = CInt(ListT.SubItems(lstCantidad.Index).Text)
+            ' CDbl reads the shown quantity, so a fractional quantity is kept as it is.
+            Cantidad = CDbl(ListT.SubItems(lstCantidad.Index).Text)
             Regalar = 0
 
             If btnCliente.Tag <> "" Then
