@@ -29,6 +29,7 @@ Partial Public Class frmTPV_PUBS
         For i = 0 To TablaTicket.Items.Count - 1
             If Len(Trim(TablaTicket.Items(i).SubItems(4).Text)) = 6 Or Len(Trim(TablaTicket.Items(i).SubItems(4).Text)) = 5 Then
                 Call ConsultaSQL("Select * from articulos where codarticulo='" & EscaparSQL(TablaTicket.Items(i).SubItems(4).Text) & "'", RsL)
+                FamiliaArticulo = False
                 If RsL.Tables(0).Rows.Count > 0 Then
                     FamiliaArticulo = ExtraeCampo(RsL.Tables(0).Rows(0)("Compuesto"), False, "dd/MM/yy")
                     ' LstCompuesto holds entries separated by "|", each written as
