@@ -134,10 +134,12 @@ Partial Public Class frmTPV_PUBS
                 ' chosen yet.
                 If Len(btnVendedor.Text) <= 18 Then
                     MsgBox("SELECCIONE UNA CAMARERO PARA INTRODUCIR EL PRODUCTO", MsgBoxStyle.Information)
+                    BuscaArticulo.CodArticulo = ""
                     Exit Sub
                 End If
                 If Len(btnMesa.Text) <= 16 Then
                     MsgBox("SELECCIONE UNA MESA PARA INTRODUCIR EL PRODUCTO", MsgBoxStyle.Information)
+                    BuscaArticulo.CodArticulo = ""
                     Exit Sub
                 End If
                 'Y la cuestión es que tengo que buscar el artículo
@@ -225,6 +227,8 @@ Partial Public Class frmTPV_PUBS
                             End If
                             AñadirLinTicket(CStr(Cantidad), Concepto, Precio, BuscaArticulo.CodArticulo, AlmacenDefecto, "", "", CodEnvase)
                         Next
+                        txtCantidad.Text = "1"
+                        btnModificar.BackColor = System.Drawing.Color.Navy
                     End If
                 Else
                     If ArtValido Then btnModificar.BackColor = Color.Brown
