@@ -22,7 +22,7 @@ Partial Public Class frmTPV_PUBS
             MsgBox("No hay conceptos o artículos.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Dim DatosParcial As New dlgVentaParcial
+        Using DatosParcial As New dlgVentaParcial
         Dim ItemVentaParcial As ListViewItem
         SumParcial = 0
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -54,6 +54,7 @@ Partial Public Class frmTPV_PUBS
                 ChivatoImp = VentaParcial.Factura
                 ConceptoListado = VentaParcial.ckDetallado.Checked
                 Ticket = VentaParcial.ckImprimir.Checked
+                VentaParcial.Dispose()
 
             Else
                 Comun.TotalVenta = SumParcial
@@ -115,10 +116,6 @@ Partial Public Class frmTPV_PUBS
             If Not Mandada Then
                 Exit Sub
             End If
-            Call Comun.Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2),
-                    IIf(Comun.ResulVenta.Estado = "C", Comun.ResulVenta.Total, Comun.ResulVenta.Cobrado),
-                    Comun.ResulVenta.Estado, Comun.ResulVenta.Cobrado, Comun.ResulVenta.Pendiente, Comun.ResulVenta.Pago,
-                    Comun.ResulVenta.Tarjeta)
             Dim TablaIva As New DataSet
             Dim TablaEnvase As New DataSet
             Dim ValorDefecto As Double
@@ -163,6 +160,7 @@ Partial Public Class frmTPV_PUBS
                 Cmd.CommandText = Sql3
                 Cmd.ExecuteNonQuery()
                 For i = 0 To DatosParcial.lstTicket.Items.Count - 1
+                    FilaBucle = Nothing
                     If Comun.VersionTPV = 3 And Not DatosParcial.lstTicket.Items(i).SubItems(8).Text = "" Then
                         If TablaEnvase.Tables(0).Rows.Count > 0 Then
                             FilaBucle = TablaEnvase.Tables(0).Rows.Find(New Object() {DatosParcial.lstTicket.Items(i).SubItems(4).Text, DatosParcial.lstTicket.Items(i).SubItems(8).Text})
@@ -202,6 +200,10 @@ Partial Public Class frmTPV_PUBS
                 Comun.Conexion.Close()
             End Try
             If Mandada = False Then Exit Sub
+            Call Comun.Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2),
+                    IIf(Comun.ResulVenta.Estado = "C", Comun.ResulVenta.Total, Comun.ResulVenta.Cobrado),
+                    Comun.ResulVenta.Estado, Comun.ResulVenta.Cobrado, Comun.ResulVenta.Pendiente, Comun.ResulVenta.Pago,
+                    Comun.ResulVenta.Tarjeta)
             CantidadInd = False
             ' UNA VEZ IMPRESO EL TICKET VAMOS A ABRIR EL CAJON SI ESTA MARCADO EN LOS PARAMETROS
             If Comun.Ticket.Cajon = True Then AbrirCajon()
@@ -219,10 +221,12 @@ Partial Public Class frmTPV_PUBS
                 Vuelta.lblEntregado.Text = Format(CDbl(TextoNumerico(Comun.ResulVenta.EntregaEfectivo, "0", -1)), "0.00")
                 Vuelta.lblDevolucion.Text = Format(CDbl(TextoNumerico(Comun.ResulVenta.Cambio, "0", -1)), "0.00")
                 Vuelta.ShowDialog()
+                Vuelta.Dispose()
             End If
             Calcular()
             Comun.ResulVenta.Pago = ComPago.Cancelar : Comun.ResulVenta.Estado = "C"
         End If
+        End Using
     End Sub
     Private Sub LlenaTablaBotonesFamilias(ByVal Limpiar As Boolean)
         Dim Ancho, Alto As Integer, Btn As New Button, I As Integer, TotalB As Integer, CantBtnAlto As Integer, CantBtnAncho As Integer
