@@ -47,6 +47,7 @@ Partial Public Class frmTPV_PUBS
                     ' Rows beyond the last button are not shown. The loop stops once the final
                     ' button has been filled.
                     If (i - MinFamMarc >= TablaFamilias.Controls.Count - 1) Then
+                        i = i + 1
                         Exit For
                     End If
                     i = i + 1
@@ -77,6 +78,7 @@ Partial Public Class frmTPV_PUBS
                     End If
                     TablaFamilias.Controls(i - MinFamMarc).Visible = True
                     If (i - MinFamMarc >= TablaFamilias.Controls.Count - 1) Then
+                        i = i + 1
                         Exit For
                     End If
                     i = i + 1
@@ -115,7 +117,16 @@ Partial Public Class frmTPV_PUBS
 
         ' Without clearing, the new buttons are appended after the old ones and their names start
         ' again from btnArt0.
-        If Limpiar Then TablaArticulos.Controls.Clear() 'La tabla debe de estar vacía
+        If Limpiar Then
+            For IndiceViejo As Integer = TablaArticulos.Controls.Count - 1 To 0 Step -1
+                Dim BotonViejo As Control = TablaArticulos.Controls(IndiceViejo)
+                Dim FuenteVieja As Font = BotonViejo.Font
+                RemoveHandler BotonViejo.Click, AddressOf ClickProducto
+                BotonViejo.Dispose()
+                If Not FuenteVieja Is TablaArticulos.Font Then FuenteVieja.Dispose()
+            Next
+            TablaArticulos.Controls.Clear() 'La tabla debe de estar vacía
+        End If
 
         BotonPantalla.Width = 87
         BotonPantalla.Height = 96
