@@ -270,8 +270,6 @@ Partial Public Class frmTPV_PUBS
             If Not Confirmar Then
                 Exit Sub
             End If
-            ' The amount recorded is the total when Estado is "C", otherwise the amount collected.
-            Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), CDbl(IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado)), ResulVenta.Estado, ResulVenta.Cobrado, ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
             Dim TblAux1 As DataSet = New DataSet
             Dim TblAux2 As DataSet = New DataSet
 
@@ -351,6 +349,7 @@ Partial Public Class frmTPV_PUBS
                 ' Every line is inserted inside the header's transaction, so a failure on any line
                 ' rolls back the header too.
                 For iz = 0 To lstTicket.Items.Count - 1
+                    DatRow = Nothing
                     If Comun.VersionTPV = 3 And Not lstTicket.Items.Item(iz).SubItems(8).Text = "" Then
                         arrValsArt2(0) = lstTicket.Items.Item(iz).SubItems(4).Text
                         arrValsArt2(1) = lstTicket.Items.Item(iz).SubItems(8).Text
@@ -424,6 +423,8 @@ Partial Public Class frmTPV_PUBS
             If Not Confirmar Then
                 Exit Sub
             End If
+            ' The amount recorded is the total when Estado is "C", otherwise the amount collected.
+            Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), CDbl(IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado)), ResulVenta.Estado, ResulVenta.Cobrado, ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
             CantidadInd = False
             If Comun.Ticket.Cajon Then AbrirCajon()
             PreImpresion = False
