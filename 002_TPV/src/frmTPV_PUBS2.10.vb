@@ -154,11 +154,6 @@ Partial Public Class frmTPV_PUBS2
 
                     If GuardarOK = False Then Exit Sub
 
-                    ' This runs before the transaction below, so a rollback there does not undo
-                    ' this movement. The amount is the full total when Estado is "C", otherwise
-                    ' only what was collected.
-                    Comun.Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), IIf(Comun.ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado), Comun.ResulVenta.Estado, Comun.ResulVenta.Cobrado, Comun.ResulVenta.Pendiente, Comun.ResulVenta.Pago, Comun.ResulVenta.Tarjeta)
-
                     Dim dsArticulosT As New DataSet, dsEnvasesT As New DataSet, cadSQLTie As String, cadSQLTieEnv As String
                     Dim Iva As Double, IvaArt As Double, BaseImp As Double, CuotaIVA As Double
 
@@ -238,6 +233,7 @@ Partial Public Class frmTPV_PUBS2
                         cmd.Parameters.AddWithValue("@FechaCobro", Format(Now, "dd/MM/yyyy HH:mm"))
                         cmd.ExecuteNonQuery()
                         For x = 0 To dlg.lstTicket.Items.Count - 1
+                            dr2 = Nothing
 
                             If VersionTPV = 3 And dlg.lstTicket.Items.Item(x).SubItems(8).Text <> "" Then
                                 If dsEnvasesT.Tables(0).Rows.Count > 0 Then dr2 = dsEnvasesT.Tables(0).Rows.Find(New Object() {dlg.lstTicket.Items.Item(x).SubItems(4).Text, dlg.lstTicket.Items.Item(x).SubItems(8).Text})
@@ -310,6 +306,10 @@ Partial Public Class frmTPV_PUBS2
                     ' The drawer, printing, stock update and reset below run only after a
                     ' successful commit.
                     If GuardarOK = False Then Exit Sub
+
+                    ' This runs only after the ticket has been committed. The amount is the full
+                    ' total when Estado is "C", otherwise only what was collected.
+                    Comun.Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), IIf(Comun.ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado), Comun.ResulVenta.Estado, Comun.ResulVenta.Cobrado, Comun.ResulVenta.Pendiente, Comun.ResulVenta.Pago, Comun.ResulVenta.Tarjeta)
 
                     CantidadInd = False
 
