@@ -28,6 +28,7 @@ Partial Public Class frmTPV_PUBS2
 
 
         rs = New DataSet
+        rsStock = New DataSet
         For NumFila = 0 To TablaTicket.Items.Count - 1
             ' Trim matters because 5-character codes are stored with a leading space, making them
             ' 6 characters wide. Lines with any other code length are free-text lines and never
@@ -35,6 +36,7 @@ Partial Public Class frmTPV_PUBS2
             If Len(Trim(TablaTicket.Items(NumFila).SubItems(4).Text)) = 6 Or Len(Trim(TablaTicket.Items(NumFila).SubItems(4).Text)) = 5 Then
                 'Comprobacion de compuesto
                 ConsultaSQL("Select * from articulos where codarticulo='" & Replace(TablaTicket.Items(NumFila).SubItems(4).Text, "'", "''") & "'", rs)
+                vComp = False
                 If rs.Tables(0).Rows.Count > 0 Then
                     vComp = ExtraeCampo(rs.Tables(0).Rows(0).Item("Compuesto"), False, "dd/MM/yy")
                     aCompuesto = ExtraeCampo(rs.Tables(0).Rows(0).Item("LstCompuesto"), "", "dd/MM/yy").split("|")
