@@ -152,11 +152,13 @@ Partial Public Class frmTPV_PUBS2
                 ' change to these captions must move those offsets too.
                 If Len(btnVendedor.Text) <= 18 Then
                     MsgBox("SELECCIONE UNA CAMARERO PARA INTRODUCIR EL PRODUCTO", MsgBoxStyle.Information)
+                    BuscaArticulo.CodArticulo = ""
                     Exit Sub
                 End If
 
                 If Len(btnMesa.Text) <= 16 Then
                     MsgBox("SELECCIONE UNA MESA PARA INTRODUCIR EL PRODUCTO", MsgBoxStyle.Information)
+                    BuscaArticulo.CodArticulo = ""
                     Exit Sub
                 End If
 
@@ -208,6 +210,7 @@ Partial Public Class frmTPV_PUBS2
 
                     Else
                         MsgBox("El artículo indicado tiene especificado usar envases y no tiene envases asignados." & vbNewLine & "No se ha podido agregar el artículo", MsgBoxStyle.Information)
+                        BuscaArticulo.CodArticulo = ""
                         Exit Sub
                     End If
 
@@ -259,6 +262,8 @@ Partial Public Class frmTPV_PUBS2
                             AñadirLinTicket(CantidadMod, NombreCortoMod, PrecioMod, BuscaArticulo.CodArticulo, AlmacenDefecto, "", "", EnvaseTicket)
 
                         Next
+
+                        btnModificar.BackColor = Color.Navy
 
                     End If
 
