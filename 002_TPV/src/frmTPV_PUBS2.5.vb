@@ -67,7 +67,7 @@ Partial Public Class frmTPV_PUBS2
                     '                    
                 End If
                 '
-                If lstTicket.Items.Count > 0 And Mid(btnMesa.Text, 15, 3) = CodMesa Then
+                If Mid(btnMesa.Text, 15, 3) = CodMesa Then
                     '
                     If lstTicket.Items.Count <= 0 Then lbNTicket.Text = "VENTA Nº: " & CajActual.Tabla.SelectedItems(0).SubItems(1).Text
                     '
@@ -266,6 +266,8 @@ Partial Public Class frmTPV_PUBS2
             '
             For I = 0 To TablaVenta.Items.Count - 1
                 '
+                If TablaVenta.Items(I).BackColor.Name = System.Drawing.Color.FromArgb(255, 192, 192).Name Then Continue For
+                '
                 J = 0
                 '
                 Do
@@ -387,7 +389,7 @@ Partial Public Class frmTPV_PUBS2
             ' With no ticket printer stored, the user picks one. Its name is saved under the
             ' current user's key, so later prints go straight to it.
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) <> 0 Then
+            If Impresoras.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                 '
                 Impres = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 '
@@ -443,7 +445,7 @@ Partial Public Class frmTPV_PUBS2
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
             ' This is the same printer prompt as in ImprimirTicket. Whichever runs first stores
             ' the name in the registry and in ImpresorasDef.Tickets for both.
-            If Impresoras.ShowDialog(Me) <> 0 Then
+            If Impresoras.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                 '
                 Impres = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPV\\Impresoras", True)
                 '
