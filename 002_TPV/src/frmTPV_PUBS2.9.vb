@@ -68,6 +68,7 @@ Partial Public Class frmTPV_PUBS2
             ACocina.ShowDialog()
         Else
             MsgBox("No hay conceptos para pasar a cocina", MsgBoxStyle.Information)
+            ACocina.Dispose()
             Exit Sub
         End If
 
@@ -123,8 +124,8 @@ Partial Public Class frmTPV_PUBS2
             End If
 
             Err.Number = 0
-            ' Any error in printer choice, registry writing or printing is silently ignored from
-            ' here.
+            ' Errors in printer choice, registry writing or printing do not stop the code from
+            ' here; such an error is reported below.
             On Error Resume Next
             If IsNothing(ImpresorasDef.Cocina) Then
                 Impresoras.PrinterSettings = New PrinterSettings
@@ -147,12 +148,16 @@ Partial Public Class frmTPV_PUBS2
                 RawPrinterHelper.SendStringToPrinter(ImpresorasDef.Cocina, TextoCocina)
 
             End If
+            If Err.Number <> 0 Then
+                MsgBox("NO SE HA PODIDO IMPRIMIR EL TICKET DE COCINA. LOS CONCEPTOS FIGURAN COMO ENVIADOS", MsgBoxStyle.Exclamation)
+            End If
             On Error GoTo 0
 
 
 
 
         End If
+        ACocina.Dispose()
     End Sub
 
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
