@@ -238,9 +238,6 @@ Partial Public Class frmTPV_PUBS2
 
         If Not Ok Then Exit Sub
 
-        ' With Estado C the full total is recorded; otherwise only the amount collected.
-        Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), CDbl(IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado)), ResulVenta.Estado, ResulVenta.Cobrado, ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
-
         Dim dt As DataSet
         Dim dtEnvase As DataSet
         Dim Lectura As ListViewItem
@@ -338,6 +335,7 @@ Partial Public Class frmTPV_PUBS2
             'meter lineas ticket
             Dim i As Integer
             For i = 0 To lstTicket.Items.Count - 1
+                Impuesto = Nothing
                 If VersionTPV = 3 And Not lstTicket.Items(i).SubItems(8).Text = "" Then
                     Dim claveBusqueda(1) As Object
                     claveBusqueda(0) = lstTicket.Items(i).SubItems(4).Text
@@ -413,6 +411,9 @@ Partial Public Class frmTPV_PUBS2
         End Try
 
         If Not Ok Then Exit Sub
+
+        ' With Estado C the full total is recorded; otherwise only the amount collected.
+        Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), CDbl(IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado)), ResulVenta.Estado, ResulVenta.Cobrado, ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
 
         CantidadInd = False
 
