@@ -28,6 +28,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 		Dim rsDeshacer As DataSet
 		Dim rw As DataRow
 		Dim N As Double
+		Dim Transaccion As SqlClient.SqlTransaction = Nothing
 		
 		' An empty value means there is no sale to undo.
 		If TicketAnterior = "" Then
@@ -44,8 +45,11 @@ Partial Public Class frmTPV_PUBS_NOCHE
 			rsDeshacer = New DataSet
 			'''sacar articulos del ticket
 			Try
+				Transaccion = Within.BeginTransaction()
+				Comando.Transaction = Transaccion
 				
 				Dim ConsultaTicket As SqlClient.SqlCommand = Within.CreateCommand
+				ConsultaTicket.Transaction = Transaccion
 				ConsultaTicket.CommandText = "select * from Tickets where NTicket=@NTicket order by indice "
 				ConsultaTicket.Parameters.AddWithValue("@NTicket", TicketAnterior)
 				Dim AdaptadorTicket As New SqlClient.SqlDataAdapter(ConsultaTicket)
@@ -54,6 +58,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 				For Each rw In rsDeshacer.Tables(0).Rows
 					
 					Dim ConsultaStock As SqlClient.SqlCommand = Within.CreateCommand
+					ConsultaStock.Transaction = Transaccion
 					ConsultaStock.CommandText = "select * from stock where  codarticulo=@CodArticulo and codalmacen=@CodAlmacen and isnull(GrupoTallas,'')=@GrupoTallas and isnull(Talla,'')=@Talla and isnull(CodEnvase,'')=@CodEnvase "
 					AgregarClaveStock(ConsultaStock, rw)
 					Dim AdaptadorStock As New SqlClient.SqlDataAdapter(ConsultaStock)
@@ -107,11 +112,16 @@ Partial Public Class frmTPV_PUBS_NOCHE
 				Comando.CommandText = Cadena
 				Comando.ExecuteNonQuery()
 				
+				Transaccion.Commit()
+				
 				' ACTUALIZAR EL Nº  DE TICKET A MOSTRAR
 				lbNTicket.Text = "VENTA Nº: " & SacarTicket()
 				gbUltimaVenta.Visible = False
 				
 			Catch ex As Exception
+				If Transaccion IsNot Nothing AndAlso Transaccion.Connection IsNot Nothing Then
+					Transaccion.Rollback()
+				End If
 				MsgBox(ex.Message, MsgBoxStyle.Information)
 			Finally
 				' This runs on success and on error, so the connection is always closed.
