@@ -170,14 +170,6 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
             If ReturnValue = False Then Exit Sub
 
-            'Grabamos los movimientos de caja'
-            Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", _
-              Mid(btnVendedor.Text, 18, 2), _
-              IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado), _
-              ResulVenta.Estado, _
-              ResulVenta.Cobrado, _
-              ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
-
 
             Dim DatSetArticulos As New DataSet
             Dim DatSetPreciosEnvases As New DataSet
@@ -279,6 +271,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
 
                 'Si todo ha ido bien guardamos los datos de los tickets'
                 For VInd = 0 To lstTicket.Items.Count - 1
+                    DR = Nothing
 
                     If VersionTPV = 3 And lstTicket.Items(VInd).SubItems(8).Text <> "" Then
                         'Estamos Variedades y Envases'
@@ -365,6 +358,14 @@ Partial Public Class frmTPV_PUBS_NOCHE
             End Try
 
             If ReturnValue = False Then Exit Sub
+
+            'Grabamos los movimientos de caja'
+            Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", _
+              Mid(btnVendedor.Text, 18, 2), _
+              IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado), _
+              ResulVenta.Estado, _
+              ResulVenta.Cobrado, _
+              ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
 
             CantidadInd = False
             'Comprobar si salta el cajón portamonedas.'
