@@ -262,6 +262,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         Dim Frm As New dlgCamarero
         Frm.Owner = Me
         Frm.ShowDialog()
+        Frm.Dispose()
         If CodVendedor <> "" Then
             btnVendedor.Text = "   CAMARERO(F1): " & Rellena(CodVendedor, 2) & " - " & NomVendedor
             btnVenta.Text = Mid(btnVenta.Text, 1, 23)
@@ -340,6 +341,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
         If Aceptar Then
             AñadirLinTicket(Frm2.txtCantidad.Text, Frm2.txtConcepto.Text, Frm2.txtPrecio.Text, "", "", "", "", "")
         End If
+        Frm2.Dispose()
     End Sub
 
 
