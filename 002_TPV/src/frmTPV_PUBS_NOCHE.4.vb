@@ -60,6 +60,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             '--------------------------------------------
             If Len(btnVendedor.Text) <= 18 Then
                 MsgBox("SELECCIONE UNA CAMARERO PARA INTRODUCIR EL PRODUCTO", MsgBoxStyle.Information)
+                BuscaArticulo.CodArticulo = ""
                 Exit Sub
             End If
 
@@ -68,6 +69,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             ' as no table.
             If Len(btnMesa.Text) <= 16 Then
                 MsgBox("SELECCIONE UNA MESA PARA INTRODUCIR EL PRODUCTO", MsgBoxStyle.Information)
+                BuscaArticulo.CodArticulo = ""
                 Exit Sub
             End If
             '--------------------------------------------
@@ -308,13 +310,14 @@ Partial Public Class frmTPV_PUBS_NOCHE
                                    "PULSE NO PARA APARCAR EL TICKET ACTUAL Y CARGAR EL TICKET DESAPARCADO", MsgBoxStyle.YesNoCancel)
                     If Boton = MsgBoxResult.No Then
                         Application.DoEvents()
+                        Call AparcarTicket(CInt(Val(Mid(btnVendedor.Text, 18, 2))), Mid(lbNTicket.Text, 11))
                     ElseIf Boton = MsgBoxResult.Cancel Then
                         ' Cancel leaves before any line is copied or deleted.
                         Exit Sub
                     End If
                 End If
 
-                If lstTicket.Items.Count > 0 And Mid(btnMesa.Text, 15, 3) = CodMesa Then
+                If Mid(btnMesa.Text, 15, 3) = CodMesa Then
                     If lstTicket.Items.Count <= 0 Then lbNTicket.Text = "VENTA Nº: " & dlgAparcados.Tabla.SelectedItems.Item(0).SubItems(1).Text
                 ElseIf Mid(btnMesa.Text, 15, 3) <> CodMesa Then
                     '***********************************************
@@ -345,6 +348,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
                                        "PULSE NO PARA APARCAR EL TICKET ACTUAL Y CARGAR EL TICKET DESAPARCADO", MsgBoxStyle.YesNoCancel)
                         If Boton = MsgBoxResult.No Then
                             Application.DoEvents()
+                            Call AparcarTicket(CInt(Val(Mid(btnVendedor.Text, 18, 2))), Mid(lbNTicket.Text, 11))
                         ElseIf Boton = MsgBoxResult.Cancel Then
                             Exit Sub
                         End If
