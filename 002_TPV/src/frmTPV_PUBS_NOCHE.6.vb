@@ -307,6 +307,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
                 Next
             Else
                 MsgBox("El artículo indicado tiene especificado usar envases y no tiene envases asignados." & vbCrLf & "No se ha podido agregar el artículo", MsgBoxStyle.Information)
+                frmEnv.Dispose()
                 Exit Sub
             End If
 
@@ -352,6 +353,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             CantidadInd = False
             txtCantidad.Text = 1
         End If
+        frmEnv.Dispose()
     End Sub
 
 #End Region
