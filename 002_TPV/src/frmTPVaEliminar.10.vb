@@ -24,6 +24,10 @@ Partial Public Class frmTPVaEliminar
                     lblMinimo.Text = ExtraeCampo(row("CantidadMin"), "0", "dd/MM/yy")
                     lblDiferencia.Text = ExtraeCampo(row("Diferencia"), "0", "dd/MM/yy")
                 Next
+            Else
+                lblCantidad.Text = ""
+                lblMinimo.Text = ""
+                lblDiferencia.Text = ""
             End If
         Else
             lblCantidad.Text = ""
@@ -43,6 +47,10 @@ Partial Public Class frmTPVaEliminar
                     lblMinimo.Text = ExtraeCampo(row("CantidadMin"), "0", "dd/MM/yy")
                     lblDiferencia.Text = ExtraeCampo(row("Diferencia"), "0", "dd/MM/yy")
                 Next
+            Else
+                lblCantidad.Text = ""
+                lblMinimo.Text = ""
+                lblDiferencia.Text = ""
             End If
         Else
             lblCantidad.Text = ""
@@ -317,7 +325,7 @@ Partial Public Class frmTPVaEliminar
 
         FiltroArt = " and Articulos.Nombre like '%" & SQLstr(txtArticulo.Text) & "%'"
         FiltroRefFab = " and Articulos.RefFab like '%" & SQLstr(txtRefFab.Text) & "%'"
-        FiltroCodBarras = " and Articulos.CodigoBarras like '%" & SQLstr(txtCodPropio.Text) & "%'"
+        FiltroCodBarras = " and Articulos.CodigoBarras like '%" & SQLstr(txtCodBarras.Text) & "%'"
         FiltroCodPropio = " and Articulos.CodArticulo like '%" & SQLstr(txtCodigoArt.Text) & "%'"
 
         Filtro = FiltroFamilia & FiltroMarca & FiltroTemporada & FiltroDpto & FiltroArt & FiltroRefFab & FiltroCodigo & FiltroCodBarras & FiltroCodPropio
