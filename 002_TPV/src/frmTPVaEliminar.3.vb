@@ -33,7 +33,7 @@ Partial Public Class frmTPVaEliminar
 
             If Len(Trim(lstTicket.Items(Conta).SubItems(4).Text)) = 6 Or Len(Trim(lstTicket.Items(Conta).SubItems(4).Text)) = 5 Then
 
-                ConsultaSQL("select * from stock where codarticulo='" & lstTicket.Items(Conta).SubItems(4).Text & "'" & _
+                ConsultaSQL("select * from stock where codarticulo='" & Trim(lstTicket.Items(Conta).SubItems(4).Text) & "'" & _
                                 " and codalmacen='" & lstTicket.Items(Conta).SubItems(5).Text & "'" & _
                                 " AND isnull(GrupoTallas,'')='" & lstTicket.Items(Conta).SubItems(6).Text & "'" & _
                                 " AND isnull(Talla,'')='" & lstTicket.Items(Conta).SubItems(7).Text & "'" & _
@@ -49,7 +49,7 @@ Partial Public Class frmTPVaEliminar
                     End If
 
                     EjecutaSQL("insert into stock (codarticulo,codalmacen,cantidad,GrupoTallas,Talla,GrupoColores,Color) values ('" & _
-                                lstTicket.Items(Conta).SubItems(4).Text & "','" & lstTicket.Items(Conta).SubItems(5).Text & "','" & Str(Regula) & _
+                                Trim(lstTicket.Items(Conta).SubItems(4).Text) & "','" & lstTicket.Items(Conta).SubItems(5).Text & "','" & Str(Regula) & _
                                 "','" & lstTicket.Items(Conta).SubItems(6).Text & _
                                 "','" & lstTicket.Items(Conta).SubItems(7).Text & _
                                 "','" & lstTicket.Items(Conta).SubItems(8).Text & _
@@ -64,7 +64,7 @@ Partial Public Class frmTPVaEliminar
                     End If
 
                     EjecutaSQL("update stock set cantidad='" & Str(Regula) & _
-                          "' where codarticulo='" & lstTicket.Items(Conta).SubItems(4).Text & _
+                          "' where codarticulo='" & Trim(lstTicket.Items(Conta).SubItems(4).Text) & _
                           "' and codalmacen='" & lstTicket.Items(Conta).SubItems(5).Text & _
                           "' and isnull(GrupoTallas,'')='" & lstTicket.Items(Conta).SubItems(6).Text & _
                           "' and isnull(Talla,'')='" & lstTicket.Items(Conta).SubItems(7).Text & _
@@ -94,10 +94,10 @@ Partial Public Class frmTPVaEliminar
 
         ConsultaSQL("SELECT * FROM Stock WHERE CodArticulo='" & CodArticulo & "'" & _
                               " AND CodAlmacen='" & CodAlmacen & "'" & _
-                              " AND GrupoTallas='" & GrupoTallas & "'" & _
-                              " AND Talla='" & Talla & "'" & _
-                              " AND GrupoColores='" & GrupoColores & "'" & _
-                              " AND Color='" & Color & "'", Tabla, 20)
+                              " AND isnull(GrupoTallas,'')='" & GrupoTallas & "'" & _
+                              " AND isnull(Talla,'')='" & Talla & "'" & _
+                              " AND isnull(GrupoColores,'')='" & GrupoColores & "'" & _
+                              " AND isnull(Color,'')='" & Color & "'", Tabla, 20)
         If Tabla.Tables(0).Rows.Count > 0 Then Stock = ExtraeCampo(Tabla.Tables(0).Rows(0)("Cantidad"), 0, "dd/MM/yy")
 
         ConsultaSQL("SELECT count(*) as Cantidad FROM detalleLista WHERE CdArticulo='" & CodArticulo & "'" & _
@@ -107,6 +107,8 @@ Partial Public Class frmTPVaEliminar
            "' AND Color='" & Color & _
            "' and vendido=0", Tabla, 20)
         If Tabla.Tables(0).Rows.Count > 0 Then StockReservado = ExtraeCampo(Tabla.Tables(0).Rows(0)("Cantidad"), 0, "dd/MM/yy")
+
+        If Not IsNumeric(Cantidad) Then Cantidad = "0"
 
         If Not ConceptoManual Then
             If (Stock - Cantidad < 0) And (Cantidad > 0) Then
