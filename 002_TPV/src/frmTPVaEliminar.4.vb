@@ -159,9 +159,9 @@ Partial Public Class frmTPVaEliminar
                 ' This operation-3 row becomes the new starting point for CalcularSaldoCaja.
                 Movimientos(Now, "3", Cierre1.numCierre, "CIERRE DE CAJA", Mid(btnVendedor.Text, 18, 2), TextoNumerico(SaldoCierre, "0", -1), "C", 0, 0, 0, "")
                 If f.Porcentaje > 0 Then
-                    ' Takes the most recent closing by date, which is the row just written, so
-                    ' CierresB links to this closing's Fila.
-                    ConsultaSQL("SELECT Fila, Fecha  FROM Movimientos  WHERE (Operacion = '3') AND (Fecha =  (SELECT MAX(Fecha) AS Expr1  FROM Movimientos AS Movimientos_1  WHERE (Operacion = '3')))", DS, 20)
+                    ' Takes the most recent closing for this terminal and till, which is the row
+                    ' just written, so CierresB links to this closing's Fila.
+                    ConsultaSQL("SELECT top 1 Fila, Fecha FROM Movimientos WHERE Operacion='3' and CodTerminal=@CodTerminal AND isnull(Caja,'T')=@Caja ORDER BY Fila DESC", DS, New SqlParameter("@CodTerminal", CodigoTerminal), New SqlParameter("@Caja", CajaActual))
                     If DS.Tables(0).Rows.Count > 0 Then
                         ' Commas are turned into points so decimals from a comma-decimal locale
                         ' are valid SQL numbers.
@@ -286,7 +286,7 @@ Partial Public Class frmTPVaEliminar
     Private Sub lstFamilias_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             ' Enter moves from families to the first product.
-            lstProductos.Items(0).Selected = True
+            If lstProductos.Items.Count > 0 Then lstProductos.Items(0).Selected = True
             lstProductos.Focus()
         End If
     End Sub
