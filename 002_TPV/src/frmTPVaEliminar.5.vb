@@ -403,9 +403,9 @@ Partial Public Class frmTPVaEliminar
                     lbPrecio.Text = CStr(ExtraeCampo(RsReg("PVP"), "", "dd/MM/yy"))
                     lbDescripcion.Text = ExtraeCampo(RsReg("Descripcion"), "", "dd/MM/yy")
                     lbCodBarras.Text = ExtraeCampo(RsReg("CodigoBarras"), "", "dd/MM/yy")
-                    If ExtraeCampo(RsReg("PedirCantidad"), False, "dd/MM/yy") Then btnCantidad.BackColor = System.Drawing.Color.Brown
-                    If ExtraeCampo(RsReg("PedirPrecio"), False, "dd/MM/yy") Then btnModificar.BackColor = System.Drawing.Color.Brown
-                    If ExtraeCampo(RsReg("PedirDescripcion"), False, "dd/MM/yy") Then btnDescripcion.BackColor = System.Drawing.Color.Brown
+                    If ExtraeCampo(RsReg("PedirCantidad"), False, "dd/MM/yy") Then btnCantidad.BackColor = System.Drawing.Color.Brown Else btnCantidad.BackColor = System.Drawing.Color.Navy
+                    If ExtraeCampo(RsReg("PedirPrecio"), False, "dd/MM/yy") Then btnModificar.BackColor = System.Drawing.Color.Brown Else btnModificar.BackColor = System.Drawing.Color.Navy
+                    If ExtraeCampo(RsReg("PedirDescripcion"), False, "dd/MM/yy") Then btnDescripcion.BackColor = System.Drawing.Color.Brown Else btnDescripcion.BackColor = System.Drawing.Color.Navy
                     ' The barcode box is filled with the barcode of the selected article.
                     txtBuscarCodigo.Text = lbCodBarras.Text
                     lbRefFab.Text = ExtraeCampo(RsReg("RefFab"), "", "dd/MM/yy")
