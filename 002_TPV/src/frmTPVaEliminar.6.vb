@@ -188,8 +188,9 @@ Partial Public Class frmTPVaEliminar
         End If
 
         Err.Number = 0
-        ' From here on any error in choosing the printer, writing the registry or sending the
-        ' ticket is ignored, and the method still goes on to return focus to the search box.
+        ' From here on any error in choosing the printer or writing the registry is ignored. An
+        ' error sending the ticket is shown to the user, and the method still goes on to return
+        ' focus to the search box.
         On Error Resume Next
 
         ' With no ticket printer set, the user picks one. The choice is stored under HKCU and in
@@ -210,11 +211,15 @@ Partial Public Class frmTPVaEliminar
 
                 ' This call sits outside the registry block, so the ticket is still sent when the
                 ' key could not be opened or created.
+                Err.Clear()
                 RawPrinterHelper.SendStringToPrinter(Impresoras.PrinterSettings.PrinterName, Ticket)
 
             End If
         Else
             RawPrinterHelper.SendStringToPrinter(ImpresorasDef.Tickets, Ticket)
+        End If
+        If Err.Number <> 0 Then
+            MsgBox("NO SE HA PODIDO IMPRIMIR EL TICKET DE CIERRE: " & Err.Description, MsgBoxStyle.Exclamation)
         End If
         On Error GoTo 0
         SetFocus2((txtBuscarCodigo))
@@ -307,6 +312,8 @@ Partial Public Class frmTPVaEliminar
         frmpr.Impresora.ReportSource = impr
         frmpr.Impresora.Refresh()
         frmpr.ShowDialog()
+        frmpr.Dispose()
+        impr.Dispose()
 
     End Sub
 #End Region
