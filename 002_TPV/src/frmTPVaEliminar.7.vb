@@ -147,7 +147,7 @@ Partial Public Class frmTPVaEliminar
             Impresoras.PrinterSettings = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
 
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                 ' The choice is saved under HKCU and kept in ImpresorasDef.Tickets, so later
                 ' tickets skip the dialog. If the key can't be opened or created, the ticket still
                 ' prints but the choice isn't remembered.
@@ -240,7 +240,7 @@ Partial Public Class frmTPVaEliminar
             Impresoras.PrinterSettings = New PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
 
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                 claveImpresoras = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras", True)
                 If claveImpresoras Is Nothing Then claveImpresoras = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras")
                 If Not claveImpresoras Is Nothing Then
