@@ -113,6 +113,7 @@ Partial Public Class frmTPVaEliminar
         ReDim MiProducto(10)
 
         For jj = 0 To lstTicket.Items.Count - 1
+            If lstTicket.Items.Item(jj).BackColor.Name = System.Drawing.Color.FromArgb(-16192).Name Then Continue For
             kk = 0
             Do
                 Ak = PrecioSinIVA((lstTicket.Items.Item(jj).SubItems(4).Text), (lstTicket.Items.Item(jj).SubItems(6).Text), (lstTicket.Items.Item(jj).SubItems(7).Text))
