@@ -12,7 +12,7 @@ Partial Public Class frmTPVaEliminar
         End If
 
         'Llamada al visor secundario
-        If Ticket.Visor And ComVisor.PortOpen Then
+        If Not e.Cancel And Ticket.Visor And ComVisor.PortOpen Then
             ComVisor.PortOpen = False
         End If
     End Sub
@@ -49,6 +49,10 @@ Partial Public Class frmTPVaEliminar
                 BuscaArticulo.Nombre = ExtraeCampo(dt.Tables(0).Rows(0).Item(1), "", "dd/MM/yy")
                 BuscaArticulo.Familia = ""
                 BuscaArticulo.Marca = ""
+                BuscaArticulo.GrupoTallas = ""
+                BuscaArticulo.Talla = ""
+                BuscaArticulo.GrupoColores = ""
+                BuscaArticulo.Color = ""
             Else
                 ConsultaSQL("SELECT Articulos.CodArticulo,Articulos.Nombre FROM Articulos INNER JOIN CodigosBarras ON Articulos.CodArticulo=CodigosBarras.CodArticulo WHERE CodigosBarras.CodigoBarras='" & Replace(txtBuscarCodigo.Text, "'", "''") & "'", dt, 20)
                 If dt.Tables(0).Rows.Count > 0 Then
@@ -56,6 +60,10 @@ Partial Public Class frmTPVaEliminar
                     BuscaArticulo.Nombre = ExtraeCampo(dt.Tables(0).Rows(0).Item(1), "", "dd/MM/yy")
                     BuscaArticulo.Familia = ""
                     BuscaArticulo.Marca = ""
+                    BuscaArticulo.GrupoTallas = ""
+                    BuscaArticulo.Talla = ""
+                    BuscaArticulo.GrupoColores = ""
+                    BuscaArticulo.Color = ""
                     'Conseguimos el codigo y nombre del articulo. seguimos buscando si es un codigo de barras de TALLA-COLOR
                 Else
                     'Busca en la tabla CodigoBarrasT; campo codbarras
