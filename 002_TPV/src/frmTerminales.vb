@@ -66,6 +66,7 @@ Public Class frmTerminales
         ' Codes must be exactly two characters: once the highest code is 99, the next is 100, and
         ' Añadir returns without opening the dialogue.
         If Len(dialogo.txtCodigo.Text) <> 2 Then
+            dialogo.Dispose()
             Exit Sub
         End If
 
@@ -78,6 +79,7 @@ Public Class frmTerminales
             GeneraTabla()
             Bloquear()
         End If
+        dialogo.Dispose()
     End Sub
 
     Private Sub Modificar()
@@ -105,6 +107,7 @@ Public Class frmTerminales
             GeneraTabla()
             Bloquear()
         End If
+        dialogo.Dispose()
     End Sub
 
     Private Sub Eliminar()
