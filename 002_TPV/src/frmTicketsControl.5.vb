@@ -86,6 +86,7 @@ Partial Public Class frmTicketsControl
         Dim cmd As SqlClient.SqlCommand
         Dim Padre As Boolean
         Dim LstCompuesto() As String
+        Dim tran As SqlClient.SqlTransaction = Nothing
         cmd = Conexion2.CreateCommand
         Conexion2.Open()
         cmd.Connection = Conexion2
@@ -102,6 +103,8 @@ Partial Public Class frmTicketsControl
             Dim Hijo As String
             Dim Cantidad As String
             For Each itm In Tabla.SelectedItems
+                tran = Conexion2.BeginTransaction()
+                cmd.Transaction = tran
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@NTicket", itm.SubItems(1).Text)
                 ConsultaParametros(cmd, "select * from Tickets where NTicket=@NTicket order by indice ", LTick)
@@ -110,9 +113,13 @@ Partial Public Class frmTicketsControl
                     cmd.Parameters.AddWithValue("@CodArticulo", CStr(ExtraeCampo(DRLinT.Item("CodArticulo"), "", "dd/MM/yy")))
                     ConsultaParametros(cmd, "Select * from articulos where codarticulo=@CodArticulo", DSArt)
                     If DSArt.Tables(0).Rows.Count > 0 Then
-                        ' Padre and LstCompuesto are set only when the article is found.
+                        ' Padre and LstCompuesto are read from the article; a missing article is
+                        ' treated as not composite.
                         Padre = ExtraeCampo(DSArt.Tables(0).Rows(0).Item("Compuesto"), False, "dd/MM/yy")
                         LstCompuesto = ExtraeCampo(DSArt.Tables(0).Rows(0).Item("LstCompuesto"), "", "dd/MM/yy").split("|")
+                    Else
+                        Padre = False
+                        LstCompuesto = New String() {}
                     End If
                     If Padre = False Then
                         'Incrementar stock
@@ -226,6 +233,8 @@ Partial Public Class frmTicketsControl
                 Consulta = "DELETE FROM Movimientos WHERE Ticket=@NTicket"
                 cmd.CommandText = Consulta
                 cmd.ExecuteNonQuery()
+                tran.Commit()
+                tran = Nothing
 
             Next
             ' Removing an item shrinks SelectedItems, so the first item is removed until none are
@@ -234,6 +243,13 @@ Partial Public Class frmTicketsControl
                 Tabla.Items.Remove(Tabla.SelectedItems(0))
             End While
         Catch ex As Exception
+            If Not tran Is Nothing Then
+                Try
+                    tran.Rollback()
+                Catch ex2 As Exception
+                    MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
+                End Try
+            End If
             MsgBox("Ha ocurrido el siguiente error: " & ex.Message & vbNewLine & "No se han podido eliminar los tickets seleccionados", MsgBoxStyle.Critical)
             ' Tickets handled earlier in the loop stay deleted, so the list is reloaded to show
             ' what is really left.
