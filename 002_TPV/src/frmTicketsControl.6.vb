@@ -31,6 +31,7 @@ Partial Public Class frmTicketsControl
         For Each Rw As DataRow In RsTickets.Tables(0).Rows
 
             ConsultaSQL("Select * from articulos where codarticulo='" & TextoSQL(ExtraeCampo(Rw.Item("CodArticulo"), "", "dd/MM/yy")) & "'", Art)
+            Compuesto = False
             If Art.Tables(0).Rows.Count > 0 Then
                 Compuesto = ExtraeCampo(Art.Tables(0).Rows.Item(0).Item("Compuesto"), False, "dd/MM/yy")
                 ' LstCompuesto is a "|"-separated list of "code$quantity" entries. Each non-empty
