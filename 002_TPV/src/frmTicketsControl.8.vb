@@ -543,6 +543,7 @@ Partial Public Class frmTicketsControl
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If TabControl1.SelectedIndex = 0 Then
             btnVer.Visible = True
+            btnContabilizar.Visible = True
 
             NTicket = ""
             TotalTicket = ""
@@ -551,6 +552,7 @@ Partial Public Class frmTicketsControl
             btnContabilizar.Enabled = False
         ElseIf TabControl1.SelectedIndex = 1 Then
             btnVer.Visible = True
+            btnContabilizar.Visible = True
 
             NTicket = ""
             TotalTicket = ""
