@@ -17,6 +17,8 @@ Partial Public Class frmTPV
         'Utilizaremos esta propiedad para obtener el Control de texto del Datagrid
         If lstTicket1.Rows.Count >= 1 Then
             TextodgConceptos = e.Control
+            RemoveHandler TextodgConceptos.TextChanged, AddressOf TextodgTextoConceptos_TextChanged
+            RemoveHandler TextodgConceptos.TextChanged, AddressOf TextodgNumeroConceptos_TextChanged
             'Ejecutamos el evento cuando cambie el Texto
             If (lstTicket1.Columns(lstTicket1.SelectedCells.Item(0).ColumnIndex).Name = "cConcepto1") Then
                 Dim dtsTodosConceptos As New DataSet
@@ -52,6 +54,7 @@ Partial Public Class frmTPV
         Dim dialogoTicketS As New dlgTickets()
         dialogoTicketS.Owner = Me
         dialogoTicketS.ShowDialog()
+        dialogoTicketS.Dispose()
 
     End Sub
 
@@ -244,6 +247,7 @@ Partial Public Class frmTPV
         If lstTicket1.Rows.Count > 1 Then
             If MsgBox("¿Desea salir de la ventana de TPV y perder el ticket actual?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
+                Exit Sub
             End If
         End If
 
