@@ -66,6 +66,7 @@ Partial Public Class frmTPV_PUBS
                     ' Filling stops at the last button, and rows beyond the number of buttons are
                     ' not shown.
                     If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
+                        Cont = Cont + 1
                         Exit For
                     Else
                         Cont = Cont + 1
@@ -96,6 +97,7 @@ Partial Public Class frmTPV_PUBS
                     'Añadir las imagenes de las familias si es que la hubiera
                     TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
                     If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
+                        Cont = Cont + 1
                         Exit For
                     Else
                         Cont = Cont + 1
@@ -188,6 +190,7 @@ Partial Public Class frmTPV_PUBS
                         'Añadir las imagenes de las familias si es que la hubiera
                         TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
                         If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
+                            Cont = Cont + 1
                             Exit For
                         Else
                             Cont = Cont + 1
@@ -214,6 +217,7 @@ Partial Public Class frmTPV_PUBS
                         'Añadir las imagenes de las familias si es que la hubiera
                         TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
                         If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
+                            Cont = Cont + 1
                             Exit For
                         Else
                             Cont = Cont + 1
