@@ -61,6 +61,7 @@ Public Class frmVendedores
                 GeneraTabla()
             End If
         End If
+        Frm.Dispose()
     End Sub
 
     Private Sub Defecto()
@@ -127,6 +128,7 @@ Public Class frmVendedores
                 ' be 100 and is refused.
                 If sValor > 99 Then
                     MsgBox("NO SE PUEDEN CREAR MAS DE 100 VENDEDORES", MsgBoxStyle.Exclamation)
+                    Frm.Dispose()
                     Exit Sub
                 End If
                 ' With an empty table, MAX returns NULL and the first code becomes 1.
@@ -137,6 +139,7 @@ Public Class frmVendedores
                 GeneraTabla()
             End If
         End If
+        Frm.Dispose()
     End Sub
     Private Sub dlgTiposVehiculos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If VersionTPV = 3 Then
