@@ -503,7 +503,11 @@ Public Class frmVenta
 
         ' This is the inverse of the discount formula. For example, a new total of 110 with 100
         ' discountable and 20 fixed gives (120 - 110) * 100 / 100 = 10%.
-        Descuento = ((CantidadAplicarDescuento + CantidadSinDescuento - NewV) * 100) / CantidadAplicarDescuento
+        If CantidadAplicarDescuento = 0 Then
+            Descuento = 0
+        Else
+            Descuento = ((CantidadAplicarDescuento + CantidadSinDescuento - NewV) * 100) / CantidadAplicarDescuento
+        End If
         txtDescuento.Text = Format(Descuento, "0.00")
 
         Pendiente = TextoNumerico(lblPendiente.Text, "0", -1)
@@ -750,7 +754,7 @@ Public Class frmVenta
     End Sub
 
     Private Sub Label5_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label5.Enter
-        SetFocus2(txtTotalVenta.Text)
+        SetFocus2(txtTotalVenta)
     End Sub
 
     Private Sub txtTarjeta_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTarjeta.GotFocus
@@ -906,7 +910,7 @@ Public Class frmVenta
                     Dim gastarcantidad As Double
                     Dim maximoCantidad As Double = ExtraeCampo(ds.Tables(0).Rows(0).Item("MaximoCantidad"), 0)
 
-                    ptosacumulados = ptosacumulados - (ptosacumulados Mod ExtraeCampo(ds.Tables(0).Rows(0).Item("puntosPorcentaje"), ""))
+                    ptosacumulados = ptosacumulados - (ptosacumulados Mod ExtraeCampo(ds.Tables(0).Rows(0).Item("puntosCantidad"), ""))
 
                     If ptosacumulados = 0 Then
                         MsgBox("No tiene sufcientes puntos para gastar", MsgBoxStyle.Information)
@@ -929,8 +933,9 @@ Public Class frmVenta
                     txtDescuento.Text = 0
 
                     If gastarcantidad > CDbl(txtTotalVenta.Text) Then
-                        lbTotal.Text -= gastarcantidad
+                        Dim totalPagar As Double = CDbl(lbTotal.Text) - gastarcantidad
                         txtTotalVenta.Text = 0
+                        lbTotal.Text = totalPagar
                     Else
                         txtTotalVenta.Text -= gastarcantidad
                     End If
@@ -955,7 +960,7 @@ Public Class frmVenta
                     If TextoNumerico(lbTotal.Text, "0", -1) >= ExtraeCampo(dsDatos.Tables(0).Rows(0).Item("minticket"), 0) And TextoNumerico(lbTotal.Text, "0", -1) > 0 Then
                         ' Only whole units of the total earn points. For example, 57.80 with
                         ' cantidad 10 and puntos 2 gives 57 \ 10 * 2 = 10.
-                        lbPuntosASumar.Text = Math.Truncate(CDbl(TextoNumerico(lbTotal.Text, "0", -1))) \ ExtraeCampo(dsDatos.Tables(0).Rows(0).Item("cantidad"), 0) * ExtraeCampo(dsDatos.Tables(0).Rows(0).Item("puntos"), 0)
+                        lbPuntosASumar.Text = (Math.Truncate(CDbl(TextoNumerico(lbTotal.Text, "0", -1))) \ ExtraeCampo(dsDatos.Tables(0).Rows(0).Item("cantidad"), 0)) * ExtraeCampo(dsDatos.Tables(0).Rows(0).Item("puntos"), 0)
                     Else
                         ' Below minticket, or at zero or less, nothing is earned. When cantidad is
                         ' 0, the label is left as it was.
