@@ -128,7 +128,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             If Ticket.Cortador Then Campos = Campos & Chr(CInt(Trim(Ticket.Corta1))) & Chr(CInt(Trim(Ticket.Corta2))) & Chr(CInt(Trim(Ticket.Corta3))) & Chr(CInt(Trim(Ticket.Corta4)))
 
             Err.Number = 0
-            ' From here on, any registry or printing error is skipped and the method carries on.
+            ' From here on, any registry or printing error is trapped and reported after the send.
             On Error Resume Next
             ' The printer is asked for only while none is set; the chosen name is stored in the
             ' registry and in ImpresorasDef.Cocina, so later sends skip the prompt.
@@ -153,6 +153,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
             Else
                 RawPrinterHelper.SendStringToPrinter(ImpresorasDef.Cocina, Campos)
             End If
+            If Err.Number <> 0 Then MsgBox("NO SE HA PODIDO ENVIAR EL TICKET A COCINA: " & Err.Description, MsgBoxStyle.Exclamation)
             On Error GoTo 0
         End If
     End Sub
