@@ -425,6 +425,7 @@ Partial Public Class frmTPV_PUBS_NOCHE
                             "Select * from articulos where codarticulo='" & _
                             TextoSQL(TablaTicket.Items(VInd).SubItems(4).Text) & "'" _
                             , DatSetStock)
+                Compuesto = False
                 If DatSetStock.Tables(0).Rows.Count > 0 Then
                     Compuesto = ExtraeCampo(DatSetStock.Tables(0).Rows(0)("Compuesto"), False, "dd/MM/yy")
                     CadAgrup = ExtraeCampo(DatSetStock.Tables(0).Rows(0)("LstCompuesto"), "", "dd/MM/yy").split("|")
