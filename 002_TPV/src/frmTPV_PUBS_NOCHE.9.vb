@@ -169,9 +169,6 @@ Partial Public Class frmTPV_PUBS_NOCHE
                     If Not Corregido = True Then Exit Sub
 
 
-                    ' The movement amount is the full total for state "C", otherwise only the
-                    ' amount collected.
-                    Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado), ResulVenta.Estado, ResulVenta.Cobrado, ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
                     Dim DatosArt As New DataSet
                     Dim DatosPrecios As New DataSet
                     Dim select2 As String
@@ -322,6 +319,9 @@ Partial Public Class frmTPV_PUBS_NOCHE
                     ' After a failed save nothing else runs: no drawer, no printing, no stock
                     ' change, and the ticket totals are not recalculated.
                     If Not Corregido = True Then Exit Sub
+                    ' The movement amount is the full total for state "C", otherwise only the
+                    ' amount collected.
+                    Movimientos(Now, "4", Mid(lbNTicket.Text, 11), "VENTA TICKET", Mid(btnVendedor.Text, 18, 2), IIf(ResulVenta.Estado = "C", ResulVenta.Total, ResulVenta.Cobrado), ResulVenta.Estado, ResulVenta.Cobrado, ResulVenta.Pendiente, ResulVenta.Pago, ResulVenta.Tarjeta)
                     CantidadInd = False
                     If Ticket.Cajon = True Then AbrirCajon()
 
