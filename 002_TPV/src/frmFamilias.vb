@@ -347,16 +347,20 @@ Public Class frmFamilias
 
     ''' <summary>
     ''' Replaces the family's image: it deletes the old row, then inserts one only when Me.Imagen1
-    ''' is set. Errors are caught and ignored.
+    ''' is set. On an error the user is told and the delete is not committed.
     ''' </summary>
     Private Sub GuardarImagen(ByVal CodFamilia As String)
 
         Dim cmd As New SqlClient.SqlCommand("DELETE from ImagenesFam WHERE CodFamilia=@CodFamilia", Conexion)
         cmd.Parameters.AddWithValue("@CodFamilia", CodFamilia)
+        Dim Transaccion As SqlClient.SqlTransaction = Nothing
         Try
             ' Conexion is opened here and closed in Finally, so it must be closed when this is
             ' called.
             Conexion.Open()
+            ' Delete and insert share one transaction; closing the connection uncommitted rolls it back.
+            Transaccion = Conexion.BeginTransaction()
+            cmd.Transaction = Transaccion
             cmd.ExecuteNonQuery()
             ' Se verifica que la imagen no esta vacia para guardar 
             If Not Me.Imagen1 Is Nothing Then
@@ -382,7 +386,9 @@ Public Class frmFamilias
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
             End If
+            Transaccion.Commit()
         Catch myEX As Exception
+            MsgBox("No se pudo guardar la imagen de la Familia: " & myEX.Message, MsgBoxStyle.Exclamation)
         Finally
             Conexion.Close()
         End Try
