@@ -58,8 +58,8 @@ Partial Public Class frmTPVTactil
                         End If
                         Me.PanelFamMarc.Controls.Item(i - MinFamMarc).Visible = True
                         ' Rows beyond the number of panel controls are not shown.
-                        If i - MinFamMarc >= Me.PanelFamMarc.Controls.Count - 1 Then Exit For
                         i += 1
+                        If i - MinFamMarc >= Me.PanelFamMarc.Controls.Count Then Exit For
                     End With
                 Next
                 MaxFamMarc = i - 1
@@ -87,8 +87,8 @@ Partial Public Class frmTPVTactil
                             End Try
                         End If
                         Me.PanelFamMarc.Controls.Item(i - MinFamMarc).Visible = True
-                        If i - MinFamMarc >= Me.PanelFamMarc.Controls.Count - 1 Then Exit For
                         i += 1
+                        If i - MinFamMarc >= Me.PanelFamMarc.Controls.Count Then Exit For
                     End With
                 Next
                 MaxFamMarc = i - 1
