@@ -354,9 +354,9 @@ Partial Public Class frmTPVaEliminar
                     lbPrecio.Text = ExtraeCampo(Reg("PVP"), "", "dd/MM/yy")
                     lbDescripcion.Text = ExtraeCampo(Reg("Descripcion"), "", "dd/MM/yy")
                     lbCodBarras.Text = ExtraeCampo(Reg("CodigoBarras"), "", "dd/MM/yy")
-                    If ExtraeCampo(Reg("PedirCantidad"), False, "dd/MM/yy") Then btnCantidad.BackColor = Color.Brown
-                    If ExtraeCampo(Reg("PedirPrecio"), False, "dd/MM/yy") Then btnModificar.BackColor = Color.Brown
-                    If ExtraeCampo(Reg("PedirDescripcion"), False, "dd/MM/yy") Then btnDescripcion.BackColor = Color.Brown
+                    If ExtraeCampo(Reg("PedirCantidad"), False, "dd/MM/yy") Then btnCantidad.BackColor = Color.Brown Else btnCantidad.BackColor = Color.Navy
+                    If ExtraeCampo(Reg("PedirPrecio"), False, "dd/MM/yy") Then btnModificar.BackColor = Color.Brown Else btnModificar.BackColor = Color.Navy
+                    If ExtraeCampo(Reg("PedirDescripcion"), False, "dd/MM/yy") Then btnDescripcion.BackColor = Color.Brown Else btnDescripcion.BackColor = Color.Navy
                     txtBuscarCodigo.Text = lbCodBarras.Text
                     lbRefFab.Text = ExtraeCampo(Reg("RefFab"), "", "dd/MM/yy")
                     txtObservaciones.Text = ExtraeCampo(Reg("Observaciones"), "", "dd/MM/yy")
