@@ -55,8 +55,8 @@ Partial Public Class frmTPV_PUBS2
 
                     PanelFamMarc.Controls(i - MinFamMarc).Visible = True
                     ' At most one row per panel control is shown, and further rows are ignored.
-                    If i - MinFamMarc >= PanelFamMarc.Controls.Count - 1 Then Exit For
                     i += 1
+                    If i - MinFamMarc >= PanelFamMarc.Controls.Count Then Exit For
                 Next
                 MaxFamMarc = i - 1
             End If
@@ -85,8 +85,8 @@ Partial Public Class frmTPV_PUBS2
                     End If
 
                     PanelFamMarc.Controls(i - MinFamMarc).Visible = True
-                    If i - MinFamMarc >= PanelFamMarc.Controls.Count - 1 Then Exit For
                     i += 1
+                    If i - MinFamMarc >= PanelFamMarc.Controls.Count Then Exit For
                 Next
                 MaxFamMarc = i - 1
             End If
