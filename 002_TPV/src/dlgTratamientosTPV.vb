@@ -30,6 +30,7 @@ Public Class dlgTratamientosTPV
             lstTratamientos.SelectedItems.Item(0).SubItems(1).Text = dlg.txtNombre.Text
 
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub btnEliminarHistorial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEliminarHistorial.Click
@@ -70,6 +71,7 @@ Public Class dlgTratamientosTPV
             Item.SubItems.Add(dlg.txtNombre.Text)
             Item = Nothing
         End If
+        dlg.Dispose()
 
 
     End Sub
