@@ -721,7 +721,7 @@ Public Class dlgVencimientos
             Case Keys.Escape 'Cerrar
                 Me.Close()
             Case Keys.Enter 'Si se pulsa Return se va al siguiente campo
-                If Me.ActiveControl.Name = "txtObservaciones" Or Me.ActiveControl.Name = "Tabla" Then Exit Sub
+                If Me.ActiveControl.Name = "txtObservaciones" Or Me.ActiveControl.Name = dgVencimientos.Name Then Exit Sub
                 SendEnter(Me)
         End Select
     End Sub
