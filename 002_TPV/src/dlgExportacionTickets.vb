@@ -20,7 +20,7 @@ Public Class dlgExportacionTickets
             AuxSQL = " AND LEFT(Cabticket.NTicket,5) LIKE '___" & Replace(Pos, "'", "''") & "%'"
         End If
         ' The end date is moved one day forward so tickets from any hour of the final day fall
-        ' inside BETWEEN. Tickets whose number starts with "D" have quantity and amount negated so
+        ' before the end. Tickets whose number starts with "D" have quantity and amount negated so
         ' they subtract. Pending columns stay 0 unless the ticket state is "P". The outer joins
         ' keep lines without a customer or population.
         ConsultaSQL("SELECT  CabTicket.Fecha_Hora, CabTicket.NTicket, CabTicket.Vendedor, Clientes.Nombre AS Cliente, Clientes.FechaNacimiento, Poblaciones.Nombre as Pob, " & _
@@ -34,7 +34,7 @@ Public Class dlgExportacionTickets
                     " Poblaciones.NPais = Clientes.NPais RIGHT OUTER JOIN Tickets INNER JOIN CabTicket ON Tickets.NTicket = CabTicket.NTicket INNER JOIN Articulos ON" & _
                     " Tickets.CodArticulo = Articulos.CodArticulo LEFT OUTER JOIN Secciones ON Articulos.CodigoSeccion = Secciones.Codigo LEFT OUTER JOIN Departamentos ON Articulos.CodigoDepartamento" & _
                     " = Departamentos.Codigo LEFT OUTER JOIN Familias ON Articulos.CodigoFam = Familias.Codigo LEFT OUTER JOIN Marcas ON Articulos.CodigoMarca = Marcas.Codigo ON" & _
-                    " Clientes.NCliente = CabTicket.Cliente WHERE CabTicket.Fecha_Hora BETWEEN '" & Format(dtInicio.Value, "dd/MM/yyyy") & "' AND '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yyyy") & "'" & _
+                    " Clientes.NCliente = CabTicket.Cliente WHERE CabTicket.Fecha_Hora >= '" & Format(dtInicio.Value, "dd/MM/yyyy") & "' AND CabTicket.Fecha_Hora < '" & Format(dtFinal.Value.AddDays(1), "dd/MM/yyyy") & "'" & _
                     AuxSQL & " ORDER BY CabTicket.Fecha_Hora", Datos, 20)
         ' The query has already run, so cancelling the save dialog discards its results.
         SaveFileDialog1.FileName = "Tickets.txt"
