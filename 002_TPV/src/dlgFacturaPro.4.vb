@@ -52,6 +52,8 @@ Partial Public Class dlgFacturaPro
         Frm.Impresora.ReportSource = Informe
         Frm.Impresora.Refresh()
         Frm.ShowDialog()
+        Frm.Dispose()
+        Informe.Dispose()
     End Sub
 
     Private Sub Bloquear()
