@@ -288,6 +288,8 @@ Partial Public Class dlgFacturaPro2
         frmc.Impresora.Refresh()
         ' The form is modal and owned by this form, so it stays on top until it is closed.
         frmc.ShowDialog()
+        frmc.Dispose()
+        rptDatos.Dispose()
     End Sub
 
 
