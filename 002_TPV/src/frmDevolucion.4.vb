@@ -337,7 +337,7 @@ Partial Public Class frmDevolucion
         Dim rDSet As DataSet
         Dim rDRow As System.Data.DataRow
         ' Stock figures need both a size and a size group, otherwise the labels are cleared. When
-        ' no Stock row matches, the three labels keep their previous values.
+        ' no Stock row matches, the three labels are cleared as well.
         If lblTalla.Text <> "" And lblGrupoTallas.Text <> "" Then
             rDSet = New DataSet
             ' Stock is kept per article, warehouse, size group and size, so all four must match.
@@ -348,6 +348,10 @@ Partial Public Class frmDevolucion
                     lblMinimo.Text = ExtraeCampo(rDRow("CantidadMin"), "0")
                     lblDiferencia.Text = ExtraeCampo(rDRow("Diferencia"), "0")
                 Next
+            Else
+                lblCantidad.Text = ""
+                lblMinimo.Text = ""
+                lblDiferencia.Text = ""
             End If
         Else
             lblCantidad.Text = ""
