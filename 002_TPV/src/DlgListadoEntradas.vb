@@ -124,6 +124,7 @@ Public Class dlgListadoEntradas
         dlg = New dlgBuscarProveedor
         dlg.Owner = Me
         dlg.ShowDialog()
+        dlg.Dispose()
         ' An empty NProveedor_ after the dialog leaves the current supplier untouched.
         If NProveedor_ = "" Then Exit Sub
         lblProveedor.Text = NProveedor_
