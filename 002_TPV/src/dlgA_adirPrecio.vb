@@ -20,6 +20,7 @@ Public Class dlgAñadirPrecio
         Dim dlg As New dlgBuscarProveedor
         dlg.Owner = Me
         dlg.ShowDialog()
+        dlg.Dispose()
         If NProveedor_ <> "" Then txtProveedor.Text = NProveedor_
     End Sub
 
