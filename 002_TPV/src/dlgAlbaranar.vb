@@ -12,6 +12,7 @@ Public Class dlgAlbaranar
         Dim frm As New dlgBuscarProveedor
         frm.Owner = Me
         frm.ShowDialog()
+        frm.Dispose()
         ' An empty NProveedor_ leaves the current supplier fields unchanged.
         If NProveedor_ = "" Then Exit Sub
         txtProveedor.Text = NProveedor_
