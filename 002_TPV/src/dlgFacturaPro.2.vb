@@ -21,6 +21,7 @@ Partial Public Class dlgFacturaPro
 
         Dlg.Owner = Me
         Dlg.ShowDialog()
+        Dlg.Dispose()
         ' An empty NProveedor_ leaves the current supplier unchanged.
         If NProveedor_ <> "" Then
             txtProveedor.Text = NProveedor_
