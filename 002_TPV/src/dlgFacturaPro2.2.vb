@@ -173,6 +173,7 @@ Partial Public Class dlgFacturaPro2
 
         BuscarProveedor.Owner = Me
         BuscarProveedor.ShowDialog()
+        BuscarProveedor.Dispose()
         ' The search dialog's result replaces the supplier only when NProveedor_ is not empty.
         If NProveedor_ <> "" Then
             txtProveedor.Text = NProveedor_
