@@ -330,6 +330,7 @@ Public Class dlgListadoArticulos
         Dim dlgBuscProv As New dlgBuscarProveedor
         dlgBuscProv.Owner = Me
         dlgBuscProv.ShowDialog()
+        dlgBuscProv.Dispose()
         ' An empty NProveedor_ after the dialog closes means no supplier was picked.
         If NProveedor_ = "" Then Exit Sub
         txtCodProveedor.Text = NProveedor_
