@@ -559,6 +559,7 @@ Public Class dlgListadoBeneficios
     Dim dlgBuscar As New dlgBuscarProveedor
     dlgBuscar.Owner = Me
     dlgBuscar.ShowDialog()
+    dlgBuscar.Dispose()
     ' An empty NProveedor_ means the search dialog returned no supplier.
     If NProveedor_ = "" Then
       Exit Sub
