@@ -244,6 +244,7 @@ Public Class dlgListadoFactCompra
         Dim Buscar As New dlgBuscarProveedor
         Buscar.Owner = Me
         Buscar.ShowDialog()
+        Buscar.Dispose()
         txtProveedor.Text = NProveedor_
         lblProveedor.Text = NombreProveedor
 
