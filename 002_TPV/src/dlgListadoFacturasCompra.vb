@@ -113,6 +113,7 @@ Public Class dlgListadoFacturasCompra
         Dim dlgBuscar As New dlgBuscarProveedor
         dlgBuscar.Owner = Me
         dlgBuscar.ShowDialog()
+        dlgBuscar.Dispose()
         ' The code and name are read from Comun whether or not a supplier was picked. Setting
         ' txtProveedor fires TextChanged, and its name lookup is then overwritten by
         ' Comun.NombreProveedor.
