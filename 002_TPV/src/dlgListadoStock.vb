@@ -248,6 +248,7 @@ Public Class dlgListadoStock
         NewForm.Owner = Me
 
         NewForm.ShowDialog()
+        NewForm.Dispose()
 
         If Comun.NProveedor_ = "" Then Exit Sub
         txtCodProveedor.Text = Comun.NProveedor_
