@@ -227,6 +227,7 @@ Execute:
 
         Proveedor.Owner = Me
         Proveedor.ShowDialog()
+        Proveedor.Dispose()
 
         ' An empty NProveedor_ means the search picked no provider, so the current selection is
         ' kept.
