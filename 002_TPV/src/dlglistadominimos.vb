@@ -250,6 +250,7 @@ Public Class dlgListadoMinimos
         PideArticulo = New dlgBuscarProveedor
         PideArticulo.Owner = Me
         PideArticulo.ShowDialog()
+        PideArticulo.Dispose()
         If NProveedor_ = "" Then Exit Sub
         Me.txtCodProveedor.Text = NProveedor_
         ' Setting the index runs cbProveedor_SelectedIndexChanged. That rewrites txtCodProveedor
