@@ -292,6 +292,7 @@ Partial Public Class frmFacturacionPro
         Dim DlgBuscar As New dlgBuscarProveedor
         DlgBuscar.Owner = Me
         DlgBuscar.ShowDialog()
+        DlgBuscar.Dispose()
         txtProveedor.Text = NProveedor_
         lblProveedor.Text = NombreProveedor
     End Sub
