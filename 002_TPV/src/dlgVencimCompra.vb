@@ -28,6 +28,7 @@ Public Class dlgVencimCompra
         Dim dlg As New dlgBuscarProveedor
         dlg.Owner = Me
         dlg.ShowDialog()
+        dlg.Dispose()
         ' Setting txtProveedor fires its TextChanged, which repeats the name lookup.
         txtProveedor.Text = NProveedor_
         lblProveedor.Text = NombreProveedor
