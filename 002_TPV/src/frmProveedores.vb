@@ -79,6 +79,7 @@ Partial Public Class frmProveedores
         Dim Obj As New dlgBuscarProveedor
         Obj.Owner = Me
         Obj.ShowDialog()
+        Obj.Dispose()
         ' NProveedor_ is read after the search dialog closes. An empty value means nothing was
         ' chosen and the form is left as it was.
         If NProveedor_ <> "" Then
