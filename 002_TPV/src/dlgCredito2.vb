@@ -329,7 +329,7 @@ Public Class dlgCredito2
         If IsNothing(ImpresorasDef.Tickets) Then
             Impresoras.PrinterSettings = New Printing.PrinterSettings
             MsgBox("NO HAY UNA IMPRESORA DE TICKETS PREDETERMINADA, SELECCIONELA PARA IMPRIMIR EL TICKET", MsgBoxStyle.Information)
-            If Impresoras.ShowDialog(Me) Then
+            If Impresoras.ShowDialog(Me) = DialogResult.OK Then
                 Dim regKey As Microsoft.Win32.RegistryKey
                 regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras", True)
                 If regKey Is Nothing Then regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\DiscoTPVTC\\Impresoras")
