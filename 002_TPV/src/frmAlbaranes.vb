@@ -237,7 +237,7 @@ Public Class frmAlbaranes
                     Cmd.ExecuteNonQuery()
 
                     Reg = Reg + 1
-                    Application.DoEvents()
+                    Me.Update()
                 Next
             End If
 
@@ -321,7 +321,7 @@ Public Class frmAlbaranes
                     Cmd.ExecuteNonQuery()
 
                     Reg = Reg + 1
-                    Application.DoEvents()
+                    Me.Update()
                 Next
             End If
 
