@@ -393,19 +393,19 @@ Public Class frmAlbaranes
         Dim Resp
         Dim CMD As SqlClient.SqlCommand
         Dim strSQL As String
-        Dim Trans As SqlClient.SqlTransaction
+        Dim Trans As SqlClient.SqlTransaction = Nothing
 
         Resp = MsgBox("Se van a archivar los albaranes seleccionados." & vbCrLf & _
                     "¿Desea continuar? ", MsgBoxStyle.YesNo)
         If Resp = MsgBoxResult.Yes Then
             CMD = Conexion.CreateCommand()
-            Conexion.Open()
-            ' All selected notes are archived in one transaction. Any failure rolls back every
-            ' copy and delete, so no note ends up only half archived.
-            Trans = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
-            CMD.Connection = Conexion
-            CMD.Transaction = Trans
             Try
+                Conexion.Open()
+                ' All selected notes are archived in one transaction. Any failure rolls back every
+                ' copy and delete, so no note ends up only half archived.
+                Trans = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                CMD.Connection = Conexion
+                CMD.Transaction = Trans
                 For Cont = 0 To Tabla.SelectedItems.Count - 1
                     CMD.Parameters.Clear()
                     CMD.Parameters.AddWithValue("@Codigo", Tabla.SelectedItems(Cont).SubItems(1).Text)
@@ -429,7 +429,7 @@ Public Class frmAlbaranes
                 Trans.Commit()
             Catch ex As Exception
                 Try
-                    Trans.Rollback("Transaccion")
+                    If Not Trans Is Nothing Then Trans.Rollback("Transaccion")
                 Catch ex2 As SqlClient.SqlException
                     If Not Trans.Connection Is Nothing Then
                         MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
