@@ -53,7 +53,7 @@ Partial Public Class frmTPV_PUBS
                     End If
                 End If
 
-                If lstTicket.Items.Count > 0 And Mid(btnMesa.Text, 15, 3) = CodMesa Then
+                If Mid(btnMesa.Text, 15, 3) = CodMesa Then
                     If lstTicket.Items.Count <= 0 Then
                         lbNTicket.Text = "VENTA Nº: " & dlgAparc.Tabla.SelectedItems(0).SubItems(1).Text
                     End If
