@@ -278,7 +278,8 @@ Partial Public Class frmTPV_PUBS
                 End If
 
                 Err.Number = 0
-                ' From here on, registry and printer errors are ignored without any message.
+                ' From here on, registry and printer errors do not stop the send; the last one is
+                ' shown at the end.
                 On Error Resume Next
                 ' The printer is asked for only once. The choice is stored under HKCU and in
                 ' ImpresorasDef.Cocina, so later sends skip the dialog. Cancelling the dialog
@@ -307,6 +308,9 @@ Partial Public Class frmTPV_PUBS
                     End If
                 Else
                     Comun.RawPrinterHelper.SendStringToPrinter(ImpresorasDef.Cocina, Txt)
+                End If
+                If Err.Number <> 0 Then
+                    MsgBox("No se ha podido enviar el ticket a cocina: " & Err.Description, MsgBoxStyle.Critical)
                 End If
                 On Error GoTo 0
 
