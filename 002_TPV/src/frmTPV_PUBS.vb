@@ -73,6 +73,7 @@ Partial Public Class frmTPV_PUBS
                     ' Filling stops at the last button, so rows beyond the number of buttons are
                     ' never shown.
                     If i - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
+                        i = i + 1
                         Exit For
                     Else
                         i = i + 1
@@ -106,6 +107,7 @@ Partial Public Class frmTPV_PUBS
                         End If
                         TablaFamilias.Controls(i - MinFamMarc).Visible = True
                         If i - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
+                            i = i + 1
                             Exit For
                         Else
                             i = i + 1
