@@ -54,11 +54,11 @@ Public Class frmFacturasArchivadas
         Opc = MsgBox("Se van a desarchivar las facturas seleccionadas." & vbNewLine & "¿Desea continuar? ", MsgBoxStyle.YesNo)
         If Opc = vbYes Then
             cmd = Conexion.CreateCommand()
-            Conexion.Open()
-            tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
-            cmd.Connection = Conexion
-            cmd.Transaction = tran
             Try
+                Conexion.Open()
+                tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                cmd.Connection = Conexion
+                cmd.Transaction = tran
                 For i = 0 To Tabla.SelectedItems.Count - 1
                     ' The same command is reused for every invoice, so the previous @Codigo must
                     ' be removed first.
@@ -90,7 +90,7 @@ Public Class frmFacturasArchivadas
             Catch ex As Exception
                 ' lo intentamos deshacer
                 Try
-                    tran.Rollback("Transaccion")
+                    If Not tran Is Nothing Then tran.Rollback("Transaccion")
                 Catch ex2 As SqlException
                     ' No second message is shown once the transaction has lost its connection. The
                     ' original error is still reported below.
