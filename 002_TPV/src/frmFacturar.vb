@@ -315,11 +315,12 @@ Public Class frmFacturar
             Dim Comando As SqlCommand = Comun.Conexion.CreateCommand()
             ' Comun.Conexion must be closed on entry, since Open fails on an open connection.
             ' Finally closes it again.
-            Comun.Conexion.Open()
-            Dim Trans As SqlTransaction = Comun.Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
-            Comando.Connection = Comun.Conexion
-            Comando.Transaction = Trans
+            Dim Trans As SqlTransaction = Nothing
             Try
+                Comun.Conexion.Open()
+                Trans = Comun.Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                Comando.Connection = Comun.Conexion
+                Comando.Transaction = Trans
                 Dim SQLt As String
                 Dim I As Integer
 
@@ -376,7 +377,7 @@ Public Class frmFacturar
             Catch ex As Exception
                 ' Algo ha fallado. Deshace la transacción.
                 Try
-                    Trans.Rollback("Transaccion")
+                    If Not Trans Is Nothing Then Trans.Rollback("Transaccion")
                 Catch ex2 As SqlException
                     ' A rollback error is reported only while the transaction still has a
                     ' connection.
