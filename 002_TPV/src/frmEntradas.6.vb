@@ -187,6 +187,10 @@ Partial Public Class frmEntradas
             Next
         Catch Err As SqlException
             MsgBox("Error guardando los datos: " & Err.Message)
+            ' La cabecera ya está guardada con este número, así que al guardar de nuevo se reemplaza.
+            cmbSerie.Tag = cmbSerie.Text
+            lbNEntrada.Tag = lbNEntrada.Text
+            Exit Sub
         Finally
             ConSQL.Close()
         End Try
