@@ -94,6 +94,7 @@ Partial Public Class frmEntradas
 				End Try
 				' If a row has no font, TextoFuente is used.
 				Fuente = LeerFuente(ExtraeCampo(RegDetEtiq.Item("Fuente"), TextoFuente))  'Fuente del texto
+				If Fuente Is Nothing Then Fuente = New Font(Me.Font.FontFamily, 10)
 
 				' (NHoja * Columnas * Filas) + m is the label's position in BufferEtiq2 across all
 				' sheets, so it must stay below NEtiquetas.
@@ -101,10 +102,13 @@ Partial Public Class frmEntradas
 
 				' Every offset is multiplied by APulgada. With MargenX 10, PX 5, column 1,
 				' SeparacionX 2 and EtiquetaX 60, x = (10 + 5 + 2 + 60) * 3.94 = 303.38.
-				e.Graphics.DrawString(linea, Fuente, Brushes.Black, _
-						(MargenX + PX + (Columna * SeparacionX) + (Columna * EtiquetaX)) * APulgada, _
-						(MargenY + PY + (Fila * EtiquetaY) + (Fila * SeparacionY)) * APulgada, _
-						New StringFormat)
+				Using Formato As New StringFormat
+					e.Graphics.DrawString(linea, Fuente, Brushes.Black, _
+							(MargenX + PX + (Columna * SeparacionX) + (Columna * EtiquetaX)) * APulgada, _
+							(MargenY + PY + (Fila * EtiquetaY) + (Fila * SeparacionY)) * APulgada, _
+							Formato)
+				End Using
+				Fuente.Dispose()
 			Next
 			' Only the final cell of a full, non-last sheet asks for another page. NHoja is
 			' advanced here so the next PrintPage call starts on the following sheet.
