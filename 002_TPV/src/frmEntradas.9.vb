@@ -194,10 +194,10 @@ Partial Public Class frmEntradas
             ' VALORES EN UNIDADES MILIMETRICAS PARA ETIQUETAS EN ROLLO
         End If
 
-        ' These override whatever was read from the format, so every label gets its own line and
-        ' its own page.
-        Columnas = 1
-        Filas = 1
+        ' Rows and columns keep the values read from the format; only a missing value falls back to
+        ' one, so the divisions below stay valid.
+        If Columnas <= 0 Then Columnas = 1
+        If Filas <= 0 Then Filas = 1
 
         ' Rounds the division up. Example: 7 labels in 3 columns gives 2 + 1 = 3 lines. With one
         ' column and one row, both counts equal NEtiquetas.
