@@ -87,7 +87,7 @@ Partial Public Class frmEntradas
                     dr = Nothing
                     'Para no guardar por duplicado el mismo precio del mismo artículo
                     For ibs = 0 To i - 1
-                        If lstEntradas.Items.Item(ibs).SubItems(2).Text = lstEntradas.Items.Item(i).SubItems(2).Text And lstEntradas.Items.Item(ibs).SubItems(17).Text = lstEntradas.Items.Item(i).SubItems(17).Text Then
+                        If lstEntradas.Items.Item(ibs).SubItems(15).Text = "1" And lstEntradas.Items.Item(ibs).SubItems(2).Text = lstEntradas.Items.Item(i).SubItems(2).Text And lstEntradas.Items.Item(ibs).SubItems(17).Text = lstEntradas.Items.Item(i).SubItems(17).Text Then
                             Artic = False
                             Exit For
                         End If
