@@ -28,6 +28,7 @@ Partial Public Class frmTPV
                 'Lo primero que hay que hacer es mirar si este articulo es compuesto
                 '---------------------------------------------------------------------------
                 ConsultaSQL("Select * from articulos where codarticulo='" & TextoSQL(lstTicket1.Rows(i).Cells("cCodArticulo1").Value) & "'", r)
+                Compuesto = False
                 If (r.Tables(0).Rows.Count > 0) Then
                     Compuesto = ExtraeCampo(r.Tables(0).Rows(0).Item("Compuesto"), False, "dd/MM/yy")
                     ' LstCompuesto holds entries of the form "code$quantity" joined by "|".
