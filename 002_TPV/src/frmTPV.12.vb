@@ -371,9 +371,10 @@ Partial Public Class frmTPV
             End If
             btnCliente.Tag = Dialogo.NCliente
             RecalcularRegalos()
-        Else
+        ElseIf btnCliente.Tag <> "" Then
             btnCliente.Text = "CLIENTE:"
             btnCliente.Tag = ""
+            RecalcularRegalos()
         End If
     End Sub
 
@@ -394,7 +395,7 @@ Partial Public Class frmTPV
         ' The row count is taken before the loop, so lines appended by AñadirLinTicket below are
         ' never revisited. The last grid row is excluded.
         Dim Cni2 As Integer = lstTicket1.Rows.Count
-        Dim N2 As Integer
+        Dim N2 As Double
         Dim Regalados As Integer
         For L As Integer = 0 To Cni2 - 2
             N2 = lstTicket1.Rows(L).Cells(cCantidad1.Index).Value
