@@ -359,12 +359,12 @@ Partial Public Class frmTPV
                     ' no warehouse to take stock from. In that case the entry ends and nothing is
                     ' added.
                     If PanelTallas.Visible = False AndAlso (Tabla.Rows = 1 Or Tabla.Rows = 0) Then
-                        Exit Sub
+                        Exit For
                     End If
                     If lbArticulo.Text = "" Then
                         MsgBox("Seleciona el artículo y el almacén del que va a ser descontado.", MsgBoxStyle.Exclamation)
                         SetFocus2(txtBuscarCodigo)
-                        Exit Sub
+                        Exit For
                     End If
                     If VersionTPV = 2 Then
                         If PanelTallas.Visible = True Then ' Si hay selección de tallas
