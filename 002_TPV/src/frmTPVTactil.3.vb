@@ -36,6 +36,7 @@ Partial Public Class frmTPVTactil
                 Dim ArtCompuesto As Boolean
                 Dim LineasArtCompuesto() As String
                 ConsultaSQL("Select * from articulos where codarticulo='" & SqlTexto(lstTicket.Items(Linea).SubItems(4).Text) & "'", DatosArticulo)
+                ArtCompuesto = False
                 If DatosArticulo.Tables(0).Rows.Count > 0 Then
                     ArtCompuesto = ExtraeCampo(DatosArticulo.Tables(0).Rows(0).Item("Compuesto"), False, "dd/MM/yy")
                     Dim ListadoArtComp As Object
