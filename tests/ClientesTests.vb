@@ -21,7 +21,9 @@ Public Class ClientesTests
         Next
         Ejecutar("DELETE FROM ContactosClientes WHERE NCliente IN (SELECT NCliente FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%')")
         Ejecutar("DELETE FROM Documentacion WHERE NCliente IN (SELECT NCliente FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%')")
+        Ejecutar("DELETE FROM HistorialClientes WHERE NCliente IN (SELECT NCliente FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%')")
         Ejecutar("DELETE FROM Clientes WHERE Nombre LIKE 'CLIENTE DE PRUEBA%'")
+        Ejecutar("DELETE FROM Tratamientos WHERE cdTratamiento='99T'")
         TPV.Comun.VersionTPV = VersionTPV
         TPV.Comun.VersionDemostrativa = Demo
     End Sub
@@ -88,6 +90,18 @@ Public Class ClientesTests
         Pulsar(f, 4)
         Pulsar(f, 5, DialogResult.Yes)
         Assert.Equal("contrato.txt", Valor("SELECT NombreDocumento FROM Documentacion WHERE NCliente='99982'"))
+    End Sub
+
+    ' Abrir la ficha de un cliente con tratamiento (edición 5) deja los comentarios de su historial como estaban.
+    <Fact>
+    Public Sub AbrirUnClienteConTratamientoNoReescribeSuHistorial()
+        TPV.Comun.VersionTPV = 5
+        Ejecutar("INSERT INTO Tratamientos (cdTratamiento, Descripcion) VALUES ('99T', 'TRATAMIENTO DE PRUEBA')")
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre, FPago, TarifaDefecto, cdTratamiento) VALUES ('99983', 'CLIENTE DE PRUEBA HISTORIAL', 0, 0, '99T')")
+        Ejecutar("INSERT INTO HistorialClientes (NCliente, NLinea, Fecha, Comentario, NTratamiento) VALUES ('99983', 1, DATEADD(day, -7, GETDATE()), 'PRIMERA SESION', '99T'), ('99983', 2, GETDATE(), 'SEGUNDA SESION', '99T')")
+        Dim f = Abrir("99983")
+        Assert.Equal("TRATAMIENTO DE PRUEBA", f.cbTratamientos.Text)
+        Assert.Equal({"PRIMERA SESION", "SEGUNDA SESION"}, Leer("SELECT Comentario FROM HistorialClientes WHERE NCliente='99983' ORDER BY NLinea").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
     End Sub
 
     ' En la versión de demostración se puede crear el décimo cliente, no el undécimo (FrmClientes.3.vb).

@@ -261,6 +261,34 @@ Public Class DialogosTests
         Assert.Equal(New Object() {ID, #3/17/2030 12:00:00 PM#, #3/17/2030 12:45:00 PM#, "SEGUNDA"}, cita.ItemArray)
     End Sub
 
+    ' Al pegar una cita movida en otro día, su fin se va con ella y guarda su hora.
+    <Fact>
+    Public Sub UnaCitaMovidaLlevaSuFinAlNuevoDia()
+        Ejecutar("INSERT INTO CitasAgenda (Fecha, FechaFin, NCliente, NUsuario, Concepto, Visitado) VALUES ('18/03/30 09:00', '18/03/30 09:30', '99992', '', 'MOVIDA', 0)")
+        Limpieza.Add("DELETE FROM CitasAgenda WHERE NCliente='99992'")
+        Dim ID As Integer = CInt(Valor("SELECT ID FROM CitasAgenda WHERE NCliente='99992'"))
+        Dim v As New TPV.dlgVerCitas With {.DiaCitas = #3/19/2030#, .CambiarCita = ID}
+        Ventanas.Add(v)
+        v.Show()
+        AlAbrirse(Function(f) f.GetType.Name = "MessageBoxForm", Sub(m) m.DialogResult = DialogResult.Yes)
+        Pulsar(v, "btnCambiarCita")
+        Dim cita As DataRow = Leer("SELECT Fecha, FechaFin FROM CitasAgenda WHERE ID=@ID", "@ID", ID).Rows(0)
+        Assert.Equal({#3/19/2030 9:00:00 AM#, #3/19/2030 9:30:00 AM#}, {CDate(cita(0)), CDate(cita(1))})
+    End Sub
+
+    ' La cita nueva es del cliente que se está viendo, aunque se haya cambiado en la ventana.
+    <Fact>
+    Public Sub UnaCitaNuevaEsDelClienteALaVista()
+        Dim v As New TPV.dlgVerCitasCliente With {.NCliente = "99993"}
+        Ventanas.Add(v)
+        v.Show()
+        Ctl(v, "txtNCliente").Text = "99994"
+        Dim Cliente As String = ""
+        Contestar(Of TPV.dlgAñadirCita)(Sub(d) Cliente = Ctl(d, "txtNCliente").Text, "btnCancelar")
+        Pulsar(v, "btnAñadir")
+        Assert.Equal("99994", Cliente)
+    End Sub
+
     ' Con la vista por horas el día son 24 tramos de al menos tres filas.
     <Fact>
     Public Sub LaVistaPorHorasReparteElDiaEnVeinticuatroTramos()

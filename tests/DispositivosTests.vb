@@ -116,6 +116,37 @@ Public Class DispositivosTests
         Assert.Equal("3", CStr(Caja.lstTicket1.Rows(0).Cells("cCantidad1").Value))
     End Sub
 
+    ' Un pedido del lector PDA con un registro a medias da el aviso de error; vuelto a transmitir, entra en el ticket.
+    <Fact>
+    Public Sub UnPedidoDelLectorPDAVueltoATransmitirEntra()
+        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
+        Ejecutar(Limpieza(0))
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta) VALUES ('999901', 'ARTICULO PDA', '8400000000017', 2.5, 0, 16, 0)")
+        Dim Pedidos As String = Path.Combine(Carpeta, "pda.txt")
+        Puerto(2, "-U", Pedidos)
+        TPV.Comun.Ticket.PDA = True
+        TPV.Comun.Ticket.PuertoPDA = "COM2"
+        Caja = New TPV.frmTPV
+        Caja.Show()
+        ' Los avisos salen dentro de DoEvents, donde Mono no da Application.Idle: los contestan relojes (AlAbrirse); el
+        ' segundo, que solo contesta un aviso de más, se suelta al acabar.
+        Dim Avisos As Integer = 0, Hecho As Boolean = False
+        For i As Integer = 1 To 2
+            AlAbrirse(Function(f) Hecho OrElse (f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None),
+                      Sub(m)
+                          Avisos += 1
+                          If Not Hecho Then m.DialogResult = DialogResult.OK
+                      End Sub)
+        Next
+        File.AppendAllText(Pedidos, "8400000000017".PadRight(20) & "3OK")
+        Esperar(Function() Avisos = 1)
+        File.AppendAllText(Pedidos, "8400000000017".PadRight(20) & "3".PadRight(10) & "OK")
+        Esperar(Function() Caja.lstTicket1.Rows.Count > 1)
+        Hecho = True
+        Esperar(Function() Avisos = 2)
+        Assert.Equal("3", CStr(Caja.lstTicket1.Rows(0).Cells("cCantidad1").Value))
+    End Sub
+
     ' Plano de mesas: la mesa nueva queda en edición (con su borde) y el doble clic, que cambia el estilo de su
     ' ventana, la saca de ella.
     <Fact>

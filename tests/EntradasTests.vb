@@ -47,4 +47,21 @@ Public Class EntradasTests
         Assert.Equal(5.0, CDbl(Ejecutar("SELECT Cantidad FROM Stock WHERE CodArticulo=@a AND CodAlmacen='01'")))
         Assert.False(Ventana.btnGuardar.Enabled)
     End Sub
+
+    ' Añadir sin cantidad avisa y no añade la línea al albarán.
+    <Fact>
+    Public Sub AñadirSinCantidadNoAñadeLaLinea()
+        Ventana = New TPV.frmEntradas
+        Ventana.Show()
+        PulsarBoton(Ventana.BarraEnt, 3)
+        Ventana.txtProveedor.Text = "99990"
+        Ventana.lblCodArticulo.Text = "E99990"
+        Ventana.txtPrecio.Text = "2"
+        Using Respuestas As New Contestador
+            Respuestas.Responder(DialogResult.OK)
+            Ventana.btnAñadir.PerformClick()
+            Assert.Empty(Respuestas)
+        End Using
+        Assert.Equal(0, Ventana.lstEntradas.Items.Count)
+    End Sub
 End Class

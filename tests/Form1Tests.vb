@@ -325,6 +325,25 @@ Public Class Form1Tests
         Assert.Equal("CAFE CON LECHE", Valor("SELECT Concepto FROM Tickets WHERE NTicket = 'T0101990001'"))
     End Sub
 
+    ' El ticket de las 0:00 del día siguiente no va en el traspaso hasta ese día: irá en el del día siguiente.
+    <Fact>
+    Public Sub ElTicketDeMedianocheNoSeExportaEnElDiaAnterior()
+        Dim Dia As New Date(2001, 1, 1)
+        Dim Fichero = IO.Path.Combine(Carpeta, "Transpaso.tpv")
+        Ejecutar("INSERT INTO CabTicket (NTicket, Total, Pago, Fecha_Hora, Vendedor, Estado, Cobrado, Pendiente) VALUES ('T0101990001', 12.5, 1, @f, '01', 'C', 12.5, 0)", "@f", Dia.AddDays(1))
+        Dim f = Arrancar()
+        Responder("dlgTranspasoDatos", Sub(d)
+                                           Dim t = CType(d, TPV.dlgTranspasoDatos)
+                                           t.txtRuta.Text = Fichero
+                                           t.dpDesde.Value = Dia
+                                           t.dpHasta.Value = Dia
+                                           t.btnAceptar.PerformClick()
+                                           t.btnCancelar.PerformClick()
+                                       End Sub)
+        f.mnuExportarVentas.PerformClick()
+        Assert.DoesNotContain("T0101990001", IO.File.ReadAllText(Fichero))
+    End Sub
+
     ' Un albarán de traspaso entra en el almacén por defecto, aunque su línea traiga el almacén de origen.
     <Fact>
     Public Sub ElTraspasoImportadoSumaAlStockDelAlmacenPorDefecto()

@@ -213,6 +213,24 @@ Public Class GestionTests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Proveedores WHERE NProveedor=@n", "@n", Numero)) + CInt(Valor("SELECT COUNT(*) FROM ContactosProveedores WHERE NProveedor=@n", "@n", Numero)))
     End Sub
 
+    ' F7, como el botón Ficha, imprime la ficha del proveedor a la vista.
+    <Fact>
+    Public Sub F7ImprimeLaFichaDelProveedor()
+        Limpieza.Add("DELETE FROM Proveedores WHERE Nombre='PROVEEDOR DE PRUEBA'")
+        Abrir(3)
+        Dim v As TPV.frmProveedores = Hija(Of TPV.frmProveedores)("Archivos", "Proveedores")
+        Pulsar(v, "BarraProveedores", 3)
+        Textos(v, "txtNombre", "PROVEEDOR DE PRUEBA")
+        Pulsar(v, "BarraProveedores", 5, DialogResult.Yes)
+        Dim Nombre As Object = Nothing
+        Respuestas.Responder(Of TPV.dlgImprimir)(Sub(i)
+                                                     Nombre = Ctl(i, "FichaProveedor").Controls(0).DataSource.Rows(0)("Nombre")
+                                                     i.Close()
+                                                 End Sub)
+        GetType(Form).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v, New Object() {New KeyEventArgs(Keys.F7)})
+        Assert.Equal(Of Object)("PROVEEDOR DE PRUEBA", Nombre)
+    End Sub
+
     ' Trabajo 71: frmTransportistas enfoca Me.MdiParent al cargarse; el transportista nuevo queda en la tabla.
     <Fact>
     Public Sub UnTransportistaNuevoSeGuarda()
@@ -531,6 +549,24 @@ Public Class GestionTests
         Assert.Equal(7.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999906'")))
     End Sub
 
+    ' Trabajo 79: anular un ticket con un artículo compuesto y, tras él, uno que ya no existe devuelve a cada línea lo suyo.
+    <Fact>
+    Public Sub AnularUnTicketConUnCompuestoDevuelveElStockDeCadaLinea()
+        Dim Ticket As String = "T" & Format(Now, "yy") & "0199902"
+        Ejecutar("INSERT INTO CabTicket (NTicket, Total, Fecha_Hora, Cobrado) VALUES (@t, 9, @f, 9)", "@t", Ticket, "@f", Now)
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo, CodAlmacen) VALUES (@t, '1', 1, '999909', '01'), (@t, '2', 2, '999905', '01')", "@t", Ticket)
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, Compuesto, LstCompuesto) VALUES ('999909', 'LOTE DE PRUEBA', 1, '999906$3|')")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999906', '01', 5), ('999905', '01', 5)")
+        For Each t As String In {"CabTicket WHERE NTicket='" & Ticket & "'", "Tickets WHERE NTicket='" & Ticket & "'", "Articulos WHERE CodArticulo='999909'", "Stock WHERE CodArticulo IN ('999905', '999906')"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Abrir(3)
+        Dim v As TPV.frmTicketsControl = Hija(Of TPV.frmTicketsControl)("Ventas", "Control de Tickets y Cierres de Caja")
+        Elegir(v, "Tabla", Ticket, 1)
+        Pulsar(v, "BarraTipo", 4, DialogResult.Yes)
+        Assert.Equal({8.0, 7.0}, {CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999906'")), CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999905'"))})
+    End Sub
+
     ' Trabajo 79: un cierre de caja sale en su pestaña con el saldo de sus ventas menos devoluciones, y Ver abre su control de caja.
     <Fact>
     Public Sub UnCierreSaleConSuSaldoYSeVeSuControlDeCaja()
@@ -668,6 +704,19 @@ Public Class GestionTests
         Finally
             Comun.ConfigTPV.IvaUnico = IvaUnico
         End Try
+    End Sub
+
+    ' Eliminar una factura de proveedor de 1,5 unidades saca del stock las 1,5: de 5 quedan 3,5.
+    <Fact>
+    Public Sub EliminarUnaFacturaDeProveedorSacaDelStockSusDecimales()
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999908', '01', 5)")
+        Ejecutar("INSERT INTO DetalleFacturasPro (Serie, Codigo, Indice, Cantidad, CodArticulo, CodAlmacen) VALUES ('X', '9990001', 1, 1.5, '999908', '01')")
+        Limpieza.Add("DELETE FROM Stock WHERE CodArticulo='999908'")
+        Limpieza.Add("DELETE FROM DetalleFacturasPro WHERE CodArticulo='999908'")
+        Using Lista As New TPV.frmFacturacionPro
+            Lista.AñadirStock("X9990001")
+        End Using
+        Assert.Equal(3.5, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
     End Sub
 
     ' Modificar una factura de proveedor y volver a guardarla deja en su línea los tipos de IVA y recargo que tenía.

@@ -50,4 +50,20 @@ Public Class PedidosTests
         Assert.Equal(10.0, CDbl(Ejecutar("SELECT Importe FROM PedidosLineas WHERE Serie='PRU' AND CodPedido=@c AND CodArticulo=@a AND Cantidad=5")))
         Assert.False(Ventana.btnGuardar.Enabled)
     End Sub
+
+    ' Con la referencia de fabricante en las entradas, el panel de precios nombra el artículo con su referencia una vez.
+    <Fact>
+    Public Sub ElPanelDePreciosDaLaReferenciaUnaVez()
+        Dim Antes As Boolean = TPV.Comun.ConfigTPV.IntroRefFabEntradas
+        Ejecutar("UPDATE Articulos SET RefFab='REF1' WHERE CodArticulo=@a")
+        Ventana = New TPV.frmPedidos
+        Ventana.Show()
+        Try
+            TPV.Comun.ConfigTPV.IntroRefFabEntradas = True
+            Ventana.lblCodArticulo.Text = "E99990"
+        Finally
+            TPV.Comun.ConfigTPV.IntroRefFabEntradas = Antes
+        End Try
+        Assert.Equal("ARTICULO DE PRUEBA - REF1", Ventana.lblNomArtPrecios.Text)
+    End Sub
 End Class

@@ -51,8 +51,11 @@ Public Class TPVPubsTests
             Ejecutar("DELETE FROM " & tabla & " LIKE 'A__09%'")
         Next
         Ejecutar("DELETE FROM Clientes WHERE NCliente = '99996'")
+        Ejecutar("DELETE FROM HistorialClientes WHERE NCliente IN ('99995', '99996')")
+        Ejecutar("DELETE FROM Tratamientos WHERE cdTratamiento = 'T99'")
         Ejecutar("DELETE FROM Mesas WHERE CodMesa IN ('901', '902', '903', 'G99') OR CodMesa IN (SELECT CodAgrupacion FROM Mesas WHERE CodMesa = '901')")
         Ejecutar("DELETE FROM Stock WHERE CodArticulo LIKE '99991_'")
+        Ejecutar("DELETE FROM PreciosEnvases WHERE CodArticulo LIKE '99991_'")
         Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99991_' OR CodArticulo LIKE '9998__'")
         Ejecutar("DELETE FROM Familias WHERE Codigo = '99'")
     End Sub
@@ -146,6 +149,35 @@ Public Class TPVPubsTests
         Assert.Equal(3.0, CDbl(Valor("SELECT Cambio FROM CabTicket WHERE NTicket = '" & n & "'")))
         Assert.Equal("CAÑA", Valor("SELECT Concepto FROM Tickets WHERE NTicket = '" & n & "'"))
         Assert.Equal(1, CInt(Valor("SELECT Pago FROM Movimientos WHERE Ticket = '" & n & "'")))
+        Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
+    End Sub
+
+    ' Trabajo 58: la línea sin artículo que sigue a una de envase se guarda con el IVA por defecto, no con el del envase.
+    <Fact>
+    Public Sub LaLineaSinArticuloTrasUnEnvaseLlevaElIvaPorDefecto()
+        Dim n As String = CajaActual & Format(Now, "yy") & "0900999901"
+        Ejecutar("INSERT INTO PreciosEnvases (CodArticulo, CodEnvase, PVP, TipoIvaVenta) VALUES ('999914', '01', 3, 4)")
+        Ejecutar("INSERT INTO CabTicketActual (NTicket, CodMesa) VALUES (@n, '901')", "@n", n)
+        Ejecutar("INSERT INTO TicketsActual (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, CodEnvase) VALUES (@n, '00', 1, 'TERCIO', 3, '999914', '01'), (@n, '01', 1, 'PORTES', 1, '', '')", "@n", n)
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
+        Cobrar(Of TPV.frmVentaPubs)("5")
+        tpv.btnVenta.PerformClick()
+        Assert.Empty(Respuestas)
+        Dim defecto As Object = Valor("SELECT Valor FROM TiposIVA WHERE Defecto = 1")
+        Assert.Equal(If(defecto Is Nothing, 16.0, CDbl(defecto)), CDbl(Valor("SELECT ValorIva FROM Tickets WHERE NTicket = @n AND Concepto = 'PORTES'", "@n", n)))
+    End Sub
+
+    ' Trabajo 58: tras un artículo compuesto, la línea de un artículo que ya no está en Articulos no descuenta otra vez sus componentes.
+    <Fact>
+    Public Sub LaVentaNoDescuentaDosVecesLosComponentes()
+        Dim n As String = CajaActual & Format(Now, "yy") & "0900999901"
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoFam, PVP, Compuesto, LstCompuesto) VALUES ('999914', 'JARRA', '99', 6, 1, '999911$1|')")
+        Ejecutar("INSERT INTO CabTicketActual (NTicket, CodMesa) VALUES (@n, '901')", "@n", n)
+        Ejecutar("INSERT INTO TicketsActual (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, CodAlmacen) VALUES (@n, '00', 1, 'JARRA', 6, '999914', '01'), (@n, '01', 1, 'TAPA', 1, '999915', '01')", "@n", n)
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS)()
+        Cobrar(Of TPV.frmVentaPubs)("7")
+        tpv.btnVenta.PerformClick()
+        Assert.Empty(Respuestas)
         Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 
@@ -273,6 +305,19 @@ Public Class TPVPubsTests
         Assert.Equal(10.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 
+    ' Trabajo 61: en la venta de noche, la línea sin artículo que va tras una de envase lleva el IVA por defecto,
+    ' no el del envase.
+    <Fact>
+    Public Sub LaNocheNoPasaElIvaDelEnvaseALaLineaSiguiente()
+        Ejecutar("INSERT INTO PreciosEnvases (CodArticulo, CodEnvase, PVP, TipoIvaVenta) VALUES ('999911', 'T1', 3, 4)")
+        Dim tpv = Abrir(Of TPV.frmTPV_PUBS_NOCHE)()
+        tpv.AñadirLinTicket("1", "CAÑA TERCIO", "3", "999911", "01", "", "", "T1")
+        tpv.AñadirLinTicket("1", "PORTES", "2", "", "", "", "", "")
+        tpv.btnVenta.PerformClick()
+        Assert.Equal(4.0, CDbl(Valor("SELECT ValorIva FROM Tickets WHERE Concepto = 'CAÑA TERCIO' AND NTicket LIKE '___09%'")))
+        Assert.Equal(CDbl(Valor("SELECT Valor FROM TiposIVA WHERE Defecto = 1")), CDbl(Valor("SELECT ValorIva FROM Tickets WHERE Concepto = 'PORTES' AND NTicket LIKE '___09%'")))
+    End Sub
+
     ' Trabajo 46: el TPV táctil vende con los botones; el artículo que pide precio lo toma de dlgModPrecioPubs.
     <Fact>
     Public Sub ElTactilVendeConElPrecioIndicado()
@@ -351,6 +396,44 @@ Public Class TPVPubsTests
         Assert.Equal("PORTES", linea.SubItems(1).Text)
         Assert.Equal("7,00", linea.SubItems(3).Text)
         Assert.Equal(CDbl(Valor("SELECT TOP 1 Valor FROM TiposIVA ORDER BY Defecto DESC, Valor")), CDbl(linea.SubItems(9).Text))
+    End Sub
+
+    ' CLIENTE del táctil rehace las líneas con sus unidades de regalo: una línea de 0,5 (un artículo a peso) sigue con 0,5.
+    <Fact>
+    Public Sub ElTactilConservaLaCantidadConDecimalesAlElegirCliente()
+        VersionTPV = 6
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99996', 'CLIENTE DE PRUEBA')")
+        Dim tpv = Abrir(Of TPV.frmTPVTactil)()
+        tpv.AñadirLinTicket("0,5", "CAÑA", "2", "999911", "01", "", "", "", 10)
+        Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
+                                                          b.txtNCliente.Text = "99996"
+                                                          Esperar(Function() b.Tabla.Items.Count > 0)
+                                                          b.Tabla.Items(0).Selected = True
+                                                          PulsarBoton(b.BarraBuscarCli, 3)
+                                                      End Sub)
+        tpv.btnCliente.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal({"0,5 CAÑA"}, From l As ListViewItem In tpv.lstTicket.Items Select l.Text & " " & l.SubItems(1).Text)
+    End Sub
+
+    ' HISTORIAL del táctil carga la última visita del cliente elegido, sin las líneas de otro cliente del mismo día; la
+    ' línea sin artículo se salta y las que la siguen se cargan.
+    <Fact>
+    Public Sub ElHistorialDelTactilCargaLasLineasDelCliente()
+        VersionTPV = 5
+        Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99996', 'CLIENTE DE PRUEBA')")
+        Ejecutar("INSERT INTO Tratamientos (cdTratamiento, Descripcion) VALUES ('T99', 'AAA TRATAMIENTO')")
+        Ejecutar("INSERT INTO HistorialClientes (NCliente, NLinea, Fecha, NTratamiento, CodArticulo, Cantidad, PVPHistorial) VALUES " &
+                 "('99995', 3, @f, 'T99', '999911', 1, 2), ('99996', 2, @f, 'T99', NULL, 1, 0), ('99996', 1, @f, 'T99', '999912', 1, 4.5)", "@f", New Date(2026, 1, 10))
+        Dim tpv = Abrir(Of TPV.frmTPVTactil)()
+        Respuestas.Responder(Of TPV.dlgHistorialCliente)(Sub(d)
+                                                            d.txtNCliente.Text = "99996"
+                                                            d.cmbTratamiento.SelectedIndex = d.cmbTratamiento.FindStringExact("AAA TRATAMIENTO")
+                                                            d.Button1.PerformClick()
+                                                        End Sub)
+        tpv.btnHistorial.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal({"BOCADILLO"}, From l As ListViewItem In tpv.lstTicket.Items Select l.SubItems(1).Text)
     End Sub
 
     ' HACER FACTURA del táctil: la ventana de factura, al guardarse, resta el stock de lo facturado; una vez.

@@ -83,6 +83,7 @@ Public Class TPVTests
         Ejecutar("DELETE FROM Articulos WHERE CodArticulo LIKE '99990_'")
         Ejecutar("DELETE FROM Almacenes WHERE Codigo IN ('97', '98')")
         Ejecutar("DELETE FROM Usuarios WHERE Codigo = '99'")
+        Ejecutar("DELETE FROM ConfPuntosPorCantidad WHERE MesesCaducidad = 97")
     End Sub
 
     Private Function Valor(ByVal sql As String) As Object
@@ -182,6 +183,20 @@ Public Class TPVTests
         Dim tpv = Abrir(Of TPV.frmTPV)()
         Dim linea = AñadirArticulo(tpv, "an2")
         Assert.Equal({"ANILLO", "290,00", "290,00", "0,00", "AN2", "16"}, {linea.Cells("cConcepto1").Value, linea.Cells("cPVP1").Value, linea.Cells("cPrecio1").Value, CStr(linea.Cells("cDto1").Value), linea.Cells("cCodPrecio1").Value, CStr(linea.Cells("cValorIVA1").Value)})
+    End Sub
+
+    ' Puntos por cantidad: el cliente gana los puntos de cada tramo entero del total; 57,80 con 2 puntos cada 10 da 10.
+    <Fact>
+    Public Sub ElClienteGanaLosPuntosDeCadaTramoDelTotal()
+        Ejecutar("INSERT INTO ConfPuntosPorCantidad (Puntos, Cantidad, MinTicket, UsarPorPorcentaje, MesesCaducidad) VALUES (2, 10, 0, 1, 97)")
+        Comun.Ticket.PuntosPorCantidad = True
+        Comun.TotalVenta = "57,80"
+        Using v As New TPV.frmVenta
+            v.CantidadAplicarDescuento = 57.8
+            v.txtNCliente.Text = "99998"
+            v.Show()
+            Assert.Equal("10", v.lbPuntosASumar.Text)
+        End Using
     End Sub
 
 #Region "Línea del ticket (trabajos 27-29)"
@@ -380,6 +395,25 @@ Public Class TPVTests
         Assert.Equal(90D, CDec(Valor("SELECT Pendiente FROM CabTicket WHERE NTicket = @t")))
         Assert.Equal(90D, CDec(Valor("SELECT PVPDescuento FROM Tickets WHERE NTicket = @t")))
     End Sub
+
+    ' Devolver entero un ticket de 90 con el 10 % de descuento guarda -100 como total sin descuento.
+    <Fact>
+    Public Sub LaDevolucionDeUnTicketConDescuentoGuardaSuTotalSinDescuento()
+        Ejecutar("UPDATE CabTicket SET Descuento = 10, Total = 90, Pendiente = 90 WHERE NTicket = @t")
+        Ejecutar("UPDATE Tickets SET PVPDescuento = 90 WHERE NTicket = @t")
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.frmDevolucion)(Sub(d)
+                                                       d.txtNTicket.Text = "99000001"
+                                                       d.btnPasaTodo.PerformClick()
+                                                       d.opDevolucion.Checked = True
+                                                       d.btnAceptar.PerformClick()
+                                                   End Sub)
+        Respuestas.Responder(DialogResult.Yes)
+        Respuestas.Responder(Of TPV.dlgGenerarDevolucion)(Sub(g) g.btnAceptar.PerformClick())
+        tpv.btnDevolucion.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal(-100D, CDec(Valor("SELECT TotalSinDescuento FROM CabTicket WHERE NTicket LIKE 'D__97%'")))
+    End Sub
 #End Region
 
 #Region "Caja: movimientos, cajón y cierre (trabajos 34-36)"
@@ -575,6 +609,27 @@ Public Class TPVTests
         Assert.Equal("CLIENTE:CLIENTE DE PRUEBA", tpv.btnCliente.Text)
         Assert.Equal({"1 M 18,00", "1 S 18,00"}, (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select f.Cells("cCantidad1").Value & " " & f.Cells("cTalla1").Value & " " & f.Cells("cPVP1").Value).ToArray)
         Assert.Equal("36,00", tpv.lbTotalImporte.Text)
+    End Sub
+
+    ' CLIENTE: una línea de media unidad sigue en el ticket, con su cantidad, al elegir el cliente (frmTPV.12).
+    <Fact>
+    Public Sub ElClienteDejaEnElTicketUnaLineaDeMediaUnidad()
+        Ejecutar("UPDATE Articulos SET PedirCantidad = 1 WHERE CodArticulo = '999903'")
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder("dlgModCantidad", Sub(d)
+                                                   Ctl(d, "txtCantidad").Text = "0,5"
+                                                   Ctl(d, "btnAceptar").PerformClick()
+                                               End Sub)
+        AñadirArticulo(tpv, "99990303")
+        Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
+                                                          b.txtNCliente.Text = "99998"
+                                                          Esperar(Function() b.Tabla.Items.Count > 0)
+                                                          b.Tabla.Items(0).Selected = True
+                                                          PulsarBoton(b.BarraBuscarCli, 3)
+                                                      End Sub)
+        tpv.btnCliente.PerformClick()
+        Assert.Empty(Respuestas)
+        Assert.Equal({"0,5 CALCETINES"}, (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select CStr(f.Cells("cCantidad1").Value) & " " & f.Cells("cConcepto1").Value).ToArray)
     End Sub
 #End Region
 
