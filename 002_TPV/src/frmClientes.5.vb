@@ -223,14 +223,11 @@ Partial Public Class frmClientes
         ' file is chosen.
         txtPathDocumento.Text = ""
         txtPathDocumento.Tag = ""
-        If strDocumento IsNot Nothing Then
-            strDocumento.Close()
-            strDocumento = Nothing
-        End If
+        CerrarDocumentoAbierto()
         AbrirDocumento.ShowDialog()
     End Sub
 
-    Private Sub CerrarDocumentoAbierto(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub CerrarDocumentoAbierto() Handles Me.FormClosed
         If strDocumento IsNot Nothing Then
             strDocumento.Close()
             strDocumento = Nothing
