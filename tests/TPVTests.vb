@@ -188,6 +188,8 @@ Public Class TPVTests
     ' Puntos por cantidad: el cliente gana los puntos de cada tramo entero del total; 57,80 con 2 puntos cada 10 da 10.
     <Fact>
     Public Sub ElClienteGanaLosPuntosDeCadaTramoDelTotal()
+        ' La configuración de puntos es una sola fila, que frmConfiguracion borra y vuelve a escribir: la prueba pone la suya.
+        Ejecutar("DELETE FROM ConfPuntosPorCantidad")
         Ejecutar("INSERT INTO ConfPuntosPorCantidad (Puntos, Cantidad, MinTicket, UsarPorPorcentaje, MesesCaducidad) VALUES (2, 10, 0, 1, 97)")
         Comun.Ticket.PuntosPorCantidad = True
         Comun.TotalVenta = "57,80"
