@@ -2,7 +2,7 @@
 ''' DataGrid text column that raises SetCellFormat before painting each cell, so the form can choose
 ''' the row's background (dlgConfigEtiqueta.FormatGridRow). Base of the DataGridTexto*, DataGridCombo,
 ''' DataGridCalendario* and DataGridBotonFuente columns. Its delegate, FormatCellEventHandler, is
-''' declared after the class in frmTPVTactil.10.vb.
+''' declared after the class in frmTPVTactil.Teclado.vb.
 ''' </summary>
 Public Class FormattableTextBoxColumn
     Inherits DataGridTextBoxColumn
