@@ -1,4 +1,0 @@
-Partial Public Class frmTicketsControl
-    Inherits System.Windows.Forms.Form
-
-End Class
