@@ -695,7 +695,7 @@ Public Module ModuloComun
 End Module
 
 Namespace Propiedades
-    'dlgComTerminales.3.vb nombra la base de datos como Propiedades.Comun.DataBaseTPV.
+    'dlgComTerminales.LeerTerminal.vb nombra la base de datos como Propiedades.Comun.DataBaseTPV.
     Friend Class Comun
         Public Shared ReadOnly Property DataBaseTPV() As String
             Get
