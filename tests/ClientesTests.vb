@@ -104,7 +104,7 @@ Public Class ClientesTests
         Assert.Equal({"PRIMERA SESION", "SEGUNDA SESION"}, Leer("SELECT Comentario FROM HistorialClientes WHERE NCliente='99983' ORDER BY NLinea").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
     End Sub
 
-    ' En la versión de demostración se puede crear el décimo cliente, no el undécimo (FrmClientes.3.vb).
+    ' En la versión de demostración se puede crear el décimo cliente, no el undécimo (frmClientes.Guardar.vb).
     <Fact>
     Public Sub LaDemostracionNoPasaDeDiezClientes()
         TPV.Comun.VersionDemostrativa = True
