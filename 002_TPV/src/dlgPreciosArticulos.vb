@@ -14,7 +14,7 @@ Public Class dlgPreciosArticulos
     Public Operando As Boolean = False
 
     Private Function Num(ByVal Caja As TextBox) As Double
-        Return CDbl(TextoNumerico(Caja.Text, "0", -1))
+        Return TextoNumerico(Caja.Text, "0", -1)
     End Function
 
     ' Los dos porcentajes (IVA y recargo) se suman, no se encadenan: 21 y 5,2 dan 1,262.
