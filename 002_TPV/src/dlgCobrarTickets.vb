@@ -40,12 +40,12 @@ Public Class dlgCobrarTickets
 
         ResulVenta.Total = Format(ImpTotal, "0.00")
         If OpEfectivo.Checked Then
-            ResulVenta.Pago = 1
+            ResulVenta.Pago = TipoPago.Efectivo
             ResulVenta.Tarjeta = ""
             ResulVenta.EntregaEfectivo = Entrega
             ResulVenta.EntregaTarjeta = 0
         Else
-            ResulVenta.Pago = 2
+            ResulVenta.Pago = TipoPago.Tarjeta
             ResulVenta.Tarjeta = cmbTarjeta.Text
             ResulVenta.EntregaEfectivo = 0
             ResulVenta.EntregaTarjeta = Pendiente
