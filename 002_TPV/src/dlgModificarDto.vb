@@ -10,24 +10,24 @@ Public Class dlgModificarDto
     Public Total As Double
     Public TotalDescuento As Double
     ''' <summary>Mientras es False, los TextChanged no recalculan (carga y cambios de un cuadro desde el otro).</summary>
-    Private Bloq As Boolean
+    Private Recalcular As Boolean
 
     Private Sub txtDescuento_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescuento.TextChanged
-        If Bloq = False Then Exit Sub
-        Bloq = False
+        If Recalcular = False Then Exit Sub
+        Recalcular = False
         ModuloComun.FormatoTextBox(sender, 5)
         ' 100,00 con un 10 % dan 90,00.
         txtTotal.Text = Format(Total - Total * TextoNumerico(txtDescuento.Text, "0", -1) / 100, "0.00")
-        Bloq = True
+        Recalcular = True
     End Sub
 
     Private Sub txtTotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTotal.TextChanged
-        If Bloq = False Then Exit Sub
-        Bloq = False
+        If Recalcular = False Then Exit Sub
+        Recalcular = False
         ModuloComun.FormatoTextBox(sender, 5)
         ' 90,00 sobre 100,00 es un 10 % de descuento.
         If Total <> 0 Then txtDescuento.Text = Format(100 - TextoNumerico(txtTotal.Text, "0", -1) * 100 / Total, "0.000")
-        Bloq = True
+        Recalcular = True
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
@@ -43,11 +43,11 @@ Public Class dlgModificarDto
     End Sub
 
     Private Sub dlgModificarDto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Bloq = False
+        Recalcular = False
         txtDescuento.Text = Format(Descuento, "0.00")
         txtTotal.Text = Format(TotalDescuento, "0.00")
         txtDescuento.SelectAll()
-        Bloq = True
+        Recalcular = True
     End Sub
 
     Private Sub dlgModificarDto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
