@@ -1,4 +1,0 @@
-Partial Public Class dlgVerFacturaArc
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class dlgVerFacturaArc
-    Inherits System.Windows.Forms.Form
-
-End Class
