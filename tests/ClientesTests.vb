@@ -1,4 +1,4 @@
-' La ficha de clientes (frmClientes, trabajo 63) como la abre Archivos › Clientes: la barra (Nuevo 3,
+' La ficha de clientes (frmClientes) como la abre Archivos › Clientes: la barra (Nuevo 3,
 ' Modificar 4, Guardar 5, Deshacer 6) y su propio código de guardar contra el sustituto de SQL Server;
 ' la prueba contesta los MsgBox (MessageBoxForm en Mono) que abre el programa.
 Public Class ClientesTests

@@ -134,7 +134,7 @@ Public Class Form1Tests
         c.btnAceptar.PerformClick()
     End Sub
 
-    ' Trabajo 1: la licencia se rechaza, "Demo", un sector y un tipo: la ventana principal en demo.
+    ' La licencia se rechaza, "Demo", un sector y un tipo: la ventana principal en demo.
     <Fact>
     Public Sub SinLicenciaSeEntraEnLaDemoDelSectorElegido()
         Dim f = Arrancar("opRestaurantes", 1)
@@ -167,7 +167,7 @@ Public Class Form1Tests
         Assert.Equal(Antes, Clave("DiscoTPV\VersionProducto", "VersionProducto"))
     End Sub
 
-    ' Trabajo 2: con un servidor que no responde se muestra el error y se abre dlgConfigSQL; la base se
+    ' Con un servidor que no responde se muestra el error y se abre dlgConfigSQL; la base se
     ' elige en dlgListaBaseDatos (SQL-DMO), lo guardado se usa ya y en el arranque siguiente.
     <Fact>
     Public Sub UnServidorErroneoSeCorrigeYSeUsaLaProximaVez()
@@ -206,7 +206,7 @@ Public Class Form1Tests
         Assert.Contains("data source=127.0.0.1\QUAVORIA;", TPV.Comun.CadenaConexion)
     End Sub
 
-    ' Trabajo 3: en una base sin versión anotada, dlgSplash la actualiza y anota la versión; el
+    ' En una base sin versión anotada, dlgSplash la actualiza y anota la versión; el
     ' arranque siguiente ya no la toca.
     <Fact>
     Public Sub UnaBaseNuevaSeActualizaUnaSolaVez()
@@ -219,7 +219,7 @@ Public Class Form1Tests
         Assert.Equal(Anotada.Rows(0)(1), Valor("SELECT Fecha FROM ActualizacionDB"))
     End Sub
 
-    ' Trabajo 10: sin terminal identificado TPV y GESTIÓN están desactivados hasta darle un código.
+    ' Sin terminal identificado TPV y GESTIÓN están desactivados hasta darle un código.
     <Fact>
     Public Sub IdentificarElTerminalActivaTPVYGestion()
         Ejecutar("DELETE FROM Terminal")
@@ -239,7 +239,7 @@ Public Class Form1Tests
         Assert.Equal("03", Clave("DiscoTPV\Cajon", "CodCajon"))
     End Sub
 
-    ' Trabajo 11: sin contraseña se pone una; con ella, se pide la actual (la errónea se rechaza) y se cambia.
+    ' Sin contraseña se pone una; con ella, se pide la actual (la errónea se rechaza) y se cambia.
     <Fact>
     Public Sub LaContraseñaDeGestionSeCambiaTrasValidarLaActual()
         Ejecutar("DELETE FROM Pas")
@@ -258,7 +258,7 @@ Public Class Form1Tests
         Assert.Equal("5678", Valor("SELECT Contraseña FROM Pas"))
     End Sub
 
-    ' Trabajo 12: la copia de las dos bases se crea y, al restaurarla, se pierde lo hecho después. El
+    ' La copia de las dos bases se crea y, al restaurarla, se pierde lo hecho después. El
     ' SQLPath de la instancia (HKLM, lo deja la instalación de SQL Server) se pone si falta.
     <Fact>
     Public Sub LaCopiaDeSeguridadSeCreaYSeRestaura()
@@ -288,7 +288,7 @@ Public Class Form1Tests
         End Try
     End Sub
 
-    ' Trabajos 13 y 14: las ventas de unas fechas se exportan a un fichero y, borradas, se importan de él.
+    ' Las ventas de unas fechas se exportan a un fichero y, borradas, se importan de él.
     <Fact>
     Public Sub LasVentasExportadasSeImportanDelFichero()
         Dim Dia As New Date(2001, 1, 1), Cobro As New Date(2001, 1, 1, 10, 31, 0)
@@ -367,7 +367,7 @@ Public Class Form1Tests
         Assert.Equal(8.0, CDbl(Valor("SELECT SUM(Cantidad) FROM Stock WHERE CodArticulo = 'F99001' AND CodAlmacen = @a", "@a", TPV.Comun.AlmacenDefecto)))
     End Sub
 
-    ' Trabajo 15: el rótulo de albaranes pendientes cuenta los del servidor central para este terminal
+    ' El rótulo de albaranes pendientes cuenta los del servidor central para este terminal
     ' y, con alguno, abre la lista. El rótulo empieza como lo deja Form1_Load con ActuTermRemoto y
     ' DescargaManual; la configuración (que aquí nombra como central la propia TPVStandar) se pone
     ' después para que no arranquen los hilos de envío.
@@ -397,7 +397,7 @@ Public Class Form1Tests
         Assert.True(Comprobar.Join(30000), "ComprobarNuevosAlbaranes sigue reintentando la conexión")
     End Sub
 
-    ' Trabajo 8: "Acerca de" muestra el sector y el tipo elegidos.
+    ' "Acerca de" muestra el sector y el tipo elegidos.
     <Fact>
     Public Sub AcercaDeMuestraElSectorYElTipo()
         Dim f = Arrancar("opJoyerias", 0)
@@ -411,7 +411,7 @@ Public Class Form1Tests
         Assert.Equal("4. TPV Joyerías y Platerías / Versión Básica", Textos)
     End Sub
 
-    ' Trabajo 4: cambiar el nº de licencia (otra demo) cambia el sector y adapta la ventana.
+    ' Cambiar el nº de licencia (otra demo) cambia el sector y adapta la ventana.
     <Fact>
     Public Sub CambiarElNumeroDeLicenciaAdaptaLaVentana()
         Dim f = Arrancar("opEstandar", 1)
@@ -436,7 +436,7 @@ Public Class Form1Tests
         Assert.True(f.mnConfiguracion.Visible And f.MenuItem6.Visible)
     End Sub
 
-    ' Trabajo 9: salir pide confirmación; "No" deja la ventana abierta.
+    ' Salir pide confirmación; "No" deja la ventana abierta.
     <Fact>
     Public Sub SalirPideConfirmacion()
         Dim f = Arrancar()

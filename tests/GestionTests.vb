@@ -197,7 +197,7 @@ Public Class GestionTests
 #End Region
 
 #Region "Archivos"
-    ' Trabajo 64: un proveedor nuevo se guarda con su número siguiente; eliminarlo lo borra con sus contactos.
+    ' Un proveedor nuevo se guarda con su número siguiente; eliminarlo lo borra con sus contactos.
     <Fact>
     Public Sub UnProveedorNuevoSeGuardaYSeElimina()
         Limpieza.Add("DELETE FROM Proveedores WHERE Nombre='PROVEEDOR DE PRUEBA'")
@@ -231,7 +231,7 @@ Public Class GestionTests
         Assert.Equal(Of Object)("PROVEEDOR DE PRUEBA", Nombre)
     End Sub
 
-    ' Trabajo 71: frmTransportistas enfoca Me.MdiParent al cargarse; el transportista nuevo queda en la tabla.
+    ' frmTransportistas enfoca Me.MdiParent al cargarse; el transportista nuevo queda en la tabla.
     <Fact>
     Public Sub UnTransportistaNuevoSeGuarda()
         Limpieza.Add("DELETE FROM Transportistas WHERE Nombre='TRANSPORTISTA DE PRUEBA'")
@@ -244,7 +244,7 @@ Public Class GestionTests
         Assert.Equal("961234567", Valor("SELECT Telefono FROM Transportistas WHERE NTransportista=@n AND Nombre='TRANSPORTISTA DE PRUEBA'", "@n", Numero))
     End Sub
 
-    ' Trabajo 66: una familia nueva (versión 1, con su marca de la web) queda con el código siguiente.
+    ' Una familia nueva (versión 1, con su marca de la web) queda con el código siguiente.
     <Fact>
     Public Sub UnaFamiliaNuevaQuedaConElCodigoSiguiente()
         Limpieza.Add("DELETE FROM Familias WHERE Familia='FAMILIA DE PRUEBA'")
@@ -260,7 +260,7 @@ Public Class GestionTests
         Assert.Equal(New Object() {Siguiente, True}, Leer("SELECT Codigo, PasarAWeb FROM Familias WHERE Familia='FAMILIA DE PRUEBA'").Rows(0).ItemArray)
     End Sub
 
-    ' Trabajo 67: una sección que usa un artículo no se elimina; sin artículos, sí.
+    ' Una sección que usa un artículo no se elimina; sin artículos, sí.
     <Fact>
     Public Sub UnaSeccionSoloSeEliminaSiNingunArticuloLaUsa()
         Ejecutar("INSERT INTO Secciones (Codigo, Seccion) VALUES ('Z', 'SECCION DE PRUEBA')")
@@ -280,7 +280,7 @@ Public Class GestionTests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Secciones WHERE Codigo='Z'")))
     End Sub
 
-    ' Trabajo 67: una colección nueva queda con su código de cuatro cifras.
+    ' Una colección nueva queda con su código de cuatro cifras.
     <Fact>
     Public Sub UnaColeccionNuevaQueda()
         Limpieza.Add("DELETE FROM Colecciones WHERE Coleccion='COLECCION DE PRUEBA'")
@@ -297,7 +297,7 @@ Public Class GestionTests
         Assert.Equal(Codigo, Valor("SELECT Codigo FROM Colecciones WHERE Coleccion='COLECCION DE PRUEBA'"))
     End Sub
 
-    ' Trabajo 68: un grupo de tallas nuevo queda con sus tallas.
+    ' Un grupo de tallas nuevo queda con sus tallas.
     <Fact>
     Public Sub UnGrupoDeTallasNuevoQuedaConSusTallas()
         Limpieza.Add("DELETE FROM Tallas WHERE GrupoTallas IN (SELECT Codigo FROM GruposTallas WHERE Nombre='TALLAS DE PRUEBA')")
@@ -317,7 +317,7 @@ Public Class GestionTests
         Assert.Equal({"S", "M"}, Array.ConvertAll(Tallas.Select(), Function(r) CStr(r(0))))
     End Sub
 
-    ' Trabajo 69: un almacén nuevo toma el código siguiente; al eliminarlo se va con su stock.
+    ' Un almacén nuevo toma el código siguiente; al eliminarlo se va con su stock.
     <Fact>
     Public Sub UnAlmacenNuevoSeAñadeYSeEliminaConSuStock()
         Limpieza.Add("DELETE FROM Almacenes WHERE Nombre='ALMACEN DE PRUEBA'")
@@ -335,7 +335,7 @@ Public Class GestionTests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Almacenes WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM Stock WHERE CodAlmacen=@c", "@c", Codigo)))
     End Sub
 
-    ' Trabajo 72: un país nuevo queda con el código siguiente; eliminarlo se lleva sus provincias.
+    ' Un país nuevo queda con el código siguiente; eliminarlo se lleva sus provincias.
     <Fact>
     Public Sub UnPaisNuevoSeGuardaYSeEliminaConSusProvincias()
         Limpieza.Add("DELETE FROM Paises WHERE Nombre='PAIS DE PRUEBA'")
@@ -355,7 +355,7 @@ Public Class GestionTests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Paises WHERE Codigo=@c", "@c", Codigo)) + CInt(Valor("SELECT COUNT(*) FROM Provincias WHERE NPais=@c", "@c", Codigo)))
     End Sub
 
-    ' Trabajo 74: un formato de hoja de etiquetas nuevo queda con sus medidas y sus campos.
+    ' Un formato de hoja de etiquetas nuevo queda con sus medidas y sus campos.
     <Fact>
     Public Sub UnFormatoDeEtiquetaNuevoQuedaConSusCampos()
         Limpieza.Add("DELETE FROM DetalleEtiquetas WHERE Codigo IN (SELECT Codigo FROM Etiquetas WHERE Nombre='ETIQUETA DE PRUEBA')")
@@ -374,7 +374,7 @@ Public Class GestionTests
         Assert.Equal("PVP", Valor("SELECT Nombre FROM DetalleEtiquetas WHERE Codigo=@c AND Indice=1", "@c", Formato(0)))
     End Sub
 
-    ' Trabajo 74: un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, se quita el que se pulsa y Deshacer los devuelve.
+    ' Un formato guardado, abierto con Abrir, muestra sus campos en la rejilla, se quita el que se pulsa y Deshacer los devuelve.
     <Fact>
     Public Sub UnFormatoDeEtiquetaAbiertoMuestraSusCampos()
         Ejecutar("INSERT INTO Etiquetas (Codigo, Nombre, Papel, MargenY, MargenX, EtiquetaY, EtiquetaX, Filas, Columnas, SeparacionY, SeparacionX) VALUES ('999999', 'ETIQUETA DE PRUEBA', 'A4', 10, 5, 30, 60, 8, 3, 0, 0)")
@@ -420,7 +420,7 @@ Public Class GestionTests
         Next
     End Sub
 
-    ' Trabajo 75: eliminar una factura devuelve su stock y deja libres sus albaranes.
+    ' Eliminar una factura devuelve su stock y deja libres sus albaranes.
     <Fact>
     Public Sub EliminarUnaFacturaDevuelveElStockYLiberaSusAlbaranes()
         Dim Codigo As String = "A" & Format(Now, "yy") & "9900001"
@@ -439,7 +439,7 @@ Public Class GestionTests
         Assert.Equal("No", Valor("SELECT Facturado FROM AlbaranesS WHERE Codigo='A9900001'"))
     End Sub
 
-    ' Trabajos 75 y 77: archivar una factura la pasa con sus líneas y vencimientos a la base de archivo; desde Archivadas vuelve.
+    ' Archivar una factura la pasa con sus líneas y vencimientos a la base de archivo; desde Archivadas vuelve.
     <Fact>
     Public Sub UnaFacturaArchivadaSeDevuelveDesdeArchivadas()
         Dim Codigo As String = "A" & Format(Now, "yy") & "9900002"
@@ -482,7 +482,7 @@ Public Class GestionTests
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Facturas WHERE Codigo=@c", "@c", Prefijo & "00005")))
     End Sub
 
-    ' Trabajo 78: un albarán nuevo de traspaso a otro almacén se guarda con sus líneas y pasa el stock de un almacén al otro.
+    ' Un albarán nuevo de traspaso a otro almacén se guarda con sus líneas y pasa el stock de un almacén al otro.
     <Fact>
     Public Sub UnAlbaranDeTraspasoGuardaSusLineasYPasaElStock()
         Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99999', 'CLIENTE DE PRUEBA')")
@@ -511,7 +511,7 @@ Public Class GestionTests
         Assert.Equal({7.0, 3.0}, {CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999905' AND CodAlmacen='01'")), CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999905' AND CodAlmacen='98'"))})
     End Sub
 
-    ' Trabajo 76: cobrar del todo el único vencimiento de una factura lo marca cobrado y la factura queda cobrada.
+    ' Cobrar del todo el único vencimiento de una factura lo marca cobrado y la factura queda cobrada.
     <Fact>
     Public Sub CobrarElVencimientoDeUnaFacturaLaDejaCobrada()
         Dim Codigo As String = "A" & Format(Now, "yy") & "9900003"
@@ -529,7 +529,7 @@ Public Class GestionTests
         Assert.Equal("Si", Valor("SELECT Cobrada FROM Facturas WHERE Codigo=@c", "@c", Codigo))
     End Sub
 
-    ' Trabajo 79: anular un ticket de venta borra cabecera, líneas y movimientos, y devuelve el stock.
+    ' Anular un ticket de venta borra cabecera, líneas y movimientos, y devuelve el stock.
     <Fact>
     Public Sub AnularUnTicketDevuelveSuStock()
         Dim Ticket As String = "T" & Format(Now, "yy") & "0199901"
@@ -549,7 +549,7 @@ Public Class GestionTests
         Assert.Equal(7.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999906'")))
     End Sub
 
-    ' Trabajo 79: anular un ticket con un artículo compuesto y, tras él, uno que ya no existe devuelve a cada línea lo suyo.
+    ' Anular un ticket con un artículo compuesto y, tras él, uno que ya no existe devuelve a cada línea lo suyo.
     <Fact>
     Public Sub AnularUnTicketConUnCompuestoDevuelveElStockDeCadaLinea()
         Dim Ticket As String = "T" & Format(Now, "yy") & "0199902"
@@ -567,7 +567,7 @@ Public Class GestionTests
         Assert.Equal({8.0, 7.0}, {CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999906'")), CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999905'"))})
     End Sub
 
-    ' Trabajo 79: un cierre de caja sale en su pestaña con el saldo de sus ventas menos devoluciones, y Ver abre su control de caja.
+    ' Un cierre de caja sale en su pestaña con el saldo de sus ventas menos devoluciones, y Ver abre su control de caja.
     <Fact>
     Public Sub UnCierreSaleConSuSaldoYSeVeSuControlDeCaja()
         Dim Terminal As String() = {Comun.CodigoTerminal, Comun.CodigoCajon}
@@ -597,7 +597,7 @@ Public Class GestionTests
         Assert.Equal("350,00 120,00", Caja)
     End Sub
 
-    ' Trabajo 80: el mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas, y
+    ' El mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas, y
     ' las imprime en la hoja de la impresora de etiquetas que se fija en Configurar Impresoras (la impresora PDF).
     ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0.
     <Theory>
@@ -652,8 +652,8 @@ Public Class GestionTests
 #End Region
 
 #Region "Compras"
-    ' Trabajo 83: una factura de proveedor (IVA único) guarda cabecera, línea y vencimiento y entra el stock; al eliminarla desde la lista sale.
-    ' Trabajo 85, desde ella: las etiquetas de sus líneas.
+    ' Una factura de proveedor (IVA único) guarda cabecera, línea y vencimiento y entra el stock; al eliminarla desde la lista sale.
+    ' Desde ella, las etiquetas de sus líneas.
     <Fact>
     Public Sub UnaFacturaDeProveedorEntraElStockYAlEliminarlaSale()
         Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
@@ -684,7 +684,7 @@ Public Class GestionTests
             Assert.Equal(New Object() {4.0, 2.5, "01"}, Leer("SELECT Cantidad, PrecioUNI, CodAlmacen FROM DetalleFacturasPro WHERE Codigo=@c", "@c", Factura(1)).Rows(0).ItemArray)
             Assert.Equal(11.6, CDbl(Valor("SELECT SUM(Total) FROM VencimCompra WHERE NFactura=@c", "@c", Factura(1))))
             Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
-            ' Trabajo 85: Etiquetas saca una por unidad de cada línea, con su precio, a la hoja de etiquetas.
+            ' Etiquetas saca una por unidad de cada línea, con su precio, a la hoja de etiquetas.
             Dim Etiquetas As New List(Of String)
             AlAbrirse(Function(f) TypeOf f Is TPV.dlgImprimirEtiquetasHoja AndAlso Mostrada(f), Sub(f)
                                                                                                      For Each e As ListViewItem In CType(Ctl(f, "Tabla"), ListView).Items
@@ -759,7 +759,7 @@ Public Class GestionTests
         End Try
     End Sub
 
-    ' Trabajo 84: pagar en parte un vencimiento de compra deja pagado lo pagado y un vencimiento nuevo con el resto.
+    ' Pagar en parte un vencimiento de compra deja pagado lo pagado y un vencimiento nuevo con el resto.
     <Fact>
     Public Sub PagarEnParteUnVencimientoDeCompraDejaOtroConElResto()
         Ejecutar("INSERT INTO FacturasPro (Serie, Codigo, Fecha, Proveedor, Total, Cobrada) VALUES ('A', '99000001', @f, '99901', 100, 'No')", "@f", Today)
@@ -799,7 +799,7 @@ Public Class GestionTests
         Return IO.File.ReadAllLines(Asientos)
     End Function
 
-    ' Trabajo 106: el traspaso de las facturas emitidas escribe su asiento (cobro, IVA e ingreso) y las deja contabilizadas.
+    ' El traspaso de las facturas emitidas escribe su asiento (cobro, IVA e ingreso) y las deja contabilizadas.
     <Fact>
     Public Sub ElTraspasoAContabilidadEscribeElAsientoDeUnaFactura()
         Dim Codigo As String = "A" & Format(Now, "yy") & "9900004"
@@ -829,7 +829,7 @@ Public Class GestionTests
         Assert.False(CBool(Valor("SELECT Contabilizado FROM Facturas WHERE Codigo=@c", "@c", Codigo)))
     End Sub
 
-    ' Trabajo 107: una fichada nueva del usuario 01 queda con su entrada y salida, y la lista suma sus horas.
+    ' Una fichada nueva del usuario 01 queda con su entrada y salida, y la lista suma sus horas.
     <Fact>
     Public Sub UnaFichadaNuevaQuedaYSumaSusHoras()
         Dim Dia As Date = Today.AddDays(-1)
@@ -889,7 +889,7 @@ Public Class GestionTests
         Return IO.File.ReadAllLines(Fichero)
     End Function
 
-    ' Trabajo 110: la exportación de tickets escribe una línea por línea de ticket, con la devolución en negativo.
+    ' La exportación de tickets escribe una línea por línea de ticket, con la devolución en negativo.
     <Fact>
     Public Sub LaExportacionDeTicketsEscribeSusLineas()
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, RefFab, PVP) VALUES ('999909', 'ARTICULO DE PRUEBA', 'REF-9', 6)")
@@ -907,7 +907,7 @@ Public Class GestionTests
         Assert.Equal({"3,00;6,00;15,00", "-1,00;6,00;-5,00"}, Array.ConvertAll(Campos, Function(c) String.Join(";", c, 22, 3)))
     End Sub
 
-    ' Trabajo 111: la exportación de artículos da por artículo, talla y color lo pedido, recibido, vendido y pendiente.
+    ' La exportación de artículos da por artículo, talla y color lo pedido, recibido, vendido y pendiente.
     <Fact>
     Public Sub LaExportacionDeArticulosCuentaPedidosEntradasYVentas()
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre) VALUES ('999910', 'ARTICULO DE PRUEBA')")
@@ -949,7 +949,7 @@ Public Class GestionTests
         Assert.EndsWith(";;;0;0,00;3;15,00;-3;0;0,00;0", LineaExportada("999914"))
     End Sub
 
-    ' Trabajo 86: un descuento del 15 % sobre el PVP 20, redondeado a 95 céntimos, queda en el PVP1, que pasa a ser el activo.
+    ' Un descuento del 15 % sobre el PVP 20, redondeado a 95 céntimos, queda en el PVP1, que pasa a ser el activo.
     <Fact>
     Public Sub UnDescuentoRedondeadoQuedaEnElPrecioElegidoYLoActiva()
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, PVP, PVP1, PrecioActual) VALUES ('999911', 'ARTICULO DE PRUEBA', 20, 0, 0)")
@@ -969,7 +969,7 @@ Public Class GestionTests
         Assert.Equal(New Object() {20.0, 17.95, 1}, Leer("SELECT PVP, PVP1, PrecioActual FROM Articulos WHERE CodArticulo='999911'").Rows(0).ItemArray)
     End Sub
 
-    ' Trabajo 112: un gasto de envío de la web queda con sus tramos de importe.
+    ' Un gasto de envío de la web queda con sus tramos de importe.
     <Fact>
     Public Sub UnGastoDeEnvioDeLaWebQuedaConSuTramo()
         Limpieza.Add("DELETE FROM BaremosGastosWeb WHERE CodGasto IN (SELECT Codigo FROM GastosEnvioWeb WHERE Nombre='ENVIO DE PRUEBA')")
@@ -1028,7 +1028,7 @@ Public Class GestionTests
         Assert.Equal("ALMACEN DE LA COPIA", Valor("SELECT Nombre FROM Almacenes WHERE Codigo='97'"))
     End Sub
 
-    ' Trabajo 106: el cobro va a la subcuenta propia del cliente y, si no la tiene (el 99999), a 430 y su número en 7 dígitos.
+    ' El cobro va a la subcuenta propia del cliente y, si no la tiene (el 99999), a 430 y su número en 7 dígitos.
     <Fact>
     Public Sub ElTraspasoAContabilidadUsaLaSubcuentaDelClienteEnSusDigitos()
         Dim Codigos As String() = {"A" & Format(Now, "yy") & "9900005", "A" & Format(Now, "yy") & "9900006"}

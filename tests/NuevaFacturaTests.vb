@@ -1,4 +1,4 @@
-' Factura emitida desde el TPV (trabajos 38 y 75): dlgNuevaFactura (IVA único) y dlgNuevaFacturaDesgloseIVA
+' Factura emitida desde el TPV: dlgNuevaFactura (IVA único) y dlgNuevaFacturaDesgloseIVA
 ' (desglose de IVA) se abren como los abre frmTPV (FacturaTPV, Nueva y las líneas del ticket en Tabla), el
 ' usuario elige cliente, serie y tipos, y GUARDAR (botón 5 de la barra) escribe la factura con su propio código
 ' contra el sustituto de SQL Server; la prueba contesta sus MsgBox cuando aparecen.

@@ -1,4 +1,4 @@
-' Alta de un artículo (dlgNuevoArticulo, trabajo 65) como la abre una entrada de mercancía: con el código
+' Alta de un artículo (dlgNuevoArticulo) como la abre una entrada de mercancía: con el código
 ' de barras leído (NuevoCodBarras), en la versión 4 con varios precios, guardado por el botón 4 de su barra
 ' contra el sustituto de SQL Server. La prueba contesta los MsgBox y el diálogo del precio.
 Public Class NuevoArticuloTests

@@ -1,4 +1,4 @@
-' TPV de hostelería (frmTPV_PUBS, frmTPV_PUBS_NOCHE) y TPV táctil (frmTPVTactil), trabajos 46 y 51-61:
+' TPV de hostelería (frmTPV_PUBS, frmTPV_PUBS_NOCHE) y TPV táctil (frmTPVTactil):
 ' contra el sustituto de SQL Server con la base TPVStandar y bajo Xvfb. El TPV abre sus ventanas con
 ' ShowDialog y la prueba las contesta cuando aparecen (Respuestas).
 ' Mesas 901 (predeterminada) y 902, familia 99 con CAÑA (2,00), BOCADILLO (4,50, a cocina) y MENU
@@ -97,7 +97,7 @@ Public Class TPVPubsTests
         Respuestas.Responder(Of TPV.dlgUltimaVentaPubs)(Sub(d) d.btnCancelar.PerformClick())
     End Sub
 
-    ' Trabajo 51: cada artículo tocado queda en el ticket abierto de la mesa.
+    ' Cada artículo tocado queda en el ticket abierto de la mesa.
     <Fact>
     Public Sub ElPedidoQuedaEnElTicketAbiertoDeLaMesa()
         Pedido("999911", "999912")
@@ -106,7 +106,7 @@ Public Class TPVPubsTests
         Assert.Equal(4.5, CDbl(Valor("SELECT t.PVP FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901' AND t.Concepto = 'BOCADILLO'")))
     End Sub
 
-    ' Trabajo 51: si el número del rótulo ya es el del ticket abierto de otra mesa (lo sacó antes otro terminal), el
+    ' Si el número del rótulo ya es el del ticket abierto de otra mesa (lo sacó antes otro terminal), el
     ' pedido va con otro número y el ticket de esa mesa sigue entero.
     <Fact>
     Public Sub ElPedidoNoBorraElTicketDeOtraMesaConSuNumero()
@@ -121,7 +121,7 @@ Public Class TPVPubsTests
         Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
     End Sub
 
-    ' Trabajo 55: PASAR A COCINA marca enviadas solo las líneas de artículos de cocina.
+    ' PASAR A COCINA marca enviadas solo las líneas de artículos de cocina.
     <Fact>
     Public Sub PasarACocinaMarcaLasLineasDeCocina()
         Dim tpv = Pedido("999911", "999912")
@@ -136,7 +136,7 @@ Public Class TPVPubsTests
         Assert.Equal("Si", tpv.lstTicket.Items(1).SubItems(9).Text)
     End Sub
 
-    ' Trabajo 58: VENTA cobra la mesa en frmVentaPubs, la libera y descuenta el stock.
+    ' VENTA cobra la mesa en frmVentaPubs, la libera y descuenta el stock.
     <Fact>
     Public Sub LaVentaCobraLaMesaYLaLibera()
         Dim tpv = Pedido("999911")
@@ -152,7 +152,7 @@ Public Class TPVPubsTests
         Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 
-    ' Trabajo 58: la línea sin artículo que sigue a una de envase se guarda con el IVA por defecto, no con el del envase.
+    ' La línea sin artículo que sigue a una de envase se guarda con el IVA por defecto, no con el del envase.
     <Fact>
     Public Sub LaLineaSinArticuloTrasUnEnvaseLlevaElIvaPorDefecto()
         Dim n As String = CajaActual & Format(Now, "yy") & "0900999901"
@@ -167,7 +167,7 @@ Public Class TPVPubsTests
         Assert.Equal(If(defecto Is Nothing, 16.0, CDbl(defecto)), CDbl(Valor("SELECT ValorIva FROM Tickets WHERE NTicket = @n AND Concepto = 'PORTES'", "@n", n)))
     End Sub
 
-    ' Trabajo 58: tras un artículo compuesto, la línea de un artículo que ya no está en Articulos no descuenta otra vez sus componentes.
+    ' Tras un artículo compuesto, la línea de un artículo que ya no está en Articulos no descuenta otra vez sus componentes.
     <Fact>
     Public Sub LaVentaNoDescuentaDosVecesLosComponentes()
         Dim n As String = CajaActual & Format(Now, "yy") & "0900999901"
@@ -181,7 +181,7 @@ Public Class TPVPubsTests
         Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 
-    ' Trabajo 57: VENTA PARCIAL cobra la línea marcada y deja las otras abiertas en la mesa.
+    ' VENTA PARCIAL cobra la línea marcada y deja las otras abiertas en la mesa.
     <Fact>
     Public Sub LaVentaParcialCobraLoMarcadoYDejaElResto()
         Dim tpv = Pedido("999912", "999911", "999911")
@@ -198,7 +198,7 @@ Public Class TPVPubsTests
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901' AND t.Concepto = 'CAÑA'")))
     End Sub
 
-    ' Trabajos 53 y 59: el ticket aparcado en la mesa 902 (MESA) se recupera en la mesa que se elige en
+    ' El ticket aparcado en la mesa 902 (MESA) se recupera en la mesa que se elige en
     ' dlgAsignarMesa, que propone la suya.
     <Fact>
     Public Sub ElTicketAparcadoSeRecuperaEnLaMesaElegida()
@@ -233,7 +233,7 @@ Public Class TPVPubsTests
         Assert.Equal("CAÑA", Valor("SELECT t.Concepto FROM TicketsActual t JOIN CabTicketActual c ON c.NTicket = t.NTicket WHERE c.CodMesa = '901'"))
     End Sub
 
-    ' Trabajo 53 con plano de mesas (dlgMesasGrafico): la mesa tocada en el plano pasa a ser la del TPV.
+    ' Con plano de mesas (dlgMesasGrafico): la mesa tocada en el plano pasa a ser la del TPV.
     <Fact>
     Public Sub LaMesaTocadaEnElPlanoPasaAlTPV()
         Ticket.MesasGraficas = True
@@ -253,7 +253,7 @@ Public Class TPVPubsTests
         Assert.Equal("    MESA(F3): 902 - MESA 902", tpv.btnMesa.Text)
     End Sub
 
-    ' Trabajo 54: AGRUPAR une las mesas marcadas bajo el grupo que se crea en dlgCrearGrupo.
+    ' AGRUPAR une las mesas marcadas bajo el grupo que se crea en dlgCrearGrupo.
     <Fact>
     Public Sub AgruparCreaElGrupoDeLasMesasMarcadas()
         Dim config = Abrir(Of TPV.dlgConfigMesas)()
@@ -274,7 +274,7 @@ Public Class TPVPubsTests
         Ejecutar("DELETE FROM Mesas WHERE CodMesa = '" & grupo & "'")
     End Sub
 
-    ' Trabajo 54: DESAGRUPAR con una sola mesa marcada de un grupo de tres suelta el grupo entero; ninguna mesa
+    ' DESAGRUPAR con una sola mesa marcada de un grupo de tres suelta el grupo entero; ninguna mesa
     ' queda apuntando al grupo borrado.
     <Fact>
     Public Sub DesagruparUnaMesaSueltaTodoSuGrupo()
@@ -288,7 +288,7 @@ Public Class TPVPubsTests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Mesas WHERE CodAgrupacion = 'G99' OR CodMesa = 'G99'")))
     End Sub
 
-    ' Trabajo 61: el TPV de noche vende en efectivo y DESHACER devuelve la venta y el stock.
+    ' El TPV de noche vende en efectivo y DESHACER devuelve la venta y el stock.
     <Fact>
     Public Sub LaNocheVendeYDeshaceLaVenta()
         Dim tpv = Abrir(Of TPV.frmTPV_PUBS_NOCHE)()
@@ -305,7 +305,7 @@ Public Class TPVPubsTests
         Assert.Equal(10.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo = '999911'")))
     End Sub
 
-    ' Trabajo 61: en la venta de noche, la línea sin artículo que va tras una de envase lleva el IVA por defecto,
+    ' En la venta de noche, la línea sin artículo que va tras una de envase lleva el IVA por defecto,
     ' no el del envase.
     <Fact>
     Public Sub LaNocheNoPasaElIvaDelEnvaseALaLineaSiguiente()
@@ -318,7 +318,7 @@ Public Class TPVPubsTests
         Assert.Equal(CDbl(Valor("SELECT Valor FROM TiposIVA WHERE Defecto = 1")), CDbl(Valor("SELECT ValorIva FROM Tickets WHERE Concepto = 'PORTES' AND NTicket LIKE '___09%'")))
     End Sub
 
-    ' Trabajo 46: el TPV táctil vende con los botones; el artículo que pide precio lo toma de dlgModPrecioPubs.
+    ' El TPV táctil vende con los botones; el artículo que pide precio lo toma de dlgModPrecioPubs.
     <Fact>
     Public Sub ElTactilVendeConElPrecioIndicado()
         VersionTPV = 6
@@ -337,7 +337,7 @@ Public Class TPVPubsTests
         Assert.Equal(7.5, CDbl(Valor("SELECT PVP FROM Tickets WHERE NTicket = '" & n & "' AND CodArticulo = '999913'")))
     End Sub
 
-    ' Trabajo 51: las flechas de productos pintan la página siguiente de la familia y vuelven a la primera.
+    ' Las flechas de productos pintan la página siguiente de la familia y vuelven a la primera.
     <Fact>
     Public Sub LasFlechasPasanLaPaginaDeProductos()
         Dim tpv = Pedido()
@@ -353,7 +353,7 @@ Public Class TPVPubsTests
         Assert.Equal("BOCADILLO", tpv.TablaArticulos.Controls(0).Text)
     End Sub
 
-    ' Trabajo 51: con DESCRIP. pulsado, la línea lleva la descripción escrita en dlgModDescripcion.
+    ' Con DESCRIP. pulsado, la línea lleva la descripción escrita en dlgModDescripcion.
     <Fact>
     Public Sub ConDescripcionLaLineaLlevaLaEscrita()
         Dim tpv = Pedido()
@@ -367,7 +367,7 @@ Public Class TPVPubsTests
         Assert.Equal("CAÑA CON LIMON", Valor("SELECT Concepto FROM TicketsActual WHERE NTicket LIKE '___09%'"))
     End Sub
 
-    ' Trabajo 46: BUSCAR del táctil añade el artículo elegido en frmBusArt1.
+    ' BUSCAR del táctil añade el artículo elegido en frmBusArt1.
     <Fact>
     Public Sub ElTactilAñadeElArticuloBuscado()
         VersionTPV = 6
@@ -379,7 +379,7 @@ Public Class TPVPubsTests
         Assert.Equal("BOCADILLO", tpv.lstTicket.Items(0).SubItems(1).Text)
     End Sub
 
-    ' Trabajo 46: C. MANUAL del táctil añade la línea escrita en frmConManual, con el IVA elegido.
+    ' C. MANUAL del táctil añade la línea escrita en frmConManual, con el IVA elegido.
     <Fact>
     Public Sub ElTactilAñadeElConceptoManual()
         VersionTPV = 6

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' TPV de comercio (frmTPV y las ventanas que abre), trabajos 26-43: contra el sustituto de SQL Server con la base
+' TPV de comercio (frmTPV y las ventanas que abre): contra el sustituto de SQL Server con la base
 ' TPVStandar y bajo Xvfb, en la demo del sector estándar (VersionTPV 1). El código del programa abre sus diálogos
 ' con ShowDialog y la prueba los contesta, en orden, cuando aparecen (Respuestas). Todo sale del terminal 97:
 ' tickets ___97…, movimientos y facturas Y__97…; el ticket pendiente T..9799000001 es del cliente 99998.
@@ -123,7 +123,7 @@ Public Class TPVTests
         Return (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select CStr(f.Cells("cConcepto1").Value)).ToArray
     End Function
 
-#Region "Venta (trabajos 26, 27 y 30)"
+#Region "Venta"
     ' Por código de barras y por código de barras adicional; la segunda línea NO COBRAR. La venta escribe cabecera,
     ' líneas (la no cobrada con Cobrar 0), el cobro en efectivo sin el cambio y resta el stock de las dos.
     <Fact>
@@ -201,7 +201,7 @@ Public Class TPVTests
         End Using
     End Sub
 
-#Region "Línea del ticket (trabajos 27-29)"
+#Region "Línea del ticket"
     ' El artículo pide cantidad, precio y descripción: la línea lleva lo escrito; DEVOLUCIÓN la hace negativa.
     <Fact>
     Public Sub UnArticuloQuePideCantidadPrecioYDescripcionEntraConLoEscrito()
@@ -293,7 +293,7 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Aparcar y vendedores (trabajos 31 y 32)"
+#Region "Aparcar y vendedores"
     ' APARCAR guarda el ticket y deja la pantalla vacía; RECUPERAR lo devuelve y lo quita de los aparcados.
     <Fact>
     Public Sub ElTicketAparcadoSeRecupera()
@@ -340,7 +340,7 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Devolución (trabajo 33)"
+#Region "Devolución"
     ' DEVOLUC. desde el TPV: el ticket del cliente se devuelve entero en efectivo; queda el ticket D, su
     ' movimiento de devolución y el stock vuelve a la talla.
     <Fact>
@@ -418,7 +418,7 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Caja: movimientos, cajón y cierre (trabajos 34-36)"
+#Region "Caja: movimientos, cajón y cierre"
     ' MOVIMIENTOS (May+F9): una salida de caja queda como operación 1 con su concepto e importe.
     <Fact>
     Public Sub UnaSalidaDeCajaQuedaEnMovimientos()
@@ -481,7 +481,7 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Tickets del día, facturas y cliente (trabajos 37-39 y 41)"
+#Region "Tickets del día, facturas y cliente"
     ' TICKETS (May+F7), ANULAR: el ticket desaparece con sus líneas y movimientos y el stock vuelve.
     <Fact>
     Public Sub AnularUnTicketDelDiaDevuelveElStock()
@@ -635,7 +635,7 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Serie, stock e imagen (trabajos 42 y 43)"
+#Region "Serie, stock e imagen"
     ' SERIE CAJA: con la serie R el número del ticket siguiente empieza por R.
     <Fact>
     Public Sub LaSerieRCambiaElNumeroDeTicket()
@@ -680,7 +680,7 @@ Public Class TPVTests
     End Sub
 #End Region
 
-#Region "Crédito de clientes (trabajo 40)"
+#Region "Crédito de clientes"
     Private Function Credito() As TPV.dlgCredito
         Dim ventana = Abrir(Of TPV.dlgCredito)()
         For Each item As ListViewItem In Ctl(ventana, "lstPendientes").Items
