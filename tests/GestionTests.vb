@@ -959,7 +959,7 @@ Public Class GestionTests
                                                                                                  Pulsar(v, "btnFiltrar")
                                                                                                  Elegir(v, "Tabla", "999911")
                                                                                                  For Each c As String In {"ckActualizarPVP", "opDto", "chRedondeo", "chActivar"}
-                                                                                                     CType(Ctl(v, c), Object).Checked = True
+                                                                                                     Ctl(v, c).Checked = True
                                                                                                  Next
                                                                                                  Textos(v, "txtDescuento", "15", "txtRedondeo", "95")
                                                                                                  CType(Ctl(v, "cbTipoPVP"), ComboBox).SelectedIndex = 1
