@@ -246,13 +246,14 @@ final class TSql {
                 }
             if (rejectsNull(t.subList(where + 1, t.size()), left)) t.get(full).text = "LEFT";
         }
-        int from = find(t, "ORDER", 0);
-        if (find(t, "UNION", 0) > 0 && from > 0) // ORDER BY T.col after a UNION names the output column col
-            for (int i = from; i + 2 < t.size(); )
+        int order = find(t, "ORDER", 0);
+        if (find(t, "UNION", 0) > 0 && order > 0) // ORDER BY T.col after a UNION names the output column col
+            for (int i = order; i + 2 < t.size(); )
                 if (isName(t.get(i)) && t.get(i + 1).isP(".") && isName(t.get(i + 2))) {
                     t.get(i + 2).ws = t.get(i).ws;
                     t.remove(i); t.remove(i);
                 } else i++;
+        int from;
         if (t.size() > 2 && t.get(0).is("DELETE") && !t.get(1).is("FROM") && (from = find(t, "FROM", 1)) > 0) {
             // DELETE T FROM T JOIN ... WHERE ...
             String target = text(t.subList(1, from));
