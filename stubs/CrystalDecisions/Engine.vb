@@ -44,7 +44,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
             AddHandler Documento.PrintPage,
                 Sub(sender As Object, e As PrintPageEventArgs)
                     ' Mono's printing surface takes the page's 1/100 inch units for points (1/72 inch), so
-                    ' the page's lower and right parts fell off it; scaled back, the page holds its bounds.
+                    ' the page's lower and right parts would fall off it; scaled back, the page holds its bounds.
                     If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
                     If Lineas Is Nothing Then
                         ' A line wider than the page goes on in the lines below it, so no field is cut off.

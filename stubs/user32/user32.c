@@ -1,6 +1,6 @@
 /* Stands in for the three user32.dll calls of Mesa.vb and Muro.vb (GetWindowLongA, SetWindowLongA, SetWindowPos),
    which add or take away the sizing frame (WS_THICKFRAME) of a table or wall being edited. Mono's own user32
-   (libMonoSupportW) lacks SetWindowLongA, so editing the table plan stopped there. Mono's X11 windows can't take a
+   (libMonoSupportW) lacks SetWindowLongA, so editing the table plan would stop there. Mono's X11 windows can't take a
    Windows style: this keeps each window's style word, so the calls succeed, and the frame itself doesn't show.
    Mono loads it for TPV.exe as libuser32.so beside TPV.exe. */
 #include <stdlib.h>
