@@ -46,7 +46,7 @@ Public Class NuevaFacturaTests
         Ejecutar("DELETE FROM Stock WHERE CodArticulo = '999982'")
     End Sub
 
-    ' Como frmTPV.7 (HACER FACTURA): FacturaTPV, Nueva y las líneas del ticket; después se muestra la ventana.
+    ' Como frmTPV.FacturaCierre.vb (HACER FACTURA): FacturaTPV, Nueva y las líneas del ticket; después se muestra la ventana.
     Private Function Abrir(Of T As {Form, New})(ByVal lineas As String()()) As T
         Dim f As New T
         Abiertas.Add(f)

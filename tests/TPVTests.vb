@@ -613,7 +613,7 @@ Public Class TPVTests
         Assert.Equal("36,00", tpv.lbTotalImporte.Text)
     End Sub
 
-    ' CLIENTE: una línea de media unidad sigue en el ticket, con su cantidad, al elegir el cliente (frmTPV.12).
+    ' CLIENTE: una línea de media unidad sigue en el ticket, con su cantidad, al elegir el cliente (frmTPV.VisorPDA.vb).
     <Fact>
     Public Sub ElClienteDejaEnElTicketUnaLineaDeMediaUnidad()
         Ejecutar("UPDATE Articulos SET PedirCantidad = 1 WHERE CodArticulo = '999903'")
