@@ -65,12 +65,8 @@ Partial Public Class frmTPV_PUBS
                     TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
                     ' Filling stops at the last button, and rows beyond the number of buttons are
                     ' not shown.
-                    If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
-                        Cont = Cont + 1
-                        Exit For
-                    Else
-                        Cont = Cont + 1
-                    End If
+                    Cont = Cont + 1
+                    If Cont - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                 Next
                 ' When the rows run out first, Cont equals the row count, so with 5 rows
                 ' MaxFamMarc is 4. With no rows it is -1.
@@ -96,12 +92,8 @@ Partial Public Class frmTPV_PUBS
                     End If
                     'Añadir las imagenes de las familias si es que la hubiera
                     TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
-                    If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
-                        Cont = Cont + 1
-                        Exit For
-                    Else
-                        Cont = Cont + 1
-                    End If
+                    Cont = Cont + 1
+                    If Cont - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                 Next
                 MaxFamMarc = Cont - 1
             End If
@@ -189,12 +181,8 @@ Partial Public Class frmTPV_PUBS
                         End If
                         'Añadir las imagenes de las familias si es que la hubiera
                         TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
-                        If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
-                            Cont = Cont + 1
-                            Exit For
-                        Else
-                            Cont = Cont + 1
-                        End If
+                        Cont = Cont + 1
+                        If Cont - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                     Next
                     MaxFamMarc = Cont - 1
                 ElseIf btnMarcFam.Text = "FAMILIAS (F2)" Then
@@ -216,12 +204,8 @@ Partial Public Class frmTPV_PUBS
                         End If
                         'Añadir las imagenes de las familias si es que la hubiera
                         TablaFamilias.Controls(Cont - MinFamMarc).Visible = True
-                        If Cont - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
-                            Cont = Cont + 1
-                            Exit For
-                        Else
-                            Cont = Cont + 1
-                        End If
+                        Cont = Cont + 1
+                        If Cont - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                     Next
                     MaxFamMarc = Cont - 1
                 End If

@@ -46,11 +46,8 @@ Partial Public Class frmTPV_PUBS
                     TablaFamilias.Controls(i - MinFamMarc).Visible = True
                     ' Rows beyond the last button are not shown. The loop stops once the final
                     ' button has been filled.
-                    If (i - MinFamMarc >= TablaFamilias.Controls.Count - 1) Then
-                        i = i + 1
-                        Exit For
-                    End If
                     i = i + 1
+                    If i - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                 Next
 
                 ' If the loop ends on its own, i equals the row count. For example, 3 rows and 10
@@ -77,11 +74,8 @@ Partial Public Class frmTPV_PUBS
                         End Try
                     End If
                     TablaFamilias.Controls(i - MinFamMarc).Visible = True
-                    If (i - MinFamMarc >= TablaFamilias.Controls.Count - 1) Then
-                        i = i + 1
-                        Exit For
-                    End If
                     i = i + 1
+                    If i - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                 Next
 
                 MaxFamMarc = i - 1

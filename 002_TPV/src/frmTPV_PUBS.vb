@@ -72,12 +72,8 @@ Partial Public Class frmTPV_PUBS
                     TablaFamilias.Controls(i - MinFamMarc).Visible = True
                     ' Filling stops at the last button, so rows beyond the number of buttons are
                     ' never shown.
-                    If i - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
-                        i = i + 1
-                        Exit For
-                    Else
-                        i = i + 1
-                    End If
+                    i = i + 1
+                    If i - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                 Next
                 MaxFamMarc = i - 1
             End If
@@ -106,12 +102,8 @@ Partial Public Class frmTPV_PUBS
                             End Try
                         End If
                         TablaFamilias.Controls(i - MinFamMarc).Visible = True
-                        If i - MinFamMarc >= TablaFamilias.Controls.Count - 1 Then
-                            i = i + 1
-                            Exit For
-                        Else
-                            i = i + 1
-                        End If
+                        i = i + 1
+                        If i - MinFamMarc >= TablaFamilias.Controls.Count Then Exit For
                     Next
                     MaxFamMarc = i - 1
                 End If
