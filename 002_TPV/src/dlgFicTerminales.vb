@@ -186,7 +186,7 @@ Public Class dlgFicTerminales
                 'Campos de Albaranes
                 Dim Proveedor, FechaAlbaran, AlbaranProv As String
                 'Campos de Lineas de Albaran
-                Dim strLinea, CodigoBarrasAlb, CodArticuloAlb, CantidadAlb, CodAlmacenAlb, PrecioAlb, ImporteAlb As String
+                Dim strLinea, CodigoBarrasAlb, CodArticuloAlb, CantidadAlb, PrecioAlb, ImporteAlb As String
                 Dim GrupoTallasAlb, TallaAlb, CodEnvaseAlb, CostePesoAlb, PesoAlb, UsarPesoAlb, ConceptoAlb As String
                 Dim DescuentoAlb, UsarPreciosAlb, IndicePrecios, CodPrecioAlb, BeneficioAlb, PVPAlb As String
                 'Campos de Cabecera de Ticket
@@ -685,7 +685,7 @@ Public Class dlgFicTerminales
                                             Case 2
                                                 CantidadAlb = str           'Cantidad
                                             Case 3
-                                                CodAlmacenAlb = str         'Codigo Almacen
+                                                'Codigo Almacen: no se usa, las lineas van a AlmacenDefecto
                                             Case 4
                                                 PrecioAlb = str             'Precio
                                             Case 5
