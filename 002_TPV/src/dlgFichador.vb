@@ -39,11 +39,6 @@ Public Class dlgFichador
                     lblAccion.Text = "INICIO DE JORNADA: " & Format(Now, "dd/MM/yy HH:mm:ss")
                     lblAccion.Visible = True
                 End If
-            Else
-                lblNUsuario.Text = ""
-                lblUsuario.Text = ""
-                lblAccion.Text = ""
-                lblAccion.Visible = False
             End If
         Else
             If Not Timer1.Enabled Then
