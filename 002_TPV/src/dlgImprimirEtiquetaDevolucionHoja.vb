@@ -93,7 +93,6 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         End If
         NLineas = Fix(NEtiquetas / Columnas) + IIf((NEtiquetas Mod Columnas) = 0, 0, 1)
         NHojas = Fix(NEtiquetas / (Columnas * Filas)) + IIf((NEtiquetas Mod (Columnas * Filas)) = 0, 0, 1)
-        NHoja = 0
 
         ReDim BufferEtiq2(NEtiquetas)
         For NEtiqueta As Integer = 0 To BufferEtiqDevolucion.Length - 1
@@ -284,7 +283,6 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         End If
         NLineas = Fix(NEtiquetas / Columnas) + IIf((NEtiquetas Mod Columnas) = 0, 0, 1)
         NHojas = Fix(NEtiquetas / (Columnas * Filas)) + IIf((NEtiquetas Mod (Columnas * Filas)) = 0, 0, 1)
-        NHoja = 0
 
         ReDim BufferEtiq2(NEtiquetas)
         For NEtiqueta As Integer = 0 To BufferEtiqDevolucion.Length - 1
