@@ -190,9 +190,6 @@ Public Class dlgImprimirEtiquetasHoja
         ' Calculamos el numero de hojas que necesitaremos para imprimir todas las etiquetas
         NHojas = Fix(NEtiquetas / (Columnas * Filas)) + IIf(NEtiquetas Mod (Columnas * Filas) = 0, 0, 1)
 
-        ' Reseteamos el contador de hojas
-        NHoja = 0
-
         ' BufferEtiq2 is sized for every position, so its indices run 0 to NEtiquetas. The copy
         ' below also moves the spare trailing slot of BufferEtiq, which lands exactly on
         ' NEtiquetas. Example: 5 labels (Length 6) starting at position 3 gives NEtiquetas 7.
@@ -522,9 +519,6 @@ Public Class dlgImprimirEtiquetasHoja
 
         ' Calculamos el numero de hojas que necesitaremos para imprimir todas las etiquetas
         NHojas = Fix(NEtiquetas / (Columnas * Filas)) + IIf(NEtiquetas Mod (Columnas * Filas) = 0, 0, 1)
-
-        ' Reseteamos el contador de hojas
-        NHoja = 0
 
         Dim intCuenta As Integer
 
