@@ -22,7 +22,6 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
     Private EtiquetaY As Double
     Private SeparacionY As Double
     Private SeparacionX As Double
-    Private Papel As PaperSize = Nothing
     Private TextoPapel As String
     Dim BufferEtiq2(0) As EtiqDevolucion
 
@@ -104,7 +103,7 @@ Public Class dlgImprimirEtiquetaDevolucionHoja
         Documento.PrinterSettings.PrinterName = Impresora
 
         ' Buscamos la papelera
-        Papel = Nothing
+        Dim Papel As PaperSize = Nothing
         For Fila As Integer = 0 To Documento.PrinterSettings.PaperSizes.Count - 1
             ' The tray is matched by its paper name. When no name matches, the printer's default
             ' paper size is kept.
