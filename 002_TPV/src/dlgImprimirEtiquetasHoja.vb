@@ -47,7 +47,6 @@ Public Class dlgImprimirEtiquetasHoja
     Private EtiquetaY As Single                        ' Alto del area de impresion de una etiqueta
     Private SeparacionY As Single                      ' Separacion entre etiquetas
     Private SeparacionX As Single                      ' Separacion entre etiquetas
-    Private Papel As System.Drawing.Printing.PaperSize = Nothing               ' Tamaño del papel que se esta utilizando
     Private TextoPapel As String                       ' Cadena con el nombre del papel
 
     Private BufferEtiq2(0) As Comun.Etiq               ' Array que almacena las etiquetas
@@ -204,15 +203,14 @@ Public Class dlgImprimirEtiquetasHoja
         Documento.PrinterSettings.PrinterName = Impresora
 
         ' Seleccionamos el tamaño de papel
-        Papel = Nothing
+        Dim Papel As System.Drawing.Printing.PaperSize = Nothing
         For intCuenta = 0 To Documento.PrinterSettings.PaperSizes.Count - 1
             If Documento.PrinterSettings.PaperSizes(intCuenta).PaperName = TextoPapel Then
                 Papel = Documento.PrinterSettings.PaperSizes(intCuenta)
                 Exit For
             End If
         Next
-        ' Papel is reset before the search. The printer's default size is used when TextoPapel
-        ' matches none of this printer's sizes.
+        ' The printer's default size is used when TextoPapel matches none of this printer's sizes.
         If Not Papel Is Nothing Then Documento.DefaultPageSettings.PaperSize = Papel Else Documento.DefaultPageSettings.PaperSize = Documento.PrinterSettings.DefaultPageSettings.PaperSize
 
 
