@@ -786,17 +786,23 @@ Public Class GestionTests
 #End Region
 
 #Region "Utilidades"
-    ' Traspasa las facturas emitidas (Utilidades > Traspaso a Contabilidad, subcuenta de ventas 7000000) y devuelve las líneas del fichero de asientos.
-    Private Function Traspasar() As String()
+    ' Utilidades > Traspaso a Contabilidad de las facturas emitidas, con sus ficheros en una carpeta temporal y la respuesta a
+    ' dlgSubCuentas ya puesta por quien llama: devuelve la ruta del fichero de asientos.
+    Private Function Traspaso() As String
         Dim Ruta As String = Carpeta(), Asientos As String = IO.Path.Combine(Ruta, "Contab.txt")
         Abrir(3)
         Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
         CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
         Textos(v, "lblRuta", Asientos, "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
         Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
-        Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
         Pulsar(v, "btnAceptar")
-        Return IO.File.ReadAllLines(Asientos)
+        Return Asientos
+    End Function
+
+    ' Traspasa las facturas emitidas (subcuenta de ventas 7000000) y devuelve las líneas del fichero de asientos.
+    Private Function Traspasar() As String()
+        Contestar(Of TPV.dlgSubCuentas)(Sub(d) Textos(d, "txtSubEmitidas", "7000000"))
+        Return IO.File.ReadAllLines(Traspaso())
     End Function
 
     ' El traspaso de las facturas emitidas escribe su asiento (cobro, IVA e ingreso) y las deja contabilizadas.
@@ -813,19 +819,14 @@ Public Class GestionTests
     ' Una subcuenta de longitud errónea no deja dlgSubCuentas aceptado: cerrado luego con la X, no se traspasa nada.
     <Fact>
     Public Sub UnaSubcuentaRechazadaNoTraspasaAlCerrarElDialogo()
-        Dim Codigo As String = "A" & Format(Now, "yy") & "9900005", Ruta As String = Carpeta()
+        Dim Codigo As String = "A" & Format(Now, "yy") & "9900005"
         Factura(Codigo)
-        Abrir(3)
-        Dim v As TPV.dlgContabilidad = Hija(Of TPV.dlgContabilidad)("Utilidades", "Traspaso a Contabilidad")
-        CType(Ctl(v, "TabControl1"), TabControl).SelectedTab = CType(Ctl(v, "tpIngresos"), TabPage)
-        Textos(v, "lblRuta", IO.Path.Combine(Ruta, "Contab.txt"), "lblRuta2", IO.Path.Combine(Ruta, "Subcuentas.txt"))
-        Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
         AlAbrirse(Function(f) TypeOf f Is TPV.dlgSubCuentas AndAlso Mostrada(f), Sub(d)
                                                                                      Textos(d, "txtSubEmitidas", "700")
                                                                                      CType(Ctl(d, "btnAceptar"), Button).PerformClick()
                                                                                      d.Close()
                                                                                  End Sub)
-        Pulsar(v, "btnAceptar")
+        Traspaso()
         Assert.False(CBool(Valor("SELECT Contabilizado FROM Facturas WHERE Codigo=@c", "@c", Codigo)))
     End Sub
 
