@@ -123,6 +123,34 @@ Public Class Form1Tests
         Return Abrir()
     End Function
 
+    ' Exportar Ventas: las del día Dia, en el Fichero (dlgTranspasoDatos).
+    Private Sub Exportar(ByVal f As TPV.Form1, ByVal Fichero As String, ByVal Dia As Date)
+        Responder("dlgTranspasoDatos", Sub(d)
+                                           Dim t = CType(d, TPV.dlgTranspasoDatos)
+                                           t.txtRuta.Text = Fichero
+                                           t.dpDesde.Value = Dia
+                                           t.dpHasta.Value = Dia
+                                           t.btnAceptar.PerformClick()
+                                           t.btnCancelar.PerformClick()
+                                       End Sub)
+        f.mnuExportarVentas.PerformClick()
+    End Sub
+
+    ' Importar Datos: el Fichero, elegido con Examinar en dlgFicTerminales; a sus mensajes, "Sí" y "Aceptar".
+    Private Sub Importar(ByVal f As TPV.Form1, ByVal Fichero As String)
+        Responder("dlgFicTerminales", Sub(d)
+                                          Dim t = CType(d, TPV.dlgFicTerminales)
+                                          t.AbrirArchivo.FileName = Fichero
+                                          t.btnExaminar.PerformClick()
+                                          t.btnAceptar.PerformClick()
+                                          t.btnCancelar.PerformClick()
+                                      End Sub)
+        Responder("DialogForm", Sub(a) CarpetaLeida(a).Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick())
+        Responder("MessageBoxForm", Si)
+        Responder("MessageBoxForm", Aceptar)
+        f.mnuImportarDatos.PerformClick()
+    End Sub
+
     Private Shared Sub Contraseña(ByVal d As Form, ByVal texto As String)
         Dim c = CType(d, TPV.dlgContraseña)
         If c.PanelVisible Then
@@ -296,29 +324,11 @@ Public Class Form1Tests
         Ejecutar("INSERT INTO CabTicket (NTicket, Total, Pago, Fecha_Hora, Vendedor, Estado, Cobrado, Pendiente, FechaCobro) VALUES ('T0101990001', 12.5, 1, @f, '01', 'C', 12.5, 0, @c)", "@f", Dia.AddHours(10), "@c", Cobro)
         Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, Concepto, PVP, CodArticulo, Cobrar) VALUES ('T0101990001', '1', 2, 'CAFE CON LECHE', 6.25, '', 1)")
         Dim f = Arrancar()
-        Responder("dlgTranspasoDatos", Sub(d)
-                                           Dim t = CType(d, TPV.dlgTranspasoDatos)
-                                           t.txtRuta.Text = Fichero
-                                           t.dpDesde.Value = Dia
-                                           t.dpHasta.Value = Dia
-                                           t.btnAceptar.PerformClick()
-                                           t.btnCancelar.PerformClick()
-                                       End Sub)
-        f.mnuExportarVentas.PerformClick()
+        Exportar(f, Fichero, Dia)
         Assert.Contains("T0101990001¬'12,5", IO.File.ReadAllText(Fichero))
         Ejecutar("DELETE FROM Tickets WHERE NTicket = 'T0101990001'")
         Ejecutar("DELETE FROM CabTicket WHERE NTicket = 'T0101990001'")
-        Responder("dlgFicTerminales", Sub(d)
-                                          Dim t = CType(d, TPV.dlgFicTerminales)
-                                          t.AbrirArchivo.FileName = Fichero
-                                          t.btnExaminar.PerformClick()
-                                          t.btnAceptar.PerformClick()
-                                          t.btnCancelar.PerformClick()
-                                      End Sub)
-        Responder("DialogForm", Sub(a) CarpetaLeida(a).Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick())
-        Responder("MessageBoxForm", Si)
-        Responder("MessageBoxForm", Aceptar)
-        f.mnuImportarDatos.PerformClick()
+        Importar(f, Fichero)
         Assert.Empty(Respuestas)
         Assert.Equal("La Importación de los datos ha finalizado correctamente", Mensajes.Last)
         Assert.Equal(Cobro, Valor("SELECT FechaCobro FROM CabTicket WHERE NTicket = 'T0101990001'"))
@@ -332,15 +342,7 @@ Public Class Form1Tests
         Dim Fichero = IO.Path.Combine(Carpeta, "Transpaso.tpv")
         Ejecutar("INSERT INTO CabTicket (NTicket, Total, Pago, Fecha_Hora, Vendedor, Estado, Cobrado, Pendiente) VALUES ('T0101990001', 12.5, 1, @f, '01', 'C', 12.5, 0)", "@f", Dia.AddDays(1))
         Dim f = Arrancar()
-        Responder("dlgTranspasoDatos", Sub(d)
-                                           Dim t = CType(d, TPV.dlgTranspasoDatos)
-                                           t.txtRuta.Text = Fichero
-                                           t.dpDesde.Value = Dia
-                                           t.dpHasta.Value = Dia
-                                           t.btnAceptar.PerformClick()
-                                           t.btnCancelar.PerformClick()
-                                       End Sub)
-        f.mnuExportarVentas.PerformClick()
+        Exportar(f, Fichero, Dia)
         Assert.DoesNotContain("T0101990001", IO.File.ReadAllText(Fichero))
     End Sub
 
@@ -351,17 +353,7 @@ Public Class Form1Tests
         IO.File.WriteAllLines(Fichero, {"*#ALBARAN DE TRANSPASO*#", "*#01/01/01*#", "*#02 - ORIGEN*#", "*#ALBARANLINEAS*#", "¬F99001¬3¬02¬1¬3¬¬¬¬¬0¬0¬0¬PRUEBA¬0¬0¬0¬¬0¬1"})
         Dim f = Arrancar()
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad, GrupoTallas, Talla, CodEnvase) VALUES ('F99001', @a, 5, '', '', '')", "@a", TPV.Comun.AlmacenDefecto)
-        Responder("dlgFicTerminales", Sub(d)
-                                          Dim t = CType(d, TPV.dlgFicTerminales)
-                                          t.AbrirArchivo.FileName = Fichero
-                                          t.btnExaminar.PerformClick()
-                                          t.btnAceptar.PerformClick()
-                                          t.btnCancelar.PerformClick()
-                                      End Sub)
-        Responder("DialogForm", Sub(a) CarpetaLeida(a).Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick())
-        Responder("MessageBoxForm", Si)
-        Responder("MessageBoxForm", Aceptar)
-        f.mnuImportarDatos.PerformClick()
+        Importar(f, Fichero)
         Assert.Empty(Respuestas)
         Assert.Equal("La Importación de los datos ha finalizado correctamente", Mensajes.Last)
         Assert.Equal(8.0, CDbl(Valor("SELECT SUM(Cantidad) FROM Stock WHERE CodArticulo = 'F99001' AND CodAlmacen = @a", "@a", TPV.Comun.AlmacenDefecto)))
