@@ -119,6 +119,22 @@ Public Class TPVTests
         Assert.Empty(Respuestas)
     End Sub
 
+    ' DEVOLUC.: el ticket pendiente, devuelto entero en efectivo (frmDevolucion, "Sí" y dlgGenerarDevolucion).
+    Private Function Devolver() As TPV.frmTPV
+        Dim tpv = Abrir(Of TPV.frmTPV)()
+        Respuestas.Responder(Of TPV.frmDevolucion)(Sub(d)
+                                                       d.txtNTicket.Text = "99000001"
+                                                       d.btnPasaTodo.PerformClick()
+                                                       d.opDevolucion.Checked = True
+                                                       d.btnAceptar.PerformClick()
+                                                   End Sub)
+        Respuestas.Responder(DialogResult.Yes)
+        Respuestas.Responder(Of TPV.dlgGenerarDevolucion)(Sub(g) g.btnAceptar.PerformClick())
+        tpv.btnDevolucion.PerformClick()
+        Assert.Empty(Respuestas)
+        Return tpv
+    End Function
+
     Private Function Lineas(ByVal tpv As TPV.frmTPV) As String()
         Return (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select CStr(f.Cells("cConcepto1").Value)).ToArray
     End Function
@@ -345,17 +361,7 @@ Public Class TPVTests
     ' movimiento de devolución y el stock vuelve a la talla.
     <Fact>
     Public Sub LaDevolucionEscribeSuTicketSuMovimientoYElStock()
-        Dim tpv = Abrir(Of TPV.frmTPV)()
-        Respuestas.Responder(Of TPV.frmDevolucion)(Sub(d)
-                                                       d.txtNTicket.Text = "99000001"
-                                                       d.btnPasaTodo.PerformClick()
-                                                       d.opDevolucion.Checked = True
-                                                       d.btnAceptar.PerformClick()
-                                                   End Sub)
-        Respuestas.Responder(DialogResult.Yes)
-        Respuestas.Responder(Of TPV.dlgGenerarDevolucion)(Sub(g) g.btnAceptar.PerformClick())
-        tpv.btnDevolucion.PerformClick()
-        Assert.Empty(Respuestas)
+        Dim tpv = Devolver()
         Dim cab As DataRow = Leer("SELECT * FROM CabTicket WHERE NTicket LIKE 'D__97%'").Rows(0)
         Assert.Equal({"-100", NTicket, "99998", "C"}, {CStr(CDec(cab("Total"))), cab("NTicketOriginal"), cab("Cliente"), cab("Estado")})
         Assert.Equal("PANTALON DE PRUEBA", Valor("SELECT Concepto FROM Tickets WHERE NTicket LIKE 'D__97%'"))
@@ -403,17 +409,7 @@ Public Class TPVTests
     Public Sub LaDevolucionDeUnTicketConDescuentoGuardaSuTotalSinDescuento()
         Ejecutar("UPDATE CabTicket SET Descuento = 10, Total = 90, Pendiente = 90 WHERE NTicket = @t")
         Ejecutar("UPDATE Tickets SET PVPDescuento = 90 WHERE NTicket = @t")
-        Dim tpv = Abrir(Of TPV.frmTPV)()
-        Respuestas.Responder(Of TPV.frmDevolucion)(Sub(d)
-                                                       d.txtNTicket.Text = "99000001"
-                                                       d.btnPasaTodo.PerformClick()
-                                                       d.opDevolucion.Checked = True
-                                                       d.btnAceptar.PerformClick()
-                                                   End Sub)
-        Respuestas.Responder(DialogResult.Yes)
-        Respuestas.Responder(Of TPV.dlgGenerarDevolucion)(Sub(g) g.btnAceptar.PerformClick())
-        tpv.btnDevolucion.PerformClick()
-        Assert.Empty(Respuestas)
+        Devolver()
         Assert.Equal(-100D, CDec(Valor("SELECT TotalSinDescuento FROM CabTicket WHERE NTicket LIKE 'D__97%'")))
     End Sub
 #End Region
