@@ -135,6 +135,18 @@ Public Class TPVTests
         Return tpv
     End Function
 
+    ' CLIENTE: el 99998, elegido en dlgBuscarCliente.
+    Private Sub ElegirCliente(ByVal tpv As TPV.frmTPV)
+        Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
+                                                          b.txtNCliente.Text = "99998"
+                                                          Esperar(Function() b.Tabla.Items.Count > 0)
+                                                          b.Tabla.Items(0).Selected = True
+                                                          PulsarBoton(b.BarraBuscarCli, 3)
+                                                      End Sub)
+        tpv.btnCliente.PerformClick()
+        Assert.Empty(Respuestas)
+    End Sub
+
     Private Function Lineas(ByVal tpv As TPV.frmTPV) As String()
         Return (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select CStr(f.Cells("cConcepto1").Value)).ToArray
     End Function
@@ -596,14 +608,7 @@ Public Class TPVTests
                                                     End Sub)
             AñadirArticulo(tpv, "99990202")
         Next
-        Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
-                                                          b.txtNCliente.Text = "99998"
-                                                          Esperar(Function() b.Tabla.Items.Count > 0)
-                                                          b.Tabla.Items(0).Selected = True
-                                                          PulsarBoton(b.BarraBuscarCli, 3)
-                                                      End Sub)
-        tpv.btnCliente.PerformClick()
-        Assert.Empty(Respuestas)
+        ElegirCliente(tpv)
         Assert.Equal("CLIENTE:CLIENTE DE PRUEBA", tpv.btnCliente.Text)
         Assert.Equal({"1 M 18,00", "1 S 18,00"}, (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select f.Cells("cCantidad1").Value & " " & f.Cells("cTalla1").Value & " " & f.Cells("cPVP1").Value).ToArray)
         Assert.Equal("36,00", tpv.lbTotalImporte.Text)
@@ -619,14 +624,7 @@ Public Class TPVTests
                                                    Ctl(d, "btnAceptar").PerformClick()
                                                End Sub)
         AñadirArticulo(tpv, "99990303")
-        Respuestas.Responder(Of TPV.dlgBuscarCliente)(Sub(b)
-                                                          b.txtNCliente.Text = "99998"
-                                                          Esperar(Function() b.Tabla.Items.Count > 0)
-                                                          b.Tabla.Items(0).Selected = True
-                                                          PulsarBoton(b.BarraBuscarCli, 3)
-                                                      End Sub)
-        tpv.btnCliente.PerformClick()
-        Assert.Empty(Respuestas)
+        ElegirCliente(tpv)
         Assert.Equal({"0,5 CALCETINES"}, (From f As DataGridViewRow In tpv.lstTicket1.Rows Where Not f.IsNewRow Select CStr(f.Cells("cCantidad1").Value) & " " & f.Cells("cConcepto1").Value).ToArray)
     End Sub
 #End Region
