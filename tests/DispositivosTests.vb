@@ -45,6 +45,21 @@ Public Class DispositivosTests
         Esperar(Function() File.Exists(Enlace))
     End Sub
 
+    ' El artículo 999901 (código de barras 8400000000017) y la caja abierta con el lector PDA en COM2, que lee del archivo
+    ' devuelto.
+    Private Function LectorPDA() As String
+        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
+        Ejecutar(Limpieza(0))
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta) VALUES ('999901', 'ARTICULO PDA', '8400000000017', 2.5, 0, 16, 0)")
+        Dim Pedidos As String = Path.Combine(Carpeta, "pda.txt")
+        Puerto(2, "-U", Pedidos)
+        TPV.Comun.Ticket.PDA = True
+        TPV.Comun.Ticket.PuertoPDA = "COM2"
+        Caja = New TPV.frmTPV
+        Caja.Show()
+        Return Pedidos
+    End Function
+
     ' Una entrada de caja abre el cajón: sus códigos (los de fábrica, ESC p 0 50 250) van en bruto a la impresora
     ' de tickets, byte a byte.
     <Fact>
@@ -101,15 +116,7 @@ Public Class DispositivosTests
     ' artículo al ticket.
     <Fact>
     Public Sub UnPedidoDelLectorPDAAñadeSuLinea()
-        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
-        Ejecutar(Limpieza(0))
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta) VALUES ('999901', 'ARTICULO PDA', '8400000000017', 2.5, 0, 16, 0)")
-        Dim Pedidos As String = Path.Combine(Carpeta, "pda.txt")
-        Puerto(2, "-U", Pedidos)
-        TPV.Comun.Ticket.PDA = True
-        TPV.Comun.Ticket.PuertoPDA = "COM2"
-        Caja = New TPV.frmTPV
-        Caja.Show()
+        Dim Pedidos As String = LectorPDA()
         File.AppendAllText(Pedidos, "8400000000017".PadRight(20) & "3".PadRight(10) & "OK")
         Esperar(Function() Caja.lstTicket1.Rows.Count > 1)
         Assert.Equal("ARTICULO PDA", Caja.lstTicket1.Rows(0).Cells("cConcepto1").Value)
@@ -119,15 +126,7 @@ Public Class DispositivosTests
     ' Un pedido del lector PDA con un registro a medias da el aviso de error; vuelto a transmitir, entra en el ticket.
     <Fact>
     Public Sub UnPedidoDelLectorPDAVueltoATransmitirEntra()
-        Limpieza.Add("DELETE FROM Articulos WHERE CodArticulo='999901'")
-        Ejecutar(Limpieza(0))
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, PVP, PrecioActual, Impuestos, RecargoVenta) VALUES ('999901', 'ARTICULO PDA', '8400000000017', 2.5, 0, 16, 0)")
-        Dim Pedidos As String = Path.Combine(Carpeta, "pda.txt")
-        Puerto(2, "-U", Pedidos)
-        TPV.Comun.Ticket.PDA = True
-        TPV.Comun.Ticket.PuertoPDA = "COM2"
-        Caja = New TPV.frmTPV
-        Caja.Show()
+        Dim Pedidos As String = LectorPDA()
         ' Los avisos salen dentro de DoEvents, donde Mono no da Application.Idle: los contestan relojes (AlAbrirse); el
         ' segundo, que solo contesta un aviso de más, se suelta al acabar.
         Dim Avisos As Integer = 0, Hecho As Boolean = False
