@@ -44,10 +44,6 @@ Public Class frmSecciones
 
             EjecutaSQL("INSERT INTO Secciones(Codigo,Seccion) VALUES('" & Replace(Seccion.txtCodigo.Text, "'", "''") & "','" & Replace(Trim(Seccion.txtSeccion.Text), "'", "''") & "')")
 
-            Me.lstSecciones.Items.Add(Seccion.txtCodigo.Text)
-
-            Me.lstSecciones.Items(Me.lstSecciones.Items.Count - 1).SubItems.Add(Seccion.txtSeccion.Text)
-
             GeneraTabla()
 
             Me.lstSecciones.Sort()
