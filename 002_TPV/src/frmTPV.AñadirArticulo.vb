@@ -42,15 +42,13 @@ Partial Public Class frmTPV
             End If
         End If
         If VersionTPV = 4 And UsarPrecios Then
-            If UsarPrecios Then
-                Precio = lbPrecio.Text
-                ConsultaSQL("SELECT TOP 1 PVP,CodPropio,TipoIvaVenta FROM PreciosArticulos WHERE CodArticulo='" & LiteralSQL(lblCdArticulo.Text) & "'", Data)
+            Precio = lbPrecio.Text
+            ConsultaSQL("SELECT TOP 1 PVP,CodPropio,TipoIvaVenta FROM PreciosArticulos WHERE CodArticulo='" & LiteralSQL(lblCdArticulo.Text) & "'", Data)
 
-                If Data.Tables(0).Rows.Count > 0 Then
-                    Precio = ExtraeCampo(Data.Tables(0).Rows(0).Item(0), False, "dd/MM/yy")
-                    CodPropio = ExtraeCampo(Data.Tables(0).Rows(0).Item("CodPropio"), "", "dd/MM/yy")
-                    TipoIvaArticulo = ExtraeCampo(Data.Tables(0).Rows(0).Item("TipoIvaVenta"), 0, "dd/MM/yy")
-                End If
+            If Data.Tables(0).Rows.Count > 0 Then
+                Precio = ExtraeCampo(Data.Tables(0).Rows(0).Item(0), False, "dd/MM/yy")
+                CodPropio = ExtraeCampo(Data.Tables(0).Rows(0).Item("CodPropio"), "", "dd/MM/yy")
+                TipoIvaArticulo = ExtraeCampo(Data.Tables(0).Rows(0).Item("TipoIvaVenta"), 0, "dd/MM/yy")
             End If
         Else
             ' If the article has no row, tax and surcharge stay at 0 and the line is still added
