@@ -159,7 +159,6 @@ Partial Public Class frmTPV
             Precio2 = Precio
         End If
 
-        If Not IsNumeric(Precio) Then Precio = "0"
         If Not IsNumeric(Cantidad) Then Cantidad = "0"
         Dim i As Integer = lstTicket1.Rows.Add(Cantidad)
         ' Rows.Add places the new line just above the empty new-row placeholder, so Count - 2 is
