@@ -129,7 +129,6 @@ Partial Public Class frmTPVaEliminar
         If Tabla.Tables(0).Rows.Count > 0 Then PVP = ExtraeCampo(Tabla.Tables(0).Rows(0)("PVP"), "", "dd/MM/yy")
 
         If Not IsNumeric(Precio) Then Precio = "0"
-        If Not IsNumeric(Cantidad) Then Cantidad = "0"
 
         q = lstTicket.Items.Add(Cantidad)
         q.SubItems.Add(Concepto)
