@@ -285,13 +285,7 @@ Partial Public Class frmTPV
                 ' An order is a whole number of 30-character records, so 90 characters give 3
                 ' lines. Empty input and partial records are rejected before anything is added to
                 ' the ticket.
-                If Len(Ent2) >= 30 Then
-                    If Len(Ent2) Mod 30 <> 0 Then
-                        Ent2 = ""
-                        MsgBox("Error leyendo datos del terminal." & vbCrLf & "Vuelva a transmitir los datos si es la primera vez que aparece el fallo. Si ya ha vuelto a transmitir y ha vuelto a ver este mensaje deberá rehacer el pedido", MsgBoxStyle.Critical)
-                        Exit Sub
-                    End If
-                Else
+                If Len(Ent2) < 30 Or Len(Ent2) Mod 30 <> 0 Then
                     Ent2 = ""
                     MsgBox("Error leyendo datos del terminal." & vbCrLf & "Vuelva a transmitir los datos si es la primera vez que aparece el fallo. Si ya ha vuelto a transmitir y ha vuelto a ver este mensaje deberá rehacer el pedido", MsgBoxStyle.Critical)
                     Exit Sub
