@@ -541,16 +541,7 @@ Partial Public Class frmTicketsControl
     ''' Tabs after the second hide the view and post buttons.
     ''' </summary>
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
-        If TabControl1.SelectedIndex = 0 Then
-            btnVer.Visible = True
-            btnContabilizar.Visible = True
-
-            NTicket = ""
-            TotalTicket = ""
-            btnVer.Enabled = False
-            btnEliminar.Enabled = False
-            btnContabilizar.Enabled = False
-        ElseIf TabControl1.SelectedIndex = 1 Then
+        If TabControl1.SelectedIndex = 0 Or TabControl1.SelectedIndex = 1 Then
             btnVer.Visible = True
             btnContabilizar.Visible = True
 
