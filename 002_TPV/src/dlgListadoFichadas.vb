@@ -12,35 +12,23 @@ Public Class dlgListadoFichadas
         ms.Condiciones.AddCondicionesRow(Condiciones)
         Dim dlg As New dlgImprimir
         dlg.Owner = Me
+        Dim ds As CrystalDecisions.CrystalReports.Engine.ReportDocument
         If opNoAgrupar.Checked Then
             ' No Agrupar
-            Dim ds As New ListadoFichajes3
-            ds.SetDataSource(ms)
-            dlg.Impresora.ReportSource = ds
-            dlg.Impresora.Refresh()
-            dlg.ShowDialog()
-            dlg.Dispose()
-            ds.Dispose()
+            ds = New ListadoFichajes3
+        ElseIf ckDetalleOper.Checked Then
+            ' Usuarios..., con detalle de operaciones
+            ds = New ListadoFichajes
         Else
-            ' Usuarios...
-            If ckDetalleOper.Checked Then
-                Dim ds As New ListadoFichajes
-                ds.SetDataSource(ms)
-                dlg.Impresora.ReportSource = ds
-                dlg.Impresora.Refresh()
-                dlg.ShowDialog()
-                dlg.Dispose()
-                ds.Dispose()
-            Else
-                Dim ds As New ListadoFichajes2
-                ds.SetDataSource(ms)
-                dlg.Impresora.ReportSource = ds
-                dlg.Impresora.Refresh()
-                dlg.ShowDialog()
-                dlg.Dispose()
-                ds.Dispose()
-            End If
+            ' Usuarios..., sin detalle
+            ds = New ListadoFichajes2
         End If
+        ds.SetDataSource(ms)
+        dlg.Impresora.ReportSource = ds
+        dlg.Impresora.Refresh()
+        dlg.ShowDialog()
+        dlg.Dispose()
+        ds.Dispose()
     End Sub
 
     ''' <summary>
