@@ -59,13 +59,9 @@ Public Class dlgColecciones
         If dlgAñadirColeccion.Aceptar = True Then
             'Se van a insertar en la base de datos los valores de la nueva coleccion
             EjecutaSQL("INSERT INTO Colecciones(Codigo,Coleccion) VALUES('" & Replace(dlgAñadirColeccion.lblCodigo.Text, "'", "''") & "','" & Replace(Trim(dlgAñadirColeccion.txtColeccion.Text), "'", "''") & "')")
-            'Se añade a la lista de colecciones
-            lstColecciones.Items.Add(dlgAñadirColeccion.lblCodigo.Text)
-            ' The item just added is still last because Sort has not run yet, so Count - 1 points
-            ' to it.
-            lstColecciones.Items(lstColecciones.Items.Count - 1).SubItems.Add(dlgAñadirColeccion.txtColeccion.Text)
-            'Se ordena alfabeticamente
+            ' Reloads the list from the database, which brings in the new collection.
             GeneraTabla()
+            'Se ordena alfabeticamente
             lstColecciones.Sort()
         End If
     End Sub
