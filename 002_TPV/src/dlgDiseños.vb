@@ -42,8 +42,7 @@ Public Class dlgDiseños
             If NuevoElemento.Aceptar Then
                 ' Single quotes in the description are doubled so the SQL literal stays closed.
                 EjecutaSQL("INSERT INTO Diseños(Codigo,Diseño) VALUES('" & NuevoElemento.lblCodigo.Text & "','" & Trim(NuevoElemento.txtDiseño.Text).Replace("'", "''") & "')")
-                lstDiseños.Items.Add(NuevoElemento.lblCodigo.Text)
-                lstDiseños.Items(lstDiseños.Items.Count - 1).SubItems.Add(NuevoElemento.txtDiseño.Text)
+                ' Reloads from the database, which brings in the new design.
                 GeneraTabla()
                 lstDiseños.Sort()
             End If
