@@ -124,8 +124,6 @@ Public Class dlgCredito
                     For Ticket = 0 To lstPendientes.Items.Count - 1
                         If lstPendientes.Items(Ticket).Text = ExtraeCampo(dRow("NTicket"), "", "dd/MM/yy") Then
                             lstPendientes.Items(Ticket).BackColor = Color.Orange
-                        ElseIf lstPendientes.Items(Ticket).BackColor <> Color.Orange Then
-                            lstPendientes.Items(Ticket).BackColor = Color.White
                         End If
                     Next
                 Next
