@@ -138,17 +138,6 @@ Public Class Mesa
         etiqueta.Font = New Font("Arial", 10, FontStyle.Bold)
         visible = True
 
-        'Imagen para cuando la mesa este ocupada'
-        Dim imagenOcupada As Bitmap
-        Dim a As Reflection.Assembly = _
-            Reflection.Assembly.GetExecutingAssembly()
-        Dim s As System.IO.Stream = _
-            a.GetManifestResourceStream(a.GetName().Name & ".Ocupada.gif")
-
-        imagenOcupada = Image.FromStream(s)
-        imagenOcupada.Dispose()
-        s.Dispose()
-
         MesaFinal.SizeMode = PictureBoxSizeMode.StretchImage
         Me.tamano = tamanyo
 
