@@ -407,23 +407,19 @@ Public Class Form1
             Contraseña = ExtraeCampo(ds.Tables(0).Rows(0)("pass"))
             ' Each attempt has a 5 second connect timeout. A failed attempt returns, and the next
             ' timer tick or label click tries again.
-            Do
-                Cad = "workstation id=" & Servidor & ";data source=" & Servidor & ";" & _
-                                         "packet size=4096;user id=" & Usuario & ";pwd=" & Contraseña & _
-                                         ";initial catalog=" & BaseDatos & ";Connect Timeout=5;"
+            Cad = "workstation id=" & Servidor & ";data source=" & Servidor & ";" & _
+                                     "packet size=4096;user id=" & Usuario & ";pwd=" & Contraseña & _
+                                     ";initial catalog=" & BaseDatos & ";Connect Timeout=5;"
 
-                Conexion2 = New SqlConnection(Cad)
+            Conexion2 = New SqlConnection(Cad)
 
-                Try
-                    Conexion2.Open()
-                    Conexion2.Close()
-                    Exit Do
-                Catch ex As Threading.ThreadAbortException
-                    Exit Do
-                Catch ex As Exception
-                    Exit Sub
-                End Try
-            Loop
+            Try
+                Conexion2.Open()
+                Conexion2.Close()
+            Catch ex As Threading.ThreadAbortException
+            Catch ex As Exception
+                Exit Sub
+            End Try
             ' Single quotes in the terminal code are doubled so the code stays inside the SQL
             ' literal.
             ConsultaSQL("SELECT * FROM albaraness WHERE codTerminal='" & Replace(CodigoTerminal, "'", "''") & "' AND transpaso=0", dsAlbs, Conexion2, True)
