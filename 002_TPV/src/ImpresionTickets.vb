@@ -83,11 +83,9 @@ Module ImpresionTickets
     Private Sub ImprimirCabeceraTicket(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Dim Imagen As Image
         Imagen = CargarImagen()
-        ' The logo is stretched to 220 pixels wide by 110 high whatever its proportions.
-        If Not Imagen Is Nothing Then Imagen = TamañoImagenTicket(Imagen, 110, 220)
-
-
         If Not Imagen Is Nothing Then
+            ' The logo is stretched to 220 pixels wide by 110 high whatever its proportions.
+            Imagen = TamañoImagenTicket(Imagen, 110, 220)
             e.Graphics.DrawImage(Imagen, 0, 0)
         End If
     End Sub
