@@ -338,16 +338,11 @@ Partial Public Class dlgAlbaran
     Private Sub Calcular()
         ' This local Tabla hides the ListView field, so the list is reached through Me.Tabla.
         Dim Total As Double, Tabla As Windows.Forms.ListViewItem
-        If Me.Tabla.Items.Count > 0 Then
-            Total = 0
-            For Each Tabla In Me.Tabla.Items
-                Total += TextoNumerico(Tabla.SubItems(5).Text)
-            Next
-            ' For example, 1234.5 shows as "1234.50".
-            Me.lblTotal.Text = Format(Total, "#######0.00")
-        Else
-            Me.lblTotal.Text = Format(0, "#######0.00")
-        End If
+        For Each Tabla In Me.Tabla.Items
+            Total += TextoNumerico(Tabla.SubItems(5).Text)
+        Next
+        ' For example, 1234.5 shows as "1234.50".
+        Me.lblTotal.Text = Format(Total, "#######0.00")
     End Sub
     Private Sub txtObservaciones_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObservaciones.TextChanged
         FormatoTextBox(sender, 55)
