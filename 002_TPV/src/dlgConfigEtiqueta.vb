@@ -115,13 +115,20 @@ Public Class dlgConfigEtiqueta
         ' Calcula el número de impresions que caben en cada página
         ImpresionsPorPagina = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
 
+        ' The sheet's margins and the step from one label to the next (label size plus gap) are
+        ' read once per page, not once per field.
+        Dim MargenX As Double = TextoNumerico(txtMargenX.Text, "0", -1)
+        Dim MargenY As Double = TextoNumerico(txtMargenY.Text, "0", -1)
+        Dim PasoX As Double = TextoNumerico(txtEtiquetaX.Text, "0", -1) + TextoNumerico(txtSeparacionX.Text, "0", -1)
+        Dim PasoY As Double = TextoNumerico(txtEtiquetaY.Text, "0", -1) + TextoNumerico(txtSeparacionY.Text, "0", -1)
+
         ' A count of zero gives For 0 To -1, so the loop body never runs and nothing is drawn.
         For InFila = 0 To CInt(TextoNumerico(txtFilas.Text, "0", -1)) - 1 Step 1
             For InColumna = 0 To CInt(TextoNumerico(txtColumnas.Text, "0", -1)) - 1 Step 1
                 For Each Pag In Etiqueta.Impresion.Rows
                     Valor = ExtraeCampo(Pag("Nombre"), "", "dd/MM/yy")
-                    PosX = CInt((CDbl(TextoNumerico(txtMargenX.Text, "0", -1)) + InColumna * (CDbl(TextoNumerico(txtEtiquetaX.Text, "0", -1)) + CDbl(TextoNumerico(txtSeparacionX.Text, "0", -1))) + CDbl(ExtraeCampo(Pag("PosX"), 1, "dd/MM/yy"))) * APulgada)
-                    PosY = CInt((CDbl(TextoNumerico(txtMargenY.Text, "0", -1)) + InFila * (CDbl(TextoNumerico(txtEtiquetaY.Text, "0", -1)) + CDbl(TextoNumerico(txtSeparacionY.Text, "0", -1))) + CDbl(ExtraeCampo(Pag("PosY"), 1, "dd/MM/yy"))) * APulgada)
+                    PosX = CInt((MargenX + InColumna * PasoX + CDbl(ExtraeCampo(Pag("PosX"), 1, "dd/MM/yy"))) * APulgada)
+                    PosY = CInt((MargenY + InFila * PasoY + CDbl(ExtraeCampo(Pag("PosY"), 1, "dd/MM/yy"))) * APulgada)
                     ' Each field uses its own font. If that text does not parse, the default font
                     ' from lblFuente is used, and failing that Arial 10.
                     InFuente = LeerFuente(ExtraeCampo(Pag("Fuente"), lblFuente.Text, "dd/MM/yy"))
