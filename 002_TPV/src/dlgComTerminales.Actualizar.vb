@@ -21,6 +21,8 @@ Partial Public Class dlgComTerminales
         Dim StrFamilias As String, StrMarcas As String
 
         If cmbTerminales.SelectedItem = "<Todos>" Then
+            ' The terminal number is the last two characters of the item at index n, so items must
+            ' end with that two-character code.
             Terminal = Microsoft.VisualBasic.Right(cmbTerminales.Items(n), 2)
         Else
             Terminal = Microsoft.VisualBasic.Right(cmbTerminales.SelectedItem, 2)
@@ -35,13 +37,10 @@ Partial Public Class dlgComTerminales
 
             'Obtener la dirección IP
             Dim dsTerminales As DataSet, rsTerminales As DataRow
-            Dim NT As String
             dsTerminales = New DataSet
-            ' The terminal number is the last two characters of the item at index n, so items must
-            ' end with that two-character code.
-            NT = Microsoft.VisualBasic.Right(cmbTerminales.Items(n), 2)
 
-            ModuloComun.ConsultaSQL("SELECT DireccionIP FROM lstTerminales WHERE NTerminal='" & NT & "'", dsTerminales)
+            ' Terminal still holds the code taken above from the item at index n.
+            ModuloComun.ConsultaSQL("SELECT DireccionIP FROM lstTerminales WHERE NTerminal='" & Terminal & "'", dsTerminales)
 
             If dsTerminales.Tables(0).Rows.Count > 0 Then
                 For Each rsTerminales In dsTerminales.Tables(0).Rows
