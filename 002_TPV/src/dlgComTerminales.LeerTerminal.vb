@@ -16,7 +16,6 @@ Partial Public Class dlgComTerminales
         Dim Cn As SqlClient.SqlConnection
         Dim DS As DataSet
         Dim DR As DataRow
-        Dim NomTerminal As String
         Dim Da As SqlDataAdapter
         Dim DsTerm, DsFechaTerm, Dsmovimientos, dsAux, dsMod As DataSet
         Dim DsTicket As DataSet
@@ -34,9 +33,8 @@ Partial Public Class dlgComTerminales
 
         If VB.Len(lblIP.Text) < 7 And cmbTerminales.SelectedItem = "<Todos>" Then
             DS = New DataSet
-            NomTerminal = Microsoft.VisualBasic.Right(cmbTerminales.Items(n), 2)
-            strTerminal = NomTerminal
-            ModuloComun.ConsultaSQL("SELECT DireccionIP FROM lstTerminales WHERE NTerminal='" & NomTerminal & "'", DS)
+            strTerminal = Microsoft.VisualBasic.Right(cmbTerminales.Items(n), 2)
+            ModuloComun.ConsultaSQL("SELECT DireccionIP FROM lstTerminales WHERE NTerminal='" & strTerminal & "'", DS)
             If DS.Tables(0).Rows.Count > 0 Then
                 For Each DR In DS.Tables(0).Rows
                     strIP = ModuloComun.ExtraeCampo(DR(0))
