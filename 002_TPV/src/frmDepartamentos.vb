@@ -48,10 +48,7 @@ Partial Public Class frmDepartamentos
             If dlgDepartamento.Aceptar Then
                 EjecutaSQL("INSERT INTO Departamentos(Codigo,Departamento) VALUES('" & TextoSQL(dlgDepartamento.lblCodigo.Text) & "','" & TextoSQL(Trim(dlgDepartamento.txtDepartamento.Text)) & "')")
 
-                '*** Añadimos al listView ***
-                Me.lstDepartamentos.Items.Add(dlgDepartamento.lblCodigo.Text)
-                ' The sub-item is added to the last item before Sort, because Sort moves that row.
-                Me.lstDepartamentos.Items(Me.lstDepartamentos.Items.Count - 1).SubItems.Add(dlgDepartamento.txtDepartamento.Text)
+                ' The list is rebuilt from the database, so the new row appears in order.
                 Me.GeneraTabla()
                 Me.lstDepartamentos.Sort()
             End If
