@@ -82,10 +82,7 @@ Public Class frmFamilias
 
                 ' Must run after Me.Imagen1 is set, because GuardarImagen saves that field.
                 GuardarImagen(f.lblCodigo.Text)
-                ' Only two subitems are added here. The edit path for these versions does not read
-                ' the third one.
-                Me.lstFamilias.Items.Add(f.lblCodigo.Text)
-                Me.lstFamilias.Items(Me.lstFamilias.Items.Count - 1).SubItems.Add(f.txtFamilia.Text)
+                ' The list is rebuilt from the database, so the new row appears in order.
                 GeneraTabla()
                 Me.lstFamilias.Sort()
             End If
@@ -133,9 +130,6 @@ Public Class frmFamilias
                             " VALUES('" & frm.txtNFamilia.Text & "','" & Replace(Trim(frm.txtFamilia.Text), "'", "''") & "','" & IIf(frm.ckMostrarEnWEB.Checked = True, "1", "0") & "')", True)
 
                 GuardarImagen(frm.txtNFamilia.Text)
-                Dim lvi As ListViewItem = Me.lstFamilias.Items.Add(frm.txtNFamilia.Text)
-                lvi.SubItems.Add(frm.txtFamilia.Text)
-                lvi.SubItems.Add(IIf(frm.ckMostrarEnWEB.Checked = True, "Si", "No"))
                 GeneraTabla()
                 Me.lstFamilias.Sort()
             End If
