@@ -70,10 +70,7 @@ Public Class frmMarcas
                             "VALUES('" & DAñadirMarca.lblCodigo.Text & "','" & Replace(Trim(DAñadirMarca.txtMarca.Text), "'", "''") & "','" & IIf(DAñadirMarca.ckMostrarEnTpv.Checked, "1", "0") & "','" & DAñadirMarca.lblColorFondo.BackColor.ToArgb & "','" & DAñadirMarca.lblColorTexto.BackColor.ToArgb & "')", True)
                 'Guardar Imagen
                 GuardarImagen(DAñadirMarca.lblCodigo.Text)
-                ' This path adds only code and name, with no web flag. The Pubs edit path never
-                ' reads SubItems(2).
-                Me.lstMarcas.Items.Add(DAñadirMarca.lblCodigo.Text)
-                Me.lstMarcas.Items(Me.lstMarcas.Items.Count - 1).SubItems.Add(DAñadirMarca.txtMarca.Text)
+                ' The list is rebuilt from the database, so the new row appears in order.
                 GeneraTabla()
                 Me.lstMarcas.Sort()
             End If
