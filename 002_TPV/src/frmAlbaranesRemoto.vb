@@ -404,22 +404,18 @@ Partial Public Class frmAlbaranesRemoto
 
 
             Dim Conexi As SqlConnection
-            ' This loop ends once the remote server accepts a connection, or on
-            ' ThreadAbortException. If the connection fails, the list is left as it is.
-            Do
-                Conexi = New SqlConnection("workstation id=" & Servidor & ";" & _
-                                        "data source=" & Servidor & ";" & _
-                                        "packet size=4096;user id=" & User & ";pwd=" & Pwd & ";" & _
-                                        "initial catalog=" & BaseDatos & ";Connect Timeout=5;")
-                Try
-                    Conexi.Open()
-                    Conexi.Close()
-                Catch ex0 As Threading.ThreadAbortException
-                Catch ex As Exception
-                    Exit Sub
-                End Try
-                Exit Do
-            Loop
+            ' The remote server is probed once. If the connection fails, the list is left as it is.
+            Conexi = New SqlConnection("workstation id=" & Servidor & ";" & _
+                                    "data source=" & Servidor & ";" & _
+                                    "packet size=4096;user id=" & User & ";pwd=" & Pwd & ";" & _
+                                    "initial catalog=" & BaseDatos & ";Connect Timeout=5;")
+            Try
+                Conexi.Open()
+                Conexi.Close()
+            Catch ex0 As Threading.ThreadAbortException
+            Catch ex As Exception
+                Exit Sub
+            End Try
             ' The probe above still runs even when Evento suppresses the rebuild.
             If Evento = False Then
                 Exit Sub
