@@ -111,16 +111,12 @@ Partial Public Class dlgVerFacturaArc
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
-                Dialogo.Dispose()
-                report.Dispose()
             Else
                 Dim report As New FacturaT
                 report.SetDataSource(dset)
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
-                Dialogo.Dispose()
-                report.Dispose()
             End If
         Else
             If ckDescuento.Checked = True Then
@@ -129,18 +125,16 @@ Partial Public Class dlgVerFacturaArc
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
-                Dialogo.Dispose()
-                report.Dispose()
             Else
                 Dim report As New Factura
                 report.SetDataSource(dset)
                 Dialogo.Impresora.ReportSource = report
                 Call Dialogo.Impresora.Refresh()
                 Dialogo.ShowDialog()
-                Dialogo.Dispose()
-                report.Dispose()
             End If
         End If
+        CType(Dialogo.Impresora.ReportSource, IDisposable).Dispose()
+        Dialogo.Dispose()
     End Sub
     Private Sub Tabla_KeyUpEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyUpEvent)
         ' Uses raw key codes: 27 is Escape and 117 is F6.
