@@ -552,7 +552,9 @@ Partial Public Class frmClientes
             .cmbFPago.SelectedIndex = 0
             .ckDescuento.Checked = False
 
+            CargandoComentario = True
             .txtComentarioTrat.Text = ""
+            CargandoComentario = False
             ListaContactos.Items.Clear()
             TablaDocumentacion.Items.Clear()
             lstFotografias.Items.Clear()
