@@ -172,6 +172,8 @@ Public Class dlgConfigSQL
             Dim dlgListaBD As New dlgListaBaseDatos
             dlgListaBD.Owner = Me
             dlgListaBD.Servidor = txtServidor.Text
+            dlgListaBD.Usuario = txtUsuario.Text
+            dlgListaBD.Contraseña = txtContraseña.Text
             If dlgListaBD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 txtBaseDatos.Text = dlgListaBD.lstBases.SelectedItem
             End If

@@ -8,6 +8,11 @@ Public Class dlgListaBaseDatos
     Public Servidor As String
 
     ''' <summary>
+    ''' Login for Servidor, set by the caller with it: the user and password typed beside the server.
+    ''' </summary>
+    Public Usuario, Contraseña As String
+
+    ''' <summary>
     ''' btnAceptar has no DialogResult, so Enter through AcceptButton also passes this check before
     ''' OK is returned.
     ''' </summary>
@@ -35,7 +40,7 @@ Public Class dlgListaBaseDatos
         If Servidor = "" Then Me.Close() : Exit Sub
 
         Try
-            s.Connect(Servidor, "sa", "<password>")
+            s.Connect(Servidor, Usuario, Contraseña)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "No se ha podido conectar con el servidor" & Servidor)
             Exit Sub
