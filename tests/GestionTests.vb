@@ -599,14 +599,17 @@ Public Class GestionTests
 
     ' El mailing saca las etiquetas de los clientes que compraron en las fechas y nacieron en las suyas, y
     ' las imprime en la hoja de la impresora de etiquetas que se fija en Configurar Impresoras (la impresora PDF).
-    ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0.
+    ' Con las casillas de ventas vacías, como vienen, ninguna: SQL Server lee '' como 0. El ticket de dos líneas cuenta
+    ' su total una vez.
     <Theory>
     <InlineData("10", "100", "CLIENTE DE PRUEBA CALLE MAYOR 1")>
+    <InlineData("10", "50", "CLIENTE DE PRUEBA CALLE MAYOR 1")>
     <InlineData("", "", "")>
     Public Sub ElMailingSacaLasEtiquetasDeLosClientesQueCompraron(ByVal Desde As String, ByVal Hasta As String, ByVal Impreso As String)
         Ejecutar("INSERT INTO Clientes (NCliente, Nombre, Direccion, FechaNacimiento) VALUES ('99998', 'CLIENTE DE PRUEBA', 'CALLE MAYOR 1', '15/06/1980')")
         Ejecutar("INSERT INTO CabTicket (NTicket, Cliente, Fecha_Hora, Total) VALUES ('T9999999', '99998', @f, 30)", "@f", Now) ' el total, como lo guardan los TPV
         Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo) VALUES ('T9999999', '1', 1, '999907')")
+        Ejecutar("INSERT INTO Tickets (NTicket, Indice, Cantidad, CodArticulo) VALUES ('T9999999', '2', 1, '999908')")
         ' Una hoja de 8 x 3 con el nombre y, debajo, la dirección (campos que el editor de formatos no ofrece).
         Ejecutar("INSERT INTO Etiquetas (Codigo, Nombre, Papel, MargenY, MargenX, EtiquetaY, EtiquetaX, Filas, Columnas, SeparacionY, SeparacionX) VALUES ('99', 'ETIQUETA MAILING', 'A4', 10, 5, 30, 60, 8, 3, 0, 0)")
         Ejecutar("INSERT INTO DetalleEtiquetas (Codigo, Indice, Nombre, PosX, PosY, Fuente) VALUES ('99', 1, 'Razon social', 0, 0, 'Arial;10'), ('99', 2, 'Direccion', 0, 6, 'Arial;10')")
