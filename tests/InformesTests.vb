@@ -166,6 +166,13 @@ Public Class InformesTests
         Assert.Equal({"970002;2;40;48,4;100"}, Filas(visor, "EstadVentas", "CodArticulo", "Cantidad", "ImporteSI", "ImporteCI", "PorcVentas"))
     End Sub
 
+    ' Con todos los orígenes, el artículo vendido en ticket y en factura sale en una sola fila con la suma de los dos.
+    <Fact>
+    Public Sub LaEstadisticaDeVentasJuntaTicketsYFacturasDeUnArticulo()
+        Dim visor = Listar(Of TPV.dlgEstadistVenta)("cmbOrigen", 0, "cbFamilias", "9701")
+        Assert.Equal({"970002;3;64,2;72,6"}, Filas(visor, "EstadVentas", "CodArticulo", "Cantidad", "ImporteSI", "ImporteCI").Where(Function(l) l.StartsWith("970002")))
+    End Sub
+
     ' Lo cobrado de cada línea: la devolución, con signo menos, en tarjeta; y el resumen por tipo de IVA.
     <Fact>
     Public Sub LaRecaudacionDeTicketsRepartePorLineaYPorIva()

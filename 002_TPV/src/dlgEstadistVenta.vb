@@ -228,13 +228,13 @@ Public Class dlgEstadistVenta
                  & "isnull(SUM(Cantidad), 0) WHEN 0 THEN 0 ELSE (((isnull(SUM(Importe), 0) / " _
                  & "isnull(SUM(Cantidad), 0)) -  isnull(baseimpcompra, 0)) * isnull(SUM(Cantidad), 0) / SUM(Importe)) " _
                  & "* 100 END END AS BeneficioPorEnvase, " _
-                 & "ImporteIva ,codEnvase, descripcion, baseimpcompra " _
+                 & "SUM(ImporteIva) as ImporteIva ,codEnvase, descripcion, baseimpcompra " _
                  & "FROM "
         ' This closes the derived table T1. Its GROUP BY must list every non-aggregated column of
         ' gSQL, and every inner SELECT must return the same columns in the same order, because
         ' UNION ALL matches columns by position.
         Dim gSQL2 As String = " T1 GROUP BY CodArticulo, Nombre, CodFamilia, NomFamilia, CodMarca, " _
-         & "NomMarca, Coste, ImporteIva, codEnvase, descripcion,baseimpcompra "
+         & "NomMarca, Coste, codEnvase, descripcion,baseimpcompra "
 
         ' Ticket lines whose cobrar is not 1 still add to Cantidad but add 0 to Importe. In this
         ' query Importe and ImporteIva are the same sum.
