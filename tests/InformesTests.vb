@@ -173,6 +173,13 @@ Public Class InformesTests
         Assert.Equal({"970002;3;64,2;72,6"}, Filas(visor, "EstadVentas", "CodArticulo", "Cantidad", "ImporteSI", "ImporteCI").Where(Function(l) l.StartsWith("970002")))
     End Sub
 
+    ' De los tickets, la devolución resta lo que vendió la venta.
+    <Fact>
+    Public Sub LaEstadisticaDeVentasDeTicketsRestaLasDevoluciones()
+        Dim visor = Listar(Of TPV.dlgEstadistVenta)("cmbOrigen", 1, "cbFamilias", "9701")
+        Assert.Equal({"970001;0;0", "970002;1;24,2"}, Filas(visor, "EstadVentas", "CodArticulo", "Cantidad", "ImporteSI"))
+    End Sub
+
     ' Lo cobrado de cada línea: la devolución, con signo menos, en tarjeta; y el resumen por tipo de IVA.
     <Fact>
     Public Sub LaRecaudacionDeTicketsRepartePorLineaYPorIva()

@@ -236,14 +236,14 @@ Public Class dlgEstadistVenta
         Dim gSQL2 As String = " T1 GROUP BY CodArticulo, Nombre, CodFamilia, NomFamilia, CodMarca, " _
          & "NomMarca, Coste, codEnvase, descripcion,baseimpcompra "
 
-        ' Ticket lines whose cobrar is not 1 still add to Cantidad but add 0 to Importe. In this
-        ' query Importe and ImporteIva are the same sum.
-        SqlTicket = "SELECT Tickets.CodArticulo, Articulos.Nombre, SUM(Tickets.Cantidad) AS Cantidad, " _
-                 & "SUM((Tickets.Cantidad * case when cobrar=1 then  Tickets.PVP else 0 end)) AS Importe, ISNULL(Articulos.CodigoFam, N'') AS CodFamilia, " _
+        ' Ticket lines whose cobrar is not 1 still add to Cantidad but add 0 to Importe. Lines of a
+        ' return ('D' ticket) count negative. In this query Importe and ImporteIva are the same sum.
+        SqlTicket = "SELECT Tickets.CodArticulo, Articulos.Nombre, SUM((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END)) AS Cantidad, " _
+                 & "SUM(((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * case when cobrar=1 then  Tickets.PVP else 0 end)) AS Importe, ISNULL(Articulos.CodigoFam, N'') AS CodFamilia, " _
                  & "ISNULL(Familias.Familia, N'<Sin Familia>') AS NomFamilia,  " _
                  & "ISNULL(Articulos.CodigoMarca, N'') AS CodMarca, ISNULL(Marcas.Marca, " _
                  & "N'<Sin Marca>') AS NomMarca, Articulos.CosteR AS Coste,  " _
-                 & "SUM(Tickets.Cantidad * case when cobrar=1 then  Tickets.PVP else 0 end) AS ImporteIva, " _
+                 & "SUM((CASE left(Tickets.NTicket,1) WHEN 'D' THEN ((-1) * Tickets.Cantidad) ELSE Tickets.Cantidad END) * case when cobrar=1 then  Tickets.PVP else 0 end) AS ImporteIva, " _
                  & "PreciosEnvases.CodEnvase, Envases.Descripcion, PreciosEnvases.baseimpcompra " _
                  & "FROM Envases INNER JOIN " _
                  & "PreciosEnvases ON Envases.CodEnvase = PreciosEnvases.CodEnvase AND " _
