@@ -502,7 +502,7 @@ Public Class dlgCredito2
             FichDtos.Descuento = ExtraeCampo(RsTicket.Tables(0).Rows(0)("Descuento"), 0, "dd/MM/yy")
             FichDtos.Total = ExtraeCampo(RsTicket.Tables(0).Rows(0)("Total"), 0, "dd/MM/yy")
             FichDtos.TotalDescuento = ExtraeCampo(RsTicket.Tables(0).Rows(0)("TotalDescuento"), 0, "dd/MM/yy")
-        ElseIf Mid(lstPendientes.SelectedItems.Item(0).Text, 1, 1) = "T" And lstPendientes.SelectedItems.Item(0).SubItems(5).Text = lstPendientes.SelectedItems.Item(0).SubItems(6).Text Then
+        ElseIf Mid(lstPendientes.SelectedItems.Item(0).Text, 1, 1) = "T" AndAlso lstPendientes.SelectedItems.Item(0).SubItems(5).Text = lstPendientes.SelectedItems.Item(0).SubItems(6).Text Then
             ConsultaSQL("SELECT Descuento,Total,TotalDescuento FROM CabTicket WHERE CabTicket.NTicket='" & TextoSQL(lstPendientes.SelectedItems.Item(0).Text) & "'", RsTicket, 20)
             If RsTicket.Tables(0).Rows.Count = 0 Then Exit Sub
             FichDtos.Descuento = ExtraeCampo(RsTicket.Tables(0).Rows(0)("Descuento"), 0, "dd/MM/yy")
@@ -541,7 +541,7 @@ Public Class dlgCredito2
             Next
 
 
-            If Mid(lstPendientes.SelectedItems.Item(0).Text, 1, 1) = "T" And lstPendientes.SelectedItems.Item(0).SubItems(5).Text <> lstPendientes.SelectedItems.Item(0).SubItems(6).Text Then
+            If Mid(lstPendientes.SelectedItems.Item(0).Text, 1, 1) = "T" AndAlso lstPendientes.SelectedItems.Item(0).SubItems(5).Text <> lstPendientes.SelectedItems.Item(0).SubItems(6).Text Then
                 ConsultaSQL("SELECT * FROM CabTicket WHERE NTicketOriginal='" & TextoSQL(lstPendientes.SelectedItems.Item(0).Text) & "'", RsTicket, 20)
                 For Each Fila In RsTicket.Tables(0).Rows
                     Cobrado = ExtraeCampo(Fila("Cobrado"), 0, "dd/MM/yy")
