@@ -374,7 +374,8 @@ Public Class dlgCredito2
                 Pte = Pte + TextoNumerico(It.SubItems(5).Text, "0", -1)
                 Original = Original + TextoNumerico(It.SubItems(3).Text, "0", -1)
                 For J = 0 To lstPendientes.Items.Count - 1
-                    If (lstPendientes.Items(I).Selected And lstPendientes.Items(I).Text = lstPendientes.Items(J).SubItems(1).Text) Or (lstPendientes.Items(I).Selected And lstPendientes.Items(I).SubItems(1).Text = lstPendientes.Items(J).Text) Then
+                    ' Each linked ticket comes in once: a selected one on its own turn, any other the first time it is reached.
+                    If ((lstPendientes.Items(I).Selected And lstPendientes.Items(I).Text = lstPendientes.Items(J).SubItems(1).Text) Or (lstPendientes.Items(I).Selected And lstPendientes.Items(I).SubItems(1).Text = lstPendientes.Items(J).Text)) And Not lstPendientes.Items(J).Selected AndAlso Fichero.lstPendientes.FindItemWithText(lstPendientes.Items(J).Text, False, 0, False) Is Nothing Then
                         It = lstPendientes.Items(J).Clone
                         Fichero.lstPendientes.Items.Add(It)
                         Pte = Pte + TextoNumerico(It.SubItems(5).Text, "0", -1)
