@@ -90,9 +90,9 @@ Partial Public Class frmTPVaEliminar
             frmM.ShowDialog()
 
             If frmM.Ok Then
-                ' The price comes from column 2 of the selected product row, so a product must be
-                ' selected when the dialog is confirmed. The line is added with quantity 1.
-                AñadirLinTicket(1, lbArticulo.Text, lstProductos.SelectedItems.Item(0).SubItems.Item(2).Text, frmM.CodArticulo, frmM.Almacen, frmM.GrupoTallas, frmM.Talla, frmM.GrupoColores, frmM.Color, False)
+                ' The price is that of the article shown, as AÑADIR ARTICULO takes it. The line is
+                ' added with quantity 1.
+                AñadirLinTicket(1, lbArticulo.Text, lbPrecio.Text, frmM.CodArticulo, frmM.Almacen, frmM.GrupoTallas, frmM.Talla, frmM.GrupoColores, frmM.Color, False)
             End If
 
             SetFocus2(txtBuscarCodigo)
