@@ -229,6 +229,25 @@ Public Class TPVTests
         End Using
     End Sub
 
+    ' DTO. sobre los pendientes del cliente: el ticket de 100 que ya tenía un 10 % queda con un 20 % en 80, como su línea.
+    <Fact>
+    Public Sub ElDescuentoDeLosPendientesSustituyeAlQueTenian()
+        Ejecutar("UPDATE CabTicket SET Descuento = 10, Total = 90, Pendiente = 90 WHERE NTicket = @t")
+        Ejecutar("UPDATE Tickets SET PVPDescuento = 90 WHERE NTicket = @t")
+        Using v As New TPV.frmVenta
+            v.txtNCliente.Text = "99998"
+            v.Show()
+            Respuestas.Responder("dlgModificarDto", Sub(d)
+                                                        Ctl(d, "txtDescuento").Text = "20"
+                                                        Ctl(d, "btnAceptar").PerformClick()
+                                                    End Sub)
+            v.btnDto.PerformClick()
+            Assert.Empty(Respuestas)
+        End Using
+        Assert.Equal(80D, CDec(Valor("SELECT Total FROM CabTicket WHERE NTicket = @t")))
+        Assert.Equal(80D, CDec(Valor("SELECT PVPDescuento FROM Tickets WHERE NTicket = @t")))
+    End Sub
+
 #Region "Línea del ticket"
     ' El artículo pide cantidad, precio y descripción: la línea lleva lo escrito; DEVOLUCIÓN la hace negativa.
     <Fact>

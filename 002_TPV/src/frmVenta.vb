@@ -606,11 +606,12 @@ Public Class frmVenta
 
                 Entregado = ExtraeCampo(DsTickets.Tables(0).Rows(0).Item("Cobrado"), 0)
                 Estado = ExtraeCampo(DsTickets.Tables(0).Rows(0).Item("Estado"), "")
-                Total = ExtraeCampo(DsTickets.Tables(0).Rows(0).Item("Total"), "")
+                Total = ExtraeCampo(DsTickets.Tables(0).Rows(0).Item("TotalSinDescuento"), "")
                 DescuentoTotal = Format(Dialg.Descuento, "0.00")
 
-                ' The percentage is applied to the ticket's current total, so applying it twice
-                ' compounds. For example, 10% twice on 80 gives 72, then 64.80.
+                ' The percentage replaces the ticket's discount: it is applied to the total
+                ' without discount, as the lines' PVP below. For example, 10% on 100 gives 90,
+                ' and 20% afterwards gives 80.
                 Total = Total - (Total * Dialg.Descuento / 100)
 
                 ' On a closed ticket the paid amount follows the new total, so its outstanding
