@@ -60,23 +60,25 @@ Public Class HiloRecepcionDatos
                     NuevoCodigo = Cod & NuevoCodigo
                 End If
                 NoAEliminar = ExtraeCampo(dtrWorkRow.Item("AEliminar"), False, "dd/MM/yy")
-                ConsultaSQL("SELECT * FROM albaraneslineas WHERE codAlbaran='" & NuevoCodigo & "'", DTL, MiConexionL, True)
-                ConsultaSQL("SELECT * FROM albaraneslineass WHERE codAlbaran='" & dtrWorkRow.Item("Codigo") & "'", DTE, MiConexionR, True)
-
-                MiConexionL.Open()
-                MiConexionR.Open()
-                MiComando = MiConexionR.CreateCommand()
-                Dim mitransaccion As SqlTransaction = MiConexionR.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
-                MiComando.Transaction = mitransaccion
-                MiComando.Connection = MiConexionR
-
-                Dim MiComando2 As SqlCommand
-                MiComando2 = MiConexionL.CreateCommand()
-                Dim mitransaccion2 As SqlTransaction = MiConexionL.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion2")
-                MiComando2.Transaction = mitransaccion2
-                MiComando2.Connection = MiConexionL
-
+                Dim mitransaccion As SqlTransaction = Nothing
+                Dim mitransaccion2 As SqlTransaction = Nothing
                 Try
+                    ConsultaSQL("SELECT * FROM albaraneslineas WHERE codAlbaran='" & NuevoCodigo & "'", DTL, MiConexionL, True)
+                    ConsultaSQL("SELECT * FROM albaraneslineass WHERE codAlbaran='" & dtrWorkRow.Item("Codigo") & "'", DTE, MiConexionR, True)
+
+                    MiConexionL.Open()
+                    MiConexionR.Open()
+                    MiComando = MiConexionR.CreateCommand()
+                    mitransaccion = MiConexionR.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    MiComando.Transaction = mitransaccion
+                    MiComando.Connection = MiConexionR
+
+                    Dim MiComando2 As SqlCommand
+                    MiComando2 = MiConexionL.CreateCommand()
+                    mitransaccion2 = MiConexionL.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion2")
+                    MiComando2.Transaction = mitransaccion2
+                    MiComando2.Connection = MiConexionL
+
                     For Each dtrWorkRowDTL As DataRow In DTL.Tables(0).Rows        'Recorremos cada una de las lineas por si hay que quitar del stock
                         MiComando2.CommandText = "UPDATE Stock SET Cantidad=(Cantidad - " & Str(dtrWorkRowDTL.Item("Cantidad")) & ") WHERE CodArticulo='" & dtrWorkRowDTL.Item("codarticulo") & "' AND CodAlmacen='" & dtrWorkRowDTL.Item("CodAlmacen") & "' AND isnull(GrupoTallas,'')='" & dtrWorkRowDTL.Item("GrupoTallas") & "' AND isnull(Talla,'')='" & dtrWorkRowDTL.Item("Talla") & "'"
                         If MiComando2.ExecuteNonQuery <= 0 Then
@@ -162,10 +164,10 @@ Public Class HiloRecepcionDatos
                 Catch ex2 As Threading.ThreadAbortException      'Proceso abortado, se eliminará
                 Catch ex2 As Exception
                     MsgBox(ex2.Message)
-                    If Not mitransaccion.Connection Is Nothing Then
+                    If Not mitransaccion Is Nothing AndAlso Not mitransaccion.Connection Is Nothing Then
                         mitransaccion.Rollback("Transaccion")
                     End If
-                    If Not mitransaccion2.Connection Is Nothing Then
+                    If Not mitransaccion2 Is Nothing AndAlso Not mitransaccion2.Connection Is Nothing Then
                         mitransaccion2.Rollback("Transaccion2")
                     End If
                     MsgBox("Error al leer los albaranes de traspaso. No se ha realizado ningun cambio")
@@ -239,25 +241,27 @@ salto:
                 NuevoCodigo = Cod & NuevoCodigo
             End If
             NoAEliminar = ExtraeCampo(dtrWorkRow.Item("AEliminar"), False, "dd/MM/yy")
-            ConsultaSQL("SELECT * FROM albaraneslineas WHERE codAlbaran='" & NuevoCodigo & "'", DTL, MiConexionL, True)
-            ConsultaSQL("SELECT albaraneslineass.*,PreciosArticulos.PVP,PreciosArticulos.Peso,PreciosArticulos.CosteGramo,PreciosArticulos.CodPropio FROM albaraneslineass left outer join PreciosArticulos on PreciosArticulos.CodPropio = AlbaranesLineasS.Codprecio WHERE codAlbaran='" & dtrWorkRow.Item("Codigo") & "'", DTE, MiConexionR, True)
-
-            MiConexionL.Open()
-            MiConexionR.Open()
-            MiComando = MiConexionR.CreateCommand()
-
-            Dim mitransaccion As SqlTransaction = MiConexionR.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
-            MiComando.Transaction = mitransaccion
-            MiComando.Connection = MiConexionR
-
-            Dim MiComando2 As SqlCommand
-            MiComando2 = MiConexionL.CreateCommand()
-
-            Dim mitransaccion2 As SqlTransaction = MiConexionL.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion2")
-            MiComando2.Transaction = mitransaccion2
-            MiComando2.Connection = MiConexionL
-
+            Dim mitransaccion As SqlTransaction = Nothing
+            Dim mitransaccion2 As SqlTransaction = Nothing
             Try
+                ConsultaSQL("SELECT * FROM albaraneslineas WHERE codAlbaran='" & NuevoCodigo & "'", DTL, MiConexionL, True)
+                ConsultaSQL("SELECT albaraneslineass.*,PreciosArticulos.PVP,PreciosArticulos.Peso,PreciosArticulos.CosteGramo,PreciosArticulos.CodPropio FROM albaraneslineass left outer join PreciosArticulos on PreciosArticulos.CodPropio = AlbaranesLineasS.Codprecio WHERE codAlbaran='" & dtrWorkRow.Item("Codigo") & "'", DTE, MiConexionR, True)
+
+                MiConexionL.Open()
+                MiConexionR.Open()
+                MiComando = MiConexionR.CreateCommand()
+
+                mitransaccion = MiConexionR.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                MiComando.Transaction = mitransaccion
+                MiComando.Connection = MiConexionR
+
+                Dim MiComando2 As SqlCommand
+                MiComando2 = MiConexionL.CreateCommand()
+
+                mitransaccion2 = MiConexionL.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion2")
+                MiComando2.Transaction = mitransaccion2
+                MiComando2.Connection = MiConexionL
+
                 For Each dtrWorkRowDTL As DataRow In DTL.Tables(0).Rows        'Recorremos cada una de las lineas por si hay que quitar del stock
                     MiComando2.CommandText = "UPDATE Stock SET Cantidad=(Cantidad - " & Str(dtrWorkRowDTL.Item("Cantidad")) & ") WHERE CodArticulo='" & dtrWorkRowDTL.Item("codarticulo") & "' AND CodAlmacen='" & dtrWorkRowDTL.Item("CodAlmacen") & "' AND isnull(GrupoTallas,'')='" & ExtraeCampo(dtrWorkRowDTL.Item("GrupoTallas"), "", "dd/MM/yy") & "' AND isnull(Talla,'')='" & ExtraeCampo(dtrWorkRowDTL.Item("Talla"), "", "dd/MM/yy") & "'"
                     If MiComando2.ExecuteNonQuery <= 0 Then
@@ -357,10 +361,10 @@ salto:
             Catch ex2 As Threading.ThreadAbortException      'Proceso abortado, se eliminará
             Catch ex2 As Exception
                 MsgBox(ex2.Message)
-                If Not mitransaccion.Connection Is Nothing Then
+                If Not mitransaccion Is Nothing AndAlso Not mitransaccion.Connection Is Nothing Then
                     mitransaccion.Rollback("Transaccion")
                 End If
-                If Not mitransaccion2.Connection Is Nothing Then
+                If Not mitransaccion2 Is Nothing AndAlso Not mitransaccion2.Connection Is Nothing Then
                     mitransaccion2.Rollback("Transaccion2")
                 End If
                 MsgBox("Error al leer los albaranes de traspaso. No se ha realizado ningun cambio")
