@@ -91,6 +91,7 @@ Public Class RemotoTests
         Ejecutar("DELETE FROM Facturas WHERE Codigo LIKE 'A__0_99390'")
         Ejecutar("DELETE FROM DetalleFacturas WHERE Codigo LIKE 'A__0_99390'")
         Ejecutar("DELETE FROM Familias WHERE Codigo='9939'")
+        Ejecutar("DELETE FROM Colores WHERE Codigo LIKE '993_'")
         For Each t As String In {"AlbaranesLineas", "Stock", "Articulos", "CodigosBarrasT"}
             Ejecutar("DELETE FROM " & t & " WHERE CodArticulo LIKE 'R9939_'")
         Next
@@ -218,6 +219,24 @@ Public Class RemotoTests
         Assert.Equal({9.0, 9.0}, Leer("SELECT Total FROM CabTicket WHERE NTicket LIKE 'T__0_99390005' ORDER BY NTicket").Rows.Cast(Of DataRow).Select(Function(f) CDbl(f(0))))
         Assert.Equal(30.0, CDbl(Leer("SELECT Total FROM Facturas WHERE Codigo LIKE 'A__0399390'").Rows(0)(0)))
         Assert.Equal(20.0, CDbl(Leer("SELECT Total FROM Facturas WHERE Codigo LIKE 'A__0199390'").Rows(0)(0)))
+    End Sub
+
+    ' Leer los artículos de un servidor cuya tabla de colores no tiene la descripción (de otra versión de
+    ' la base) no deja vacía la de aquí: los colores de este terminal siguen.
+    <Fact>
+    Public Sub ComunicacionConElServidorNoVaciaLaTablaQueNoPuedeTraer()
+        Ejecutar("INSERT INTO Colores (Codigo, GrupoColores, Descripcion) VALUES ('9939', '99', 'ROJO')")
+        ServidorRemoto.Ejecutar("ALTER TABLE Colores DROP COLUMN Descripcion")
+        ServidorRemoto.Ejecutar("INSERT INTO Colores (Codigo, GrupoColores) VALUES ('9938', '99')")
+        Dim Dialogo As New TPV.dlgComRemoto
+        Abiertas.Add(Dialogo)
+        Dialogo.Show()
+        Dialogo.ckLeerArticulos.Checked = True
+        PulsarBoton(Dialogo.BarraTipo, 4)
+        ServidorRemoto.Ejecutar("DELETE FROM Colores")
+        ServidorRemoto.Ejecutar("ALTER TABLE Colores ADD Descripcion varchar(255)")
+
+        Assert.Equal("ROJO", Leer("SELECT Descripcion FROM Colores WHERE Codigo='9939'").Rows(0)(0))
     End Sub
 
     ' Actualizar el servidor remoto con una familia elegida le manda la familia y sus artículos.

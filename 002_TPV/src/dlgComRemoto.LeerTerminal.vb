@@ -14,6 +14,7 @@ Partial Public Class dlgComRemoto
         Dim CB As SqlCommandBuilder
         Dim cnn As SqlConnection
         Dim DA As SqlDataAdapter
+        Dim Tran As SqlTransaction
         txtLog.Text = ""
         If ckLeerArticulos.Checked Then
             txtLog.Text = txtLog.Text & Format(Now, "dd/MM/yy HH:mm:ss") & " - Importando Articulos" & vbCrLf
@@ -42,22 +43,30 @@ Partial Public Class dlgComRemoto
                 Next
                 Try
                     ' The whole local table is emptied before the remote rows are inserted, so the
-                    ' result is a full replacement, not a merge.
-                    EjecutaSQL("Delete from Articulos", True)
+                    ' result is a full replacement, not a merge. Both run in one transaction, and
+                    ' closing the connection in Finally rolls back what was not committed, so a
+                    ' failed insert leaves the local table as it was.
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from Articulos", Conexion, Tran).ExecuteNonQuery()
                     ' This adapter works on the local Conexion. Its SELECT is only used by the
                     ' command builder to derive the INSERT, so remote and local columns must match
                     ' by name.
                     DA = New SqlDataAdapter("SELECT * FROM Articulos", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     ' The one builder is rebound to each new adapter, so GetInsertCommand targets
                     ' that adapter's table.
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
             Progreso.Value += 1
@@ -71,16 +80,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from ProveedoresArt", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from ProveedoresArt", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM ProveedoresArt", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -95,16 +110,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from CodigosBarras", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from CodigosBarras", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM CodigosBarras", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -119,16 +140,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from CodigosBarrasT", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from CodigosBarrasT", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM CodigosBarrasT", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -143,16 +170,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from Familias", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from Familias", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM Familias", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -167,16 +200,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from Marcas", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from Marcas", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM Marcas", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -191,16 +230,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from GruposTallas", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from GruposTallas", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM GruposTallas", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -215,16 +260,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from Tallas", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from Tallas", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM Tallas", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -238,16 +289,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from GruposColores", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from GruposColores", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM GruposColores", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -262,16 +319,22 @@ Partial Public Class dlgComRemoto
                     dr.SetAdded()
                 Next
                 Try
-                    EjecutaSQL("Delete from Colores", True)
+                    If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                    Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                    Call New SqlCommand("Delete from Colores", Conexion, Tran).ExecuteNonQuery()
                     DA = New SqlDataAdapter("SELECT * FROM Colores", Conexion)
+                    DA.SelectCommand.Transaction = Tran
                     CB.DataAdapter = DA
                     'Aunque no haga ninguna comparación, la hago
                     DA.InsertCommand = CB.GetInsertCommand
                     DA.Update(dt)
+                    Tran.Commit()
                     DA.Dispose()
                 Catch ex As Exception
                     MsgBox("Error:" & ex.Message)
                     DA.Dispose()
+                Finally
+                    Conexion.Close()
                 End Try
             Next
 
@@ -325,24 +388,29 @@ Partial Public Class dlgComRemoto
                     DS.Tables(0).TableName = "CabTicket"
 
                     For Each dt As DataTable In DS.Tables
-                        For Each dr As DataRow In dt.Rows
-                            dr.SetAdded()
-                            ' Each incoming ticket is deleted locally by NTicket before the batch
-                            ' insert. Tickets re-read because of the >= date or Modificado then
-                            ' replace their local copy instead of colliding with it.
-                            EjecutaSQL("Delete from CabTicket where (nticket='" & Replace(dr.Item("NTicket").ToString, "'", "''") & "')", True)
-                        Next
                         Try
-
+                            If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                            Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                            For Each dr As DataRow In dt.Rows
+                                dr.SetAdded()
+                                ' Each incoming ticket is deleted locally by NTicket before the batch
+                                ' insert. Tickets re-read because of the >= date or Modificado then
+                                ' replace their local copy instead of colliding with it.
+                                Call New SqlCommand("Delete from CabTicket where (nticket='" & Replace(dr.Item("NTicket").ToString, "'", "''") & "')", Conexion, Tran).ExecuteNonQuery()
+                            Next
                             DA = New SqlDataAdapter("SELECT * FROM CabTicket ", Conexion)
+                            DA.SelectCommand.Transaction = Tran
                             CB.DataAdapter = DA
                             'Aunque no haga ninguna comparación, la hago
                             DA.InsertCommand = CB.GetInsertCommand
                             DA.Update(dt)
+                            Tran.Commit()
                             DA.Dispose()
                         Catch ex As Exception
                             MsgBox("Error:" & ex.Message)
                             DA.Dispose()
+                        Finally
+                            Conexion.Close()
                         End Try
                     Next
                     Progreso.Value += 1
@@ -356,22 +424,26 @@ Partial Public Class dlgComRemoto
                     DS.Tables(0).TableName = "Tickets"
 
                     For Each dt As DataTable In DS.Tables
-                        For Each dr As DataRow In dt.Rows
-                            dr.SetAdded()
-                            EjecutaSQL("Delete  from Tickets  where (nticket='" & Replace(dr.Item("NTicket").ToString, "'", "''") & "')", True)
-                        Next
                         Try
-
-
+                            If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                            Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                            For Each dr As DataRow In dt.Rows
+                                dr.SetAdded()
+                                Call New SqlCommand("Delete  from Tickets  where (nticket='" & Replace(dr.Item("NTicket").ToString, "'", "''") & "')", Conexion, Tran).ExecuteNonQuery()
+                            Next
                             DA = New SqlDataAdapter("SELECT * FROM Tickets ", Conexion)
+                            DA.SelectCommand.Transaction = Tran
                             CB.DataAdapter = DA
                             'Aunque no haga ninguna comparación, la hago
                             DA.InsertCommand = CB.GetInsertCommand
                             DA.Update(dt)
+                            Tran.Commit()
                             DA.Dispose()
                         Catch ex As Exception
                             MsgBox("Error:" & ex.Message)
                             DA.Dispose()
+                        Finally
+                            Conexion.Close()
                         End Try
                     Next
                     ' This clears Modificado on the remote database (cnn) for this terminal's
@@ -401,16 +473,22 @@ Partial Public Class dlgComRemoto
                             ' Local movements for this terminal are deleted from the same date the
                             ' remote rows were read from. Movements at exactly that date are
                             ' therefore replaced, not doubled.
-                            EjecutaSQL("Delete from Movimientos where fecha>='" & SqlFecha(Fecha, True) & "' and codterminal='" & CodTerm & "'", True)
+                            If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                            Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                            Call New SqlCommand("Delete from Movimientos where fecha>='" & SqlFecha(Fecha, True) & "' and codterminal='" & CodTerm & "'", Conexion, Tran).ExecuteNonQuery()
                             DA = New SqlDataAdapter("SELECT * FROM Movimientos ", Conexion)
+                            DA.SelectCommand.Transaction = Tran
                             CB.DataAdapter = DA
                             'Aunque no haga ninguna comparación, la hago
                             DA.InsertCommand = CB.GetInsertCommand
                             DA.Update(dt)
+                            Tran.Commit()
                             DA.Dispose()
                         Catch ex As Exception
                             MsgBox("Error:" & ex.Message)
                             DA.Dispose()
+                        Finally
+                            Conexion.Close()
                         End Try
                     Next
 
@@ -454,18 +532,24 @@ Partial Public Class dlgComRemoto
                         dr.SetAdded()
                     Next
                     Try
-                        EjecutaSQL("Delete from Facturas WHERE LEFT(Codigo,5) LIKE '___" & CodTerm & "%'", True)
+                        If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                        Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                        Call New SqlCommand("Delete from Facturas WHERE LEFT(Codigo,5) LIKE '___" & CodTerm & "%'", Conexion, Tran).ExecuteNonQuery()
                         ' The WHERE here does not limit what gets inserted. Every row in dt is
                         ' inserted; the SELECT only supplies the schema.
                         DA = New SqlDataAdapter("SELECT * FROM Facturas WHERE LEFT(Codigo,5) LIKE '___" & CodTerm & "%'", Conexion)
+                        DA.SelectCommand.Transaction = Tran
                         CB.DataAdapter = DA
                         'Aunque no haga ninguna comparación, la hago
                         DA.InsertCommand = CB.GetInsertCommand
                         DA.Update(dt)
+                        Tran.Commit()
                         DA.Dispose()
                     Catch ex As Exception
                         MsgBox("Error:" & ex.Message)
                         DA.Dispose()
+                    Finally
+                        Conexion.Close()
                     End Try
                 Next
 
@@ -480,16 +564,22 @@ Partial Public Class dlgComRemoto
                         dr.SetAdded()
                     Next
                     Try
-                        EjecutaSQL("Delete from DetalleFacturas WHERE LEFT(Codigo,5) LIKE '___" & CodTerm & "%'", True)
+                        If Conexion.State <> ConnectionState.Open Then Conexion.Open()
+                        Tran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
+                        Call New SqlCommand("Delete from DetalleFacturas WHERE LEFT(Codigo,5) LIKE '___" & CodTerm & "%'", Conexion, Tran).ExecuteNonQuery()
                         DA = New SqlDataAdapter("SELECT * FROM DetalleFacturas WHERE LEFT(Codigo,5) LIKE '___" & CodTerm & "%'", Conexion)
+                        DA.SelectCommand.Transaction = Tran
                         CB.DataAdapter = DA
                         'Aunque no haga ninguna comparación, la hago
                         DA.InsertCommand = CB.GetInsertCommand
                         DA.Update(dt)
+                        Tran.Commit()
                         DA.Dispose()
                     Catch ex As Exception
                         MsgBox("Error:" & ex.Message)
                         DA.Dispose()
+                    Finally
+                        Conexion.Close()
                     End Try
                 Next
                 End If
