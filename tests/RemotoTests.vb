@@ -159,6 +159,41 @@ Public Class RemotoTests
         Assert.Empty(Lista.Tabla.Items)
     End Sub
 
+    ' Un albarán remoto con un apóstrofo en las observaciones se importa desde la lista con ellas.
+    <Fact>
+    Public Sub ImportarUnAlbaranRemotoGuardaSusObservacionesConApostrofo()
+        Dim Codigo As String = Format(Now, "yy") & "99392"
+        ServidorRemoto.Ejecutar("INSERT INTO Clientes (NCliente, Nombre) VALUES ('99391', 'TIENDA 2')")
+        ServidorRemoto.Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Transpaso, Fecha, AlbaranTerm, ProvTerm, CodTerminal, AlmTerm, Observaciones) VALUES ('" & Codigo & "', '99391', 0, GETDATE(), '', '99390', '01', '01', 'ENTREGA EN L''ESCALA')")
+        Dim Lista As New TPV.frmAlbaranesRemoto
+        Abiertas.Add(Lista)
+        Lista.Show()
+        Lista.Tabla.Items(0).Selected = True
+        PulsarBoton(Lista.BarraFacturar, 5)
+
+        Assert.Equal("ENTREGA EN L'ESCALA", Leer("SELECT Observaciones FROM Albaranes WHERE AlbaranProveedor='" & Codigo & "'").Rows(0)(0))
+    End Sub
+
+    ' El hilo de recepción da de entrada, en su primera vuelta, un albarán que el servidor tiene para este
+    ' terminal, con el apóstrofo de sus observaciones.
+    <Fact>
+    Public Sub ElHiloDeRecepcionTraeUnAlbaranConApostrofoEnLasObservaciones()
+        Dim Codigo As String = Format(Now, "yy") & "99393"
+        ServidorRemoto.Ejecutar("INSERT INTO AlbaranesS (Codigo, Cliente, Transpaso, Fecha, AlbaranTerm, ProvTerm, CodTerminal, AlmTerm, Observaciones) VALUES ('" & Codigo & "', '99391', 0, GETDATE(), '', '99390', '01', '01', 'PORTE D''ENTRADA')")
+        Dim Hilo As New Threading.Thread(AddressOf TPV.HiloRecepcionDatos.RecepcionNuevosDatos)
+        Hilo.IsBackground = True
+        Hilo.Start()
+        Dim Alb As DataTable = Nothing
+        For i As Integer = 1 To 60
+            Threading.Thread.Sleep(500)
+            Alb = Leer("SELECT Observaciones FROM Albaranes WHERE AlbaranProveedor='" & Codigo & "'")
+            If Alb.Rows.Count > 0 Then Exit For
+        Next
+        Hilo.Abort()
+
+        Assert.Equal("PORTE D'ENTRADA", Alb.Rows(0)(0))
+    End Sub
+
     ' Con el terminal '02' elegido, Leer trae sus tickets nuevos a este terminal y le manda los
     ' artículos de aquí.
     <Fact>

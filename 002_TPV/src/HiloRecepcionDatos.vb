@@ -98,8 +98,14 @@ Public Class HiloRecepcionDatos
                         MiComando.ExecuteNonQuery()
                     End If
                     If NoAEliminar = False Then
-                        MiComando2.CommandText = "INSERT INTO Albaranes(codalbaran,serie,albaranproveedor,codproveedor,fecha,observaciones) VALUES('" & NuevoCodigo & "','" & "A" & "','" & ExtraeCampo(dtrWorkRow.Item("Codigo"), "", "dd/MM/yy") & "','" & ExtraeCampo(dtrWorkRow.Item("ProvTerm"), "00000", "dd/MM/yy") & "','" & Format(Now(), "dd/MM/yyyy HH:mm:ss") & "','" & ExtraeCampo(dtrWorkRow.Item("Observaciones"), "", "dd/MM/yy") & "')"
+                        MiComando2.CommandText = "INSERT INTO Albaranes(codalbaran,serie,albaranproveedor,codproveedor,fecha,observaciones) VALUES(@codalbaran,'A',@albaranproveedor,@codproveedor,@fecha,@observaciones)"
+                        MiComando2.Parameters.AddWithValue("@codalbaran", NuevoCodigo)
+                        MiComando2.Parameters.AddWithValue("@albaranproveedor", ExtraeCampo(dtrWorkRow.Item("Codigo"), "", "dd/MM/yy"))
+                        MiComando2.Parameters.AddWithValue("@codproveedor", ExtraeCampo(dtrWorkRow.Item("ProvTerm"), "00000", "dd/MM/yy"))
+                        MiComando2.Parameters.AddWithValue("@fecha", Format(Now(), "dd/MM/yyyy HH:mm:ss"))
+                        MiComando2.Parameters.AddWithValue("@observaciones", ExtraeCampo(dtrWorkRow.Item("Observaciones"), "", "dd/MM/yy"))
                         MiComando2.ExecuteNonQuery()
+                        MiComando2.Parameters.Clear()
                         For Each dtrWorkRowDTE As DataRow In DTE.Tables(0).Rows        'Recorremos cada una de las lineas por si hay que actualizar el stock en el servidor
                             MiComando2.CommandText = "INSERT INTO AlbaranesLineas(codalbaran,cdlinea,cantidad,codarticulo,GrupoTallas,Talla,codalmacen,precio,importe,Serie) VALUES('" & NuevoCodigo & "','" & dtrWorkRowDTE.Item("cdLinea") & "','" & Str(CDbl(TextoNumerico(dtrWorkRowDTE.Item("cantidad"), "0", -1))) & "','" & dtrWorkRowDTE.Item("codarticulo") & "','" & dtrWorkRowDTE.Item("GrupoTallas") & "','" & dtrWorkRowDTE.Item("Talla") & "','" & dtrWorkRowDTE.Item("codalmacen") & "','" & Replace(dtrWorkRowDTE.Item("precio"), ",", ".") & "','" & Replace(dtrWorkRowDTE.Item("importe"), ",", ".") & "','A')"
                             MiComando2.ExecuteNonQuery()
@@ -281,8 +287,14 @@ salto:
                     MiComando.ExecuteNonQuery()
                 End If
                 If NoAEliminar = False Then
-                    MiComando2.CommandText = "INSERT INTO Albaranes(codalbaran,serie,albaranproveedor,codproveedor,fecha,observaciones) VALUES('" & NuevoCodigo & "','" & "A" & "','" & ExtraeCampo(dtrWorkRow.Item("Codigo"), "", "dd/MM/yy") & "','" & ExtraeCampo(dtrWorkRow.Item("ProvTerm"), "00000", "dd/MM/yy") & "','" & Format(Now(), "dd/MM/yyyy HH:mm:ss") & "','" & ExtraeCampo(dtrWorkRow.Item("Observaciones"), "", "dd/MM/yy") & "')"
+                    MiComando2.CommandText = "INSERT INTO Albaranes(codalbaran,serie,albaranproveedor,codproveedor,fecha,observaciones) VALUES(@codalbaran,'A',@albaranproveedor,@codproveedor,@fecha,@observaciones)"
+                    MiComando2.Parameters.AddWithValue("@codalbaran", NuevoCodigo)
+                    MiComando2.Parameters.AddWithValue("@albaranproveedor", ExtraeCampo(dtrWorkRow.Item("Codigo"), "", "dd/MM/yy"))
+                    MiComando2.Parameters.AddWithValue("@codproveedor", ExtraeCampo(dtrWorkRow.Item("ProvTerm"), "00000", "dd/MM/yy"))
+                    MiComando2.Parameters.AddWithValue("@fecha", Format(Now(), "dd/MM/yyyy HH:mm:ss"))
+                    MiComando2.Parameters.AddWithValue("@observaciones", ExtraeCampo(dtrWorkRow.Item("Observaciones"), "", "dd/MM/yy"))
                     MiComando2.ExecuteNonQuery()
+                    MiComando2.Parameters.Clear()
                     For Each dtrWorkRowDTE As DataRow In DTE.Tables(0).Rows        'Recorremos cada una de las lineas por si hay que actualizar el stock en el servidor
 
                         ' Actualizamos la tabla de PreciosArticulos
