@@ -119,8 +119,9 @@ Public Class HiloRecepcionDatos
                     End If
                     MiComando.CommandText = "UPDATE albaraness SET Transpaso=1" & ",AlbaranTerm='" & NuevoCodigo & "' WHERE Codigo='" & dtrWorkRow.Item("Codigo") & "'"
                     MiComando.ExecuteNonQuery()
-                    mitransaccion.Commit()
+                    ' Local first: if the remote commit then fails, the note stays untransferred there, not lost.
                     mitransaccion2.Commit()
+                    mitransaccion.Commit()
                     Dim cb As Object = New SqlCommandBuilder
                     For Each dtrWorkRowDTE As DataRow In DTE.Tables(0).Rows
                         ConsultaSQL("Select * from Articulos where codArticulo='" & dtrWorkRowDTE.Item("codArticulo") & "'", TablaTemporal, MiConexionR, True)
@@ -323,8 +324,9 @@ salto:
                 End If
                 MiComando.CommandText = "UPDATE albaraness SET Transpaso=1" & ",AlbaranTerm='" & NuevoCodigo & "' WHERE Codigo='" & dtrWorkRow.Item("Codigo") & "'"
                 MiComando.ExecuteNonQuery()
-                mitransaccion.Commit()
+                ' Local first: if the remote commit then fails, the note stays untransferred there, not lost.
                 mitransaccion2.Commit()
+                mitransaccion.Commit()
                 Dim cb As Object = New SqlCommandBuilder
                 For Each dtrWorkRowDTE As DataRow In DTE.Tables(0).Rows
                     ConsultaSQL("Select * from Articulos where codArticulo='" & dtrWorkRowDTE.Item("codArticulo") & "'", TablaTemporal, MiConexionR, True)
