@@ -289,4 +289,21 @@ Public Class RemotoTests
         Assert.Equal("CAMISA DE FAMILIA", ServidorRemoto.Ejecutar("SELECT Nombre FROM Articulos WHERE CodArticulo='R99394'").Rows(0)(0))
         Assert.Equal("FAMILIA REMOTA", ServidorRemoto.Ejecutar("SELECT Familia FROM Familias WHERE Codigo='9939'").Rows(0)(0))
     End Sub
+
+    ' Un albarán de traspaso al terminal '02' le lleva el artículo de la línea, con el apóstrofo de su
+    ' nombre.
+    <Fact>
+    Public Sub ElTraspasoAlTerminalLeLlevaElArticuloConApostrofo()
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, PVP, FechaAlta) VALUES ('R99395', 'CAMISA D''OR', 6, GETDATE())")
+        Dim Albaran As New TPV.dlgAlbaran
+        Abiertas.Add(Albaran)
+        Albaran.Tabla.Items.Add(New ListViewItem({"", "2", "CAMISA D'OR", "", "6", "12", "R99395", "", "01", "", "", "0", "0"}))
+        Try
+            Assert.True(CBool(GetType(TPV.dlgAlbaran).GetMethod("TranspasarAlbaranRemoto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Albaran, {"02"})))
+            Assert.Equal("CAMISA D'OR", ServidorRemoto.Ejecutar("SELECT Nombre FROM Articulos WHERE CodArticulo='R99395'").Rows(0)(0))
+        Finally
+            ServidorRemoto.Ejecutar("DELETE FROM AlbaranesS WHERE Codigo IN (SELECT CodAlbaran FROM AlbaranesLineasS WHERE CodArticulo='R99395')")
+            ServidorRemoto.Ejecutar("DELETE FROM AlbaranesLineasS WHERE CodArticulo='R99395'")
+        End Try
+    End Sub
 End Class
