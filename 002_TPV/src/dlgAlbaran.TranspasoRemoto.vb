@@ -147,9 +147,11 @@ Partial Public Class dlgAlbaran
                 Transaccion2.Commit()
 
             Catch ex As Exception
+                ' A transaction already committed, or lost with its connection, throws
+                ' InvalidOperationException on Rollback; it has no connection, so nothing is shown.
                 Try
                     Transaccion.Rollback("Transaccion")
-                Catch ex2 As SqlException
+                Catch ex2 As Exception
                     If Transaccion.Connection IsNot Nothing Then
                         MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
                     End If
@@ -157,7 +159,7 @@ Partial Public Class dlgAlbaran
 
                 Try
                     Transaccion2.Rollback("Transaccion2")
-                Catch ex2 As SqlException
+                Catch ex2 As Exception
                     If Transaccion2.Connection IsNot Nothing Then
                         MsgBox("Hubo el siguiente error deshaciendo los cambios: " & ex2.Message, MsgBoxStyle.Critical)
                     End If
