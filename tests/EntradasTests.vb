@@ -64,4 +64,32 @@ Public Class EntradasTests
         End Using
         Assert.Equal(0, Ventana.lstEntradas.Items.Count)
     End Sub
+
+    ' Con el ticket, dlgAlbaranar da el albarán de entrada al proveedor escrito en el diálogo, no al
+    ' proveedor por defecto de la configuración con que se abre.
+    <Fact>
+    Public Sub ElAlbaranDeEntradaDeUnTicketEsDelProveedorElegido()
+        Dim Configuracion As DataTable = Leer("SELECT * FROM Configuracion")
+        Ejecutar("DELETE FROM Configuracion")
+        Ejecutar("INSERT INTO Configuracion (ProveedorDefTPV) VALUES ('99991')")
+        Try
+            Using Dialogo As New TPV.dlgAlbaranar, Respuestas As New Contestador
+                Dialogo.Show()
+                Dialogo.txtProveedor.Text = "99990"
+                Respuestas.Responder(DialogResult.Yes, DialogResult.OK)
+                GetType(TPV.dlgAlbaranar).GetMethod("Albaranar", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Dialogo, Nothing)
+                Assert.Empty(Respuestas)
+            End Using
+            Assert.Equal(1, CInt(Ejecutar("SELECT COUNT(*) FROM Albaranes WHERE CodProveedor=@p")))
+        Finally
+            Ejecutar("DELETE FROM Albaranes WHERE CodProveedor='99991'")
+            Ejecutar("DELETE FROM Configuracion")
+            Using a As New SqlClient.SqlDataAdapter("SELECT * FROM Configuracion", TPV.Comun.Conexion.ConnectionString), b As New SqlClient.SqlCommandBuilder(a)
+                For Each Fila As DataRow In Configuracion.Rows
+                    Fila.SetAdded()
+                Next
+                a.Update(Configuracion)
+            End Using
+        End Try
+    End Sub
 End Class

@@ -80,12 +80,14 @@ Public Class dlgAlbaranar
 
     Private Sub Albaranar()
         Dim Registro2 As New DataSet
-        ' The note goes to the supplier in Configuracion, not to the one typed in txtProveedor.
+        ' The note goes to the supplier in txtProveedor, which Load fills with the one in
+        ' Configuracion; with the box empty it goes to that default.
         ConsultaSQL("Select ProveedorDefTPV from configuracion", Registro2, 20)
         Dim codAlbaran As String 'codigo de albaran
         Dim precioCoste As Double
-        Dim nProv As String = "" 'numero de proveedor por defecto de configuracion
+        Dim nProv As String = "" 'numero de proveedor del dialogo, o el por defecto de configuracion
         If Registro2.Tables(0).Rows.Count > 0 Then nProv = ExtraeCampo(Registro2.Tables(0).Rows(0).Item(0), "", "dd/MM/yy")
+        If txtProveedor.Text <> "" Then nProv = txtProveedor.Text
         If nProv = "" Then
             MsgBox("Selecciones un proveedor por defecto para la aplicacion", MsgBoxStyle.Information)
             Dim frm As New frmConfiguracion
