@@ -762,6 +762,52 @@ Public Class GestionTests
         End Try
     End Sub
 
+    ' Si al modificar una factura de proveedor falla una sentencia de su transacción (aquí la base no admite el nuevo
+    ' número de factura del proveedor), el stock que entró con ella queda como estaba.
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ModificarUnaFacturaDeProveedorQueNoSeGuardaDejaElStockComoEstaba(ByVal Unico As Boolean)
+        Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
+        Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre, FPago) VALUES ('99901', 'PROVEEDOR DE PRUEBA', 0)")
+        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, CosteR) VALUES ('999908', 'ARTICULO DE PRUEBA', '8499999999908', 2)")
+        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999908', '01', 5)")
+        For Each t As String In {"Proveedores WHERE NProveedor='99901'", "Articulos WHERE CodArticulo='999908'", "Stock WHERE CodArticulo='999908'", "ProveedoresArt WHERE NProveedor='99901'",
+                                 "VencimCompra WHERE NFactura IN (SELECT Codigo FROM FacturasPro WHERE Proveedor='99901')", "DetalleFacturasPro WHERE CodArticulo='999908'", "FacturasPro WHERE Proveedor='99901'"}
+            Limpieza.Add("DELETE FROM " & t)
+        Next
+        Try
+            Comun.ConfigTPV.IvaUnico = Unico
+            Abrir(3)
+            Dim Lista As TPV.frmFacturacionPro = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
+            Pulsar(Lista, "BarraFacturar", 3)
+            Dim v As Form = Gestion.ActiveMdiChild
+            Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
+            Intro(v, "txtCodArticulo")
+            Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
+            Pulsar(v, "btnAñadir")
+            CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
+            Textos(v, "txtImporte", "10")
+            Pulsar(v, "Barra", 5)
+            Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
+            v.Close()
+            Lista.GeneraTabla() ' como al activarse, que sin gestor de ventanas no pasa (reabierta avisaría de su vencimiento)
+            Elegir(Lista, "Tabla", CStr(Valor("SELECT Serie + Codigo FROM FacturasPro WHERE Proveedor='99901'")), 1)
+            Pulsar(Lista, "BarraFacturar", 3)
+            v = Gestion.ActiveMdiChild
+            Pulsar(v, "Barra", 4)
+            Ejecutar("ALTER TABLE FacturasPro ADD CONSTRAINT PruebaFacturaPro CHECK (Factura <> 'FP-2')")
+            Limpieza.Insert(0, "ALTER TABLE FacturasPro DROP CONSTRAINT PruebaFacturaPro")
+            Textos(v, "txtFactura", "FP-2")
+            Pulsar(v, "Barra", 5, DialogResult.OK)
+            Assert.Empty(Respuestas)
+            Assert.Equal("FP-1", Valor("SELECT Factura FROM FacturasPro WHERE Proveedor='99901'"))
+            Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
+        Finally
+            Comun.ConfigTPV.IvaUnico = IvaUnico
+        End Try
+    End Sub
+
     ' Pagar en parte un vencimiento de compra deja pagado lo pagado y un vencimiento nuevo con el resto.
     <Fact>
     Public Sub PagarEnParteUnVencimientoDeCompraDejaOtroConElResto()

@@ -84,6 +84,14 @@ Public Module ModuloComun
         ConsultaSQL(SQL, Datos, Conexion, False)
     End Sub
 
+    ''' <summary>Igual, con el comando Cmd (su conexión abierta y su transacción).</summary>
+    Public Sub ConsultaSQL(ByVal SQL As String, ByRef Datos As DataSet, ByVal Cmd As SqlCommand)
+        Cmd.CommandText = SQL
+        Datos = New DataSet
+        Dim Adaptador As New SqlDataAdapter(Cmd)
+        Adaptador.Fill(Datos)
+    End Sub
+
     ''' <summary>Consulta con parámetros (@Nombre en el texto SQL).</summary>
     Public Sub ConsultaSQL(ByVal SQL As String, ByRef Datos As DataSet, ByVal Parametro As SqlParameter, ByVal ParamArray Parametros() As SqlParameter)
         Dim Adaptador As New SqlDataAdapter(SQL, Conexion)
@@ -114,6 +122,12 @@ Public Module ModuloComun
     ''' </summary>
     Public Sub EjecutaSQL(ByVal SQL As String, Optional ByVal AbrirCerrar As Boolean = False)
         EjecutaSQL(SQL, Conexion, True, AbrirCerrar OrElse Conexion.State <> ConnectionState.Open)
+    End Sub
+
+    ''' <summary>Ejecuta SQL con el comando Cmd (su conexión abierta y su transacción).</summary>
+    Public Sub EjecutaSQL(ByVal SQL As String, ByVal Cmd As SqlCommand)
+        Cmd.CommandText = SQL
+        Cmd.ExecuteNonQuery()
     End Sub
 
     ''' <summary>Ejecuta SQL sobre Cn, abriéndola antes (Abrir) y cerrándola después (Cerrar).</summary>

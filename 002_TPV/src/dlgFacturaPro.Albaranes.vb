@@ -148,23 +148,23 @@ Partial Public Class dlgFacturaPro
     ''' Takes off stock for the saved invoice's lines that have no delivery note. The invoice is the
     ''' one identified by the Tag values of cmbSerie and txtCodigo.
     ''' </summary>
-    Sub EliminarStok()
+    Sub EliminarStok(ByVal Comanda As SqlClient.SqlCommand)
         Dim DS As DataSet, DS1 As DataSet, Fila As DataRow, Stock As Double
-        ConsultaSQL("select * from DetalleFacturasPro where Serie='" & Replace(CStr(cmbSerie.Tag), "'", "''") & "' AND codigo='" + Replace(CStr(txtCodigo.Tag), "'", "''") + "' AND ISNULL(CodAlbaran,'')='' order by indice ", DS1)
+        ConsultaSQL("select * from DetalleFacturasPro where Serie='" & Replace(CStr(cmbSerie.Tag), "'", "''") & "' AND codigo='" + Replace(CStr(txtCodigo.Tag), "'", "''") + "' AND ISNULL(CodAlbaran,'')='' order by indice ", DS1, Comanda)
         For Each Fila In DS1.Tables(0).Rows
             ' A stock row is matched on article, warehouse, size group, size and container, with
             ' NULL treated as empty. Only the first row found is used, and no row is created when
             ' none exists.
             ConsultaSQL("select * from stock where  codarticulo='" + Replace(CStr(ExtraeCampo(Fila.Item("CodArticulo"), "", "dd/MM/yy")), "'", "''") + "' and codalmacen='" + Replace(CStr(ExtraeCampo(Fila.Item("CodAlmacen"), "", "dd/MM/yy")), "'", "''") + _
             "' and isnull(GrupoTallas,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("GrupoTallas"), "", "dd/MM/yy")), "'", "''") + "' and isnull(Talla,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("Talla"), "", "dd/MM/yy")), "'", "''") + _
-            "' and isnull(CodEnvase,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy")), "'", "''") + "' ", DS)
+            "' and isnull(CodEnvase,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy")), "'", "''") + "' ", DS, Comanda)
             If DS.Tables(0).Rows.Count > 0 Then
                 Stock = ExtraeCampo(DS.Tables(0).Rows(0).Item("Cantidad"), 0, "dd/MM/yy") - ExtraeCampo(Fila.Item("Cantidad"), 0, "dd/MM/yy")
                 ' Str always writes a period as the decimal separator, whatever the culture, so
                 ' the value reads as a number in the SQL text.
                 EjecutaSQL("update stock set cantidad='" & Str(Stock) & "' where  codarticulo='" + Replace(CStr(ExtraeCampo(Fila.Item("CodArticulo"), "", "dd/MM/yy")), "'", "''") + "' and codalmacen='" + Replace(CStr(ExtraeCampo(Fila.Item("CodAlmacen"), "", "dd/MM/yy")), "'", "''") + _
                 "' and isnull(GrupoTallas,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("GrupoTallas"), "", "dd/MM/yy")), "'", "''") + "' and isnull(Talla,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("Talla"), "", "dd/MM/yy")), "'", "''") + _
-                "' and isnull(CodEnvase,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy")), "'", "''") + "' ", True)
+                "' and isnull(CodEnvase,'')='" + Replace(CStr(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy")), "'", "''") + "' ", Comanda)
             End If
             DS.Clear()
         Next

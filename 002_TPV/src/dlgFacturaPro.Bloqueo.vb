@@ -3,11 +3,11 @@ Partial Public Class dlgFacturaPro
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub DesmarcarEntradas()
+    Private Sub DesmarcarEntradas(ByVal Comanda As SqlClient.SqlCommand)
         ' Matches on the Tag values rather than the visible text, so it unlinks the delivery notes
         ' of the invoice as it was loaded even if the series or number has since been edited.
         ' Single quotes are doubled so they stay inside the SQL literals.
-        EjecutaSQL("UPDATE Albaranes SET SerieFactura='',Factura='' WHERE SerieFactura='" & Replace(CStr(cmbSerie.Tag), "'", "''") & "' AND Factura='" + Replace(CStr(txtCodigo.Tag), "'", "''") + "'", True)
+        EjecutaSQL("UPDATE Albaranes SET SerieFactura='',Factura='' WHERE SerieFactura='" & Replace(CStr(cmbSerie.Tag), "'", "''") & "' AND Factura='" + Replace(CStr(txtCodigo.Tag), "'", "''") + "'", Comanda)
     End Sub
 
 

@@ -9,8 +9,9 @@ Partial Public Class dlgFacturaPro
     ''' Saves the invoice shown on the form. An empty txtCodigo.Tag means it has never been saved,
     ''' so it is inserted. Otherwise the stored row keyed by cmbSerie.Tag and txtCodigo.Tag is
     ''' rewritten. Header, lines, supplier links, delivery-note links and due dates all go through
-    ''' one SqlTransaction. Cost-price updates and stock changes run through EjecutaSQL only after
-    ''' that transaction has committed.
+    ''' one SqlTransaction, as does taking the old lines' stock out on a modification. Cost-price
+    ''' updates and the new lines' stock run through EjecutaSQL only after that transaction has
+    ''' committed.
     ''' </summary>
     Private Sub Guardar()
         Dim DSCabFacturas As New DataSet
@@ -481,10 +482,6 @@ Partial Public Class dlgFacturaPro
                 DSCabFacturas.Clear()
                 Dim Comanda As SqlCommand = Conexion.CreateCommand
                 Dim sqlTran As SqlTransaction
-                ' These two calls run before Conexion.Open and BeginTransaction. They are not part
-                ' of sqlTran, and the rollback below does not cover them.
-                EliminarStok()
-                DesmarcarEntradas()
                 'SE INICIA LA TRANSACCION
                 Conexion.Open()
                 sqlTran = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
@@ -492,6 +489,10 @@ Partial Public Class dlgFacturaPro
                 Comanda.Connection = Conexion
                 Comanda.Transaction = sqlTran
                 Try
+                    ' These two calls run on Comanda, inside sqlTran, so the rollback below also
+                    ' restores the stock and the delivery-note marks they change.
+                    EliminarStok(Comanda)
+                    DesmarcarEntradas(Comanda)
                     Dim CadenaUpdate As String
                     'INSERTO EL REGISTRO EN LA CARPETA SELECIONADA
                     CadenaUpdate = "UPDATE FacturasPro SET " _

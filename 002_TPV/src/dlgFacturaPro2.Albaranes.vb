@@ -144,7 +144,7 @@ Partial Public Class dlgFacturaPro2
         End If
         SetFocus2(txtCodArticulo)
     End Sub
-    Public Sub EliminarStok()
+    Public Sub EliminarStok(ByVal cmd As SqlClient.SqlCommand)
         Dim Ds2 As New DataSet
         Dim Ds As New DataSet
         Dim Fila As DataRow
@@ -152,18 +152,18 @@ Partial Public Class dlgFacturaPro2
 
         ' Only lines with a null or empty CodAlbaran are taken, because delivery-note lines are
         ' left out of this stock subtraction.
-        ConsultaSQL("select * from DetalleFacturasPro where Serie='" & Replace(cmbSerie.Tag, "'", "''") & "' AND codigo='" & Replace(txtCodigo.Tag, "'", "''") & "' AND ISNULL(CodAlbaran,'')='' order by indice ", Ds)
+        ConsultaSQL("select * from DetalleFacturasPro where Serie='" & Replace(cmbSerie.Tag, "'", "''") & "' AND codigo='" & Replace(txtCodigo.Tag, "'", "''") & "' AND ISNULL(CodAlbaran,'')='' order by indice ", Ds, cmd)
 
         For Each Fila In Ds.Tables(0).Rows
             ' Null size group, size and container compare as empty strings, so a line with no size
             ' matches a stock row with no size.
-            ConsultaSQL("select * from stock where  codarticulo='" & Replace(ExtraeCampo(Fila.Item("CodArticulo"), "", "dd/MM/yy"), "'", "''") & "' and codalmacen='" & Replace(ExtraeCampo(Fila.Item("CodAlmacen"), "", "dd/MM/yy"), "'", "''") & "' and isnull(GrupoTallas,'')='" & Replace(ExtraeCampo(Fila.Item("GrupoTallas"), "", "dd/MM/yy"), "'", "''") & "' and isnull(Talla,'')='" & Replace(ExtraeCampo(Fila.Item("Talla"), "", "dd/MM/yy"), "'", "''") & "' and isnull(CodEnvase,'')='" & Replace(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy"), "'", "''") & "' ", Ds2)
+            ConsultaSQL("select * from stock where  codarticulo='" & Replace(ExtraeCampo(Fila.Item("CodArticulo"), "", "dd/MM/yy"), "'", "''") & "' and codalmacen='" & Replace(ExtraeCampo(Fila.Item("CodAlmacen"), "", "dd/MM/yy"), "'", "''") & "' and isnull(GrupoTallas,'')='" & Replace(ExtraeCampo(Fila.Item("GrupoTallas"), "", "dd/MM/yy"), "'", "''") & "' and isnull(Talla,'')='" & Replace(ExtraeCampo(Fila.Item("Talla"), "", "dd/MM/yy"), "'", "''") & "' and isnull(CodEnvase,'')='" & Replace(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy"), "'", "''") & "' ", Ds2, cmd)
             If Ds2.Tables(0).Rows.Count > 0 Then
                 ' When no stock row matches, nothing is subtracted for that line.
                 Cant = ExtraeCampo(Ds2.Tables(0).Rows(0).Item("Cantidad"), 0, "dd/MM/yy") - ExtraeCampo(Fila.Item("Cantidad"), 0, "dd/MM/yy")
                 ' Str always writes a period as the decimal separator, whatever the regional
                 ' settings, so the quoted number reads the same in SQL.
-                EjecutaSQL("update stock set cantidad='" & Str(Cant) & "' where  codarticulo='" & Replace(ExtraeCampo(Fila.Item("CodArticulo"), "", "dd/MM/yy"), "'", "''") & "' and codalmacen='" & Replace(ExtraeCampo(Fila.Item("CodAlmacen"), "", "dd/MM/yy"), "'", "''") & "' and isnull(GrupoTallas,'')='" & Replace(ExtraeCampo(Fila.Item("GrupoTallas"), "", "dd/MM/yy"), "'", "''") & "' and isnull(Talla,'')='" & Replace(ExtraeCampo(Fila.Item("Talla"), "", "dd/MM/yy"), "'", "''") & "' and isnull(CodEnvase,'')='" & Replace(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy"), "'", "''") & "' ", True)
+                EjecutaSQL("update stock set cantidad='" & Str(Cant) & "' where  codarticulo='" & Replace(ExtraeCampo(Fila.Item("CodArticulo"), "", "dd/MM/yy"), "'", "''") & "' and codalmacen='" & Replace(ExtraeCampo(Fila.Item("CodAlmacen"), "", "dd/MM/yy"), "'", "''") & "' and isnull(GrupoTallas,'')='" & Replace(ExtraeCampo(Fila.Item("GrupoTallas"), "", "dd/MM/yy"), "'", "''") & "' and isnull(Talla,'')='" & Replace(ExtraeCampo(Fila.Item("Talla"), "", "dd/MM/yy"), "'", "''") & "' and isnull(CodEnvase,'')='" & Replace(ExtraeCampo(Fila.Item("CodEnvase"), "", "dd/MM/yy"), "'", "''") & "' ", cmd)
             End If
             ' Clearing after each line means Rows(0) on the next pass is that line's stock row.
             Ds2.Clear()

@@ -372,10 +372,6 @@ Partial Public Class dlgFacturaPro2
 
                 data.Clear()
                 cmd = Conexion.CreateCommand
-                ' These two calls run before the connection is opened and the transaction begins,
-                ' so they are not part of it.
-                EliminarStok()
-                DesmarcarEntradas()
                 Conexion.Open()
 
                 t = Conexion.BeginTransaction(IsolationLevel.ReadCommitted, "Transaccion")
@@ -383,6 +379,10 @@ Partial Public Class dlgFacturaPro2
                 cmd.Transaction = t
 
                 Try
+                    ' These two calls run on cmd, inside the transaction, so a rollback also
+                    ' restores the stock and the delivery-note marks they change.
+                    EliminarStok(cmd)
+                    DesmarcarEntradas(cmd)
 
                     'Modificamos la factura en FacturasPro
                     sql = "UPDATE FacturasPro SET Serie='" & Comillas(cmbSerie.Text) & "', " _

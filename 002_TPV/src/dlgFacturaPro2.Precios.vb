@@ -249,12 +249,12 @@ Partial Public Class dlgFacturaPro2
 
     End Sub
 
-    Private Sub DesmarcarEntradas()
+    Private Sub DesmarcarEntradas(ByVal cmd As SqlClient.SqlCommand)
         Dim sSQL As String
         ' This matches on the Tags, which hold the stored invoice key, not on the edited text. It
         ' must run before Limpiar, which blanks those Tags.
         sSQL = "UPDATE Albaranes SET SerieFactura='',Factura='' WHERE SerieFactura='" & Replace(cmbSerie.Tag, "'", "''") & "' AND Factura='" + Replace(txtCodigo.Tag, "'", "''") + "'"
-        EjecutaSQL(sSQL, True)
+        EjecutaSQL(sSQL, cmd)
     End Sub
 
     Private Sub Cancelar()
