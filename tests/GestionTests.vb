@@ -655,11 +655,8 @@ Public Class GestionTests
 #End Region
 
 #Region "Compras"
-    ' Una factura de proveedor (IVA único) guarda cabecera, línea y vencimiento y entra el stock; al eliminarla desde la lista sale.
-    ' Desde ella, las etiquetas de sus líneas.
-    <Fact>
-    Public Sub UnaFacturaDeProveedorEntraElStockYAlEliminarlaSale()
-        Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
+    ' El proveedor 99901 y el artículo 999908 con 5 en stock, para una factura de proveedor; se borran al acabar.
+    Private Sub DatosDeFacturaDeProveedor()
         Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre, FPago) VALUES ('99901', 'PROVEEDOR DE PRUEBA', 0)")
         Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, CosteR, Beneficio, PVP) VALUES ('999908', 'ARTICULO DE PRUEBA', '8499999999908', 2, 50, 3.63)")
         Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999908', '01', 5)")
@@ -667,6 +664,25 @@ Public Class GestionTests
                                  "VencimCompra WHERE NFactura IN (SELECT Codigo FROM FacturasPro WHERE Proveedor='99901')", "DetalleFacturasPro WHERE CodArticulo='999908'", "FacturasPro WHERE Proveedor='99901'"}
             Limpieza.Add("DELETE FROM " & t)
         Next
+    End Sub
+
+    ' En la factura de proveedor v, nueva, la factura FP-1 del 99901 con 4 unidades del 999908 a 2,5, y Guardar.
+    Private Sub GuardarFacturaDeProveedor(ByVal v As Form)
+        Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
+        Intro(v, "txtCodArticulo")
+        Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
+        Pulsar(v, "btnAñadir")
+        CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
+        Textos(v, "txtImporte", "10")
+        Pulsar(v, "Barra", 5)
+    End Sub
+
+    ' Una factura de proveedor (IVA único) guarda cabecera, línea y vencimiento y entra el stock; al eliminarla desde la lista sale.
+    ' Desde ella, las etiquetas de sus líneas.
+    <Fact>
+    Public Sub UnaFacturaDeProveedorEntraElStockYAlEliminarlaSale()
+        Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
+        DatosDeFacturaDeProveedor()
         Try
             Comun.ConfigTPV.IvaUnico = True
             Abrir(3)
@@ -674,13 +690,7 @@ Public Class GestionTests
             Pulsar(Lista, "BarraFacturar", 3)
             Dim v As TPV.dlgFacturaPro2 = CType(Gestion.ActiveMdiChild, TPV.dlgFacturaPro2)
             Assert.Equal("Nueva Factura de Proveedor", v.Text)
-            Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
-            Intro(v, "txtCodArticulo")
-            Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
-            Pulsar(v, "btnAñadir")
-            CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
-            Textos(v, "txtImporte", "10")
-            Pulsar(v, "Barra", 5)
+            GuardarFacturaDeProveedor(v)
             Dim Factura As DataRow = Leer("SELECT Serie, Codigo, Importe, Total FROM FacturasPro WHERE Proveedor='99901'").Rows(0)
             Assert.Equal("Factura de Proveedor '" & CStr(Factura(0)) & CStr(Factura(1)) & "'", v.Text)
             Assert.Equal({10.0, 11.6}, {CDbl(Factura(2)), CDbl(Factura(3))})
@@ -726,25 +736,14 @@ Public Class GestionTests
     <Fact>
     Public Sub ModificarUnaFacturaDeProveedorGuardaElIvaDeSusLineas()
         Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
-        Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre, FPago) VALUES ('99901', 'PROVEEDOR DE PRUEBA', 0)")
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, CosteR) VALUES ('999908', 'ARTICULO DE PRUEBA', '8499999999908', 2)")
-        For Each t As String In {"Proveedores WHERE NProveedor='99901'", "Articulos WHERE CodArticulo='999908'", "Stock WHERE CodArticulo='999908'", "ProveedoresArt WHERE NProveedor='99901'",
-                                 "VencimCompra WHERE NFactura IN (SELECT Codigo FROM FacturasPro WHERE Proveedor='99901')", "DetalleFacturasPro WHERE CodArticulo='999908'", "FacturasPro WHERE Proveedor='99901'"}
-            Limpieza.Add("DELETE FROM " & t)
-        Next
+        DatosDeFacturaDeProveedor()
         Try
             Comun.ConfigTPV.IvaUnico = True
             Abrir(3)
             Dim Lista As TPV.frmFacturacionPro = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
             Pulsar(Lista, "BarraFacturar", 3)
             Dim v As TPV.dlgFacturaPro2 = CType(Gestion.ActiveMdiChild, TPV.dlgFacturaPro2)
-            Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
-            Intro(v, "txtCodArticulo")
-            Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
-            Pulsar(v, "btnAñadir")
-            CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
-            Textos(v, "txtImporte", "10")
-            Pulsar(v, "Barra", 5)
+            GuardarFacturaDeProveedor(v)
             Dim Tipos As String = "SELECT TipoIVA, TipoRecargo FROM DetalleFacturasPro WHERE CodArticulo='999908'"
             Dim Antes As Object() = Leer(Tipos).Rows(0).ItemArray
             Assert.DoesNotContain(DBNull.Value, Antes)
@@ -769,26 +768,14 @@ Public Class GestionTests
     <InlineData(False)>
     Public Sub ModificarUnaFacturaDeProveedorQueNoSeGuardaDejaElStockComoEstaba(ByVal Unico As Boolean)
         Dim IvaUnico As Boolean = Comun.ConfigTPV.IvaUnico
-        Ejecutar("INSERT INTO Proveedores (NProveedor, Nombre, FPago) VALUES ('99901', 'PROVEEDOR DE PRUEBA', 0)")
-        Ejecutar("INSERT INTO Articulos (CodArticulo, Nombre, CodigoBarras, CosteR) VALUES ('999908', 'ARTICULO DE PRUEBA', '8499999999908', 2)")
-        Ejecutar("INSERT INTO Stock (CodArticulo, CodAlmacen, Cantidad) VALUES ('999908', '01', 5)")
-        For Each t As String In {"Proveedores WHERE NProveedor='99901'", "Articulos WHERE CodArticulo='999908'", "Stock WHERE CodArticulo='999908'", "ProveedoresArt WHERE NProveedor='99901'",
-                                 "VencimCompra WHERE NFactura IN (SELECT Codigo FROM FacturasPro WHERE Proveedor='99901')", "DetalleFacturasPro WHERE CodArticulo='999908'", "FacturasPro WHERE Proveedor='99901'"}
-            Limpieza.Add("DELETE FROM " & t)
-        Next
+        DatosDeFacturaDeProveedor()
         Try
             Comun.ConfigTPV.IvaUnico = Unico
             Abrir(3)
             Dim Lista As TPV.frmFacturacionPro = Hija(Of TPV.frmFacturacionPro)("Compras", "Facturas de Proveedores")
             Pulsar(Lista, "BarraFacturar", 3)
             Dim v As Form = Gestion.ActiveMdiChild
-            Textos(v, "txtProveedor", "99901", "txtFactura", "FP-1", "txtCodArticulo", "8499999999908")
-            Intro(v, "txtCodArticulo")
-            Textos(v, "txtCantidad", "4", "txtPrecio", "2,5")
-            Pulsar(v, "btnAñadir")
-            CType(Ctl(v, "cmbTipoIVA"), ComboBox).SelectedIndex = 0
-            Textos(v, "txtImporte", "10")
-            Pulsar(v, "Barra", 5)
+            GuardarFacturaDeProveedor(v)
             Assert.Equal(9.0, CDbl(Valor("SELECT Cantidad FROM Stock WHERE CodArticulo='999908'")))
             v.Close()
             Lista.GeneraTabla() ' como al activarse, que sin gestor de ventanas no pasa (reabierta avisaría de su vencimiento)
