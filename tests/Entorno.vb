@@ -73,6 +73,18 @@ Friend Module Entorno
                End Sub
     End Function
 
+    ' Lo que devuelve la tabla a como está ahora: la vacía y vuelve a meter sus filas.
+    Function TablaComoEsta(ByVal tabla As String) As Action
+        Dim Filas As DataTable = Leer("SELECT * FROM " & tabla)
+        Return Sub()
+                   Ejecutar("DELETE FROM " & tabla)
+                   Dim cols = Filas.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)
+                   For Each r As DataRow In Filas.Rows
+                       Ejecutar("INSERT INTO " & tabla & " (" & String.Join(",", cols) & ") VALUES (" & String.Join(",", r.ItemArray.Select(Function(v, i) If(IsDBNull(v), "NULL", "@p" & i))) & ")", r.ItemArray.SelectMany(Function(v, i) {"@p" & i, v}).ToArray)
+                   Next
+               End Sub
+    End Function
+
     ' El diálogo de ficheros de Mono (DialogForm) una vez leída su carpeta. La lee un hilo que al acabar avisa a la
     ' ventana con BeginInvoke; si ya se cerró (ShowDialog destruye la ventana), la excepción, en ese hilo, tumba las pruebas.
     Function CarpetaLeida(ByVal Dialogo As Form) As Form

@@ -69,7 +69,7 @@ Public Class EntradasTests
     ' proveedor por defecto de la configuración con que se abre.
     <Fact>
     Public Sub ElAlbaranDeEntradaDeUnTicketEsDelProveedorElegido()
-        Dim Configuracion As DataTable = Leer("SELECT * FROM Configuracion")
+        Dim Configuracion As Action = TablaComoEsta("Configuracion")
         Ejecutar("DELETE FROM Configuracion")
         Ejecutar("INSERT INTO Configuracion (ProveedorDefTPV) VALUES ('99991')")
         Try
@@ -83,13 +83,7 @@ Public Class EntradasTests
             Assert.Equal(1, CInt(Ejecutar("SELECT COUNT(*) FROM Albaranes WHERE CodProveedor=@p")))
         Finally
             Ejecutar("DELETE FROM Albaranes WHERE CodProveedor='99991'")
-            Ejecutar("DELETE FROM Configuracion")
-            Using a As New SqlClient.SqlDataAdapter("SELECT * FROM Configuracion", TPV.Comun.Conexion.ConnectionString), b As New SqlClient.SqlCommandBuilder(a)
-                For Each Fila As DataRow In Configuracion.Rows
-                    Fila.SetAdded()
-                Next
-                a.Update(Configuracion)
-            End Using
+            Configuracion()
         End Try
     End Sub
 End Class

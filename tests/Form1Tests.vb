@@ -10,7 +10,7 @@ Public Class Form1Tests
     Implements IDisposable
 
     Private ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath, "Form1Tests")
-    Private ReadOnly Tablas As New Dictionary(Of String, DataTable)
+    Private ReadOnly Tablas As New List(Of Action)
     Private ReadOnly Claves As New List(Of Action)
     Private ReadOnly Globales As New Dictionary(Of FieldInfo, Object)
     Private ReadOnly Respuestas As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
@@ -23,7 +23,7 @@ Public Class Form1Tests
     Public Sub New()
         Preparar()
         For Each t In {"ActualizacionDB", "Terminal", "Pas", "Configuracion"}
-            Tablas(t) = Leer("SELECT * FROM " & t)
+            Tablas.Add(TablaComoEsta(t))
         Next
         For Each c In {"DiscoTPV\SQL", "DiscoTPV\Cajon", "DiscoTPV\TranspasoDatos", "DiscoTPV\VersionProducto", "ValleDex\Copia"}
             Claves.Add(ClaveComoEsta(c))
@@ -51,11 +51,7 @@ Public Class Form1Tests
         Ejecutar("DELETE FROM Stock WHERE CodArticulo = 'F99001'")
         Ejecutar("DELETE FROM AlbaranesLineas WHERE CodArticulo = 'F99001'")
         For Each t In Tablas
-            Ejecutar("DELETE FROM " & t.Key)
-            For Each r As DataRow In t.Value.Rows
-                Dim cols = t.Value.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)
-                Ejecutar("INSERT INTO " & t.Key & " (" & String.Join(",", cols) & ") VALUES (" & String.Join(",", r.ItemArray.Select(Function(v, i) If(IsDBNull(v), "NULL", "@p" & i))) & ")", r.ItemArray.SelectMany(Function(v, i) {"@p" & i, v}).ToArray)
-            Next
+            t()
         Next
         For Each c In Claves
             c()

@@ -55,13 +55,13 @@ End Class
 Public Class RemotoTests
     Implements IClassFixture(Of ServidorRemoto), IDisposable
 
-    Private ReadOnly Configuracion As DataTable
+    Private ReadOnly Configuracion As Action
     Private ReadOnly Abiertas As New List(Of Form)
 
     Public Sub New()
         Preparar()
         TPV.Comun.CodigoTerminal = "01"
-        Configuracion = Leer("SELECT * FROM Configuracion")
+        Configuracion = TablaComoEsta("Configuracion")
         Borrar()
         Ejecutar("INSERT INTO Configuracion (ActuTermRemoto, Servidor, BaseDatos, Usuario, Pass, DescargaManual) VALUES (1, '" & ServidorRemoto.Direccion & "', 'TPVStandar', 'sa', 'x', 1)")
         Ejecutar("INSERT INTO lstTerminales (NTerminal, DireccionIP, Descripcion, ProvTerm) VALUES ('02', '" & ServidorRemoto.Direccion & "', 'TERMINAL 2', '99390')")
@@ -74,12 +74,7 @@ Public Class RemotoTests
             f.Dispose()
         Next
         Borrar()
-        Using a As New SqlDataAdapter("SELECT * FROM Configuracion", TPV.Comun.CadenaConexion), b As New SqlCommandBuilder(a)
-            For Each Fila As DataRow In Configuracion.Rows
-                Fila.SetAdded()
-            Next
-            a.Update(Configuracion)
-        End Using
+        Configuracion()
     End Sub
 
     Private Sub Borrar()
